@@ -1,0 +1,14 @@
+namespace EasyRefract
+{
+    class ClassPub
+    {
+        public static ClassProgetto Progetto;
+
+        /// <summary>
+        /// file attualmente aperto
+        /// </summary>
+        public static string ActiveFile = "";
+
+        public static string LicenseNumber = "";
+    }
+}

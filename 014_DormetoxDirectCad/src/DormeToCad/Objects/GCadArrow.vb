@@ -1,0 +1,88 @@
+Namespace DormeToCad.Objects
+
+    <Serializable()>
+    Public Class GCadArrow
+        Inherits GCadObjBase
+
+        ''' <summary>
+        ''' Fields are Friend, so they are visible only inside this assembly.
+        ''' </summary>
+        Friend StartPoint As New GCadPoint
+        Friend EndPoint As New GCadPoint
+        Friend ArrowModel As Integer = 0
+        Friend ArrowSize As Double = 0
+        Friend BorderColor As Color = Color.Black
+        Friend Width As Single = 1
+        Public Sub New()
+            MyBase.New(ClassEnum.EnumObjectType.EArrow)
+            CAD = dcTemp
+        End Sub
+
+
+        ''' <summary>
+        ''' Always returns Nothing.
+        ''' </summary>
+        Public Overrides Function OnGrip(ByVal x As Double, ByVal y As Double) As GripResult
+            OnGrip = Nothing
+            If Not ShowGrips Then Exit Function
+        End Function
+
+        Public Overrides Function Rectangle() As System.Drawing.RectangleF
+            Dim x1 As Single = StartPoint.x
+            Dim x2 As Single = x1
+            Dim y1 As Single = StartPoint.y
+            Dim y2 As Single = y1
+            If EndPoint.x < x1 Then x1 = EndPoint.x
+            If EndPoint.x > x2 Then x2 = EndPoint.x
+            If EndPoint.y < y1 Then y1 = EndPoint.y
+            If EndPoint.y > y2 Then y2 = EndPoint.y
+            ' The box is built as an integer Rectangle, so the coordinates are rounded, for
+            ' example 1.6 becomes 2.
+            Return New System.Drawing.Rectangle(x1, y1, Math.Abs(x2 - x1), Math.Abs(y2 - y1))
+        End Function
+
+        Public Overrides Sub Draw()
+            Throw New Exception("Not yet implemented")
+        End Sub
+
+        Protected Overrides Function IsFilled() As Boolean
+            Return False
+        End Function
+
+        Public Overrides Function Clone() As Object
+
+            Dim bezier As New GCadArrow
+            ' The points are assigned as they stand, not rebuilt.
+            bezier.StartPoint = StartPoint
+            bezier.EndPoint = EndPoint
+            bezier.ArrowModel = ArrowModel
+            bezier.ArrowSize = ArrowSize
+            bezier.BorderColor = BorderColor
+            bezier.Width = Width
+            bezier.LayerName = LayerName
+            bezier.Visible = Visible
+            Return bezier
+        End Function
+
+        Public Overrides Sub ToDXT(ByRef DXFTarget As DXF)
+        End Sub
+
+        Public Overrides ReadOnly Property Vertex As GCadPoint()
+            Get
+                ' Returns Nothing rather than an empty array, so callers must check for it.
+                Return Nothing
+            End Get
+        End Property
+
+
+        Public Overrides ReadOnly Property PerimeterPoits As GCadPoint()
+
+            Get
+                ' Returns Nothing, like Vertex.
+                Return Nothing
+            End Get
+        End Property
+
+    End Class
+
+End Namespace

@@ -1,0 +1,195 @@
+Namespace DormeToCad.Objects
+
+
+    <Serializable()>
+    Public Class GCadBezier
+
+        Inherits GCadObjBase
+
+        Private p As Pen
+
+        Public Sub New()
+            MyBase.New(ClassEnum.EnumObjectType.EBezier)
+            DashStyle = Drawing2D.DashStyle.Solid
+            _StartCap = Drawing2D.LineCap.Round
+            _EndCap = Drawing2D.LineCap.Round
+            CAD = dcTemp
+        End Sub
+
+        ''' <summary>
+        ''' Only P0 and P3 are used, so the control points P1 and P2 never widen the box. For
+        ''' example, P0 (5,2) and P3 (1,6) are swapped to give (1,2,4,4).
+        ''' </summary>
+        Public Overrides Function Rectangle() As System.Drawing.RectangleF
+            Dim cls As New GCadPoint
+            Dim PStart As GCadPoint = _P0
+            Dim PEnd As GCadPoint = _P3
+            If PEnd.x < PStart.x Then : cls = PStart : PStart = PEnd : PEnd = cls : End If
+            Rectangle = New RectangleF(PStart.x, System.Math.Min(PStart.y, PEnd.y), System.Math.Abs(PEnd.x - PStart.x), System.Math.Abs(PEnd.y - PStart.y))
+        End Function
+
+        Public Overrides Function IsInside(x As Single, y As Single) As Boolean
+            ' The hit test uses the straight pixel segment P0-P3 with the full TollerancePixel.
+            Return Intersect(_P0.xPix, _P0.yPix, P3.xPix, P3.yPix, Me.BaseXToPix(x), Me.BaseYToPix(y), CAD.TollerancePixel)
+        End Function
+
+        Public Overrides Sub Draw()
+
+            ' The pen is kept in field p and disposed right after the curve is drawn.
+            p = New Pen(_Colore)
+            p.Width = _BorderWidth
+            p.DashStyle = _DashStyle
+            p.StartCap = _StartCap
+            p.EndCap = _EndCap
+
+            Dim gr As Graphics
+            If CAD.PrintPreview Then
+                gr = CAD.PrintGr
+                p.Width = p.Width / gr.DpiX * CAD.PrinterScaleUser
+            Else
+                gr = Graphics.FromImage(CAD.BMP)
+                gr.SmoothingMode = CAD.Cnvs.DrawSmoothingMode
+            End If
+
+
+            ' Pixel positions are converted to Integer before drawing.
+            Dim x As Integer = _P0.xPix
+            Dim y As Integer = _P0.yPix
+            Dim x1 As Integer = P1.xPix
+            Dim y1 As Integer = P1.yPix
+            Dim x2 As Integer = P2.xPix
+            Dim y2 As Integer = P2.yPix
+            Dim x3 As Integer = P3.xPix
+            Dim y3 As Integer = P3.yPix
+
+            gr.DrawBezier(p, x, y, x1, y1, x2, y2, x3, y3)
+
+            p.Dispose()
+            ' Grips are drawn only at the end points P0 and P3.
+            If ShowGrips Then
+                P0.Width = 4
+                P0.Color = Color.Black
+                Call P0.DrawPix()
+                P3.Width = 4
+                P3.Color = Color.Black
+                Call P3.DrawPix()
+            End If
+            If Not CAD.PrintPreview Then gr.Dispose()
+
+        End Sub
+
+        Public Overrides Sub ToDXT(ByRef DXFTarget As DXF)
+
+            Dim LColor As Long = 0
+            If ColorByLayer Then
+                LColor = 0
+            Else
+                LColor = RGBToAcad(Colore)
+            End If
+
+
+            If Not PubFun.IsInverted Then
+
+                ' DXF receives a straight line from P0 to P3. When inverted, both y values are
+                ' negated.
+                DXFTarget.WriteLine_Renamed(Me.P0.x, Me.P0.y, 0, Me.P3.x, Me.P3.y, 0, Me.LayerName, LColor)
+
+            Else
+
+                DXFTarget.WriteLine_Renamed(Me.P0.x, -Me.P0.y, 0, Me.P3.x, -Me.P3.y, 0, Me.LayerName, LColor)
+
+            End If
+
+
+        End Sub
+
+        Protected Overrides Function IsFilled() As Boolean
+            Return 0
+        End Function
+
+        ''' <summary>
+        ''' Always returns Nothing, with or without grips.
+        ''' </summary>
+        Public Overrides Function OnGrip(ByVal x As Double, ByVal y As Double) As GripResult
+
+            OnGrip = Nothing
+            If Not ShowGrips Then Exit Function
+
+            Return OnGrip
+
+        End Function
+
+        Public Overrides Function Clone() As Object
+            Dim bezier As New GCadBezier
+            bezier.P0 = P0
+            bezier.P1 = P1
+            bezier.P2 = P2
+            bezier.P3 = P3
+            ' The Colore setter clears ColorByLayer, so every clone has ColorByLayer set to False.
+            bezier.Colore = Colore
+
+            bezier.BorderWidth = BorderWidth
+            bezier.DashStyle = DashStyle
+            bezier.StartCap = StartCap
+            bezier.EndCap = EndCap
+            bezier.LayerName = LayerName
+            bezier.Visible = Visible
+            Return bezier
+        End Function
+
+        Public Overrides ReadOnly Property Vertex As GCadPoint()
+            Get
+                ' A new two-element array of P0 and P1 is built on each call.
+                Dim bezierVertex(1) As GCadPoint
+                bezierVertex(0) = _P0
+                bezierVertex(1) = _P1
+                Return bezierVertex
+            End Get
+        End Property
+
+        Public Overrides ReadOnly Property PerimeterPoits As GCadPoint()
+
+            Get
+                Dim xP As GCadPoint() = New GCadPoint(1) {}
+
+                xP(0) = P0
+                xP(1) = P1
+
+                Return xP
+            End Get
+        End Property
+        Public Property P0 As New GCadPoint
+
+        Public Property P1 As New GCadPoint
+
+        Public Property P2 As New GCadPoint
+
+        Public Property P3 As New GCadPoint
+
+        Private _Colore As Color = Color.Black
+
+        Public Property Colore As Color
+
+            Get
+                Return _Colore
+            End Get
+            Set(value As Color)
+                ' Any explicit color switches the object off layer color.
+                _Colore = value
+                ColorByLayer = False
+            End Set
+
+        End Property
+
+
+        Public Property BorderWidth As Single = 1
+
+        Public Property DashStyle As Drawing2D.DashStyle
+
+        Public Property StartCap As Drawing2D.LineCap
+
+        Public Property EndCap As Drawing2D.LineCap
+
+    End Class
+
+End Namespace

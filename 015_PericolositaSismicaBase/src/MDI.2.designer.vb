@@ -1,0 +1,56 @@
+Partial Class MDI
+    Inherits C1.Win.C1Ribbon.C1RibbonForm
+
+    Friend WithEvents C1ButtonVisualizzaSpettri As C1.Win.C1Input.C1Button
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents C1TextBoxPeriodoRiferimento As C1.Win.C1Input.C1TextBox
+    Friend WithEvents C1ButtonStimaT As C1.Win.C1Input.C1Button
+    Friend WithEvents C1FlexGridRisSpettroH As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents C1FlexGridRisSpettroV As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents C1FlexGridRisProgetto As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents C1TextBoxkv As C1.Win.C1Input.C1TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents C1TextBoxkHi As C1.Win.C1Input.C1TextBox
+    Friend WithEvents RibbonGroup4 As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents RibbonButtonDatiStudioTecnico As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents C1TextBoxUs As C1.Win.C1Input.C1TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents C1TextBoxHParatia As C1.Win.C1Input.C1TextBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents RibbonButtonDatiGenerali As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents C1DockingTabPageSpettri As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents CheckBoxStabilitaPendiiFondazioni As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxParatie As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxMuriSostegnoNoSpostamenti As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxMuriDiSostegno As System.Windows.Forms.CheckBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents C1Button1 As C1.Win.C1Input.C1Button
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents RibbonGroup5 As C1.Win.C1Ribbon.RibbonGroup
+    Friend WithEvents RibbonButtonEsportaAltriSoftware As C1.Win.C1Ribbon.RibbonButton
+    Friend WithEvents ControlWebBrowser2 As Dormeto.WebBrowser.GSControlWebBrowser
+    Friend WithEvents C1DockingTabPageStoriaSismica As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents C1ButtonVisualizzaStoriaSismica As C1.Win.C1Input.C1Button
+    Friend WithEvents C1TextBoxLink As C1.Win.C1Input.C1TextBox
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents C1TextBoxDesc As C1.Win.C1Input.C1TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents C1DockingTabStoriaSismica As C1.Win.C1Command.C1DockingTab
+    Friend WithEvents C1DockingTabPage3 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents C1DockingTabPage4 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents C1DockingTabPage5 As C1.Win.C1Command.C1DockingTabPage
+    Friend WithEvents CheckBoxIncludiRelazione As System.Windows.Forms.CheckBox
+    Friend WithEvents RibbonCheckBoxIncludiRelazione As C1.Win.C1Ribbon.RibbonCheckBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents C1TextBoxSpettriNote As C1.Win.C1Input.C1TextBox
+    Friend WithEvents C1DockingTab2 As C1.Win.C1Command.C1DockingTab
+End Class

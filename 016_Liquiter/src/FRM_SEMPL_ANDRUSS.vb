@@ -1,0 +1,633 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class FRM_SEMPL_ANDRUSS
+    Inherits System.Windows.Forms.UserControl
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal Disposing As Boolean)
+        ' Managed components are released only on an explicit Dispose, never from the finalizer
+        ' path.
+        If Disposing Then
+            If Not components Is Nothing Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(Disposing)
+    End Sub
+
+    ''' <summary>
+    ''' Holds designer-created components so that Dispose can release them together.
+    ''' </summary>
+    Private components As System.ComponentModel.IContainer
+
+    'AVVISO: la procedura che segue è richiesta per la finestra di progettazione.
+    'Può essere modificata in Progettazione finestre.  
+    'Non modificarla mediante l'editor del codice.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRM_SEMPL_ANDRUSS))
+        Me.Pict_Esporta = New System.Windows.Forms.Panel()
+        Me.TXTextControl1 = New TXTextControl.TextControl()
+        Me.PictB = New System.Windows.Forms.Panel()
+        Me.ComboZoom = New System.Windows.Forms.ComboBox()
+        Me.LbEsci = New System.Windows.Forms.Label()
+        Me.LbSalva = New System.Windows.Forms.Label()
+        Me.Lbzoom = New System.Windows.Forms.Label()
+        Me.Pict_Graph = New System.Windows.Forms.Panel()
+        Me.VD = New VectorDraw.Professional.Control.VectorDrawBaseControl()
+        Me.PictBG = New System.Windows.Forms.Panel()
+        Me.LbGraFicoEsci = New System.Windows.Forms.Label()
+        Me.LbGraFicoCopia = New System.Windows.Forms.Label()
+        Me.LbGraFicoStampa = New System.Windows.Forms.Label()
+        Me.LbGraFicoEsporta = New System.Windows.Forms.Label()
+        Me.PushButtonGrafico = New System.Windows.Forms.Button()
+        Me.PushButtonReport = New System.Windows.Forms.Button()
+        Me.PushButtonVerifica = New System.Windows.Forms.Button()
+        Me.PushButton1 = New System.Windows.Forms.Button()
+        Me.LabelVersione = New System.Windows.Forms.Label()
+        Me.Imageversione = New System.Windows.Forms.PictureBox()
+        Me.LabelInfo_panel = New System.Windows.Forms.Label()
+        Me.LblAndrusPLS = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Image2 = New System.Windows.Forms.PictureBox()
+        Me.LabelMSF6 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label44 = New System.Windows.Forms.Label()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.gr23 = New C1.Win.C1FlexGrid.C1FlexGrid()
+        Me.gr22 = New C1.Win.C1FlexGrid.C1FlexGrid()
+        Me.TableLayoutPanel2 = New System.Windows.Forms.TableLayoutPanel()
+        Me.grtemp = New C1.Win.C1FlexGrid.C1FlexGrid()
+        Me.Pict_Esporta.SuspendLayout()
+        Me.PictB.SuspendLayout()
+        Me.Pict_Graph.SuspendLayout()
+        Me.PictBG.SuspendLayout()
+        CType(Me.Imageversione, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Image2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel1.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.TableLayoutPanel1.SuspendLayout()
+        CType(Me.gr23, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gr22, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TableLayoutPanel2.SuspendLayout()
+        CType(Me.grtemp, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Pict_Esporta
+        '
+        Me.Pict_Esporta.BackColor = System.Drawing.SystemColors.Control
+        Me.Pict_Esporta.Controls.Add(Me.TXTextControl1)
+        Me.Pict_Esporta.Controls.Add(Me.PictB)
+        Me.Pict_Esporta.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Pict_Esporta.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Pict_Esporta.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Pict_Esporta.Location = New System.Drawing.Point(117, 528)
+        Me.Pict_Esporta.Name = "Pict_Esporta"
+        Me.Pict_Esporta.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Pict_Esporta.Size = New System.Drawing.Size(496, 476)
+        Me.Pict_Esporta.TabIndex = 10
+        Me.Pict_Esporta.TabStop = True
+        Me.Pict_Esporta.Visible = False
+        '
+        'TXTextControl1
+        '
+        Me.TXTextControl1.Font = New System.Drawing.Font("Arial", 10.0!)
+        Me.TXTextControl1.Location = New System.Drawing.Point(148, 161)
+        Me.TXTextControl1.Name = "TXTextControl1"
+        Me.TXTextControl1.PageMargins.Bottom = 79
+        Me.TXTextControl1.PageMargins.Left = 79
+        Me.TXTextControl1.PageMargins.Right = 79
+        Me.TXTextControl1.PageMargins.Top = 79
+        Me.TXTextControl1.Size = New System.Drawing.Size(201, 154)
+        Me.TXTextControl1.TabIndex = 14
+        Me.TXTextControl1.ViewMode = CType(256, TXTextControl.ViewMode)
+        '
+        'PictB
+        '
+        Me.PictB.BackColor = System.Drawing.SystemColors.Window
+        Me.PictB.Controls.Add(Me.ComboZoom)
+        Me.PictB.Controls.Add(Me.LbEsci)
+        Me.PictB.Controls.Add(Me.LbSalva)
+        Me.PictB.Controls.Add(Me.Lbzoom)
+        Me.PictB.Cursor = System.Windows.Forms.Cursors.Default
+        Me.PictB.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.PictB.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.PictB.Location = New System.Drawing.Point(-3, 37)
+        Me.PictB.Name = "PictB"
+        Me.PictB.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.PictB.Size = New System.Drawing.Size(656, 17)
+        Me.PictB.TabIndex = 13
+        Me.PictB.TabStop = True
+        '
+        'ComboZoom
+        '
+        Me.ComboZoom.BackColor = System.Drawing.SystemColors.Window
+        Me.ComboZoom.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ComboZoom.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboZoom.ForeColor = System.Drawing.Color.Black
+        Me.ComboZoom.Location = New System.Drawing.Point(125, 23)
+        Me.ComboZoom.Name = "ComboZoom"
+        Me.ComboZoom.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.ComboZoom.Size = New System.Drawing.Size(99, 22)
+        Me.ComboZoom.TabIndex = 14
+        Me.ComboZoom.Text = "ComboBox1"
+        '
+        'LbEsci
+        '
+        Me.LbEsci.BackColor = System.Drawing.Color.Transparent
+        Me.LbEsci.Cursor = System.Windows.Forms.Cursors.Default
+        Me.LbEsci.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LbEsci.ForeColor = System.Drawing.Color.White
+        Me.LbEsci.Location = New System.Drawing.Point(250, 28)
+        Me.LbEsci.Name = "LbEsci"
+        Me.LbEsci.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.LbEsci.Size = New System.Drawing.Size(46, 16)
+        Me.LbEsci.TabIndex = 17
+        Me.LbEsci.Text = "Chiudi"
+        '
+        'LbSalva
+        '
+        Me.LbSalva.BackColor = System.Drawing.Color.Transparent
+        Me.LbSalva.Cursor = System.Windows.Forms.Cursors.Default
+        Me.LbSalva.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LbSalva.ForeColor = System.Drawing.Color.White
+        Me.LbSalva.Location = New System.Drawing.Point(25, 28)
+        Me.LbSalva.Name = "LbSalva"
+        Me.LbSalva.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.LbSalva.Size = New System.Drawing.Size(31, 16)
+        Me.LbSalva.TabIndex = 16
+        Me.LbSalva.Text = "Salva"
+        '
+        'Lbzoom
+        '
+        Me.Lbzoom.BackColor = System.Drawing.Color.Transparent
+        Me.Lbzoom.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Lbzoom.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Lbzoom.ForeColor = System.Drawing.Color.White
+        Me.Lbzoom.Location = New System.Drawing.Point(70, 28)
+        Me.Lbzoom.Name = "Lbzoom"
+        Me.Lbzoom.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Lbzoom.Size = New System.Drawing.Size(36, 16)
+        Me.Lbzoom.TabIndex = 15
+        Me.Lbzoom.Text = "Zoom"
+        '
+        'Pict_Graph
+        '
+        Me.Pict_Graph.BackColor = System.Drawing.SystemColors.Control
+        Me.Pict_Graph.Controls.Add(Me.VD)
+        Me.Pict_Graph.Controls.Add(Me.PictBG)
+        Me.Pict_Graph.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Pict_Graph.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Pict_Graph.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Pict_Graph.Location = New System.Drawing.Point(672, 538)
+        Me.Pict_Graph.Name = "Pict_Graph"
+        Me.Pict_Graph.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Pict_Graph.Size = New System.Drawing.Size(601, 539)
+        Me.Pict_Graph.TabIndex = 5
+        Me.Pict_Graph.TabStop = True
+        Me.Pict_Graph.Visible = False
+        '
+        'VD
+        '
+        Me.VD.AccessibleRole = System.Windows.Forms.AccessibleRole.Window
+        Me.VD.AllowDrop = True
+        Me.VD.Cursor = System.Windows.Forms.Cursors.Default
+        Me.VD.Location = New System.Drawing.Point(213, 169)
+        Me.VD.Name = "VD"
+        Me.VD.Size = New System.Drawing.Size(174, 201)
+        Me.VD.TabIndex = 29
+        '
+        'PictBG
+        '
+        Me.PictBG.BackColor = System.Drawing.SystemColors.Window
+        Me.PictBG.Controls.Add(Me.LbGraFicoEsci)
+        Me.PictBG.Controls.Add(Me.LbGraFicoCopia)
+        Me.PictBG.Controls.Add(Me.LbGraFicoStampa)
+        Me.PictBG.Controls.Add(Me.LbGraFicoEsporta)
+        Me.PictBG.Cursor = System.Windows.Forms.Cursors.Default
+        Me.PictBG.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.PictBG.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.PictBG.Location = New System.Drawing.Point(36, 12)
+        Me.PictBG.Name = "PictBG"
+        Me.PictBG.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.PictBG.Size = New System.Drawing.Size(501, 17)
+        Me.PictBG.TabIndex = 18
+        Me.PictBG.TabStop = True
+        '
+        'LbGraFicoEsci
+        '
+        Me.LbGraFicoEsci.AutoSize = True
+        Me.LbGraFicoEsci.BackColor = System.Drawing.Color.Transparent
+        Me.LbGraFicoEsci.Cursor = System.Windows.Forms.Cursors.Default
+        Me.LbGraFicoEsci.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LbGraFicoEsci.ForeColor = System.Drawing.Color.White
+        Me.LbGraFicoEsci.Location = New System.Drawing.Point(213, 28)
+        Me.LbGraFicoEsci.Name = "LbGraFicoEsci"
+        Me.LbGraFicoEsci.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.LbGraFicoEsci.Size = New System.Drawing.Size(45, 14)
+        Me.LbGraFicoEsci.TabIndex = 22
+        Me.LbGraFicoEsci.Text = "Chiudi"
+        '
+        'LbGraFicoCopia
+        '
+        Me.LbGraFicoCopia.AutoSize = True
+        Me.LbGraFicoCopia.BackColor = System.Drawing.Color.Transparent
+        Me.LbGraFicoCopia.Cursor = System.Windows.Forms.Cursors.Default
+        Me.LbGraFicoCopia.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LbGraFicoCopia.ForeColor = System.Drawing.Color.White
+        Me.LbGraFicoCopia.Location = New System.Drawing.Point(32, 28)
+        Me.LbGraFicoCopia.Name = "LbGraFicoCopia"
+        Me.LbGraFicoCopia.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.LbGraFicoCopia.Size = New System.Drawing.Size(41, 14)
+        Me.LbGraFicoCopia.TabIndex = 21
+        Me.LbGraFicoCopia.Text = "Copia"
+        '
+        'LbGraFicoStampa
+        '
+        Me.LbGraFicoStampa.AutoSize = True
+        Me.LbGraFicoStampa.BackColor = System.Drawing.Color.Transparent
+        Me.LbGraFicoStampa.Cursor = System.Windows.Forms.Cursors.Default
+        Me.LbGraFicoStampa.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LbGraFicoStampa.ForeColor = System.Drawing.Color.White
+        Me.LbGraFicoStampa.Location = New System.Drawing.Point(82, 28)
+        Me.LbGraFicoStampa.Name = "LbGraFicoStampa"
+        Me.LbGraFicoStampa.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.LbGraFicoStampa.Size = New System.Drawing.Size(54, 14)
+        Me.LbGraFicoStampa.TabIndex = 20
+        Me.LbGraFicoStampa.Text = "Stampa"
+        '
+        'LbGraFicoEsporta
+        '
+        Me.LbGraFicoEsporta.AutoSize = True
+        Me.LbGraFicoEsporta.BackColor = System.Drawing.Color.Transparent
+        Me.LbGraFicoEsporta.Cursor = System.Windows.Forms.Cursors.Default
+        Me.LbGraFicoEsporta.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LbGraFicoEsporta.ForeColor = System.Drawing.Color.White
+        Me.LbGraFicoEsporta.Location = New System.Drawing.Point(148, 28)
+        Me.LbGraFicoEsporta.Name = "LbGraFicoEsporta"
+        Me.LbGraFicoEsporta.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.LbGraFicoEsporta.Size = New System.Drawing.Size(54, 14)
+        Me.LbGraFicoEsporta.TabIndex = 19
+        Me.LbGraFicoEsporta.Text = "Esporta"
+        '
+        'PushButtonGrafico
+        '
+        Me.PushButtonGrafico.BackColor = System.Drawing.SystemColors.Control
+        Me.PushButtonGrafico.Cursor = System.Windows.Forms.Cursors.Default
+        Me.PushButtonGrafico.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.PushButtonGrafico.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.PushButtonGrafico.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.PushButtonGrafico.Location = New System.Drawing.Point(253, 3)
+        Me.PushButtonGrafico.Name = "PushButtonGrafico"
+        Me.PushButtonGrafico.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.PushButtonGrafico.Size = New System.Drawing.Size(67, 25)
+        Me.PushButtonGrafico.TabIndex = 24
+        Me.PushButtonGrafico.Text = "Grafico"
+        Me.PushButtonGrafico.UseVisualStyleBackColor = False
+        '
+        'PushButtonReport
+        '
+        Me.PushButtonReport.BackColor = System.Drawing.SystemColors.Control
+        Me.PushButtonReport.Cursor = System.Windows.Forms.Cursors.Default
+        Me.PushButtonReport.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.PushButtonReport.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.PushButtonReport.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.PushButtonReport.Location = New System.Drawing.Point(329, 3)
+        Me.PushButtonReport.Name = "PushButtonReport"
+        Me.PushButtonReport.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.PushButtonReport.Size = New System.Drawing.Size(67, 25)
+        Me.PushButtonReport.TabIndex = 25
+        Me.PushButtonReport.Text = "Report"
+        Me.PushButtonReport.UseVisualStyleBackColor = False
+        '
+        'PushButtonVerifica
+        '
+        Me.PushButtonVerifica.BackColor = System.Drawing.SystemColors.Control
+        Me.PushButtonVerifica.Cursor = System.Windows.Forms.Cursors.Default
+        Me.PushButtonVerifica.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.PushButtonVerifica.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.PushButtonVerifica.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.PushButtonVerifica.Location = New System.Drawing.Point(142, 3)
+        Me.PushButtonVerifica.Name = "PushButtonVerifica"
+        Me.PushButtonVerifica.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.PushButtonVerifica.Size = New System.Drawing.Size(105, 25)
+        Me.PushButtonVerifica.TabIndex = 26
+        Me.PushButtonVerifica.Text = "Calcola"
+        Me.PushButtonVerifica.UseVisualStyleBackColor = False
+        '
+        'PushButton1
+        '
+        Me.PushButton1.BackColor = System.Drawing.SystemColors.Control
+        Me.PushButton1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.PushButton1.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.PushButton1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.PushButton1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.PushButton1.Location = New System.Drawing.Point(3, 3)
+        Me.PushButton1.Name = "PushButton1"
+        Me.PushButton1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.PushButton1.Size = New System.Drawing.Size(133, 25)
+        Me.PushButton1.TabIndex = 27
+        Me.PushButton1.Text = "Controllo dati"
+        Me.PushButton1.UseVisualStyleBackColor = False
+        '
+        'LabelVersione
+        '
+        Me.LabelVersione.BackColor = System.Drawing.SystemColors.Control
+        Me.LabelVersione.Cursor = System.Windows.Forms.Cursors.Default
+        Me.LabelVersione.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelVersione.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LabelVersione.Location = New System.Drawing.Point(733, 465)
+        Me.LabelVersione.Name = "LabelVersione"
+        Me.LabelVersione.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.LabelVersione.Size = New System.Drawing.Size(221, 16)
+        Me.LabelVersione.TabIndex = 29
+        Me.LabelVersione.Text = "Label2"
+        '
+        'Imageversione
+        '
+        Me.Imageversione.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Imageversione.Image = CType(resources.GetObject("Imageversione.Image"), System.Drawing.Image)
+        Me.Imageversione.Location = New System.Drawing.Point(701, 465)
+        Me.Imageversione.Name = "Imageversione"
+        Me.Imageversione.Size = New System.Drawing.Size(16, 16)
+        Me.Imageversione.TabIndex = 30
+        Me.Imageversione.TabStop = False
+        '
+        'LabelInfo_panel
+        '
+        Me.LabelInfo_panel.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.LabelInfo_panel.BackColor = System.Drawing.Color.FromArgb(224, 224, 224)
+        Me.TableLayoutPanel1.SetColumnSpan(Me.LabelInfo_panel, 2)
+        Me.LabelInfo_panel.Cursor = System.Windows.Forms.Cursors.Default
+        Me.LabelInfo_panel.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelInfo_panel.ForeColor = System.Drawing.Color.FromArgb(128, 128, 128)
+        Me.LabelInfo_panel.Location = New System.Drawing.Point(3, 0)
+        Me.LabelInfo_panel.Name = "LabelInfo_panel"
+        Me.LabelInfo_panel.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.LabelInfo_panel.Size = New System.Drawing.Size(640, 13)
+        Me.LabelInfo_panel.TabIndex = 28
+        Me.LabelInfo_panel.Tag = "169"
+        Me.LabelInfo_panel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'LblAndrusPLS
+        '
+        Me.LblAndrusPLS.AutoSize = True
+        Me.LblAndrusPLS.BackColor = System.Drawing.Color.Transparent
+        Me.LblAndrusPLS.Cursor = System.Windows.Forms.Cursors.Default
+        Me.LblAndrusPLS.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblAndrusPLS.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LblAndrusPLS.Location = New System.Drawing.Point(8, 52)
+        Me.LblAndrusPLS.Name = "LblAndrusPLS"
+        Me.LblAndrusPLS.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.LblAndrusPLS.Size = New System.Drawing.Size(45, 14)
+        Me.LblAndrusPLS.TabIndex = 12
+        Me.LblAndrusPLS.Text = "Label38"
+        Me.LblAndrusPLS.Visible = False
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label1.Font = New System.Drawing.Font("Tahoma", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.SystemColors.Highlight
+        Me.Label1.Location = New System.Drawing.Point(-3, 187)
+        Me.Label1.Name = "Label1"
+        Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label1.Size = New System.Drawing.Size(166, 23)
+        Me.Label1.TabIndex = 9
+        Me.Label1.Text = "Andrus e Stokoe"
+        Me.Label1.Visible = False
+        '
+        'Image2
+        '
+        Me.Image2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Image2.Image = CType(resources.GetObject("Image2.Image"), System.Drawing.Image)
+        Me.Image2.Location = New System.Drawing.Point(-4, 213)
+        Me.Image2.Name = "Image2"
+        Me.Image2.Size = New System.Drawing.Size(32, 32)
+        Me.Image2.TabIndex = 33
+        Me.Image2.TabStop = False
+        Me.Image2.Visible = False
+        '
+        'LabelMSF6
+        '
+        Me.LabelMSF6.BackColor = System.Drawing.SystemColors.Window
+        Me.LabelMSF6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LabelMSF6.Cursor = System.Windows.Forms.Cursors.Default
+        Me.LabelMSF6.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelMSF6.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.LabelMSF6.Location = New System.Drawing.Point(244, 12)
+        Me.LabelMSF6.Name = "LabelMSF6"
+        Me.LabelMSF6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.LabelMSF6.Size = New System.Drawing.Size(34, 19)
+        Me.LabelMSF6.TabIndex = 3
+        Me.LabelMSF6.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.BackColor = System.Drawing.Color.Transparent
+        Me.Label6.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label6.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label6.Location = New System.Drawing.Point(8, 12)
+        Me.Label6.Name = "Label6"
+        Me.Label6.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label6.Size = New System.Drawing.Size(174, 14)
+        Me.Label6.TabIndex = 2
+        Me.Label6.Text = "Correzione per la magnitudo (MSF)"
+        '
+        'Label44
+        '
+        Me.Label44.AutoSize = True
+        Me.Label44.BackColor = System.Drawing.Color.Transparent
+        Me.Label44.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label44.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label44.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label44.Location = New System.Drawing.Point(8, 33)
+        Me.Label44.Name = "Label44"
+        Me.Label44.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label44.Size = New System.Drawing.Size(121, 14)
+        Me.Label44.TabIndex = 1
+        Me.Label44.Text = "Potenziale Liquefazione"
+        '
+        'Panel1
+        '
+        Me.Panel1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Panel1.Controls.Add(Me.PushButton1)
+        Me.Panel1.Controls.Add(Me.PushButtonVerifica)
+        Me.Panel1.Controls.Add(Me.PushButtonReport)
+        Me.Panel1.Controls.Add(Me.PushButtonGrafico)
+        Me.Panel1.Location = New System.Drawing.Point(195, 3)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(442, 122)
+        Me.Panel1.TabIndex = 34
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.Label6)
+        Me.Panel2.Controls.Add(Me.Label44)
+        Me.Panel2.Controls.Add(Me.LabelMSF6)
+        Me.Panel2.Controls.Add(Me.LblAndrusPLS)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Location = New System.Drawing.Point(3, 3)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(186, 187)
+        Me.Panel2.TabIndex = 35
+        '
+        'TableLayoutPanel1
+        '
+        Me.TableLayoutPanel1.ColumnCount = 2
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 30.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 70.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.gr23, 1, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.gr22, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.TableLayoutPanel2, 0, 2)
+        Me.TableLayoutPanel1.Controls.Add(Me.LabelInfo_panel, 0, 0)
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(59, 42)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 3
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 7.978724!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 92.02128!))
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 269.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(646, 439)
+        Me.TableLayoutPanel1.TabIndex = 36
+        '
+        'gr23
+        '
+        Me.gr23.ColumnInfo = "13,1,0,0,0,105,Columns:"
+        Me.gr23.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.gr23.Location = New System.Drawing.Point(196, 16)
+        Me.gr23.Name = "gr23"
+        Me.gr23.Rows.Count = 1000
+        Me.gr23.Rows.DefaultSize = 21
+        Me.gr23.Size = New System.Drawing.Size(217, 114)
+        Me.gr23.StyleInfo = resources.GetString("gr23.StyleInfo")
+        Me.gr23.TabIndex = 37
+        '
+        'gr22
+        '
+        Me.gr22.ColumnInfo = "3,1,0,0,0,105,Columns:"
+        Me.gr22.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.gr22.Location = New System.Drawing.Point(3, 16)
+        Me.gr22.Name = "gr22"
+        Me.gr22.Rows.Count = 1000
+        Me.gr22.Rows.DefaultSize = 21
+        Me.gr22.Size = New System.Drawing.Size(142, 110)
+        Me.gr22.StyleInfo = resources.GetString("gr22.StyleInfo")
+        Me.gr22.TabIndex = 37
+        '
+        'TableLayoutPanel2
+        '
+        Me.TableLayoutPanel2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TableLayoutPanel2.ColumnCount = 2
+        Me.TableLayoutPanel1.SetColumnSpan(Me.TableLayoutPanel2, 2)
+        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 30.0!))
+        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 70.0!))
+        Me.TableLayoutPanel2.Controls.Add(Me.Panel1, 1, 0)
+        Me.TableLayoutPanel2.Controls.Add(Me.Panel2, 0, 0)
+        Me.TableLayoutPanel2.Location = New System.Drawing.Point(3, 172)
+        Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
+        Me.TableLayoutPanel2.RowCount = 1
+        Me.TableLayoutPanel2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel2.Size = New System.Drawing.Size(640, 193)
+        Me.TableLayoutPanel2.TabIndex = 37
+        '
+        'grtemp
+        '
+        Me.grtemp.ColumnInfo = "10,1,0,0,0,115,Columns:"
+        Me.grtemp.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.grtemp.Location = New System.Drawing.Point(988, 197)
+        Me.grtemp.Name = "grtemp"
+        Me.grtemp.Rows.DefaultSize = 23
+        Me.grtemp.Size = New System.Drawing.Size(296, 195)
+        Me.grtemp.StyleInfo = resources.GetString("grtemp.StyleInfo")
+        Me.grtemp.TabIndex = 37
+        Me.grtemp.Visible = False
+        '
+        'FRM_SEMPL_ANDRUSS
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.Controls.Add(Me.Pict_Graph)
+        Me.Controls.Add(Me.Pict_Esporta)
+        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Controls.Add(Me.LabelVersione)
+        Me.Controls.Add(Me.Imageversione)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Image2)
+        Me.Controls.Add(Me.grtemp)
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Name = "FRM_SEMPL_ANDRUSS"
+        Me.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Size = New System.Drawing.Size(1469, 906)
+        Me.Pict_Esporta.ResumeLayout(False)
+        Me.PictB.ResumeLayout(False)
+        Me.Pict_Graph.ResumeLayout(False)
+        Me.PictBG.ResumeLayout(False)
+        Me.PictBG.PerformLayout()
+        CType(Me.Imageversione, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Image2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        CType(Me.gr23, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gr22, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TableLayoutPanel2.ResumeLayout(False)
+        CType(Me.grtemp, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    ''' <summary>
+    ''' These fields are WithEvents because the Handles clauses in the code file bind to them.
+    ''' Renaming a field here breaks those handlers.
+    ''' </summary>
+    Public WithEvents ComboZoom As System.Windows.Forms.ComboBox
+    Public WithEvents LbEsci As System.Windows.Forms.Label
+    Public WithEvents LbSalva As System.Windows.Forms.Label
+    Public WithEvents Lbzoom As System.Windows.Forms.Label
+    Public WithEvents PictB As System.Windows.Forms.Panel
+    Public WithEvents Pict_Esporta As System.Windows.Forms.Panel
+    Public WithEvents LbGraFicoEsci As System.Windows.Forms.Label
+    Public WithEvents LbGraFicoCopia As System.Windows.Forms.Label
+    Public WithEvents LbGraFicoStampa As System.Windows.Forms.Label
+    Public WithEvents LbGraFicoEsporta As System.Windows.Forms.Label
+    Public WithEvents PictBG As System.Windows.Forms.Panel
+    Public WithEvents Pict_Graph As System.Windows.Forms.Panel
+    Public WithEvents PushButtonGrafico As System.Windows.Forms.Button
+    Public WithEvents PushButtonReport As System.Windows.Forms.Button
+    Public WithEvents PushButtonVerifica As System.Windows.Forms.Button
+    Public WithEvents PushButton1 As System.Windows.Forms.Button
+    Public WithEvents LabelVersione As System.Windows.Forms.Label
+    Public WithEvents Imageversione As System.Windows.Forms.PictureBox
+    Public WithEvents LabelInfo_panel As System.Windows.Forms.Label
+    Public WithEvents LblAndrusPLS As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Image2 As System.Windows.Forms.PictureBox
+    Public WithEvents LabelMSF6 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Label44 As System.Windows.Forms.Label
+    ''' <summary>
+    ''' Both layout panels are re-docked and resized in Load. The sizes set here only apply at
+    ''' design time.
+    ''' </summary>
+    Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
+    Friend WithEvents TableLayoutPanel2 As TableLayoutPanel
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Panel2 As Panel
+    ''' <summary>
+    ''' gr22 holds one row per stratum, gr23 one row per 0.2 m step, and grtemp feeds the chart.
+    ''' </summary>
+    Friend WithEvents gr23 As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents gr22 As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents grtemp As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents TXTextControl1 As TXTextControl.TextControl
+    Friend WithEvents VD As VectorDraw.Professional.Control.VectorDrawBaseControl
+End Class
