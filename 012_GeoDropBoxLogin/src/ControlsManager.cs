@@ -1,5 +1,5 @@
 using GeoDropBoxLogin.classes;
-using GeoDropBoxLogin.classes.Utility;
+using static GeoDropBoxLogin.classes.Utility;
 using GeoDropBoxLogin.controls;
 using System;
 using System.Windows.Forms;

@@ -8,7 +8,8 @@ namespace GeoDropBoxLogin.classes
 		public enum LanguageTags
 		{
 			IT,
-			EN
+			EN,
+			it = IT, en = EN, ENG = EN, Italian = IT, English = EN
 		}
 
 		// login

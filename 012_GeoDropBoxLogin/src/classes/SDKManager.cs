@@ -32,7 +32,7 @@ namespace GeoDropBoxLogin.classes
 		#region ATTRIBUTES
 
 		private const string REG_KEY = @"SOFTWARE\GeoDropBox";
-		private GeoDropboxAPI apiClient = new GeoDropboxAPI("https://cloud.example/",false);
+		private LannoRixAPI apiClient = new LannoRixAPI(Settings.Default.Domain,false);
 		private Utente currentUser;
 		private Dictionary<Progetto, List<ContenutoDirectory>> PrjFilesDB = new Dictionary<Progetto, List<ContenutoDirectory>>();
 		private SD.Image pic = Utility.RectToCircleImage(Resources.genericUser);

@@ -19,7 +19,7 @@ namespace GeoDropBoxLogin.classes
 			try
 			{
 				using (var client = new System.Net.WebClient())
-				using (var stream = client.OpenRead("http://www.google.com"))
+				using (var stream = client.OpenRead(Properties.Settings.Default.Domain))
 				{
 					return true;
 				}
