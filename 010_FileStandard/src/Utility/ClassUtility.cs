@@ -22,6 +22,8 @@ namespace FileStandard.Utility
             this.LittleEndian = LittleEndian;
         }
 
+        internal bool Scambia { get { return LittleEndian; } }
+
         public short Read2Bytes(ref BinaryReader br)
         {
             var b = new byte[2];
