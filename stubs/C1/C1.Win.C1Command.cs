@@ -1,0 +1,327 @@
+// A small stand-in for the ComponentOne command library (commands, menus, toolbars, docking tabs),
+// written for this project from the way its forms call it. Commands raise Click when a user picks
+// them from a toolbar (ToolStrip) or a context menu (ContextMenuStrip); docking tabs are a TabControl.
+// Visual styles and themes are accepted and ignored.
+using System;
+using System.Collections.Generic;
+using System.Collections.ObjectModel;
+using System.ComponentModel;
+using System.Drawing;
+using System.Windows.Forms;
+
+namespace C1.Win.C1Command
+{
+    public enum VisualStyle { Custom, System, Office2007Blue, Office2007Black, Office2007Silver, Office2010Blue, Office2010Black, Office2010Silver, Classic, WindowsXP, OfficeXP, Office2003 }
+    public enum ButtonLookFlags { Default = 0, Text = 1, Image = 2, TextAndImage = 3 }
+    public enum TabSizeModeEnum { Default, Fit, FitAllTabs, Stretch, Compress }
+    public enum TabStyleEnum { Default, Browsable, Classic, Office2003, Office2007, Office2010, Rounded, Sloping, TrapezoidShaped, VisualStudio2013, WindowsXP }
+
+    public class ClickEventArgs : EventArgs
+    {
+        public ClickEventArgs(C1Command command, C1CommandLink link) { Command = command; CallerLink = link; }
+        public C1Command Command { get; }
+        public C1CommandLink CallerLink { get; }
+    }
+
+    public delegate void ClickEventHandler(object sender, ClickEventArgs e);
+
+    public class SelectedIndexChangingEventArgs : CancelEventArgs
+    {
+        public SelectedIndexChangingEventArgs(int newIndex) { NewIndex = newIndex; }
+        public int NewIndex { get; }
+    }
+
+    public delegate void SelectedIndexChangingEventHandler(object sender, SelectedIndexChangingEventArgs e);
+
+    // A command: its state is shown by every link to it and Click runs its handlers.
+    public class C1Command : Component
+    {
+        string text = "", toolTipText = "";
+        Image image;
+        bool enabled = true, visible = true, isChecked, pressed;
+
+        internal event EventHandler StateChanged;
+        protected void OnStateChanged() { StateChanged?.Invoke(this, EventArgs.Empty); }
+
+        public string Name { get; set; }
+        public string ShortcutText { get; set; } = "";
+        public Shortcut Shortcut { get; set; }
+        public object UserData { get; set; }
+        public string Text { get => text; set { text = value ?? ""; OnStateChanged(); } }
+        public string ToolTipText { get => toolTipText; set { toolTipText = value ?? ""; OnStateChanged(); } }
+        public Image Image { get => image; set { image = value; OnStateChanged(); } }
+        public Icon Icon { get => null; set { Image = value?.ToBitmap(); } }
+        public bool Enabled { get => enabled; set { enabled = value; OnStateChanged(); } }
+        public bool Visible { get => visible; set { visible = value; OnStateChanged(); } }
+        public bool Checked { get => isChecked; set { isChecked = value; OnStateChanged(); } }
+        public bool Pressed { get => pressed; set { pressed = value; OnStateChanged(); } }
+        public bool CheckAutoToggle { get; set; }
+
+        public event ClickEventHandler Click;
+
+        public void PerformClick() { Invoke(new ClickEventArgs(this, null)); }
+
+        public virtual void Invoke(ClickEventArgs e)
+        {
+            if (!enabled) return;
+            if (CheckAutoToggle) Checked = !Checked;
+            Click?.Invoke(this, e);
+        }
+    }
+
+    // A command that puts a control (a combo, a text box) on a toolbar.
+    public class C1CommandControl : C1Command
+    {
+        Control control;
+        public Control Control { get => control; set { control = value; OnStateChanged(); } }
+        public bool CommandActive { get; set; } = true;
+        public event EventHandler TextChanged;
+        public new string Text { get => base.Text; set { base.Text = value; TextChanged?.Invoke(this, EventArgs.Empty); } }
+    }
+
+    // A command holding a list of links: a submenu, or the base of a context menu.
+    public class C1CommandMenu : C1Command
+    {
+        public C1CommandMenu() { CommandLinks = new C1CommandLinks(OnStateChanged); }
+        public C1CommandLinks CommandLinks { get; }
+        public bool HideNonRecentLinks { get; set; }
+        public bool ShowToolTips { get; set; }
+        // On a toolbar: the button runs the command and an arrow opens the links.
+        public bool DropDown { get; set; }
+        public VisualStyle VisualStyle { get; set; }
+        public VisualStyle VisualStyleBase { get; set; }
+
+        internal ToolStripItem[] BuildItems() { return C1CommandLinks.BuildItems(CommandLinks, true); }
+    }
+
+    // A link places a command on a menu or toolbar; its own Text and ToolTipText, when set, win.
+    public class C1CommandLink : Component
+    {
+        C1Command command;
+        string text = "", toolTipText = "";
+        bool delimiter;
+        internal Action Changed;
+
+        public C1CommandLink() { }
+        public C1CommandLink(C1Command command) { Command = command; }
+
+        void Notify(object sender, EventArgs e) { Changed?.Invoke(); }
+
+        public C1Command Command
+        {
+            get => command;
+            set
+            {
+                if (command != null) command.StateChanged -= Notify;
+                command = value;
+                if (command != null) command.StateChanged += Notify;
+                Changed?.Invoke();
+            }
+        }
+        public string Text { get => text != "" ? text : command?.Text ?? ""; set { text = value ?? ""; Changed?.Invoke(); } }
+        public string ToolTipText { get => toolTipText != "" ? toolTipText : command?.ToolTipText ?? ""; set { toolTipText = value ?? ""; Changed?.Invoke(); } }
+        public bool Delimiter { get => delimiter; set { delimiter = value; Changed?.Invoke(); } }
+        public ButtonLookFlags ButtonLook { get; set; }
+        public int SortOrder { get; set; }
+        public bool NewColumn { get; set; }
+        public bool DefaultItem { get; set; }
+    }
+
+    public class C1CommandLinks : Collection<C1CommandLink>
+    {
+        readonly Action changed;
+        internal C1CommandLinks(Action changed) { this.changed = changed; }
+
+        public void AddRange(C1CommandLink[] links) { foreach (var l in links) Add(l); }
+
+        protected override void InsertItem(int index, C1CommandLink item) { base.InsertItem(index, item); item.Changed = changed; changed(); }
+        protected override void SetItem(int index, C1CommandLink item) { base.SetItem(index, item); item.Changed = changed; changed(); }
+        protected override void RemoveItem(int index) { this[index].Changed = null; base.RemoveItem(index); changed(); }
+        protected override void ClearItems() { foreach (var l in this) l.Changed = null; base.ClearItems(); changed(); }
+
+        // Menu items (or toolbar buttons) for the visible links; picking one invokes its command.
+        internal static ToolStripItem[] BuildItems(IEnumerable<C1CommandLink> links, bool menu)
+        {
+            var items = new List<ToolStripItem>();
+            foreach (var link in links)
+            {
+                var cmd = link.Command;
+                if (cmd == null || !cmd.Visible) continue;
+                if (link.Delimiter && items.Count > 0) items.Add(new ToolStripSeparator());
+                if (cmd.Text == "-") { if (items.Count > 0) items.Add(new ToolStripSeparator()); continue; }
+                ToolStripItem item;
+                if (cmd is C1CommandControl cc && cc.Control != null && !menu)
+                    item = new ToolStripControlHost(cc.Control);
+                else if (cmd is C1CommandMenu sub)
+                {
+                    var dd = menu ? new ToolStripMenuItem() : sub.DropDown ? new ToolStripSplitButton() : (ToolStripDropDownItem)new ToolStripDropDownButton();
+                    dd.DropDownItems.AddRange(sub.BuildItems());
+                    if (dd is ToolStripSplitButton sb) sb.ButtonClick += (s, e) => sub.Invoke(new ClickEventArgs(sub, link));
+                    item = dd;
+                }
+                else
+                {
+                    if (menu) item = new ToolStripMenuItem { Checked = cmd.Checked || cmd.Pressed };
+                    else item = new ToolStripButton { Checked = cmd.Checked || cmd.Pressed };
+                }
+                if (!(item is ToolStripControlHost))
+                {
+                    item.Text = link.Text;
+                    item.Image = cmd.Image;
+                    if (!menu)
+                        item.DisplayStyle = link.ButtonLook == ButtonLookFlags.Image && cmd.Image != null ? ToolStripItemDisplayStyle.Image
+                            : link.ButtonLook == ButtonLookFlags.Text || cmd.Image == null ? ToolStripItemDisplayStyle.Text
+                            : ToolStripItemDisplayStyle.ImageAndText;
+                }
+                item.ToolTipText = link.ToolTipText;
+                item.Enabled = cmd.Enabled;
+                var l = link;
+                item.Click += (s, e) => { if (!(l.Command is C1CommandMenu)) l.Command?.Invoke(new ClickEventArgs(l.Command, l)); };
+                items.Add(item);
+            }
+            return items.ToArray();
+        }
+    }
+
+    public class C1Commands : Collection<C1Command>
+    {
+        public void AddRange(C1Command[] commands) { foreach (var c in commands) Add(c); }
+    }
+
+    // Holds a form's commands and joins context menus to controls.
+    public class C1CommandHolder : Component, ISupportInitialize
+    {
+        readonly Dictionary<Control, C1ContextMenu> menus = new Dictionary<Control, C1ContextMenu>();
+
+        public C1Commands Commands { get; } = new C1Commands();
+        public Control Owner { get; set; }
+        public VisualStyle VisualStyle { get; set; }
+        public VisualStyle VisualStyleBase { get; set; }
+
+        public void SetC1ContextMenu(Control control, C1ContextMenu menu)
+        {
+            menus[control] = menu;
+            control.ContextMenuStrip = menu?.Strip;
+        }
+
+        public C1ContextMenu GetC1ContextMenu(Control control)
+        {
+            return menus.TryGetValue(control, out var m) ? m : null;
+        }
+
+        public void BeginInit() { }
+        public void EndInit() { }
+    }
+
+    // A context menu: Popup is raised before it opens, so handlers can set their commands' state first.
+    public class C1ContextMenu : C1CommandMenu
+    {
+        ContextMenuStrip strip;
+
+        public event EventHandler Popup;
+
+        internal ContextMenuStrip Strip
+        {
+            get
+            {
+                if (strip == null)
+                {
+                    strip = new ContextMenuStrip();
+                    strip.Items.Add(new ToolStripMenuItem());
+                    strip.Opening += (s, e) =>
+                    {
+                        Popup?.Invoke(this, EventArgs.Empty);
+                        strip.Items.Clear();
+                        strip.Items.AddRange(BuildItems());
+                        e.Cancel = strip.Items.Count == 0;
+                    };
+                }
+                return strip;
+            }
+        }
+
+        public void ShowContextMenu(Control control, Point pos) { Strip.Show(control, pos); }
+    }
+
+    // A toolbar showing its links as buttons; controls of C1CommandControl commands are hosted on it.
+    public class C1ToolBar : ToolStrip
+    {
+        public C1ToolBar()
+        {
+            CommandLinks = new C1CommandLinks(Rebuild);
+            GripStyle = ToolStripGripStyle.Hidden;
+        }
+
+        // Designer code adds the hosted controls to Controls before the links place them.
+        protected override ControlCollection CreateControlsInstance() { return new ControlCollection(this); }
+
+        public C1CommandLinks CommandLinks { get; }
+        public C1CommandHolder CommandHolder { get; set; }
+        public bool Movable { get; set; }
+        public bool CustomizeButton { get; set; }
+        public bool Horizontal { get; set; } = true;
+        public VisualStyle VisualStyle { get; set; }
+        public VisualStyle VisualStyleBase { get; set; }
+        public ButtonLookFlags ButtonLookHorz { get; set; }
+
+        void Rebuild()
+        {
+            SuspendLayout();
+            Items.Clear();
+            Items.AddRange(C1CommandLinks.BuildItems(CommandLinks, false));
+            ResumeLayout();
+        }
+    }
+
+    // The area a toolbar docks in.
+    public class C1CommandDock : Panel, ISupportInitialize
+    {
+        public int Id { get; set; }
+        public bool AutoDockBottom { get; set; }
+        public bool AutoDockTop { get; set; }
+        public void BeginInit() { }
+        public void EndInit() { }
+    }
+
+    // Tabbed pages; a disabled page cannot be selected and SelectedIndexChanging may cancel a change.
+    public class C1DockingTab : TabControl, ISupportInitialize
+    {
+        public event SelectedIndexChangingEventHandler SelectedIndexChanging;
+
+        public BorderStyle BorderStyle { get; set; }
+        public bool TabsShowFocusCues { get; set; }
+        public int TabsSpacing { get; set; }
+        public TabStyleEnum TabStyle { get; set; }
+        public TabSizeModeEnum TabSizeMode { get; set; }
+        public bool SelectedTabBold { get; set; }
+        public bool CanAutoHide { get; set; }
+        public bool CanCloseTabs { get; set; }
+        public bool CanMoveTabs { get; set; }
+        public VisualStyle VisualStyle { get; set; }
+        public VisualStyle VisualStyleBase { get; set; }
+
+        protected override void OnSelecting(TabControlCancelEventArgs e)
+        {
+            if (e.TabPage != null && !e.TabPage.Enabled) e.Cancel = true;
+            if (!e.Cancel && SelectedIndexChanging != null)
+            {
+                var a = new SelectedIndexChangingEventArgs(e.TabPageIndex);
+                SelectedIndexChanging(this, a);
+                e.Cancel = a.Cancel;
+            }
+            base.OnSelecting(e);
+        }
+
+        public void BeginInit() { }
+        public void EndInit() { }
+    }
+
+    public class C1DockingTabPage : TabPage
+    {
+        public C1DockingTabPage() { UseVisualStyleBackColor = false; }
+
+        public string CaptionText { get; set; }
+        public bool TabVisible { get; set; } = true;
+        public bool IsSelected => Parent is TabControl t && t.SelectedTab == this;
+    }
+}
