@@ -18,12 +18,12 @@ namespace C1.Win.C1Chart
     public enum SymbolShapeEnum { None, Dot, Box, Tri, Diamond, Star, VerticalLine, HorizontalLine, Cross, Circle, Square, InvertedTri, DiagCross, OpenTri, OpenDiamond, OpenInvertedTri }
     public enum LinePatternEnum { Solid, Dash, Dot, DashDot, DashDotDot, None }
     public enum CompassEnum { North, South, East, West }
-    public enum SeriesDisplayEnum { Show, Hide, Exclude, ExcludeHoles }
+    public enum SeriesDisplayEnum { Show, Hide, Exclude, ExcludeHoles, Normal = Show }
     public enum FitTypeEnum { Line, Spline, Beziers }
     public enum ScrollBarAppearanceEnum { Normal, Default, Flat, XP, XP_Flat }
     public enum AlarmZoneShapeEnum { Rectangle, Ellipse, Polygon }
     public enum PolygonSourceEnum { Custom, SeriesData }
-    public enum ChartRegionEnum { Outside, Chart, ChartArea, PlotArea, Header, Footer, Legend, AxisX, AxisY, AxisY2, ChartLabel }
+    public enum ChartRegionEnum { Outside, Chart, ChartArea, PlotArea, Header, Footer, Legend, AxisX, AxisY, AxisY2, ChartLabel, DataLabel }
     public enum PlotElementEnum { Invalid, Points, Lines, Series, SeriesLabel, DataLabel, AxisX, AxisY, AxisY2, Legend, Header, Footer, ChartArea, PlotArea, ChartLabel }
     public enum HighlightActivationEnum { None, MouseMove, MouseClick, Invalid }
     public enum PrintScaleEnum { NoScale, FitToPage, Stretch, FitToWidth, FitToHeight }
@@ -298,6 +298,36 @@ namespace C1.Win.C1Chart
             var s = ChartData.SeriesList[series];
             return DataCoordToCoord(s.XAt(point), s.Y.Value(point), ref px, ref py);
         }
+        // The series whose points (or lines) pass nearest to the pixel, within a few pixels.
+        public bool CoordToSeriesIndex(int px, int py, PlotElementEnum element, ref int series, ref int point)
+        {
+            series = -1; point = -1;
+            double best = 6;
+            for (int s = 0; s < ChartData.SeriesList.Count; s++)
+            {
+                var ser = ChartData.SeriesList[s];
+                if (ser.Display != SeriesDisplayEnum.Show) continue;
+                PointF prev = PointF.Empty;
+                for (int i = 0; i < ser.Length; i++)
+                {
+                    float x = 0, y = 0;
+                    DataCoordToCoord(ser.XAt(i), ser.Y.Value(i), ref x, ref y);
+                    if (float.IsNaN(x) || float.IsNaN(y)) continue;
+                    double d = Math.Sqrt((x - px) * (x - px) + (y - py) * (y - py));
+                    if (d < best) { best = d; series = s; point = i; }
+                    if (element != PlotElementEnum.Points && i > 0)
+                    {
+                        double dx = x - prev.X, dy = y - prev.Y, len2 = dx * dx + dy * dy;
+                        double t = len2 == 0 ? 0 : Math.Max(0, Math.Min(1, ((px - prev.X) * dx + (py - prev.Y) * dy) / len2));
+                        double ds = Math.Sqrt(Math.Pow(prev.X + t * dx - px, 2) + Math.Pow(prev.Y + t * dy - py, 2));
+                        if (ds < best) { best = ds; series = s; point = t < 0.5 ? i - 1 : i; }
+                    }
+                    prev = new PointF(x, y);
+                }
+            }
+            return series >= 0;
+        }
+
         public bool CoordToDataIndex(int px, int py, CoordinateFocusEnum focus, ref int series, ref int point, ref int distance)
         {
             series = -1; point = -1; distance = int.MaxValue;
@@ -556,6 +586,10 @@ namespace C1.Win.C1Chart
         public ChartStyle Style { get; } = new ChartStyle();
         public Point Location { get; set; }
         public Size Size { get; set; }
+        // Appends a run of text; the stand-in draws the title in one font and colour.
+        public void AppendRtfText(string text, Font font) { Text += text; }
+        public void AppendRtfText(string text, Color color, Font font) { Text += text; }
+        public void AppendRtfText(string text, Color color, Font font, HorizontalAlignment align) { Text += text; }
     }
 
     public class Legend
@@ -629,6 +663,7 @@ namespace C1.Win.C1Chart
     {
         public LabelsCollection LabelsCollection { get; } = new LabelsCollection();
         public ChartStyle DefaultLabelStyle { get; } = new ChartStyle();
+        public Label this[int i] { get { return LabelsCollection[i]; } }
         public bool LabelFromCoord(int x, int y, ref int index)
         {
             for (int i = LabelsCollection.Count - 1; i >= 0; i--)

@@ -240,13 +240,13 @@ namespace C1.Win.C1FlexGrid
         public int SafeIndex { get { return Index; } }
     }
 
-    public abstract class RowColCollection<T> : IEnumerable where T : RowCol
+    public abstract class RowColCollection : IEnumerable
     {
         internal readonly C1FlexGrid grid;
-        internal readonly List<T> items = new List<T>();
+        internal readonly List<RowCol> items = new List<RowCol>();
         int fixedCount = 1, frozen;
         internal RowColCollection(C1FlexGrid g) { grid = g; }
-        internal abstract T Make();
+        internal abstract RowCol Make();
         public int Count
         {
             get { return items.Count; }
@@ -263,38 +263,46 @@ namespace C1.Win.C1FlexGrid
         public int DefaultSize { get; set; }
         public int MinSize { get; set; }
         public int MaxSize { get; set; }
-        public T this[int i] { get { return items[i]; } }
-        public int IndexOf(T item) { return items.IndexOf(item); }
-        public T Add() { var r = Make(); items.Add(r); Changed(); return r; }
-        public T Insert(int index) { var r = Make(); items.Insert(Math.Min(Math.Max(index, 0), items.Count), r); Changed(); return r; }
+        public int IndexOf(RowCol item) { return items.IndexOf(item); }
+        internal RowCol AddItem() { var r = Make(); items.Add(r); Changed(); return r; }
+        internal RowCol InsertItem(int index) { var r = Make(); items.Insert(Math.Min(Math.Max(index, 0), items.Count), r); Changed(); return r; }
         public void InsertRange(int index, int count) { for (int i = 0; i < count; i++) items.Insert(index, Make()); Changed(); }
         public void Remove(int index) { items.RemoveAt(index); Changed(); }
-        public void Remove(T item) { items.Remove(item); Changed(); }
         public void RemoveRange(int index, int count) { items.RemoveRange(index, count); Changed(); }
         public void Move(int from, int to) { var x = items[from]; items.RemoveAt(from); items.Insert(to, x); Changed(); }
-        public bool Contains(T item) { return items.Contains(item); }
         public void Clear() { items.Clear(); Changed(); }
         public IEnumerator GetEnumerator() { return items.GetEnumerator(); }
         void Changed() { grid.OnStructureChanged(); }
     }
 
-    public class RowCollection : RowColCollection<Row>
+    public class RowCollection : RowColCollection
     {
         internal RowCollection(C1FlexGrid g) : base(g) { DefaultSize = 17; }
-        internal override Row Make() { return new Row(grid); }
-        public Row this[string userData] { get { foreach (var r in items) if (Equals(r.UserData, userData)) return r; return null; } }
+        internal override RowCol Make() { return new Row(grid); }
+        public Row this[int i] { get { return (Row)items[i]; } }
+        public Row this[string userData] { get { foreach (Row r in items) if (Equals(r.UserData, userData)) return r; return null; } }
+        public Row Add() { return (Row)AddItem(); }
+        public Row Insert(int index) { return (Row)InsertItem(index); }
+        public void Remove(Row r) { items.Remove(r); Count = Count; }
+        public bool Contains(Row r) { return items.Contains(r); }
         public Row AddNode(int level) { return Add(); }
         public Row InsertNode(int index, int level) { return Insert(index); }
+        internal List<Row> RowList(int start, int count) { return items.GetRange(start, count).ConvertAll(x => (Row)x); }
     }
 
-    public class ColumnCollection : RowColCollection<Column>
+    public class ColumnCollection : RowColCollection
     {
         internal ColumnCollection(C1FlexGrid g) : base(g) { DefaultSize = 64; }
-        internal override Column Make() { return new Column(grid); }
+        internal override RowCol Make() { return new Column(grid); }
+        public Column this[int i] { get { return (Column)items[i]; } }
         public Column this[string name]
         {
-            get { foreach (var c in items) if (string.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase)) return c; return null; }
+            get { foreach (Column c in items) if (string.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase)) return c; return null; }
         }
+        public Column Add() { return (Column)AddItem(); }
+        public Column Insert(int index) { return (Column)InsertItem(index); }
+        public void Remove(Column c) { items.Remove(c); Count = Count; }
+        public bool Contains(Column c) { return items.Contains(c); }
         public int IndexOf(string name) { var c = this[name]; return c == null ? -1 : items.IndexOf(c); }
         public bool Contains(string name) { return this[name] != null; }
     }
@@ -726,7 +734,7 @@ namespace C1.Win.C1FlexGrid
         public void Sort(SortFlags flags, int c) { Sort(flags, c, c); }
         public void Sort(SortFlags flags, int c1, int c2)
         {
-            var data = rows.items.GetRange(rows.Fixed, rows.Count - rows.Fixed);
+            var data = rows.RowList(rows.Fixed, rows.Count - rows.Fixed);
             int sign = (flags & SortFlags.Descending) != 0 ? -1 : 1;
             Comparison<Row> cmp = (a, b) =>
             {
@@ -740,7 +748,7 @@ namespace C1.Win.C1FlexGrid
                 return 0;
             };
             data.Sort(cmp);
-            rows.items.RemoveRange(rows.Fixed, data.Count); rows.items.AddRange(data);
+            rows.items.RemoveRange(rows.Fixed, data.Count); rows.items.AddRange(data.ConvertAll(x => (RowCol)x));
             Invalidate();
         }
 
@@ -1043,7 +1051,12 @@ namespace C1.Win.C1FlexGrid
         protected override void OnMouseMove(MouseEventArgs e)
         {
             var h = HitTest(e.Location);
-            MouseRow = h.Row; MouseCol = h.Column;
+            if (h.Row != MouseRow || h.Column != MouseCol)
+            {
+                if (MouseRow >= 0 && MouseCol >= 0) MouseLeaveCell?.Invoke(this, new RowColEventArgs(MouseRow, MouseCol));
+                MouseRow = h.Row; MouseCol = h.Column;
+                if (MouseRow >= 0 && MouseCol >= 0) MouseEnterCell?.Invoke(this, new RowColEventArgs(MouseRow, MouseCol));
+            }
             if (dragResizeCol >= 0) { cols[dragResizeCol].Width = Math.Max(4, e.X - dragStart); }
             else if (selecting && h.Type == HitTestTypeEnum.Cell && SelectionMode != SelectionModeEnum.Cell) Select(row, col, h.Row, h.Column);
             Cursor = dragResizeCol >= 0 || h.Type == HitTestTypeEnum.ColumnResize ? Cursors.VSplit : Cursors.Default;
@@ -1063,6 +1076,13 @@ namespace C1.Win.C1FlexGrid
             var p = PointToClient(MousePosition);
             var h = HitTest(p);
             if (h.Type == HitTestTypeEnum.Cell && GetCellCheck(h.Row, h.Column) == CheckEnum.None) StartEditing(h.Row, h.Column);
+        }
+
+        protected override void OnMouseLeave(EventArgs e)
+        {
+            if (MouseRow >= 0 && MouseCol >= 0) MouseLeaveCell?.Invoke(this, new RowColEventArgs(MouseRow, MouseCol));
+            MouseRow = MouseCol = -1;
+            base.OnMouseLeave(e);
         }
 
         protected override void OnResize(EventArgs e) { base.OnResize(e); Invalidate(); }
@@ -1208,6 +1228,8 @@ namespace C1.Win.C1FlexGrid
         public event RowColEventHandler CellChanged;
         public event RowColEventHandler CellButtonClick;
         public event RowColEventHandler AfterResizeColumn;
+        public event RowColEventHandler MouseEnterCell;
+        public event RowColEventHandler MouseLeaveCell;
         public event RowColEventHandler AfterResizeRow;
         public event KeyEditEventHandler KeyDownEdit;
         public event KeyPressEditEventHandler KeyPressEdit;
