@@ -695,8 +695,14 @@ namespace C1.Win.C1Chart
     {
         readonly ToolTip tip = new ToolTip();
         string lastTip;
-        internal Rectangle PlotRect;
-        Rectangle headerRect, footerRect, chartRect;
+        Rectangle plotRect, headerRect, footerRect, chartRect, layoutFor;
+        bool layoutValid, rendering;
+        // The plot area in pixels, laid out again after a change or a resize.
+        internal Rectangle PlotRect
+        {
+            get { if (!rendering && (!layoutValid || layoutFor != ClientRectangle)) Layout(ClientRectangle); return plotRect; }
+        }
+        protected override void OnInvalidated(InvalidateEventArgs e) { layoutValid = false; base.OnInvalidated(e); }
 
         public C1Chart()
         {
@@ -705,7 +711,6 @@ namespace C1.Win.C1Chart
             Header = new Title(this) { Compass = CompassEnum.North };
             Footer = new Title(this) { Compass = CompassEnum.South, Visible = false };
             Legend = new Legend(this);
-            Layout(new Rectangle(0, 0, 300, 200));
         }
 
         public ChartGroupsCollection ChartGroups { get; }
@@ -771,6 +776,7 @@ namespace C1.Win.C1Chart
 
         void Layout(Graphics g, Rectangle r)
         {
+            layoutFor = r; layoutValid = true;
             var area = Rectangle.Inflate(r, -6, -4);
             if (Header.Visible && Header.Text.Length > 0)
             {
@@ -821,7 +827,7 @@ namespace C1.Win.C1Chart
             if (ay.Visible) left += YLabelWidth(g, ay, af) + 6 + (ay.Text.Length > 0 ? th + 2 : 0);
             var ay2 = ChartArea.AxisY2;
             if (ay2.Visible) right += YLabelWidth(g, ay2, af) + 6 + (ay2.Text.Length > 0 ? th + 2 : 0);
-            PlotRect = new Rectangle(area.X + left, area.Y + top2, Math.Max(10, area.Width - left - right), Math.Max(10, area.Height - top2 - bottom));
+            plotRect = new Rectangle(area.X + left, area.Y + top2, Math.Max(10, area.Width - left - right), Math.Max(10, area.Height - top2 - bottom));
         }
 
         int YLabelWidth(Graphics g, Axis a, Font f)
@@ -834,6 +840,14 @@ namespace C1.Win.C1Chart
         protected override void Render(Graphics g, Rectangle r)
         {
             Layout(g, r);
+            rendering = true;
+            try { RenderLaidOut(g, r); }
+            finally { rendering = false; }
+            if (r != ClientRectangle) layoutValid = false;
+        }
+
+        void RenderLaidOut(Graphics g, Rectangle r)
+        {
             g.SmoothingMode = UseAntiAliasedGraphics ? SmoothingMode.AntiAlias : SmoothingMode.None;
             if (ChartArea.Style.BackColor.A > 0) using (var b = new SolidBrush(ChartArea.Style.BackColor)) g.FillRectangle(b, chartRect);
             if (ChartArea.PlotArea.BackColor.A > 0) using (var b = new SolidBrush(ChartArea.PlotArea.BackColor)) g.FillRectangle(b, PlotRect);
