@@ -34,7 +34,7 @@ Namespace DormeToCad
                         isOk = True
                     End If
                     If Not isOk Then
-                        Dim myLayer = _Layers.Where(Function(la) la.Name = currentEntity.LayerName).FirstOrDefault
+                        Dim myLayer = _Layers.Where(Function(la) la.LayerName = currentEntity.LayerName).FirstOrDefault
                         ' A layer name that matches no entry in _Layers also counts as visible;
                         ' only a layer found and marked not Visible hides the entity.
                         If myLayer Is Nothing Then
@@ -56,7 +56,7 @@ Namespace DormeToCad
                         isOk = True
                     End If
                     If Not isOk Then
-                        Dim myLayer = _Layers.Where(Function(la) la.Name = currentEntity.LayerName).FirstOrDefault
+                        Dim myLayer = _Layers.Where(Function(la) la.LayerName = currentEntity.LayerName).FirstOrDefault
                         If myLayer Is Nothing Then
                             isOk = True
                         Else

@@ -830,7 +830,7 @@ Partial Public Class DirectCAD
             If String.IsNullOrEmpty(item.LayerName) Then Visibile = True
 
             If Not Visibile Then
-                Dim layer As GCadLayer = _Layers.Where(Function(it) it.Name = item.LayerName).FirstOrDefault
+                Dim layer As GCadLayer = _Layers.Where(Function(it) it.LayerName = item.LayerName).FirstOrDefault
                 If layer Is Nothing Then
                     Visibile = True 'Tutto ciò che non ha un Layer designato viene visualizzato
                 Else
@@ -863,7 +863,7 @@ Partial Public Class DirectCAD
             If String.IsNullOrEmpty(item.LayerName) Then Visibile = True
 
             If Not Visibile Then
-                Dim layer As GCadLayer = _Layers.Where(Function(it) it.Name = item.LayerName).FirstOrDefault
+                Dim layer As GCadLayer = _Layers.Where(Function(it) it.LayerName = item.LayerName).FirstOrDefault
                 If layer Is Nothing Then
                     Visibile = True 'Tutto ciò che non ha un Layer designato viene visualizzato
                 Else

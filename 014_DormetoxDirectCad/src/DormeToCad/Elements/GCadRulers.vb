@@ -13,7 +13,7 @@ Namespace DormeToCad.Elements
         Private markers As HashSet(Of Marker)
 
         'Core
-        Private CAD As xDirectCad.DirectCAD
+        Private CAD As DirectCAD
 
         Private HRul As RectangleF 'The drawing area of the horizontal ruler with the corner
         Private VRul As RectangleF 'The drawing area of the vertical ruler with the corner

@@ -285,7 +285,7 @@ Public Class GCadCircle
 
     End Function
 
-    Public Overrides Function OnGrip(ByVal x As Double, ByVal y As Double) As Objects.GripResult
+    Public Overrides Function OnGrip(ByVal x As Double, ByVal y As Double) As GripResult
         ' With grips hidden, no grip can be picked and Nothing is returned.
         If Not Me.ShowGrips Then Return Nothing
 

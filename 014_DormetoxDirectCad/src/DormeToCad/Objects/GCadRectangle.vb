@@ -387,7 +387,7 @@ Namespace DormeToCad.Objects
 
     End Sub
     Protected Overrides Function IsFilled() As Boolean
-      Return (Me.FillMode <> Dormeto.xDirectCad.ClassEnum.EnumFill.None)
+      Return (Me.FillMode <> ClassEnum.EnumFill.None)
     End Function
     ''' <summary>
     ''' Corners come from the unrotated InsertPoint plus Width and Height, in order: insert, +Width,
@@ -512,8 +512,8 @@ lineColor As Color, fillColor As Color, factor As Single)
 
     End Sub
 
-    Public Overrides Function OnGrip(ByVal x As Double, ByVal y As Double) As Dormeto.xDirectCad.GripResult
-      Dim res As Dormeto.xDirectCad.GripResult
+    Public Overrides Function OnGrip(ByVal x As Double, ByVal y As Double) As GripResult
+      Dim res As GripResult
       If Not Me.ShowGrips Then Return res
 
       Dim Ptime As GCadPoint() = Me.PerimeterPoits
