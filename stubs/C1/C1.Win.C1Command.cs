@@ -91,7 +91,7 @@ namespace C1.Win.C1Command
         public VisualStyle VisualStyle { get; set; }
         public VisualStyle VisualStyleBase { get; set; }
 
-        internal ToolStripItem[] BuildItems() { return C1CommandLinks.BuildItems(CommandLinks, true); }
+        internal ToolStripItem[] BuildItems() { return C1CommandLinks.BuildItems(CommandLinks, null); }
     }
 
     // A link places a command on a menu or toolbar; its own Text and ToolTipText, when set, win.
@@ -140,8 +140,10 @@ namespace C1.Win.C1Command
         protected override void ClearItems() { foreach (var l in this) l.Changed = null; base.ClearItems(); changed(); }
 
         // Menu items (or toolbar buttons) for the visible links; picking one invokes its command.
-        internal static ToolStripItem[] BuildItems(IEnumerable<C1CommandLink> links, bool menu)
+        // (menu items when no host is given for the controls of C1CommandControl commands).
+        internal static ToolStripItem[] BuildItems(IEnumerable<C1CommandLink> links, Func<C1CommandControl, ToolStripItem> host)
         {
+            bool menu = host == null;
             var items = new List<ToolStripItem>();
             foreach (var link in links)
             {
@@ -151,7 +153,7 @@ namespace C1.Win.C1Command
                 if (cmd.Text == "-") { if (items.Count > 0) items.Add(new ToolStripSeparator()); continue; }
                 ToolStripItem item;
                 if (cmd is C1CommandControl cc && cc.Control != null && !menu)
-                    item = new ToolStripControlHost(cc.Control);
+                    { item = host(cc); item.Enabled = cmd.Enabled; items.Add(item); continue; }
                 else if (cmd is C1CommandMenu sub)
                 {
                     var dd = menu ? new ToolStripMenuItem() : sub.DropDown ? new ToolStripSplitButton() : (ToolStripDropDownItem)new ToolStripDropDownButton();
@@ -164,15 +166,13 @@ namespace C1.Win.C1Command
                     if (menu) item = new ToolStripMenuItem { Checked = cmd.Checked || cmd.Pressed };
                     else item = new ToolStripButton { Checked = cmd.Checked || cmd.Pressed };
                 }
-                if (!(item is ToolStripControlHost))
-                {
-                    item.Text = link.Text;
-                    item.Image = cmd.Image;
-                    if (!menu)
+                item.Text = link.Text;
+                item.Image = cmd.Image;
+                if (menu && item is ToolStripMenuItem mi) mi.ShortcutKeyDisplayString = cmd.ShortcutText;
+                if (!menu)
                         item.DisplayStyle = link.ButtonLook == ButtonLookFlags.Image && cmd.Image != null ? ToolStripItemDisplayStyle.Image
                             : link.ButtonLook == ButtonLookFlags.Text || cmd.Image == null ? ToolStripItemDisplayStyle.Text
                             : ToolStripItemDisplayStyle.ImageAndText;
-                }
                 item.ToolTipText = link.ToolTipText;
                 item.Enabled = cmd.Enabled;
                 var l = link;
@@ -244,11 +244,15 @@ namespace C1.Win.C1Command
     }
 
     // A toolbar showing its links as buttons; controls of C1CommandControl commands are hosted on it.
+    // The buttons are made again, after the event that changed a command, once the toolbar exists.
     public class C1ToolBar : ToolStrip
     {
+        readonly Dictionary<Control, ToolStripControlHost> hosts = new Dictionary<Control, ToolStripControlHost>();
+        bool pending;
+
         public C1ToolBar()
         {
-            CommandLinks = new C1CommandLinks(Rebuild);
+            CommandLinks = new C1CommandLinks(LinksChanged);
             GripStyle = ToolStripGripStyle.Hidden;
         }
 
@@ -264,11 +268,35 @@ namespace C1.Win.C1Command
         public VisualStyle VisualStyleBase { get; set; }
         public ButtonLookFlags ButtonLookHorz { get; set; }
 
+        void LinksChanged()
+        {
+            if (!IsHandleCreated || pending) return;
+            pending = true;
+            BeginInvoke(new Action(Rebuild));
+        }
+
+        protected override void OnHandleCreated(EventArgs e)
+        {
+            base.OnHandleCreated(e);
+            Rebuild();
+        }
+
+        ToolStripItem Host(C1CommandControl cmd)
+        {
+            if (!hosts.TryGetValue(cmd.Control, out var h))
+            {
+                hosts[cmd.Control] = h = new ToolStripControlHost(cmd.Control);
+                h.Click += (s, e) => cmd.Invoke(new ClickEventArgs(cmd, null));
+            }
+            return h;
+        }
+
         void Rebuild()
         {
+            pending = false;
             SuspendLayout();
             Items.Clear();
-            Items.AddRange(C1CommandLinks.BuildItems(CommandLinks, false));
+            Items.AddRange(C1CommandLinks.BuildItems(CommandLinks, Host));
             ResumeLayout();
         }
     }
