@@ -118,10 +118,11 @@ namespace C1.Win.C1FlexGrid
             EmptyArea.BackColor = SystemColors.AppWorkspace;
         }
         public CellStyle Add(string name) { return Add(name, Normal); }
+        // A name added again gets a new style; cells that hold the old one keep it.
         public CellStyle Add(string name, CellStyle basedOn)
         {
             CellStyle s;
-            if (map.TryGetValue(name, out s)) return s;
+            if (map.TryGetValue(name, out s)) list.Remove(s);
             s = new CellStyle(name) { Parent = basedOn };
             map[name] = s; list.Add(s);
             return s;
@@ -441,7 +442,9 @@ namespace C1.Win.C1FlexGrid
         readonly CellStyleCollection styles = new CellStyleCollection();
         int row = -1, col = -1, rowSel = -1, colSel = -1;
         int redrawLock;
-        TextBox editor;
+        TextBox textEditor;
+        ComboBox comboEditor;
+        Control editor;
         int editRow = -1, editCol = -1;
         int dragResizeCol = -1, dragResizeRow = -1, dragStart;
         bool selecting;
@@ -518,9 +521,9 @@ namespace C1.Win.C1FlexGrid
                 var head = (k < 0 ? value : value.Substring(0, k)).Split(',');
                 int n;
                 if (head.Length > 0 && int.TryParse(head[0], out n)) cols.Count = n;
-                if (head.Length > 1 && int.TryParse(head[1], out n)) cols.Fixed = n;
+                if (head.Length > 1 && int.TryParse(head[1], out n) && n < cols.Count) cols.Fixed = n;
                 if (k < 0) return;
-                foreach (var part in value.Substring(k + 8).Split('\t'))
+                foreach (var part in value.Substring(k + 8).Split('\t', '\r', '\n'))
                 {
                     int b = part.IndexOf('{');
                     int ci;
@@ -534,6 +537,11 @@ namespace C1.Win.C1FlexGrid
                         else if (key == "Name") cols[ci].Name = v;
                         else if (key == "Caption" && rows.Count > 0) SetData(0, ci, v);
                         else if (key == "Visible") cols[ci].Visible = v != "False";
+                        else if (key == "Style" && v.StartsWith("TextAlign:"))
+                        {
+                            TextAlignEnum al;
+                            if (Enum.TryParse(v.Substring(10), out al)) cols[ci].TextAlign = al;
+                        }
                     }
                 }
             }
@@ -829,7 +837,7 @@ namespace C1.Win.C1FlexGrid
             var lines = text.Replace("\r\n", "\n").Replace('\n', rowSep).TrimEnd(rowSep).Split(rowSep);
             for (int i = 0; i < lines.Length && rg.TopRow + i < rows.Count; i++)
             {
-                var vals = lines[i].Split(colSep);
+                var vals = lines[i].TrimEnd('\r').TrimEnd(colSep).Split(colSep);
                 for (int j = 0; j < vals.Length && rg.LeftCol + j < cols.Count; j++)
                     SetData(rg.TopRow + i, rg.LeftCol + j, vals[j]);
             }
@@ -858,7 +866,22 @@ namespace C1.Win.C1FlexGrid
         }
 
         // ---- editing ----
-        public TextBox Editor { get { return editor != null && editor.Visible ? editor : null; } set { } }
+        // The control editing the current cell (a text box, or a combo box for columns with a
+        // ComboList or DataMap); null when no cell is being edited.
+        public Control Editor { get { return editRow >= 0 ? editor : null; } set { } }
+
+        static bool IsButtonList(string list) { return list != null && list.StartsWith("..."); }
+        bool UsesCombo(int c) { return cols[c].DataMap != null || (!string.IsNullOrEmpty(cols[c].ComboList) && !IsButtonList(cols[c].ComboList)); }
+
+        void HookEditor(Control ed)
+        {
+            ed.Visible = false;
+            ed.KeyDown += Editor_KeyDown;
+            ed.KeyPress += (s, e) => KeyPressEdit?.Invoke(this, new KeyPressEditEventArgs(editRow, editCol, e.KeyChar));
+            ed.TextChanged += (s, e) => { if (editRow >= 0) ChangeEdit?.Invoke(this, EventArgs.Empty); };
+            ed.Leave += (s, e) => EndEditor(true);
+            Controls.Add(ed);
+        }
         bool CanEdit(int r, int c)
         {
             return AllowEditing && r >= rows.Fixed && c >= cols.Fixed && r < rows.Count && c < cols.Count && rows[r].AllowEditing && cols[c].AllowEditing;
@@ -884,26 +907,39 @@ namespace C1.Win.C1FlexGrid
             var se = new RowColEventArgs(r, c);
             StartEdit?.Invoke(this, se);
             if (se.Cancel) return false;
-            if (editor == null)
+            var rc = GetCellRect(r, c, true);
+            var text = first != '\0' ? first.ToString() : GetDataDisplay(r, c);
+            if (UsesCombo(c))
             {
-                editor = new TextBox { BorderStyle = System.Windows.Forms.BorderStyle.None, Visible = false, Multiline = false };
-                editor.KeyDown += Editor_KeyDown;
-                editor.KeyPress += (s, e) => KeyPressEdit?.Invoke(this, new KeyPressEditEventArgs(editRow, editCol, e.KeyChar));
-                editor.TextChanged += (s, e) => ChangeEdit?.Invoke(this, EventArgs.Empty);
-                editor.Leave += (s, e) => EndEditor(true);
-                Controls.Add(editor);
+                if (comboEditor == null)
+                {
+                    comboEditor = new ComboBox();
+                    HookEditor(comboEditor);
+                    comboEditor.SelectionChangeCommitted += (s, e) => { if (comboEditor.DropDownStyle == ComboBoxStyle.DropDownList) BeginInvoke((Action)(() => { if (EndEditor(true)) Focus(); })); };
+                }
+                comboEditor.Items.Clear();
+                comboEditor.DropDownStyle = cols[c].DataMap != null ? ComboBoxStyle.DropDownList : ComboBoxStyle.DropDown;
+                if (cols[c].DataMap != null) foreach (DictionaryEntry de in cols[c].DataMap) comboEditor.Items.Add(Convert.ToString(de.Value));
+                else foreach (var item in cols[c].ComboList.TrimStart('|').Split('|')) comboEditor.Items.Add(item);
+                editor = comboEditor;
+            }
+            else
+            {
+                if (textEditor == null) { textEditor = new TextBox { BorderStyle = System.Windows.Forms.BorderStyle.None, Multiline = false }; HookEditor(textEditor); }
+                editor = textEditor;
             }
             editRow = r; editCol = c;
-            ShowCell(r, c);
-            var rc = GetCellRect(r, c);
             editor.Bounds = new Rectangle(rc.X + 1, rc.Y + 1, Math.Max(rc.Width - 2, 4), Math.Max(rc.Height - 2, 4));
             editor.Font = GetCellStyleDisplay(r, c).Font ?? Font;
-            editor.Text = first != '\0' ? first.ToString() : GetDataDisplay(r, c);
+            editor.Text = text;
             SetupEditor?.Invoke(this, new RowColEventArgs(r, c));
+            var cb = editor as ComboBox;
+            if (cb != null) { int i = cb.Items.IndexOf(text); if (i >= 0) cb.SelectedIndex = i; else if (cb.DropDownStyle != ComboBoxStyle.DropDownList) cb.Text = text; }
             editor.Visible = true;
+            editor.BringToFront();
             editor.Focus();
-            editor.SelectionStart = editor.Text.Length;
-            if (first == '\0') editor.SelectAll();
+            var tb = editor as TextBox;
+            if (tb != null) { tb.SelectionStart = tb.Text.Length; if (first == '\0') tb.SelectAll(); }
             return true;
         }
         void Editor_KeyDown(object sender, KeyEventArgs e)
@@ -912,7 +948,7 @@ namespace C1.Win.C1FlexGrid
             KeyDownEdit?.Invoke(this, ke);
             if (ke.Handled) { e.Handled = true; return; }
             if (e.KeyCode == Keys.Escape) { EndEditor(false); Focus(); e.Handled = true; }
-            else if (e.KeyCode == Keys.Enter || e.KeyCode == Keys.Tab || e.KeyCode == Keys.Up || e.KeyCode == Keys.Down)
+            else if (e.KeyCode == Keys.Enter || e.KeyCode == Keys.Tab || (editor is TextBox && (e.KeyCode == Keys.Up || e.KeyCode == Keys.Down)))
             {
                 e.Handled = true; e.SuppressKeyPress = true;
                 int r = editRow, c = editCol;
@@ -931,7 +967,7 @@ namespace C1.Win.C1FlexGrid
             int r = editRow, c = editCol;
             if (commit)
             {
-                var ve = new ValidateEditEventArgs(r, c, editor.Text) { DataType = cols[c].DataType };
+                var ve = new ValidateEditEventArgs(r, c, EditorValue(c)) { DataType = cols[c].DataType };
                 ValidateEdit?.Invoke(this, ve);
                 if (ve.Cancel) return false;
             }
@@ -939,11 +975,20 @@ namespace C1.Win.C1FlexGrid
             editor.Visible = false;
             if (commit)
             {
-                SetData(r, c, editor.Text);
+                SetData(r, c, EditorValue(c));
                 AfterEdit?.Invoke(this, new RowColEventArgs(r, c));
             }
             Invalidate();
             return true;
+        }
+
+        // The value the editor holds: for a DataMap column, the key of the chosen text.
+        object EditorValue(int c)
+        {
+            var map = cols[c].DataMap;
+            if (map != null && editor == comboEditor)
+                foreach (DictionaryEntry de in map) if (Convert.ToString(de.Value) == editor.Text) return de.Key;
+            return editor.Text;
         }
 
         void MoveTo(int r, int c)
@@ -1030,6 +1075,12 @@ namespace C1.Win.C1FlexGrid
             {
                 if (h.Type == HitTestTypeEnum.ColumnResize && (AllowResizing == AllowResizingEnum.Columns || AllowResizing == AllowResizingEnum.Both))
                 { dragResizeCol = h.Column; dragStart = e.X - cols[h.Column].WidthDisplay; }
+                else if (h.Type == HitTestTypeEnum.Cell && IsButtonList(cols[h.Column].ComboList) && CanEdit(h.Row, h.Column)
+                    && e.X >= ColLeft(h.Column) + cols[h.Column].WidthDisplay - 18)
+                {
+                    Select(h.Row, h.Column);
+                    CellButtonClick?.Invoke(this, new RowColEventArgs(h.Row, h.Column));
+                }
                 else if (h.Type == HitTestTypeEnum.Cell)
                 {
                     if ((ModifierKeys & Keys.Shift) != 0) Select(row, col, h.Row, h.Column); else Select(h.Row, h.Column);
@@ -1175,6 +1226,13 @@ namespace C1.Win.C1FlexGrid
             {
                 g.DrawLine(p, rc.Right - 1, rc.Top, rc.Right - 1, rc.Bottom - 1);
                 g.DrawLine(p, rc.Left, rc.Bottom - 1, rc.Right - 1, rc.Bottom - 1);
+            }
+            if (!isFixed && IsButtonList(cols[c].ComboList) && r == row && c == col)
+            {
+                var br = new Rectangle(rc.Right - 18, rc.Top + 1, 16, rc.Height - 3);
+                ControlPaint.DrawButton(g, br, ButtonState.Normal);
+                using (var sf = new StringFormat { Alignment = StringAlignment.Center, LineAlignment = StringAlignment.Center })
+                    g.DrawString("...", Font, Brushes.Black, br, sf);
             }
             if (r == row && c == col && Focused && FocusRect != FocusRectEnum.None)
                 using (var p = new Pen(Color.Black) { DashStyle = System.Drawing.Drawing2D.DashStyle.Dot }) g.DrawRectangle(p, rc.X, rc.Y, rc.Width - 2, rc.Height - 2);
