@@ -47,6 +47,7 @@ namespace C1.Win.C1Command
         public string ShortcutText { get; set; } = "";
         public Shortcut Shortcut { get; set; }
         public object UserData { get; set; }
+        public object Tag { get; set; }
         public string Text { get => text; set { text = value ?? ""; OnStateChanged(); } }
         public string ToolTipText { get => toolTipText; set { toolTipText = value ?? ""; OnStateChanged(); } }
         public Image Image { get => image; set { image = value; OnStateChanged(); } }
@@ -245,7 +246,7 @@ namespace C1.Win.C1Command
 
     // A toolbar showing its links as buttons; controls of C1CommandControl commands are hosted on it.
     // The buttons are made again, after the event that changed a command, once the toolbar exists.
-    public class C1ToolBar : ToolStrip
+    public class C1ToolBar : ToolStrip, ISupportInitialize
     {
         readonly Dictionary<Control, ToolStripControlHost> hosts = new Dictionary<Control, ToolStripControlHost>();
         bool pending;
@@ -267,6 +268,8 @@ namespace C1.Win.C1Command
         public VisualStyle VisualStyle { get; set; }
         public VisualStyle VisualStyleBase { get; set; }
         public ButtonLookFlags ButtonLookHorz { get; set; }
+        public void BeginInit() { }
+        public void EndInit() { }
 
         void LinksChanged()
         {

@@ -58,10 +58,12 @@ namespace C1.Win.C1Input
         public void EndInit() { }
     }
 
-    public class C1Button : Button
+    public class C1Button : Button, ISupportInitialize
     {
         public VisualStyle VisualStyle { get; set; }
         public VisualStyle VisualStyleBaseStyle { get; set; }
+        public void BeginInit() { }
+        public void EndInit() { }
     }
 
     // A colour swatch; a click opens the colour dialog and a new colour raises ValueChanged.
