@@ -23,7 +23,7 @@ namespace C1.Win.C1Chart
     public enum ScrollBarAppearanceEnum { Normal, Default, Flat, XP, XP_Flat }
     public enum AlarmZoneShapeEnum { Rectangle, Ellipse, Polygon }
     public enum PolygonSourceEnum { Custom, SeriesData }
-    public enum ChartRegionEnum { Outside, Chart, ChartArea, PlotArea, Header, Footer, Legend, AxisX, AxisY, AxisY2, ChartLabel, DataLabel }
+    public enum ChartRegionEnum { Outside, Chart, ChartArea, PlotArea, Header, Footer, Legend, AxisX, AxisY, AxisY2, DataLabel }
     public enum PlotElementEnum { Invalid, Points, Lines, Series, SeriesLabel, DataLabel, AxisX, AxisY, AxisY2, Legend, Header, Footer, ChartArea, PlotArea, ChartLabel }
     public enum HighlightActivationEnum { None, MouseMove, MouseClick, Invalid }
     public enum PrintScaleEnum { NoScale, FitToPage, Stretch, FitToWidth, FitToHeight }
@@ -632,7 +632,9 @@ namespace C1.Win.C1Chart
         public double Y { get; set; }
     }
 
-    public class Label
+    // Named in lower case: Visual Basic callers find it as Label, while C# files that import both
+    // this namespace and System.Windows.Forms keep their Label unambiguous.
+    public class label
     {
         internal Rectangle bounds;
         public string Name { get; set; }
@@ -649,13 +651,13 @@ namespace C1.Win.C1Chart
 
     public class LabelsCollection : IEnumerable
     {
-        internal readonly List<Label> list = new List<Label>();
-        public Label AddNewLabel() { var l = new Label(); list.Add(l); return l; }
+        internal readonly List<label> list = new List<label>();
+        public label AddNewLabel() { var l = new label(); list.Add(l); return l; }
         public void Clear() { list.Clear(); }
-        public void Remove(Label l) { list.Remove(l); }
+        public void Remove(label l) { list.Remove(l); }
         public int Count { get { return list.Count; } }
-        public Label this[int i] { get { return list[i]; } }
-        public Label this[string name] { get { return list.FirstOrDefault(l => l.Name == name); } }
+        public label this[int i] { get { return list[i]; } }
+        public label this[string name] { get { return list.FirstOrDefault(l => l.Name == name); } }
         public IEnumerator GetEnumerator() { return list.GetEnumerator(); }
     }
 
@@ -663,7 +665,7 @@ namespace C1.Win.C1Chart
     {
         public LabelsCollection LabelsCollection { get; } = new LabelsCollection();
         public ChartStyle DefaultLabelStyle { get; } = new ChartStyle();
-        public Label this[int i] { get { return LabelsCollection[i]; } }
+        public label this[int i] { get { return LabelsCollection[i]; } }
         public bool LabelFromCoord(int x, int y, ref int index)
         {
             for (int i = LabelsCollection.Count - 1; i >= 0; i--)
@@ -756,7 +758,7 @@ namespace C1.Win.C1Chart
             if (!ClientRectangle.Contains(x, y)) return ChartRegionEnum.Outside;
             if (Legend.Visible && Legend.bounds.Contains(x, y)) return ChartRegionEnum.Legend;
             int dummy = 0;
-            if (ChartLabels.LabelFromCoord(x, y, ref dummy)) return ChartRegionEnum.ChartLabel;
+            if (ChartLabels.LabelFromCoord(x, y, ref dummy)) return ChartRegionEnum.DataLabel;
             if (Header.Visible && headerRect.Contains(x, y)) return ChartRegionEnum.Header;
             if (Footer.Visible && footerRect.Contains(x, y)) return ChartRegionEnum.Footer;
             if (PlotRect.Contains(x, y)) return ChartRegionEnum.PlotArea;
@@ -1088,7 +1090,7 @@ namespace C1.Win.C1Chart
 
         void DrawLabels(Graphics g)
         {
-            foreach (Label l in ChartLabels.LabelsCollection)
+            foreach (label l in ChartLabels.LabelsCollection)
             {
                 if (!l.Visible || string.IsNullOrEmpty(l.Text)) continue;
                 PointF p;

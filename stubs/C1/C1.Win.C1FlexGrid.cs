@@ -879,7 +879,7 @@ namespace C1.Win.C1FlexGrid
             ed.KeyDown += Editor_KeyDown;
             ed.KeyPress += (s, e) => KeyPressEdit?.Invoke(this, new KeyPressEditEventArgs(editRow, editCol, e.KeyChar));
             ed.TextChanged += (s, e) => { if (editRow >= 0) ChangeEdit?.Invoke(this, EventArgs.Empty); };
-            ed.Leave += (s, e) => EndEditor(true);
+            ed.Leave += (s, e) => { if (s == editor) EndEditor(true); };
             Controls.Add(ed);
         }
         bool CanEdit(int r, int c)
@@ -972,7 +972,9 @@ namespace C1.Win.C1FlexGrid
                 if (ve.Cancel) return false;
             }
             editRow = editCol = -1;
+            bool hadFocus = editor.ContainsFocus;
             editor.Visible = false;
+            if (hadFocus) Focus();
             if (commit)
             {
                 SetData(r, c, EditorValue(c));
