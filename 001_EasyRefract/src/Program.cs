@@ -44,7 +44,7 @@ namespace EasyRefract
 
                 HelpFile = Application.StartupPath + "\\help\\" + Application.ProductName.Replace(" ", "") + "_IT.chm";
 
-                ClassTranslate.Translate().init(aggiornamenti.ProductID, Application.StartupPath + "\\Language", ";", true);
+                ClassTranslate.Translate().Init(aggiornamenti.ProductID, Application.StartupPath + "\\Language", ";", true);
 
 
 
