@@ -805,6 +805,10 @@ namespace C1.Win.C1FlexGrid
                 EndEditor(true);
             }
             row = r1; col = c1; rowSel = r2; colSel = c2;
+            // rows of the selection are marked; with Ctrl in the multi-range modes earlier ranges stay marked
+            bool multi = SelectionMode == SelectionModeEnum.MultiRange || SelectionMode == SelectionModeEnum.ListBox;
+            if (!(multi && (ModifierKeys & Keys.Control) != 0)) foreach (Row x in rows) x.Selected = false;
+            for (int r = Math.Max(Math.Min(r1, r2), rows.Fixed); r <= Math.Max(r1, r2); r++) rows[r].Selected = true;
             if (show && r2 >= 0 && c2 >= 0 && IsHandleCreated) ShowCell(r2, c2);
             if (cursorMoves) { AfterRowColChange?.Invoke(this, new RangeEventArgs(old, Selection)); RowColChange?.Invoke(this, EventArgs.Empty); }
             AfterSelChange?.Invoke(this, new RangeEventArgs(old, Selection));
@@ -1053,10 +1057,10 @@ namespace C1.Win.C1FlexGrid
                 if (i == cols.Fixed && p.X < FixedWidth) break;
                 int l = ColLeft(i); if (p.X >= l && p.X < l + cols[i].WidthDisplay) { c = i; break; }
             }
-            for (int i = 0; i < rows.Count; i++)
+            for (int i = 0, t = 0; i < rows.Count; t += rows[i].HeightDisplay, i++)
             {
-                if (i == rows.Fixed && p.Y < FixedHeight) break;
-                int t = RowTop(i); if (p.Y >= t && p.Y < t + rows[i].HeightDisplay) { r = i; break; }
+                if (i == rows.Fixed) { if (p.Y < FixedHeight) break; t += AutoScrollPosition.Y; }
+                if (p.Y >= t && p.Y < t + rows[i].HeightDisplay) { r = i; break; }
             }
             var type = r < 0 || c < 0 ? HitTestTypeEnum.None : r < rows.Fixed && c < cols.Fixed ? HitTestTypeEnum.TopLeft :
                 r < rows.Fixed ? HitTestTypeEnum.ColumnHeader : c < cols.Fixed ? HitTestTypeEnum.RowHeader : HitTestTypeEnum.Cell;
@@ -1163,14 +1167,16 @@ namespace C1.Win.C1FlexGrid
             var state = g.Save();
             g.SetClip(clip);
             var sel = Selection;
-            for (int r = r1; r <= r2; r++)
+            int top = RowTop(r1), left0 = ColLeft(c1);
+            for (int r = r1; r <= r2; top += rows[r].HeightDisplay, r++)
             {
-                int top = RowTop(r), h = rows[r].HeightDisplay;
+                int h = rows[r].HeightDisplay;
                 if (h == 0 || top + h < clip.Top) continue;
                 if (top > clip.Bottom) break;
-                for (int c = c1; c <= c2; c++)
+                int left = left0;
+                for (int c = c1; c <= c2; left += cols[c].WidthDisplay, c++)
                 {
-                    int left = ColLeft(c), w = cols[c].WidthDisplay;
+                    int w = cols[c].WidthDisplay;
                     if (w == 0 || left + w < clip.Left) continue;
                     if (left > clip.Right) break;
                     PaintCell(g, r, c, new Rectangle(left, top, w, h), sel);
@@ -1185,7 +1191,7 @@ namespace C1.Win.C1FlexGrid
             var st = GetCellStyleDisplay(r, c);
             var back = st.BackColor;
             var fore = st.ForeColor;
-            bool selected = !isFixed && sel.Contains(r, c) && !(r == row && c == col && sel.IsSingleCell);
+            bool selected = !isFixed && (sel.Contains(r, c) || (rows[r].Selected && SelectionMode == SelectionModeEnum.MultiRange)) && !(r == row && c == col && sel.IsSingleCell);
             if (isFixed && GetCellStyle(r, c) == null && rows[r].Style == null && cols[c].Style == null) back = styles.Fixed.BackColor;
             if (selected && HighLight != HighLightEnum.Never) { back = styles.Highlight.BackColor; fore = styles.Highlight.ForeColor; }
             var text = GetDataDisplay(r, c);
