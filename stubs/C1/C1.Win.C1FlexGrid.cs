@@ -637,11 +637,20 @@ namespace C1.Win.C1FlexGrid
         public object GetData(int r, int c) { var ci = Info(r, c, false); if (r >= rows.Count || c >= cols.Count || r < 0 || c < 0) throw new IndexOutOfRangeException(); return ci?.Data; }
         public object GetData(int r, string colName) { return GetData(r, ColIndex(colName)); }
         public bool SetData(int r, int c, object value) { return SetData(r, c, value, true); }
+
+        // The type a cell holds: its own style's, else its column's or row's (below the fixed rows).
+        Type CellType(int r, int c)
+        {
+            var st = Info(r, c, false)?.Style;
+            if (st?.DataType != null) return st.DataType;
+            if (r < rows.Fixed) return null;
+            return cols[c].DataType ?? rows[r].DataType ?? cols[c].Style?.DataType;
+        }
         public bool SetData(int r, string colName, object value) { return SetData(r, ColIndex(colName), value, true); }
         public bool SetData(int r, int c, object value, bool coerce)
         {
             var ci = Info(r, c, true);
-            var t = r >= rows.Fixed ? (cols[c].DataType ?? rows[r].DataType) : null;
+            var t = CellType(r, c);
             if (coerce && t != null && value != null && value != DBNull.Value && !t.IsInstanceOfType(value))
             {
                 try { value = string.Empty.Equals(value) ? null : Convert.ChangeType(value, t, CultureInfo.CurrentCulture); }
@@ -663,7 +672,7 @@ namespace C1.Win.C1FlexGrid
             var map = cols[c].DataMap;
             if (map != null && map.Contains(v)) return Convert.ToString(map[v]);
             if (!string.IsNullOrEmpty(fmt) && v is IFormattable) return ((IFormattable)v).ToString(fmt, CultureInfo.CurrentCulture);
-            if (v is bool && r >= rows.Fixed) return "";
+            if (CellType(r, c) == typeof(bool)) return "";
             return Convert.ToString(v, CultureInfo.CurrentCulture);
         }
         public string GetDataDisplay(int r, string colName) { return GetDataDisplay(r, ColIndex(colName)); }
@@ -696,12 +705,12 @@ namespace C1.Win.C1FlexGrid
         {
             var ci = Info(r, c, false);
             if (ci != null && ci.Check != CheckEnum.None) return ci.Check;
-            if (r >= rows.Fixed && cols[c].DataType == typeof(bool)) return Equals(ci?.Data, true) ? CheckEnum.Checked : CheckEnum.Unchecked;
+            if (CellType(r, c) == typeof(bool)) return Equals(ci?.Data, true) ? CheckEnum.Checked : CheckEnum.Unchecked;
             return CheckEnum.None;
         }
         public void SetCellCheck(int r, int c, CheckEnum check)
         {
-            if (r >= rows.Fixed && cols[c].DataType == typeof(bool) && (check == CheckEnum.Checked || check == CheckEnum.Unchecked)) SetData(r, c, check == CheckEnum.Checked);
+            if (CellType(r, c) == typeof(bool) && (check == CheckEnum.Checked || check == CheckEnum.Unchecked)) SetData(r, c, check == CheckEnum.Checked);
             else Info(r, c, true).Check = check;
             Invalidate();
         }
