@@ -188,7 +188,8 @@ namespace C1.Win.C1Chart
         public string Label { get; set; } = "";
         public bool LegendEntry { get; set; } = true;
         public string TooltipText { get; set; } = "";
-        public SeriesDisplayEnum Display { get; set; }
+        SeriesDisplayEnum display;
+        public SeriesDisplayEnum Display { get { return display; } set { display = value; Changed(); } }
         public FitTypeEnum FitType { get; set; }
         public object Tag { get; set; }
         public string Name { get; set; }
@@ -197,7 +198,7 @@ namespace C1.Win.C1Chart
         public bool AutoEnumerate { get; set; }
         public ChartGroup Group { get { return owner?.data?.group; } }
         public int SeriesIndex { get { return owner == null ? -1 : owner.IndexOf(this); } }
-        internal void Changed() { Group?.chart?.Invalidate(); }
+        internal void Changed() { Group?.chart?.DataChanged(); }
         internal double XAt(int i) { return X.Length == 0 || AutoEnumerate ? i : X.Value(i); }
         internal Color SeriesColor
         {
@@ -227,7 +228,7 @@ namespace C1.Win.C1Chart
         public int IndexOf(ChartDataSeries s) { return list.IndexOf(s); }
         public bool Contains(ChartDataSeries s) { return list.Contains(s); }
         public IEnumerator GetEnumerator() { return list.GetEnumerator(); }
-        void Changed() { data.group?.chart?.Invalidate(); }
+        void Changed() { data.group?.chart?.DataChanged(); }
     }
 
     public class DataHighlight
@@ -384,24 +385,27 @@ namespace C1.Win.C1Chart
     public class Axis
     {
         internal readonly C1Chart chart;
-        double min, max, unitMajor, unitMinor;
+        double min, max, unitMajor, unitMinor, logBase = 10;
+        bool autoMin = true, autoMax = true, isLog, visible = true;
+        Tuple<double, double> range;
+        int rangeStamp = -1;
         internal Axis(C1Chart c) { chart = c; }
         public string Text { get; set; } = "";
-        public bool Visible { get; set; } = true;
+        public bool Visible { get { return visible; } set { visible = value; chart.DataChanged(); } }
         public CompassEnum Compass { get; set; }
         public bool Reversed { get; set; }
-        public bool AutoMin { get; set; } = true;
-        public bool AutoMax { get; set; } = true;
+        public bool AutoMin { get { return autoMin; } set { autoMin = value; chart.DataChanged(); } }
+        public bool AutoMax { get { return autoMax; } set { autoMax = value; chart.DataChanged(); } }
         public bool AutoMajor { get; set; } = true;
         public bool AutoMinor { get; set; } = true;
-        public double Min { get { return AutoMin ? Range().Item1 : min; } set { min = value; AutoMin = false; chart.Invalidate(); } }
-        public double Max { get { return AutoMax ? Range().Item2 : max; } set { max = value; AutoMax = false; chart.Invalidate(); } }
+        public double Min { get { return AutoMin ? Range().Item1 : min; } set { min = value; AutoMin = false; } }
+        public double Max { get { return AutoMax ? Range().Item2 : max; } set { max = value; AutoMax = false; } }
         public double UnitMajor { get { return AutoMajor || unitMajor <= 0 ? AutoUnit() : unitMajor; } set { unitMajor = value; AutoMajor = false; chart.Invalidate(); } }
         public double UnitMinor { get { return AutoMinor || unitMinor <= 0 ? UnitMajor / 2 : unitMinor; } set { unitMinor = value; AutoMinor = false; chart.Invalidate(); } }
         public double Origin { get; set; }
         public bool AutoOrigin { get; set; } = true;
-        public bool IsLogarithmic { get; set; }
-        public double LogarithmicBase { get; set; } = 10;
+        public bool IsLogarithmic { get { return isLog; } set { isLog = value; chart.DataChanged(); } }
+        public double LogarithmicBase { get { return logBase; } set { logBase = value; chart.DataChanged(); } }
         public int Thickness { get; set; } = 1;
         public ChartGridStyle GridMajor { get; } = new ChartGridStyle();
         public ChartGridStyle GridMinor { get; } = new ChartGridStyle();
@@ -420,7 +424,14 @@ namespace C1.Win.C1Chart
         internal bool IsX;
         internal bool IsY2;
 
+        // The scale's ends, worked out again only after the data or the axis changed.
         internal Tuple<double, double> Range()
+        {
+            if (rangeStamp != chart.stamp) { range = ComputeRange(); rangeStamp = chart.stamp; }
+            return range;
+        }
+
+        Tuple<double, double> ComputeRange()
         {
             double lo = double.MaxValue, hi = double.MinValue;
             foreach (ChartGroup g in chart.ChartGroups)
@@ -714,6 +725,9 @@ namespace C1.Win.C1Chart
             Footer = new Title(this) { Compass = CompassEnum.South, Visible = false };
             Legend = new Legend(this);
         }
+
+        internal int stamp;
+        internal void DataChanged() { stamp++; Invalidate(); }
 
         public ChartGroupsCollection ChartGroups { get; }
         public Area ChartArea { get; }

@@ -1034,9 +1034,6 @@ namespace C1.Win.C1FlexGrid
                 case Keys.Right: tc++; break;
                 case Keys.Enter: if (KeyActionEnter == KeyActionEnum.MoveAcross) tc++; else tr++; shift = false; break;
                 case Keys.F2: StartEditing(); e.Handled = true; return;
-                case Keys.Delete:
-                    if (AllowEditing) { var rg = Selection; for (int r = rg.TopRow; r <= rg.BottomRow; r++) for (int c = rg.LeftCol; c <= rg.RightCol; c++) if (CanEdit(r, c)) { SetData(r, c, null); AfterEdit?.Invoke(this, new RowColEventArgs(r, c)); } }
-                    e.Handled = true; return;
                 case Keys.C: if (e.Control && AutoClipboard) { Copy(); e.Handled = true; } return;
                 case Keys.X: if (e.Control && AutoClipboard) { Cut(); e.Handled = true; } return;
                 case Keys.V: if (e.Control && AutoClipboard) { Paste(); e.Handled = true; } return;
