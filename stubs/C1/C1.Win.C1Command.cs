@@ -45,8 +45,6 @@ namespace C1.Win.C1Command
 
         public string Name { get; set; }
         public string ShortcutText { get; set; } = "";
-        public Shortcut Shortcut { get; set; }
-        public object UserData { get; set; }
         public object Tag { get; set; }
         public string Text { get => text; set { text = value ?? ""; OnStateChanged(); } }
         public string ToolTipText { get => toolTipText; set { toolTipText = value ?? ""; OnStateChanged(); } }
@@ -56,16 +54,12 @@ namespace C1.Win.C1Command
         public bool Visible { get => visible; set { visible = value; OnStateChanged(); } }
         public bool Checked { get => isChecked; set { isChecked = value; OnStateChanged(); } }
         public bool Pressed { get => pressed; set { pressed = value; OnStateChanged(); } }
-        public bool CheckAutoToggle { get; set; }
 
         public event ClickEventHandler Click;
-
-        public void PerformClick() { Invoke(new ClickEventArgs(this, null)); }
 
         public virtual void Invoke(ClickEventArgs e)
         {
             if (!enabled) return;
-            if (CheckAutoToggle) Checked = !Checked;
             Click?.Invoke(this, e);
         }
     }
@@ -100,7 +94,6 @@ namespace C1.Win.C1Command
     {
         C1Command command;
         string text = "", toolTipText = "";
-        bool delimiter;
         internal Action Changed;
 
         public C1CommandLink() { }
@@ -121,7 +114,6 @@ namespace C1.Win.C1Command
         }
         public string Text { get => text != "" ? text : command?.Text ?? ""; set { text = value ?? ""; Changed?.Invoke(); } }
         public string ToolTipText { get => toolTipText != "" ? toolTipText : command?.ToolTipText ?? ""; set { toolTipText = value ?? ""; Changed?.Invoke(); } }
-        public bool Delimiter { get => delimiter; set { delimiter = value; Changed?.Invoke(); } }
         public ButtonLookFlags ButtonLook { get; set; }
         public int SortOrder { get; set; }
         public bool NewColumn { get; set; }
@@ -150,7 +142,6 @@ namespace C1.Win.C1Command
             {
                 var cmd = link.Command;
                 if (cmd == null || !cmd.Visible) continue;
-                if (link.Delimiter && items.Count > 0) items.Add(new ToolStripSeparator());
                 if (cmd.Text == "-") { if (items.Count > 0) items.Add(new ToolStripSeparator()); continue; }
                 ToolStripItem item;
                 if (cmd is C1CommandControl cc && cc.Control != null && !menu)
@@ -192,8 +183,6 @@ namespace C1.Win.C1Command
     // Holds a form's commands and joins context menus to controls.
     public class C1CommandHolder : Component, ISupportInitialize
     {
-        readonly Dictionary<Control, C1ContextMenu> menus = new Dictionary<Control, C1ContextMenu>();
-
         public C1Commands Commands { get; } = new C1Commands();
         public Control Owner { get; set; }
         public VisualStyle VisualStyle { get; set; }
@@ -201,13 +190,7 @@ namespace C1.Win.C1Command
 
         public void SetC1ContextMenu(Control control, C1ContextMenu menu)
         {
-            menus[control] = menu;
             control.ContextMenuStrip = menu?.Strip;
-        }
-
-        public C1ContextMenu GetC1ContextMenu(Control control)
-        {
-            return menus.TryGetValue(control, out var m) ? m : null;
         }
 
         public void BeginInit() { }
@@ -264,10 +247,8 @@ namespace C1.Win.C1Command
         public C1CommandHolder CommandHolder { get; set; }
         public bool Movable { get; set; }
         public bool CustomizeButton { get; set; }
-        public bool Horizontal { get; set; } = true;
         public VisualStyle VisualStyle { get; set; }
         public VisualStyle VisualStyleBase { get; set; }
-        public ButtonLookFlags ButtonLookHorz { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
 
@@ -308,8 +289,6 @@ namespace C1.Win.C1Command
     public class C1CommandDock : Panel, ISupportInitialize
     {
         public int Id { get; set; }
-        public bool AutoDockBottom { get; set; }
-        public bool AutoDockTop { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -325,9 +304,6 @@ namespace C1.Win.C1Command
         public TabStyleEnum TabStyle { get; set; }
         public TabSizeModeEnum TabSizeMode { get; set; }
         public bool SelectedTabBold { get; set; }
-        public bool CanAutoHide { get; set; }
-        public bool CanCloseTabs { get; set; }
-        public bool CanMoveTabs { get; set; }
         public VisualStyle VisualStyle { get; set; }
         public VisualStyle VisualStyleBase { get; set; }
 
@@ -352,7 +328,6 @@ namespace C1.Win.C1Command
         public C1DockingTabPage() { UseVisualStyleBackColor = false; }
 
         public string CaptionText { get; set; }
-        public bool TabVisible { get; set; } = true;
         public bool IsSelected => Parent is TabControl t && t.SelectedTab == this;
     }
 }

@@ -11,39 +11,14 @@ namespace C1.Win.C1Input
 {
     public enum VisualStyle { Custom, System, Office2007Blue, Office2007Black, Office2007Silver, Office2010Blue, Office2010Black, Office2010Silver, Office2007 = Office2007Blue }
 
-    // A text box whose Value is its text parsed as DataType (a string unless set otherwise).
+    // A text box whose Value is its text.
     public class C1TextBox : TextBox, ISupportInitialize
     {
-        public Type DataType { get; set; } = typeof(string);
         public Color DisabledForeColor { get; set; }
         public VisualStyle VisualStyle { get; set; }
         public VisualStyle VisualStyleBaseStyle { get; set; }
-        public string CustomFormat { get; set; } = "";
-        public bool EmptyAsNull { get; set; }
 
-        public event EventHandler ValueChanged;
-
-        public object Value
-        {
-            get
-            {
-                if (Text == "") return EmptyAsNull || DataType != typeof(string) ? (object)DBNull.Value : "";
-                if (DataType == typeof(string)) return Text;
-                return Convert.ChangeType(Text, DataType, CultureInfo.CurrentCulture);
-            }
-            set
-            {
-                Text = value == null || value == DBNull.Value ? ""
-                    : value is IFormattable f && CustomFormat != "" ? f.ToString(CustomFormat, CultureInfo.CurrentCulture)
-                    : Convert.ToString(value, CultureInfo.CurrentCulture);
-            }
-        }
-
-        protected override void OnTextChanged(EventArgs e)
-        {
-            base.OnTextChanged(e);
-            ValueChanged?.Invoke(this, EventArgs.Empty);
-        }
+        public object Value { get => Text; set => Text = Convert.ToString(value, CultureInfo.CurrentCulture); }
 
         public void BeginInit() { }
         public void EndInit() { }
@@ -52,8 +27,6 @@ namespace C1.Win.C1Input
     public class C1Label : Label, ISupportInitialize
     {
         public object Value { get => Text; set => Text = Convert.ToString(value, CultureInfo.CurrentCulture); }
-        public VisualStyle VisualStyle { get; set; }
-        public VisualStyle VisualStyleBaseStyle { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -66,25 +39,21 @@ namespace C1.Win.C1Input
         public void EndInit() { }
     }
 
-    // A colour swatch; a click opens the colour dialog and a new colour raises ValueChanged.
+    // A colour swatch; a click opens the colour dialog.
     public class C1ColorPicker : Control, ISupportInitialize
     {
         Color value = Color.Empty;
 
         public C1ColorPicker() { SetStyle(ControlStyles.ResizeRedraw | ControlStyles.OptimizedDoubleBuffer, true); }
 
-        public event EventHandler ValueChanged;
-
         public Color Value
         {
             get => value;
-            set { if (this.value == value) return; this.value = value; Invalidate(); ValueChanged?.Invoke(this, EventArgs.Empty); }
+            set { this.value = value; Invalidate(); }
         }
         public Color Color { get => Value; set => Value = value; }
         public bool AllowEmpty { get; set; }
         public Padding ImagePadding { get; set; }
-        public VisualStyle VisualStyle { get; set; }
-        public VisualStyle VisualStyleBaseStyle { get; set; }
 
         protected override void OnPaint(PaintEventArgs e)
         {

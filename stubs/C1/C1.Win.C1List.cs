@@ -35,7 +35,6 @@ namespace C1.Win.C1List
         public Cursor MouseCursor { get => Cursor; set => Cursor = value; }
         public Color RowSubDividerColor { get; set; }
         public CharacterCasing CharacterCasing { get; set; }
-        public int TextAreaWidth { get; set; }
         public VisualStyle VisualStyle { get; set; }
 
         // The text of the selected row (the plain ComboBox gives the highlighted part of the edit box).
