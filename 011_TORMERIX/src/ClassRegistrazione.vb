@@ -1,5 +1,5 @@
 Public Class ClassRegistrazione
-    Public Shared URLPATH As String = "https://www.dormeto.eu"
+    Public Shared URLPATH As String = DormetoLicense.DormetoApi.URLGS
     Public Shared LicenzaGPA_WP As RenbeRel.Class_WPActivation
     Public Shared DEMO As Boolean
     Public Enum EVersion As Integer

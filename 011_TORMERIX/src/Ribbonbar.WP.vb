@@ -20,6 +20,7 @@ Partial Friend Class ActivationForm
         InitializeComponent()
         AddHandler ActivateButton.Click, AddressOf ActivateButton_Click
         AddHandler ProxyApplyButton.Click, AddressOf ProxyApplyButton_Click
+        AddHandler Me.Load, AddressOf ActivationForm_Load
     End Sub
 
 #Region "ResetPictureBox"

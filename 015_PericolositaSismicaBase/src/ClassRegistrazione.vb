@@ -7,7 +7,7 @@ Imports Dormeto.Translation
 Public Class ClassRegistrazione
     Public Shared LicenzaGPA_WP As RenbeRel.Class_WPActivation
     Public Shared DEMO As Boolean
-    Public Shared URLPATH As String = "http://www.vendor-eu.example"
+    Public Shared URLPATH As String = DormetoLicense.DormetoApi.URLGS
     Public Enum EVersion
         DEMO = &H40
         BASIC = &H80

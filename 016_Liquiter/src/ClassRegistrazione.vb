@@ -3,7 +3,7 @@ Public Class ClassRegistrazione
     ''' Enum values are separate bits (64, 128, 256, 512, 1024), so they can be combined or tested
     ''' as flags.
     ''' </summary>
-    Public Shared URLPATH As String = "http://www.dormeto.example"
+    Public Shared URLPATH As String = DormetoLicense.DormetoApi.URLGS
     Public Enum EVersion
         DEMO = 64
         BASIC = 128
