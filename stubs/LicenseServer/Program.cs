@@ -34,7 +34,8 @@ namespace LicenseServer
                     HttpListenerContext context;
                     try { context = listener.GetContext(); }
                     catch (Exception) { return; }
-                    Answer(context, offer);
+                    try { Answer(context, offer); }
+                    catch (Exception) { } // a request the listener already answered (411 ...)
                 }
             }) { IsBackground = true }.Start();
             return listener;
