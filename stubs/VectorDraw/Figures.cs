@@ -156,21 +156,21 @@ namespace VectorDraw.Professional.vdFigures
     {
         double height;
 
-        public vdImageDef ImageDefinition { get; set; }
+        vdImageDef definition;
+
+        /// <summary>The image shown; an image without a width takes one pixel of the current view per image pixel.</summary>
+        public vdImageDef ImageDefinition
+        {
+            get { return definition; }
+            set
+            {
+                definition = value;
+                if (Width == 0 && value != null) Width = value.Width * (Document != null ? Document.ActiveRender.PixelSize : 1);
+            }
+        }
+
         public bool KeepAspect { get; set; }
         public VdConstImg Display { get; set; }
-
-        public override double Width
-        {
-            get
-            {
-                double w = base.Width;
-                if (w == 0 && ImageDefinition != null)
-                    w = ImageDefinition.Width * (Document != null ? Document.ActiveRender.PixelSize : 1);
-                return w;
-            }
-            set { base.Width = value; }
-        }
 
         public override double Height
         {

@@ -202,7 +202,7 @@ namespace VectorDraw.Professional.vdObjects
         internal ViewState ViewOf(vdLayout layout, Size? size = null)
         {
             var s = size ?? ClientSize;
-            if (!layout.ViewSet) return ViewState.Fit(layout.Extents(layout.ViewMatrix), layout.ViewMatrix, s.Width, s.Height);
+            if (!layout.ViewSet) return ViewState.Fit(size == null ? layout.CachedExtents() : layout.Extents(layout.ViewMatrix), layout.ViewMatrix, s.Width, s.Height);
             return new ViewState { View = layout.ViewMatrix, Center = layout.ViewCenter, Size = layout.ViewSize, W = s.Width, H = s.Height };
         }
 

@@ -158,11 +158,22 @@ namespace VectorDraw.Professional.vdPrimaries
         // The view: centre and height in view coordinates (after the 3D view turn), and the turn.
         internal gPoint ViewCenter;
         internal double ViewSize;
-        internal Matrix ViewMatrix = new Matrix();
+        Matrix viewMatrix = new Matrix();
+        internal Matrix ViewMatrix { get { return viewMatrix; } set { viewMatrix = value; cached = null; } }
         internal bool ViewSet;
 
         /// <summary>The box that holds every visible entity, in drawing units.</summary>
         public Box GetExtents() { return Extents(null); }
+
+        Box cached;
+        int cachedCount = -1;
+
+        /// <summary>The extents through the view turn, kept until the number of entities changes.</summary>
+        internal Box CachedExtents()
+        {
+            if (cached == null || cachedCount != Entities.Count) { cached = Extents(ViewMatrix); cachedCount = Entities.Count; }
+            return cached;
+        }
 
         internal Box Extents(Matrix view)
         {
