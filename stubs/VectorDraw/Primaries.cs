@@ -54,7 +54,10 @@ namespace VectorDraw.Professional.vdPrimaries
             get
             {
                 var font = Document?.TextStyles.Standard.FontFile;
-                return string.IsNullOrEmpty(font) ? "Arial" : font;
+                if (string.IsNullOrEmpty(font)) return "Arial";
+                // A font file name (verdana.ttf, txt.shx) names its family.
+                var ext = Path.GetExtension(font).ToLowerInvariant();
+                return ext == ".ttf" || ext == ".otf" || ext == ".shx" ? Path.GetFileNameWithoutExtension(font) : font;
             }
         }
     }
