@@ -285,6 +285,9 @@ namespace TXTextControl
         {
             PdfFonts.Install();
             var pdf = new PdfDocument();
+            // no Flate streams: their deflate output is cut short under Mono
+            pdf.Options.NoCompression = true;
+            pdf.Options.CompressContentStreams = false;
             var mg = XGraphics.CreateMeasureContext(new XSize(2000, 2000), XGraphicsUnit.Point, XPageDirection.Downwards);
             var fonts = new Dictionary<string, XFont>();
             XFont Font(CharFmt f)
@@ -306,7 +309,13 @@ namespace TXTextControl
                             case Kind.Fill: g.DrawRectangle(new XSolidBrush(XColor.FromArgb(it.Color.ToArgb())), it.R.X, it.R.Y, it.R.Width, it.R.Height); break;
                             case Kind.Line: g.DrawLine(new XPen(XColor.FromArgb(it.Color.ToArgb()), 0.5), it.R.Left, it.R.Top, it.R.Right, it.R.Bottom); break;
                             case Kind.Picture:
-                                var ms = new MemoryStream(); it.Img.Save(ms, System.Drawing.Imaging.ImageFormat.Png); ms.Position = 0;
+                                var ms = new MemoryStream();
+                                using (var flat = new Bitmap(it.Img.Width, it.Img.Height))
+                                {
+                                    using (var fg = Graphics.FromImage(flat)) { fg.Clear(Color.White); fg.DrawImage(it.Img, 0, 0, it.Img.Width, it.Img.Height); }
+                                    flat.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg);
+                                }
+                                ms.Position = 0;
                                 g.DrawImage(XImage.FromStream(ms), it.R.X, it.R.Y, it.R.Width, it.R.Height); break;
                             case Kind.Text:
                                 var f = Font(it.F);

@@ -79,7 +79,7 @@ namespace TXTextControl
         static string Para(ParaFmt p, bool view)
         {
             var s = new StringBuilder();
-            s.Append(p.Align == HorizontalAlignment.Right ? "\\qr" : p.Align == HorizontalAlignment.Center ? "\\qc" : p.Align == HorizontalAlignment.Justify ? "\\qj" : "\\ql");
+            s.Append(p.Align == HorizontalAlignment.Right ? "\\qr" : p.Align == HorizontalAlignment.Center ? "\\qc" : p.Align == HorizontalAlignment.Justify && !view ? "\\qj" : "\\ql");
             if (p.LeftIndent != 0) s.Append("\\li").Append(p.LeftIndent);
             if (p.RightIndent != 0) s.Append("\\ri").Append(p.RightIndent);
             if (p.Top != 0) s.Append("\\sb").Append(p.Top);
@@ -138,7 +138,7 @@ namespace TXTextControl
                 case Doc.ImageChar:
                     ImageAnchor ia = null;
                     foreach (var a in d.All<ImageAnchor>()) if (a.Start == k) ia = a;
-                    if (view || ia?.Image?.Picture == null) { sb.Append("\\u-4?"); return; }
+                    if (view || ia?.Image?.Picture == null) { sb.Append("\\u9633?"); return; }
                     Pict(ia.Image, sb); return;
                 case Doc.PageNumberChar:
                     sb.Append(view ? "#" : "{\\field{\\*\\fldinst PAGE }{\\fldrslt 1}}"); return;
@@ -548,8 +548,8 @@ namespace TXTextControl
                     case "ulnone": CharSet(f => f.Underline = FontUnderlineStyle.None); break;
                     case "fs": CharSet(f => f.Size = n * 10); break;
                     case "f": CharSet(f => f.FontName = _fonts.TryGetValue(n, out var fn) ? fn : f.FontName); break;
-                    case "cf": CharSet(f => f.Fore = n > 0 && n <= _colors.Count ? _colors[n - 1] : Color.Black); break;
-                    case "highlight": case "cb": case "chcbpat": CharSet(f => f.Back = n > 0 && n <= _colors.Count ? _colors[n - 1] : Color.Empty); break;
+                    case "cf": CharSet(f => f.Fore = n > 0 && n < _colors.Count ? _colors[n] : Color.Black); break;
+                    case "highlight": case "cb": case "chcbpat": CharSet(f => f.Back = n > 0 && n < _colors.Count ? _colors[n] : Color.Empty); break;
                     case "pard": _pf = new ParaFmt(); _intbl = false; _tabIdx = 0; break;
                     case "intbl": _intbl = true; break;
                     case "ql": _pf.Align = HorizontalAlignment.Left; break;
@@ -577,13 +577,13 @@ namespace TXTextControl
                         if (_border == 't') _nextCell.TopBorderWidth = 1; else if (_border == 'b') _nextCell.BottomBorderWidth = 1;
                         else if (_border == 'l') _nextCell.LeftBorderWidth = 1; else if (_border == 'r') _nextCell.RightBorderWidth = 1;
                         break;
-                    case "clcbpat": _nextCell.BackColor = n > 0 && n <= _colors.Count ? _colors[n - 1] : Color.Empty; break;
+                    case "clcbpat": _nextCell.BackColor = n > 0 && n < _colors.Count ? _colors[n] : Color.Empty; break;
                     case "cellx": _cellx.Add(n); _cellFmt.Add(_nextCell); _nextCell = new TableCellFormat(); _border = ' '; break;
                     case "cell":
                         {
                             _intbl = true;
                             var f = _rowCell < _cellFmt.Count ? _cellFmt[_rowCell].Copy() : new TableCellFormat();
-                            if (_pf.Align != HorizontalAlignment.Left) f.Align = _pf.Align;
+                            f.Align = _pf.Align;
                             _rowFmt.Add(f); _rowCell++;
                             Emit('\t');
                             _inCellDef = false;

@@ -161,7 +161,9 @@ namespace TXTextControl
             if (s.ParaSet)
             {
                 var o = s.FreePara.Own;
-                D.ApplyPara(at, Math.Max(n, 1), p => { p.Align = o.Align; p.LeftIndent = o.LeftIndent; p.RightIndent = o.RightIndent; p.Top = o.Top; p.Bottom = o.Bottom; p.TabPos = (int[])o.TabPos.Clone(); p.TabTypes = (TabType[])o.TabTypes.Clone(); p.List = o.List; });
+                // text that opens with a paragraph break formats the paragraphs after it
+                int pa = n > 0 && D.T[at] == '\n' ? at + 1 : at;
+                D.ApplyPara(pa, Math.Max(n - (pa - at), 1), p => { p.Align = o.Align; p.LeftIndent = o.LeftIndent; p.RightIndent = o.RightIndent; p.Top = o.Top; p.Bottom = o.Bottom; p.TabPos = (int[])o.TabPos.Clone(); p.TabTypes = (TabType[])o.TabTypes.Clone(); p.List = o.List; });
             }
             D.SelStart = at + n; D.SelLength = 0; D.Caret = null;
             Host?.SelectionMoved();

@@ -127,9 +127,10 @@ namespace TXTextControl
             D.Splice(pos, 0, s.ToString(), D.C[Math.Min(pos, D.Length - 1)], pf, this.A);
             for (int i = 0; i < count; i++)
             {
+                // a new row takes the formats of the row it is put next to
                 int src = Math.Min(Math.Max(at - 2, 0), Fmt.Count - 1);
-                Fmt.Insert(at - 1, new List<TableCellFormat>());
-                Widths.Insert(at - 1, new List<int>(Widths[src < at - 1 ? src : src + 1]));
+                Fmt.Insert(at - 1, Fmt[src].ConvertAll(f => f.Copy()));
+                Widths.Insert(at - 1, new List<int>(Widths[src]));
             }
             EnsureFmt();
         }

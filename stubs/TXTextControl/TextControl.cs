@@ -16,7 +16,7 @@ namespace TXTextControl
     {
         internal readonly Doc Doc;
         readonly Timer _timer = new Timer { Interval = 150 };
-        bool _dirty = true, _rendering;
+        bool _dirty = true, _rendering, _statusDirty;
         string _viewText = "";
         string _file = "";
         int _zoom = 100;
@@ -33,7 +33,11 @@ namespace TXTextControl
             HideSelection = false;
             WordWrap = true;
             AcceptsTab = true;
-            _timer.Tick += (s, e) => { if (_dirty && IsHandleCreated && Visible) Render(); };
+            _timer.Tick += (s, e) =>
+            {
+                if (_dirty && IsHandleCreated && Visible) Render();
+                if (_statusDirty && StatusBar != null && StatusBar.Visible) { _statusDirty = false; StatusBar.Show(this); }
+            };
             _timer.Start();
         }
 
@@ -61,7 +65,7 @@ namespace TXTextControl
                 _rendering = true;
                 try { base.Select(Doc.SelStart, Doc.SelLength); ScrollToCaret(); } finally { _rendering = false; }
             }
-            StatusBar?.Show(this);
+            _statusDirty = true;
         }
 
         void Render()
@@ -78,7 +82,7 @@ namespace TXTextControl
                 _dirty = false;
             }
             finally { _rendering = false; }
-            StatusBar?.Show(this);
+            _statusDirty = true;
         }
 
         int ZoomFactorSafe() => _zoom;
@@ -111,7 +115,7 @@ namespace TXTextControl
             Doc.SelStart = Math.Min(SelectionStart, Doc.Length - 1);
             Doc.SelLength = Math.Max(0, Math.Min(SelectionLength, Doc.Length - 1 - Doc.SelStart));
             Doc.Caret = null;
-            StatusBar?.Show(this);
+            _statusDirty = true;
         }
 
         protected override void OnKeyDown(KeyEventArgs e) { EnsureView(); base.OnKeyDown(e); }
@@ -140,7 +144,7 @@ namespace TXTextControl
         {
             base.OnFontChanged(e);
             if (Doc == null) return;
-            Doc.Default = new CharFmt { FontName = Font.Name, Size = (int)Math.Round(Font.SizeInPoints * 20) };
+            Doc.Default = new CharFmt { FontName = string.IsNullOrEmpty(Font.OriginalFontName) ? Font.Name : Font.OriginalFontName, Size = (int)Math.Round(Font.SizeInPoints * 20) };
             if (Doc.Length == 1) { Doc.C[0] = Doc.Default; Doc.Caret = null; }
         }
 
@@ -206,10 +210,15 @@ namespace TXTextControl
 
         internal Rectangle CharBounds(int index)
         {
-            EnsureView();
-            var p = IsHandleCreated ? GetPositionFromCharIndex(Math.Max(0, Math.Min(index, base.TextLength))) : Point.Empty;
             int h = (int)(Doc.C[Math.Max(0, Math.Min(index, Doc.Length - 1))].Size * 1.2);
-            return new Rectangle(p.X * 15, p.Y * 15 + ScrollLocation.Y, 15 * 8, h);
+            if (!_dirty && IsHandleCreated)
+            {
+                var p = GetPositionFromCharIndex(Math.Max(0, Math.Min(index, base.TextLength)));
+                return new Rectangle(p.X * 15, p.Y * 15 + ScrollLocation.Y, 15 * 8, h);
+            }
+            int lines = 0; // while the view is not up to date: one line per paragraph
+            for (int i = 0; i < Math.Min(index, Doc.Length); i++) if (Doc.T[i] == '\n') lines++;
+            return new Rectangle(0, lines * h, 15 * 8, h);
         }
 
         // ---------- page and view settings ----------
@@ -224,7 +233,7 @@ namespace TXTextControl
         public RulerBar RulerBar { get; set; }
         public RulerBar VerticalRulerBar { get; set; }
         StatusBar _status;
-        public StatusBar StatusBar { get => _status; set { _status = value; _status?.Show(this); } }
+        public StatusBar StatusBar { get => _status; set { _status = value; _statusDirty = true; } }
         public ButtonBar ButtonBar { get; set; }
         bool _grid = true;
         public bool GridLines { get => _grid; set { _grid = value; } }
