@@ -8,6 +8,12 @@ Public Class ClassPrintReport
         Right = 2
         Center = 3
         Giustified = 4
+        ' Names the callers use for the same four alignments; vertical centring in table cells
+        ' is not told apart.
+        ALIGN_LEFT = 1 : leftAlign = 1 : SinistraCentratoVerticalmente = 1
+        AlignRight = 2 : rightAlign = 2 : DestraCentratoVerticalmente = 2
+        AlignCenter = 3 : ALIGN_CENTER = 3 : centerAlign = 3 : CentroCentratoVerticalmente = 3
+        AlignJustify = 4 : ALIGN_JUSTIFY = 4 : Justify = 4
     End Enum
 
     Private FrmOutput As FormOutput
@@ -344,7 +350,7 @@ Public Class ClassPrintReport
 
 
     Public Sub IndiceClear()
-        ClassIndice.getInstance.Clear()
+        ClassIndice.getInstance.ClearAll()
     End Sub
 
     Public Function InsertBookMark(ByVal TextBookMark As String, indent As Integer) As Integer

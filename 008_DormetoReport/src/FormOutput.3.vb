@@ -68,7 +68,7 @@ Partial Friend Class FormOutput
         ClassPrintReport.IsClosed = True
     End Sub
 
-    Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles SplitContainer1.Paint
     End Sub
 
   

@@ -410,11 +410,11 @@ Partial Friend Class FormOutput
             TextControl1.Tables.GridLines = ToggleGriglia.Pressed
         End If
     End Sub
-    Private Sub RibbonToggleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLayStampa.Click
+    Private Sub RibbonToggleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLayStampa.Click, RibbonLayout.Click
         TextControl1.ViewMode = ViewMode.PageView
         UpdateVisualizza()
     End Sub
-    Private Sub RibbonButton3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPaginaIntera.Click
+    Private Sub RibbonButton3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPaginaIntera.Click, RibbonBozza.Click
         TextControl1.ViewMode = ViewMode.Normal
         UpdateVisualizza()
     End Sub
@@ -471,7 +471,7 @@ Partial Friend Class FormOutput
 
     End Sub
 
-    Private Sub TextControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextControl1.Click
+    Private Sub TextControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextControl1.Click, C1StatusBar1.Click
         ' Shows the page that holds the caret after each click.
         RibbonLabelPage.Text = TextControl1.InputPosition.Page
         UpdateCarattereParagrafo()
@@ -650,7 +650,96 @@ Partial Friend Class FormOutput
     End Sub
 
     Private Sub ExecuteRibbon(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command8.Click, C1CommandRight.Click, C1CommandLeft.Click, C1CommandItalic.Click, C1CommandCenter.Click, C1CommandBold.Click, C1CommandControl2.Click, C1CommandControl1.Click
+        ' Items are told apart by name; those with a handler of their own are not listed. Saving,
+        ' exporting and printing are not available in the DEMO, TRIAL and LITE versions.
+        Select Case sender.Name
+            Case "RibbonNuovo", "RibbonButtonNuovo"
+                Nuovo()
+            Case "ButtonApri", "RibbonButtonApri"
+                Apri()
+            Case "RibbonSalva", "RibbonButtonSalva", "RibbonSplitButtonSalva"
+                If Not ClassPrintReport.VersioneDiProva(NotifyIcon1) Then Save()
+            Case "RibbonButtonSalvaConNome"
+                If Not ClassPrintReport.VersioneDiProva(NotifyIcon1) Then Save(True)
+            Case "RibbonWord"
+                If Not ClassPrintReport.VersioneDiProva(NotifyIcon1) Then Save(True, "Microsoft Word (*.docx)|*.docx")
+            Case "RibbonRTF"
+                If Not ClassPrintReport.VersioneDiProva(NotifyIcon1) Then Save(True, "Rich Text Format (*.rtf)|*.rtf")
+            Case "RibbonPDF"
+                If Not ClassPrintReport.VersioneDiProva(NotifyIcon1) Then Save(True, "Adobe PDF (*.pdf)|*.pdf")
+            Case "RibbonStampa", "RibbonButtonStampa"
+                If Not ClassPrintReport.VersioneDiProva(NotifyIcon1) Then Print()
+            Case "RibbonAnteprima"
+                Anteprima()
+            Case "MenuButtonTaglia"
+                taglia()
+            Case "MenuCopia"
+                Copia()
+            Case "MenuIncolla"
+                incolla()
+            Case "RibbonSplitButtonSeleziona", "RibbonSelezionaTutto"
+                ButtonSelezionaTutto_Click(sender, e)
+            Case "RibbonButtonsegnalibro"
+                ToolStripMenuItem1_Click(sender, e)
+            Case "RibbonButtonElencoPuntato", "MenuElenchiPuntati", "C1Command8"
+                TextControl1.Selection.ListFormat = New ListFormat With {.Type = ListType.Bulleted}
+            Case "RibbonButtonElencoNumerato"
+                TextControl1.Selection.ListFormat = New ListFormat With {.Type = ListType.Numbered}
+            Case "C1CommandBold"
+                TextControl1.Selection.Bold = Not TextControl1.Selection.Bold
+            Case "C1CommandItalic"
+                TextControl1.Selection.Italic = Not TextControl1.Selection.Italic
+            Case "C1CommandLeft"
+                ToggleTextLeft_Click(sender, e)
+            Case "C1CommandCenter"
+                ToggleTextCenter_Click(sender, e)
+            Case "C1CommandRight"
+                ToggletextRight_Click(sender, e)
+            Case "C1CommandControl2"
+                TextControl1.Selection.FontName = ComboBoxFont.Text
+            Case "C1CommandControl1"
+                TextControl1.Selection.FontSize = CInt(ComboBoxFontH.Text) * 20
+            Case "RibbonSplitButtonTabella", "RibbonInserisciTabella"
+                ButtonTable_Click(sender, e)
+            Case "RibbonInserisciRiga"
+                ButtonInsertRigaDown_Click(sender, e)
+            Case "RibbonInserisciColonna"
+                ButtonInsColonnaDx_Click(sender, e)
+            Case "RibbonSelezioneTabella"
+                RibbonButton3_Click_2(sender, e)
+            Case "RibbonCancellaTabella"
+                ButtonEliminaTabella_Click(sender, e)
+            Case "RibbonPriprietaTabella"
+                RibbonButton3_Click_3(sender, e)
+            Case "RibbonTableGrid"
+                ToggleGriglia.Pressed = Not ToggleGriglia.Pressed
+                UpdateVisualizza()
+            Case "RibbonZoom100", "RibbonZoom"
+                TextControl1.ZoomFactor = 100
+                UpdateVisualizza()
+            Case "RibbonMargini", "RibbonMarginSup", "RibbonMarginInf", "RibbonMarginSin", "RibbonMarginDx"
+                MargSup = RibbonMarginSup.Value : MargInf = RibbonMarginInf.Value
+                MargSin = RibbonMarginSin.Value : MargDes = RibbonMarginDx.Value
+                setMargins()
+            Case "RibbonRientroSin", "RibbonRientroDx", "RibbonspaziaturaSup", "RibbonspaziaturaInf"
+                RientroSinistra = RibbonRientroSin.Value : RientroDestra = RibbonRientroDx.Value
+                SpaziaturaPrima = RibbonspaziaturaSup.Value : SpaziaturaDopo = RibbonspaziaturaInf.Value
+                SetSpaziatura()
+        End Select
+    End Sub
 
+    Private Sub RibbonZoomTracker_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonZoomTracker.ValueChanged
+        TextControl1.ZoomFactor = RibbonZoomTracker.Value
+        UpdateVisualizza()
+    End Sub
+
+    Private Sub FormOutput_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        TextControl1.Focus()
+        UpdateCarattereParagrafo()
+    End Sub
+
+    Private Sub RibbonButton4_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton4.Click
+        MessageBox.Show(Application.ProductName & " " & Application.ProductVersion, RibbonButton4.Text)
     End Sub
 
 End Class
