@@ -72,11 +72,6 @@ namespace C1.Win.C1Ribbon
             Changed();
         }
 
-        public void AddRange(T[] items)
-        {
-            foreach (T item in items) Add(item);
-        }
-
         private void Changed()
         {
             RibbonItem.RequestLayoutOf(_owner);
@@ -137,7 +132,7 @@ namespace C1.Win.C1Ribbon
             set { _text = value ?? ""; Refresh(); }
         }
 
-        public bool Enabled
+        public virtual bool Enabled
         {
             get { return _enabled; }
             set { _enabled = value; Refresh(); }
@@ -151,7 +146,7 @@ namespace C1.Win.C1Ribbon
                 if (_visible == value) return;
                 _visible = value;
                 Refresh();
-                RequestLayout();
+                if (_view == null) RequestLayout();
             }
         }
 
@@ -226,8 +221,6 @@ namespace C1.Win.C1Ribbon
             }
         }
 
-        internal ToolStripItem ViewIfMade { get { return _view; } }
-
         internal virtual ToolStripItem CreateView()
         {
             return new ToolStripLabel();
@@ -250,11 +243,8 @@ namespace C1.Win.C1Ribbon
             if (img == null) v.DisplayStyle = ToolStripItemDisplayStyle.Text;
             else if (Text.Length == 0) v.DisplayStyle = ToolStripItemDisplayStyle.Image;
             else v.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText;
-            bool large = LargeLayout && LargeImage != null;
-            v.TextImageRelation = large ? TextImageRelation.ImageAboveText : TextImageRelation.ImageBeforeText;
-            v.ImageScaling = large ? ToolStripItemImageScaling.SizeToFit : ToolStripItemImageScaling.None;
-            if (!large && img != null && (img.Width > 16 || img.Height > 16))
-                v.ImageScaling = ToolStripItemImageScaling.SizeToFit;
+            v.TextImageRelation = TextImageRelation.ImageBeforeText;
+            v.ImageScaling = img != null && (img.Width > 32 || img.Height > 32) ? ToolStripItemImageScaling.SizeToFit : ToolStripItemImageScaling.None;
         }
 
         /// <summary>Adds the views of this item to a strip (a toolbar puts its own items inline).</summary>
@@ -290,7 +280,6 @@ namespace C1.Win.C1Ribbon
     {
         public RibbonButton() { }
         public RibbonButton(string text) { Text = text; }
-        public RibbonButton(string text, Image image) { Text = text; SmallImage = image; }
 
         internal override ToolStripItem CreateView()
         {
@@ -337,9 +326,6 @@ namespace C1.Win.C1Ribbon
     public class RibbonCheckBox : RibbonButton
     {
         private bool _checked;
-
-        public RibbonCheckBox() { }
-        public RibbonCheckBox(string text) { Text = text; }
 
         public event EventHandler CheckedChanged;
 
@@ -482,7 +468,7 @@ namespace C1.Win.C1Ribbon
         private FlowLayoutPanel _panel;
         private ToolStrip _strip;
         private Label _caption;
-        private Button _launcher;
+        private LinkLabel _launcher;
 
         public RibbonGroup()
         {
@@ -492,7 +478,6 @@ namespace C1.Win.C1Ribbon
         public RibbonItemCollection Items { get; }
         public bool HasLauncherButton { get; set; }
         public FontPadding FontPadding { get; set; }
-        public Image Image { get; set; }
 
         public event EventHandler DialogLauncherClick;
 
@@ -525,7 +510,7 @@ namespace C1.Win.C1Ribbon
                 };
                 FlowLayoutPanel bottom = new FlowLayoutPanel { AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, WrapContents = false, Margin = Padding.Empty };
                 _caption = new Label { AutoSize = true, ForeColor = SystemColors.GrayText, Margin = new Padding(3, 2, 3, 2) };
-                _launcher = new Button { Text = "...", Size = new Size(22, 16), FlatStyle = FlatStyle.Flat, Margin = Padding.Empty };
+                _launcher = new LinkLabel { Text = "...", AutoSize = true, Margin = new Padding(3, 2, 3, 2) };
                 _launcher.Click += (s, e) => PerformDialogLauncherClick();
                 bottom.Controls.Add(_caption);
                 bottom.Controls.Add(_launcher);
@@ -539,18 +524,19 @@ namespace C1.Win.C1Ribbon
             _strip.Items.Clear();
             foreach (RibbonItem item in Items) item.AddViews(_strip.Items, true);
             _strip.ResumeLayout();
+            _strip.Size = _strip.GetPreferredSize(Size.Empty);
             return _panel;
         }
 
         internal override void Apply(ToolStripItem v) { }
 
-        public new string Text
+        public override string Text
         {
             get { return base.Text; }
             set { base.Text = value; if (_caption != null) _caption.Text = base.Text; }
         }
 
-        public new bool Enabled
+        public override bool Enabled
         {
             get { return base.Enabled; }
             set { base.Enabled = value; if (_panel != null) _panel.Enabled = value; }
@@ -609,13 +595,13 @@ namespace C1.Win.C1Ribbon
 
         internal override void Apply(ToolStripItem v) { }
 
-        public new string Text
+        public override string Text
         {
             get { return base.Text; }
             set { base.Text = value; if (_page != null) _page.Text = base.Text; }
         }
 
-        public new bool Enabled
+        public override bool Enabled
         {
             get { return base.Enabled; }
             set { base.Enabled = value; if (_page != null) _page.Enabled = value; }
@@ -633,11 +619,8 @@ namespace C1.Win.C1Ribbon
 
         public event EventHandler TextChanged;
         public event KeyPressEventHandler KeyPress;
-        public event KeyEventHandler KeyDown;
         public event EventHandler Enter;
         public event EventHandler Leave;
-        public event EventHandler GotFocus;
-        public event EventHandler LostFocus;
 
         public string Label
         {
@@ -663,11 +646,9 @@ namespace C1.Win.C1Ribbon
             Editor = CreateEditor();
             Editor.TextChanged += (s, e) => { if (!_sync) Text = EditorText; };
             Editor.KeyPress += (s, e) => KeyPress?.Invoke(this, e);
-            Editor.KeyDown += (s, e) => { KeyDown?.Invoke(this, e); if (e.KeyCode == Keys.Enter) Commit(); };
+            Editor.KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter) Commit(); };
             Editor.Enter += (s, e) => Enter?.Invoke(this, e);
             Editor.Leave += (s, e) => { Commit(); Leave?.Invoke(this, e); };
-            Editor.GotFocus += (s, e) => GotFocus?.Invoke(this, e);
-            Editor.LostFocus += (s, e) => LostFocus?.Invoke(this, e);
             _panel.Controls.Add(_label);
             _panel.Controls.Add(Editor);
             return new ToolStripControlHost(_panel) { AutoSize = false };
@@ -724,7 +705,6 @@ namespace C1.Win.C1Ribbon
         public event EventHandler ChangeCommitted;
 
         public bool AcceptsReturn { get; set; }
-        public CharacterCasing CharacterCasing { get; set; }
 
         protected override Control CreateEditor()
         {
@@ -740,7 +720,6 @@ namespace C1.Win.C1Ribbon
             TextBox tb = (TextBox)Editor;
             tb.TextAlign = TextAlign;
             tb.MaxLength = MaxLength;
-            tb.CharacterCasing = CharacterCasing;
         }
 
         protected override void Commit()
@@ -767,13 +746,6 @@ namespace C1.Win.C1Ribbon
         public int MaxDropDownItems { get; set; } = 8;
 
         public event EventHandler SelectedIndexChanged;
-        public event EventHandler ChangeCommitted;
-
-        public RibbonItem SelectedItem
-        {
-            get { return _selectedIndex >= 0 && _selectedIndex < Items.Count ? Items[_selectedIndex] : null; }
-            set { SelectedIndex = value == null ? -1 : Items.IndexOf(value); }
-        }
 
         public int SelectedIndex
         {
@@ -809,7 +781,6 @@ namespace C1.Win.C1Ribbon
         {
             ComboBox cb = new ComboBox();
             cb.SelectedIndexChanged += (s, e) => { if (!_fill && cb.SelectedIndex >= 0) SelectedIndex = cb.SelectedIndex; };
-            cb.SelectionChangeCommitted += (s, e) => ChangeCommitted?.Invoke(this, e);
             return cb;
         }
 
@@ -920,8 +891,6 @@ namespace C1.Win.C1Ribbon
 
         public int Minimum { get; set; }
         public int Maximum { get; set; } = 100;
-        public int SmallChange { get; set; } = 1;
-        public int LargeChange { get; set; } = 10;
 
         public event EventHandler ValueChanged;
 
@@ -949,8 +918,6 @@ namespace C1.Win.C1Ribbon
             TrackBar t = (TrackBar)((ToolStripControlHost)v).Control;
             t.Minimum = Math.Min(Minimum, _value);
             t.Maximum = Math.Max(Maximum, _value);
-            t.SmallChange = SmallChange;
-            t.LargeChange = LargeChange;
             t.Value = _value;
             v.Enabled = Enabled;
             v.Available = Visible;
@@ -1137,29 +1104,14 @@ namespace C1.Win.C1Ribbon
             Controls.Add(_bar);
             Dock = DockStyle.Top;
             Height = 150;
-            _tabs.SelectedIndexChanged += (s, e) => SelectedTabChanged?.Invoke(this, EventArgs.Empty);
         }
 
         public RibbonTabCollection Tabs { get; }
         public C1.Framework.AutoSizeElement AutoSizeElement { get; set; }
         public VisualStyle VisualStyle { get; set; }
         public bool Selectable { get; set; } = true;
-        public bool Minimized { get; set; }
 
         public event RibbonEventHandler RibbonEvent;
-        public event EventHandler SelectedTabChanged;
-
-        public RibbonTab SelectedTab
-        {
-            get { return _tabs.SelectedTab?.Tag as RibbonTab; }
-            set { if (value != null) value.Selected = true; }
-        }
-
-        public int SelectedTabIndex
-        {
-            get { return SelectedTab == null ? -1 : Tabs.IndexOf(SelectedTab); }
-            set { SelectedTab = Tabs[value]; }
-        }
 
         public RibbonApplicationMenu ApplicationMenuHolder { get { return ApplicationMenu; } set { _appMenu = Own(value); RequestLayout(); } }
         public RibbonQat QatHolder { get { return Qat; } set { _qat = Own(value); RequestLayout(); } }
@@ -1226,7 +1178,7 @@ namespace C1.Win.C1Ribbon
             for (int i = n; i < _bar.Items.Count; i++) _bar.Items[i].Alignment = ToolStripItemAlignment.Right;
             _bar.ResumeLayout();
 
-            RibbonTab selected = _toSelect ?? SelectedTab;
+            RibbonTab selected = _toSelect ?? _tabs.SelectedTab?.Tag as RibbonTab;
             _toSelect = null;
             _tabs.SuspendLayout();
             _tabs.TabPages.Clear();

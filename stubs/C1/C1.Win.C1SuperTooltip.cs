@@ -19,16 +19,11 @@ namespace C1.Win.C1SuperTooltip
         public int AutoPopDelay { get { return _tip.AutoPopDelay; } set { _tip.AutoPopDelay = value; } }
         public bool HitTestVisible { get; set; }
         public int MaximumWidth { get; set; }
-        public bool IsBalloon { get { return _tip.IsBalloon; } set { _tip.IsBalloon = value; } }
 
         private static string Plain(string text)
         {
             return Regex.Replace(Regex.Replace(text ?? "", @"<br\s*/?>", "\n", RegexOptions.IgnoreCase), "<[^>]*>", "");
         }
-
-        public void SetToolTip(Control control, string text) { _tip.SetToolTip(control, Plain(text)); }
-
-        public string GetToolTip(Control control) { return _tip.GetToolTip(control); }
 
         public void Show(string text, Control control) { Show(text, control, new Point(0, control.Height)); }
 
