@@ -31,10 +31,9 @@ namespace C1.Win.C1ChartBase
             base.OnPaint(e);
         }
 
-        public Image GetImage() { return GetImage(ImageFormat.Bmp, Size); }
         public Image GetImage(ImageFormat format) { return GetImage(format, Size); }
-        public Image GetImage(Size size) { return GetImage(ImageFormat.Bmp, size); }
-        public Image GetImage(ImageFormat format, Size size)
+        // A picture of the chart at the size (the control's when empty), on white where the chart is transparent.
+        Image GetImage(ImageFormat format, Size size)
         {
             if (size.Width <= 0 || size.Height <= 0) size = Size;
             var bmp = new Bitmap(Math.Max(1, size.Width), Math.Max(1, size.Height));
@@ -46,20 +45,15 @@ namespace C1.Win.C1ChartBase
             return bmp;
         }
 
-        public void SaveImage(ImageFormat format) { SaveImage(format, Size); }
-        public void SaveImage(ImageFormat format, Size size)
+        // Copies the picture to the clipboard.
+        public void SaveImage(ImageFormat format)
         {
-            using (var img = GetImage(format, size)) Clipboard.SetImage(img);
+            using (var img = GetImage(format, Size)) Clipboard.SetImage(img);
         }
         public void SaveImage(string fileName, ImageFormat format) { SaveImage(fileName, format, Size); }
         public void SaveImage(string fileName, ImageFormat format, Size size)
         {
             using (var img = GetImage(format, size)) img.Save(fileName, format == ImageFormat.Emf ? ImageFormat.Png : format);
-        }
-        public void SaveImage(System.IO.Stream stream, ImageFormat format) { SaveImage(stream, format, Size); }
-        public void SaveImage(System.IO.Stream stream, ImageFormat format, Size size)
-        {
-            using (var img = GetImage(format, size)) img.Save(stream, format == ImageFormat.Emf ? ImageFormat.Png : format);
         }
 
         protected void PrintImage(bool preview)
@@ -67,7 +61,7 @@ namespace C1.Win.C1ChartBase
             var doc = new System.Drawing.Printing.PrintDocument();
             doc.PrintPage += (s, e) =>
             {
-                using (var img = GetImage()) e.Graphics.DrawImage(img, e.MarginBounds.Location);
+                using (var img = GetImage(ImageFormat.Bmp)) e.Graphics.DrawImage(img, e.MarginBounds.Location);
             };
             try
             {
