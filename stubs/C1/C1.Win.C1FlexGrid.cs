@@ -56,7 +56,8 @@ namespace C1.Win.C1FlexGrid
         readonly Dictionary<string, CellStyle> map = new Dictionary<string, CellStyle>(StringComparer.OrdinalIgnoreCase);
         internal CellStyleCollection()
         {
-            map["Normal"] = new CellStyle("Normal", null) { BackColor = SystemColors.Window, ForeColor = SystemColors.WindowText, Font = Control.DefaultFont };
+            // without a font of their own, cells take the grid's
+            map["Normal"] = new CellStyle("Normal", null) { BackColor = SystemColors.Window, ForeColor = SystemColors.WindowText };
             Add("Fixed").BackColor = SystemColors.Control;
             var h = Add("Highlight"); h.BackColor = SystemColors.Highlight; h.ForeColor = SystemColors.HighlightText;
             Add("EmptyArea").BackColor = SystemColors.AppWorkspace;
@@ -326,6 +327,9 @@ namespace C1.Win.C1FlexGrid
         protected override void OnScroll(ScrollEventArgs se) { base.OnScroll(se); EndEditor(true); Invalidate(); }
         protected override void OnMouseWheel(MouseEventArgs e) { base.OnMouseWheel(e); Invalidate(); }
         protected override void OnResize(EventArgs e) { base.OnResize(e); Invalidate(); }
+        // the grid's colours are those of its normal cells
+        protected override void OnBackColorChanged(EventArgs e) { base.OnBackColorChanged(e); styles.Normal.BackColor = BackColor; }
+        protected override void OnForeColorChanged(EventArgs e) { base.OnForeColorChanged(e); styles.Normal.ForeColor = ForeColor; }
         protected override void OnGotFocus(EventArgs e) { base.OnGotFocus(e); Invalidate(); }
         protected override void OnLostFocus(EventArgs e) { base.OnLostFocus(e); Invalidate(); }
 
