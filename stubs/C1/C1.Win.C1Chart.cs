@@ -737,7 +737,7 @@ namespace C1.Win.C1Chart
         {
             var f = F(ChartArea.Style.Font);
             int th = (int)Math.Ceiling(f.GetHeight(g));
-            using (var pen = new Pen(ChartArea.Style.ForeColor.A == 0 || ChartArea.Style.ForeColor.ToArgb() == Color.White.ToArgb() ? Color.Black : ChartArea.Style.ForeColor, Math.Max(1, a.Thickness)))
+            using (var pen = new Pen(ForeColor, Math.Max(1, a.Thickness)))
             using (var b = new SolidBrush(pen.Color))
             {
                 if (a.isX)
