@@ -1187,6 +1187,7 @@ Partial Public Class Canvas
 
         Dim eReal As GCadPoint
         eReal = ActiveDocument.PointFPixToGCadPoint(pw)
+        If GCadStatus IsNot Nothing Then GCadStatus.ShowPosition(eReal.x, eReal.y, ActiveDocument.MaxExtendRect)
 
 
         ' Guide lines are drawn before the no-tool exit, so they follow the pointer even when

@@ -208,32 +208,32 @@ Public Class Commands
             If st.StartsWith("NOME:") Then
                 sst = st.Substring(5, st.Length - 5)
                 CadInterface.SelectedObject = CadInterface.ActiveDocument.GetEntityFromName(sst)
-                CadInterface.SelectedObject.ShowGrip = True
+                CadInterface.SelectedObject.ShowGrips = True
             End If
 
             If st.StartsWith("LABEL:") Then
                 sst = st.Substring(6, st.Length - 6)
                 CadInterface.SelectedObject = CadInterface.ActiveDocument.GetEntityFromLabel(sst)
-                CadInterface.SelectedObject.ShowGrip = True
+                CadInterface.SelectedObject.ShowGrips = True
             End If
 
 
             If st.StartsWith("TAG:") Then
                 sst = st.Substring(4, st.Length - 4)
                 CadInterface.SelectedObject = CadInterface.ActiveDocument.GetEntityFromTag(sst)
-                CadInterface.SelectedObject.ShowGrip = True
+                CadInterface.SelectedObject.ShowGrips = True
             End If
 
             If st.StartsWith("ID:") Then
                 sst = st.Substring(3, st.Length - 3)
                 CadInterface.SelectedObject = CadInterface.ActiveDocument.GetEntityByID(CInt(sst))
-                CadInterface.SelectedObject.ShowGrip = True
+                CadInterface.SelectedObject.ShowGrips = True
             End If
 
             If st.StartsWith("INDEX:") Then
                 sst = st.Substring(6, st.Length - 6)
                 CadInterface.SelectedObject = CadInterface.ActiveDocument.GetEntityByIndex(CInt(sst))
-                CadInterface.SelectedObject.ShowGrip = True
+                CadInterface.SelectedObject.ShowGrips = True
             End If
 
             If st.StartsWith("LAYER:") Then

@@ -452,6 +452,8 @@ Partial Public Class DirectCAD
         mvarBackColor = backColor 'define background color of plot
 
         Me.Cnvs = Canvas
+        ' The new document is the one that objects created from now on draw on.
+        SetAsDefaultCad()
 
 
         SetBoxViewPort(GAP, GAP, Canvas.ClientSize.Width - GAP, Canvas.ClientSize.Height - GAP)

@@ -95,7 +95,7 @@ Namespace DormeToCad.Objects
                 Dim P1 As Coord = CAD.CoordSwap(CAD.GCadPointToCoord(Vertex(0)))
                 Dim P2 As Coord = CAD.CoordSwap(CAD.GCadPointToCoord(Vertex(1)))
                 Dim P3 As Coord = CAD.CoordSwap(CAD.GCadPointToCoord(Vertex(2)))
-                MathModule.DrawArco3P(gr, P1, P2, P3)
+                MathModule.DrawArco3P(gr, P1, P2, P3, Pn)
             Else
                 Dim x, y, r As Single
                 x = _Center.xPix

@@ -1,0 +1,62 @@
+Imports Dormeto.xDirectCad
+Imports Dormeto.xDirectCad.DormeToCad.Objects
+Imports Xunit
+
+Public Class CommandTests
+
+    Private Shared Sub Type(ByVal h As CadHost, ByVal cmd As Commands, ByVal text As String)
+        Dim tx = cmd.Controls.Find("txCmd", True)(0)
+        tx.Text = text
+        Dim onKeyUp = GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        h.Run(Sub() onKeyUp.Invoke(tx, {New KeyEventArgs(Keys.Enter)}))
+    End Sub
+
+    <Fact>
+    Public Sub TypedCommandsDrawSaveAndLoad_StatusBarAndObjectsInfoFollow()
+        Using h As New CadHost
+            Dim c = h.Canvas, d = h.Doc
+            Dim cmd As New Commands With {.Dock = DockStyle.Bottom, .CadInterface = c}
+            Dim bar As New DCStatusBar With {.Dock = DockStyle.Top}
+            h.Form.Controls.Add(cmd) : h.Form.Controls.Add(bar)
+            c.CommandInterface = cmd
+            c.GCadStatus = bar
+
+            Type(h, cmd, "tool line")
+            Assert.StartsWith("Inserisci il primo vertice", cmd.Controls.Find("lbDex", True)(0).Text)
+            Type(h, cmd, "10,20")
+            Type(h, cmd, "60,20")
+            Dim l As GCadLine = d.Entities.Single()
+            ' Typed points go to the canvas as clicks, so they land on the nearest pixel.
+            Assert.Equal(10, l.P0.x, 0) : Assert.Equal(20, l.P0.y, 0)
+            Assert.Equal(60, l.P1.x, 0) : Assert.Equal(20, l.P1.y, 0)
+
+            Type(h, cmd, "SAVEcadtest.drw")
+            Type(h, cmd, "NEW")
+            Assert.Equal(0, d.ObjectsCount)
+            Type(h, cmd, "LOADcadtest.drw")
+            IO.File.Delete("CADTEST.DRW")
+            Assert.Equal(ClassEnum.EnumObjectType.ELine, d.Entities.Single().Type)
+
+            h.Mouse("move", 100, 100)
+            Dim p = h.W(100, 100)
+            Dim sts = CType(bar.Controls.Find("Status1", True)(0), StatusStrip)
+            Assert.Equal(d.UT_Fmt(p.X, 2) & " , " & d.UT_Fmt(p.Y, 2), sts.Items("stsCoordinates").Text)
+
+            Dim lines As Integer = -1, props As Integer = -1
+            h.OnDialog = Sub(f)
+                             If TypeOf f Is ObjectsInfo Then
+                                 Dim tv = CType(f.Controls.Find("TV1", True)(0), TreeView)
+                                 Dim node = tv.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Linee")
+                                 lines = node.Nodes.Count
+                                 tv.SelectedNode = node.Nodes(0)
+                                 props = f.Controls.Find("pnlProperties", True)(0).Controls.Count
+                             End If
+                             f.Close()
+                         End Sub
+            d.ShowObjectsProperties(h.Form)
+            Assert.Equal(1, lines)
+            Assert.True(props > 0)
+        End Using
+    End Sub
+
+End Class
