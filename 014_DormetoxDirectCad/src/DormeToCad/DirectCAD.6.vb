@@ -100,7 +100,8 @@ Partial Public Class DirectCAD
 
     ''' <summary>
     ''' Adds a text at (x, y). Height 0 keeps the text at the default font size in pixels.
-    ''' FontName "*VECT*" draws it with the stroke font; another name picks that font.
+    ''' FontName "*VECT*" draws it with the stroke font; the name of an installed font picks that
+    ''' font, any other name keeps the default one.
     ''' </summary>
     Public Function AddText(Text As String, x As Double, y As Double, Height As Double, Angle As Double, Color As Color, Optional FontName As String = "") As GCadText
         Dim t As New GCadText()
@@ -114,7 +115,7 @@ Partial Public Class DirectCAD
         t.Font = FontDefault
         If FontName = "*VECT*" Then
             t.VectorialFont = True
-        ElseIf Not String.IsNullOrEmpty(FontName) Then
+        ElseIf FontFamily.Families.Any(Function(f) String.Equals(f.Name, FontName, StringComparison.OrdinalIgnoreCase)) Then
             t.Font = New Font(FontName, FontDefault.Size, FontDefault.Style)
         End If
         t.LayerName = _activeLayer.LayerName
@@ -255,6 +256,21 @@ Partial Public Class DirectCAD
         pt.Aspect = Aspect
         Output(pt)
     End Sub
+
+    ''' <summary>
+    ''' Text printed inside the box XLeft..XRight, YBottom..YTop (world units); Justification and
+    ''' VAlign 0, 1, 2 are left/top, centre, right/bottom.
+    ''' </summary>
+    Public Function dwPrintToRect(Text As String, XLeft As Single, YTop As Single, XRight As Single, YBottom As Single,
+                                  Font As Font, Color As Color, Justification As Integer, VAlign As Integer) As GCadPrintToRect
+        If Not Enabled OrElse Not mbInit Then Return Nothing
+        Dim t As New GCadPrintToRect With {.Text = Text, .XLeft = XLeft, .YTop = YTop, .XRight = XRight, .YBottom = YBottom,
+                                           .Font = Font, .TextColor = Color, .Justification = Justification, .VAlign = VAlign}
+        t.CAD = Me
+        t.LayerName = _activeLayer.LayerName
+        Output(t)
+        Return t
+    End Function
 
     Private Sub Output(o As GCadObjBase)
         If (UseBuffer OrElse mZoomCaptureExtents) AndAlso Not DrawMode Then
