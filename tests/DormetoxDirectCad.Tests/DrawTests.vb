@@ -46,7 +46,10 @@ Public Class DrawTests
             ' The polygon is closed on its first vertex.
             Assert.Equal(4, pg.VertexCount)
             Assert.True(sp.IsBezier)
-            Assert.Equal(h.W(130, 170), New PointF(CType(e(5), GCadArc).P2.x, CType(e(5), GCadArc).P2.y))
+            Dim arc As GCadArc = e(5)
+            Assert.Equal(h.W(130, 170), New PointF(arc.P2.x, arc.P2.y))
+            Assert.Equal(h.W(100, 200).X, arc.Rectangle.Left, 3)
+            Assert.Equal(h.W(160, 200).X, arc.Rectangle.Right, 3)
             Assert.Equal("quota 12", CType(e(8), GCadText).Text)
             Dim dm As GCadDim = e(9)
             Assert.Equal(h.W(200, 280), New PointF(dm.P1.x, dm.P1.y))

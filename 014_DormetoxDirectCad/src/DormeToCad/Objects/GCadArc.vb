@@ -49,6 +49,10 @@ Namespace DormeToCad.Objects
             y1 = _Center.y + _Radius * Math.Sin(DegToRad(_StartAngle))
             x2 = _Center.x + _Radius * Math.Cos(DegToRad(_StartAngle + _SweepAngle))
             y2 = _Center.y + _Radius * Math.Sin(DegToRad(_StartAngle + _SweepAngle))
+            ' An arc through three points has no centre and radius: its end points are P1 and P3.
+            If ArcType = EnumArcType.E3Points Then
+                x1 = _P1.x : y1 = _P1.y : x2 = _P3.x : y2 = _P3.y
+            End If
             Dim tmp As Single
             If x1 > x2 Then
                 tmp = x1 : x1 = x2 : x2 = tmp
