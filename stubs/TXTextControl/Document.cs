@@ -22,10 +22,10 @@ namespace TXTextControl
         public CharFmt Clone() => (CharFmt)MemberwiseClone();
         public bool Same(CharFmt o) => o != null && FontName == o.FontName && Size == o.Size && Bold == o.Bold
             && Italic == o.Italic && Underline == o.Underline && Fore == o.Fore && Back == o.Back;
-        public Font ToFont(float scale = 1f)
+        public Font ToFont(float scale = 1f, GraphicsUnit unit = GraphicsUnit.Point)
         {
             var st = (Bold ? FontStyle.Bold : 0) | (Italic ? FontStyle.Italic : 0) | (Underline != FontUnderlineStyle.None ? FontStyle.Underline : 0);
-            return new Font(FontName, Math.Max(1f, Size / 20f * scale), st);
+            return new Font(FontName, Math.Max(1f, Size / 20f * scale), st, unit);
         }
     }
 

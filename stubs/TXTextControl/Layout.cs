@@ -41,8 +41,8 @@ namespace TXTextControl
         static Graphics _mg;
         public static float MeasureTwips(string s, CharFmt f)
         {
-            if (_mg == null) { _mg = Graphics.FromImage(new Bitmap(1, 1)); _mg.PageUnit = GraphicsUnit.Point; }
-            using (var font = f.ToFont()) return _mg.MeasureString(s, font).Width * 20f;
+            if (_mg == null) _mg = Graphics.FromImage(new Bitmap(1, 1));
+            using (var font = f.ToFont(1f, GraphicsUnit.World)) return _mg.MeasureString(s, font).Width * 20f;
         }
 
         float Width => PageW - Ml - Mr;
@@ -245,9 +245,10 @@ namespace TXTextControl
 
         // ---------- output ----------
 
-        public void Paint(Graphics g, int page)
+        /// <summary>Draws a page; the graphics' units are scaled to points first.</summary>
+        public void Paint(Graphics g, int page, float unitsPerPoint)
         {
-            g.PageUnit = GraphicsUnit.Point;
+            g.ScaleTransform(unitsPerPoint, unitsPerPoint);
             foreach (var it in Pages[page].Items)
                 switch (it.Kind)
                 {
@@ -255,7 +256,7 @@ namespace TXTextControl
                     case Kind.Line: using (var p = new Pen(it.Color, 0.5f)) g.DrawLine(p, it.R.Left, it.R.Top, it.R.Right, it.R.Bottom); break;
                     case Kind.Picture: g.DrawImage(it.Img, it.R); break;
                     case Kind.Text:
-                        using (var f = it.F.ToFont()) using (var b = new SolidBrush(it.F.Fore.IsEmpty ? Color.Black : it.F.Fore))
+                        using (var f = it.F.ToFont(1f, GraphicsUnit.World)) using (var b = new SolidBrush(it.F.Fore.IsEmpty ? Color.Black : it.F.Fore))
                             g.DrawString(it.Text, f, b, it.R.Left, it.R.Top, StringFormat.GenericTypographic);
                         break;
                 }
@@ -263,8 +264,8 @@ namespace TXTextControl
 
         public static PageLayout ForPrint(Doc d, TextControl host)
         {
-            var bmp = new Bitmap(1, 1); var g = Graphics.FromImage(bmp); g.PageUnit = GraphicsUnit.Point;
-            return new PageLayout(d, host, (s, f) => { using (var font = f.ToFont()) return g.MeasureString(s, font, PointF.Empty, StringFormat.GenericTypographic).Width; }).Run();
+            var g = Graphics.FromImage(new Bitmap(1, 1)); // world units taken as points, as Paint draws them
+            return new PageLayout(d, host, (s, f) => { using (var font = f.ToFont(1f, GraphicsUnit.World)) return g.MeasureString(s, font, PointF.Empty, StringFormat.GenericTypographic).Width; }).Run();
         }
 
         public static PrintDocument PrintDocument(Doc d, TextControl host, string name)
@@ -274,8 +275,9 @@ namespace TXTextControl
             pd.BeginPrint += (s, e) => { lay = ForPrint(d, host); page = 0; };
             pd.PrintPage += (s, e) =>
             {
-                e.Graphics.TranslateTransform(-e.PageSettings.HardMarginX * 0.72f, -e.PageSettings.HardMarginY * 0.72f);
-                lay.Paint(e.Graphics, page++);
+                e.Graphics.PageUnit = GraphicsUnit.Display;
+                e.Graphics.TranslateTransform(-e.PageSettings.HardMarginX, -e.PageSettings.HardMarginY);
+                lay.Paint(e.Graphics, page++, 100f / 72f);
                 e.HasMorePages = page < lay.Pages.Count;
             };
             return pd;

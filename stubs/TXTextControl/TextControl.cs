@@ -404,6 +404,24 @@ namespace TXTextControl
 
         public void PrintPreview(string docName)
         {
+            if (System.Drawing.Printing.PrinterSettings.InstalledPrinters.Count == 0)
+            {
+                // no printer to lay the preview out for: the pages are shown as drawn for the PDF
+                var lay = PageLayout.ForPrint(Doc, this);
+                using (var f = new Form { Text = docName, Width = 900, Height = 700, StartPosition = FormStartPosition.CenterParent })
+                {
+                    var flow = new FlowLayoutPanel { Dock = DockStyle.Fill, AutoScroll = true, BackColor = SystemColors.AppWorkspace };
+                    for (int n = 0; n < lay.Pages.Count; n++)
+                    {
+                        var bmp = new Bitmap((int)(lay.PageW * 96 / 72), (int)(lay.PageH * 96 / 72));
+                        using (var g = Graphics.FromImage(bmp)) { g.Clear(Color.White); lay.Paint(g, n, bmp.Width / lay.PageW); }
+                        flow.Controls.Add(new PictureBox { Image = bmp, SizeMode = PictureBoxSizeMode.AutoSize, Margin = new Padding(10) });
+                    }
+                    f.Controls.Add(flow);
+                    f.ShowDialog(FindForm());
+                }
+                return;
+            }
             using (var pd = PageLayout.PrintDocument(Doc, this, docName))
             using (var dlg = new PrintPreviewDialog { Document = pd, Width = 900, Height = 700 })
                 dlg.ShowDialog(FindForm());
