@@ -5,14 +5,25 @@ Imports Xunit
 Public Class PrintTests
 
     <Fact>
-    Public Sub PrintForm_CountsThePages_AndTheTrialFlagBlocksPrinting()
+    Public Sub PreviewStepsThroughThePages_AndTheTrialFlagBlocksPrinting()
         Using h As New CadHost
-            h.Doc.AddLine(0, 0, 100, 50, Color.Black)
-            Dim page = h.Doc.getAllObjects()
-            Using frm As New GCadPrint(h.Doc, New List(Of List(Of GCadObjBase)) From {page, page, page})
-                Assert.Equal("1 / 3", frm.Controls.Find("PageCounter", True)(0).Text)
-                Assert.True(frm.Controls.Find("B_Print", True)(0).Enabled)
+            ' Pages with no objects, which an unlicensed canvas can still show.
+            Dim pages As New List(Of List(Of GCadObjBase)) From {New List(Of GCadObjBase), New List(Of GCadObjBase), New List(Of GCadObjBase)}
+            Dim seen As New List(Of String), ticks As Integer = 0
+            h.OnDialog = Sub(f)
+                             If TypeOf f Is GCadPrint Then
+                                 ticks += 1
+                                 seen.Add(f.Controls.Find("PageCounter", True)(0).Text & " " & f.Controls.Find("B_Print", True)(0).Enabled)
+                                 If ticks = 1 Then CType(f.Controls.Find("NextButton", True)(0), Button).PerformClick()
+                                 If ticks < 2 Then Return
+                             End If
+                             f.Close()
+                         End Sub
+            Using frm As New GCadPrint(h.Doc, pages)
+                frm.ShowDialog()
             End Using
+            Assert.Equal({"1 / 3 True", "2 / 3 True"}, seen)
+
             h.Canvas.Trial = True
             Using frm As New GCadPrint(h.Doc, "IT")
                 Assert.Equal("Anteprima di stampa", frm.Text)
