@@ -43,7 +43,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub DxfWrittenAndReadBack()
-        Dim file As String = Path.Combine(Path.GetTempPath(), "cad-test.dxf")
+        Dim file As String = Path.Combine(Path.GetTempPath(), "cad-" & Guid.NewGuid().ToString("N") & ".dxf")
         Try
             Using h As New CadHost
                 Draw(h.Doc)
