@@ -399,20 +399,33 @@ namespace VectorDraw.Professional.vdObjects
 
         public void PrintOutPage() { PrintOut(); }
 
-        /// <summary>Shows the print preview of the window.</summary>
+        /// <summary>Shows the page as it prints (at 100 pixels an inch), with no printer needed.</summary>
         public void DialogPreview()
         {
-            using (var dialog = new PrintPreviewDialog { Document = UpdatePrinterFromProperties() })
-                dialog.ShowDialog();
+            int w = LandScape ? paperSize.Height : paperSize.Width, h = LandScape ? paperSize.Width : paperSize.Height;
+            using (var page = new Bitmap(w, h))
+            {
+                using (var g = Graphics.FromImage(page))
+                {
+                    g.Clear(Color.White);
+                    DrawPage(g, Rectangle.FromLTRB(margins.Left, margins.Top, w - margins.Right, h - margins.Bottom));
+                }
+                using (var form = new Form { Text = "Preview", Width = 720, Height = 820, StartPosition = FormStartPosition.CenterParent })
+                {
+                    form.Controls.Add(new PictureBox { Dock = DockStyle.Fill, Image = page, SizeMode = PictureBoxSizeMode.Zoom, BackColor = Color.Gray });
+                    form.ShowDialog();
+                }
+            }
         }
 
         internal void DrawPage(Graphics g, Rectangle bounds)
         {
             var window = PrintWindow.IsEmpty ? layout.GetExtents() : PrintWindow;
             var view = ViewState.Fit(window, new Matrix(), bounds.Width, bounds.Height);
+            view.Left = bounds.Left;
+            view.Top = bounds.Top;
             var state = g.Save();
             g.SetClip(bounds);
-            g.TranslateTransform(bounds.Left, bounds.Top);
             Doc.DrawLayout(g, layout, view);
             g.Restore(state);
         }

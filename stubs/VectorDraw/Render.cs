@@ -35,6 +35,8 @@ namespace VectorDraw.Render
         public gPoint Center = new gPoint();
         public double Size = 10;
         public int W = 400, H = 300;
+        /// <summary>Where the area's top-left corner is on the surface, in pixels.</summary>
+        public int Left, Top;
 
         public double PixelSize { get { return Size / Math.Max(1, H); } }
 
@@ -47,7 +49,7 @@ namespace VectorDraw.Render
                 m.Multiply(View);
                 m.TranslateMatrix(-Center.x, -Center.y, -Center.z);
                 m.ScaleMatrix(1 / PixelSize, -1 / PixelSize, 1 / PixelSize);
-                m.TranslateMatrix(W / 2.0, H / 2.0, 0);
+                m.TranslateMatrix(Left + W / 2.0, Top + H / 2.0, 0);
                 return m;
             }
         }
