@@ -679,6 +679,12 @@ namespace C1.Win.C1Ribbon
 
         protected virtual void ApplyEditor() { }
 
+        /// <summary>Keeps a new text without raising TextChanged (the caller raises its events).</summary>
+        protected void StoreText(string text)
+        {
+            base.Text = text;
+        }
+
         protected virtual void OnTextChanged(EventArgs e)
         {
             TextChanged?.Invoke(this, e);
@@ -755,8 +761,8 @@ namespace C1.Win.C1Ribbon
                 if (value < -1 || value >= Items.Count) throw new ArgumentOutOfRangeException(nameof(value));
                 if (value == _selectedIndex) return;
                 _selectedIndex = value;
-                if (value >= 0) base.Text = Items[value].Text;
-                else if (DropDownStyle == RibbonComboBoxStyle.DropDownList) base.Text = "";
+                if (value >= 0) StoreText(Items[value].Text);
+                else if (DropDownStyle == RibbonComboBoxStyle.DropDownList) StoreText("");
                 Refresh();
                 SelectedIndexChanged?.Invoke(this, EventArgs.Empty);
                 OnTextChanged(EventArgs.Empty);
@@ -838,7 +844,7 @@ namespace C1.Win.C1Ribbon
             {
                 if (_value == value) return;
                 _value = value;
-                base.Text = FormatValue(value);
+                StoreText(FormatValue(value));
                 Refresh();
                 ValueChanged?.Invoke(this, EventArgs.Empty);
                 OnTextChanged(EventArgs.Empty);
