@@ -1,5 +1,6 @@
+Namespace Global.Dormeto.WebBrowser
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class ControlWebBrowser
+Partial Class GSControlWebBrowser
     Inherits System.Windows.Forms.UserControl
 
     'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
@@ -22,8 +23,8 @@ Partial Class ControlWebBrowser
     'Non modificarla nell'editor del codice.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ControlWebBrowser))
-        Me.WebBrowser1 = New System.Windows.Forms.WebBrowser
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(GSControlWebBrowser))
+        Me.WebBrowser1 = New BrowserMappa
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.C1CommandDock1 = New C1.Win.C1Command.C1CommandDock
@@ -649,7 +650,8 @@ Partial Class ControlWebBrowser
     Friend WithEvents C1Command6 As C1.Win.C1Command.C1Command
     Friend WithEvents C1Command7 As C1.Win.C1Command.C1CommandMenu
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents WebBrowser1 As System.Windows.Forms.WebBrowser
+    Friend WithEvents WebBrowser1 As BrowserMappa
     Friend WithEvents C1ThemeController1 As C1.Win.C1Themes.C1ThemeController
 
 End Class
+End Namespace

@@ -5,7 +5,8 @@ Imports System.Drawing.Design
 Imports System.Collections
 Imports System.Drawing.Graphics
 Imports System.Security.Permissions
-Public Class ControlWebBrowser
+Namespace Global.Dormeto.WebBrowser
+Public Class GSControlWebBrowser
     Public Declare Function InternetGetConnectedState Lib "wininet.dll" (ByRef lpdwFlags As Int32, ByVal dwReserved As Int32) As Boolean
     Sub New()
         InitializeComponent()
@@ -50,11 +51,11 @@ Public Class ControlWebBrowser
         Return ritorno
     End Function
     Public Sub nuovoWebWrowser()
-        Dim newWebBrowser As New WebBrowser
+        Dim newWebBrowser As New BrowserMappa
         Me.WebBrowser1 = newWebBrowser
     End Sub
 
-    Public Function getWebBrowser() As WebBrowser
+    Public Function getWebBrowser() As BrowserMappa
         Return Me.WebBrowser1
     End Function
     Public Shadows Sub setImage(ByVal img As Image)
@@ -93,7 +94,7 @@ Public Class ControlWebBrowser
         Me.CmdCatturaVista.Enabled = Not VistaCatturata
       
     End Sub
-    Private VistaCatturata As Boolean = False
+    Public VistaCatturata As Boolean = False
     Public ZonaVisualizzata As Boolean = False
     Public Sub CmdCatturaVista_click(sender As Object, e As EventArgs) Handles CmdCatturaVista.Click
 
@@ -372,7 +373,7 @@ Public Class ControlWebBrowser
 
                 ' The place and the balloon text are appended as given, without URL encoding.
                 ' zoom=14 is sent only together with the movable cursor.
-                Dim Url As String = "http://www.dormeto.com/geoapp/gpg.aspx?dest=" + localita
+                Dim Url As String = My.Settings.PaginaMappa + "?dest=" + localita
                 If (cursoreMovibile) Then Url += "&zoom=14&movable=movable"
                 If (fumetto IsNot Nothing) Then Url = Url & "&fumetto=" & fumetto
                 If (fumettoVisible) Then Url = Url & "&fumettoVisible=true" Else Url = Url & "&fumettoVisible=false"
@@ -404,7 +405,7 @@ Public Class ControlWebBrowser
 
             ' Commas become periods, so locale decimals reach the page in one form, and latitude
             ' and longitude are joined with "|". Example: "41,12" becomes "41.12".
-            Dim Url As String = "http://www.dormeto.com/geoapp/gpg.aspx?latlng=" + latititudine.Replace(",", ".") + "|" + longitudine.Replace(",", ".")
+            Dim Url As String = My.Settings.PaginaMappa + "?latlng=" + latititudine.Replace(",", ".") + "|" + longitudine.Replace(",", ".")
             If (cursoreMovibile) Then Url += "&zoom=14&movable=movable"
             If (fumetto IsNot Nothing) Then Url = Url & "&fumetto=" & fumetto
             If (fumettoVisible) Then Url += "&fumettoVisible=true" Else Url += "&fumettoVisible=false"
@@ -713,6 +714,20 @@ Public Class ControlWebBrowser
 
         End Try
     End Sub
+    ''' <summary>
+    ''' The drawing colours and transparency chosen on the toolbar, for the shapes the caller puts
+    ''' on the map page. The transparency is the alpha the drawn shapes take (100 less the chosen
+    ''' percentage, see Draw).
+    ''' </summary>
+    Public Function getBorderColor() As Color
+        Return PictureBoxColoreLinea.BackColor
+    End Function
+    Public Function getFillColor() As Color
+        Return PictureBoxColoreSfondo.BackColor
+    End Function
+    Public Function getTrasparenza() As Integer
+        Return CInt(100 - valR(ComboBox1.Text))
+    End Function
     Public Function getImage() As Image
         ' Blocks the calling thread for half a second before taking the image.
         Threading.Thread.Sleep(500)
@@ -1018,7 +1033,7 @@ Public Class MyCirc
     ''' The width and height only set the copied area. The bitmap itself is sized from the client
     ''' rectangle. The function always returns True.
     ''' </summary>
-    Public Shared Function takeSnapshot(wb As WebBrowser, ByRef width As Int32, ByRef height As Int32, ByRef ReturnImg As Bitmap) As Boolean
+    Public Shared Function takeSnapshot(wb As System.Windows.Forms.WebBrowser, ByRef width As Int32, ByRef height As Int32, ByRef ReturnImg As Bitmap) As Boolean
         Dim rcCli As System.Drawing.Rectangle = wb.ClientRectangle
         Dim rcWin As System.Drawing.Rectangle = wb.ClientRectangle
         Dim bmp As New Bitmap(rcWin.Width, wb.ClientRectangle.Height)
@@ -1044,15 +1059,15 @@ Public Class MyCirc
         Get
             Dim newLanguage As String = "IT"
             Select Case _selectedLanguage
-                Case ControlWebBrowser.Elanguage.IT
+                Case GSControlWebBrowser.Elanguage.IT
                     newLanguage = "IT"
-                Case ControlWebBrowser.Elanguage.EN
+                Case GSControlWebBrowser.Elanguage.EN
                     newLanguage = "EN"
-                Case ControlWebBrowser.Elanguage.ES
+                Case GSControlWebBrowser.Elanguage.ES
                     newLanguage = "ES"
-                Case ControlWebBrowser.Elanguage.FR
+                Case GSControlWebBrowser.Elanguage.FR
                     newLanguage = "FR"
-                Case ControlWebBrowser.Elanguage.RO
+                Case GSControlWebBrowser.Elanguage.RO
                     newLanguage = "RO"
             End Select
             Return newLanguage
@@ -1062,15 +1077,15 @@ Public Class MyCirc
             ' An unknown code leaves the language unchanged, but the labels are still reapplied.
             Select Case Value.ToUpper
                 Case "IT"
-                    _selectedLanguage = ControlWebBrowser.Elanguage.IT
+                    _selectedLanguage = GSControlWebBrowser.Elanguage.IT
                 Case "EN"
-                    _selectedLanguage = ControlWebBrowser.Elanguage.EN
+                    _selectedLanguage = GSControlWebBrowser.Elanguage.EN
                 Case "ES"
-                    _selectedLanguage = ControlWebBrowser.Elanguage.ES
+                    _selectedLanguage = GSControlWebBrowser.Elanguage.ES
                 Case "FR"
-                    _selectedLanguage = ControlWebBrowser.Elanguage.FR
+                    _selectedLanguage = GSControlWebBrowser.Elanguage.FR
                 Case "RO"
-                    _selectedLanguage = ControlWebBrowser.Elanguage.RO
+                    _selectedLanguage = GSControlWebBrowser.Elanguage.RO
             End Select
             traduci()
         End Set
@@ -1095,3 +1110,4 @@ Public Class MyCirc
 
     
 End Class
+End Namespace

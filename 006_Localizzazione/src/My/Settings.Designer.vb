@@ -21,10 +21,19 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://dev.virtualearth.net/webservices/v1/geocodeservice/GeocodeService.svc")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8093/webservices/v1/geocodeservice/GeocodeService.svc")>  _
         Public ReadOnly Property Localizzazione_net_virtualearth_dev_GeocodeService() As String
             Get
                 Return CType(Me("Localizzazione_net_virtualearth_dev_GeocodeService"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8093/geoapp/gpg.aspx")>  _
+        Public ReadOnly Property PaginaMappa() As String
+            Get
+                Return CType(Me("PaginaMappa"),String)
             End Get
         End Property
     End Class
