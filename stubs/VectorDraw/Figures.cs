@@ -317,7 +317,7 @@ namespace VectorDraw.Professional.vdFigures
         public vdDimstyle Style { get; set; }
 
         /// <summary>The measured length.</summary>
-        public double Measurement
+        internal double Measurement
         {
             get
             {

@@ -13,7 +13,6 @@ namespace VectorDraw.Geometry
         public gPoint() { }
         public gPoint(double x, double y) { this.x = x; this.y = y; }
         public gPoint(double x, double y, double z) { this.x = x; this.y = y; this.z = z; }
-        public gPoint(gPoint p) { x = p.x; y = p.y; z = p.z; }
 
         public double this[int index]
         {
@@ -28,7 +27,6 @@ namespace VectorDraw.Geometry
         }
 
         public double Distance2D(gPoint p) { return Math.Sqrt((p.x - x) * (p.x - x) + (p.y - y) * (p.y - y)); }
-        public double Distance3D(gPoint p) { return Math.Sqrt((p.x - x) * (p.x - x) + (p.y - y) * (p.y - y) + (p.z - z) * (p.z - z)); }
 
         public static gPoint operator +(gPoint a, gPoint b) { return new gPoint(a.x + b.x, a.y + b.y, a.z + b.z); }
         public static gPoint operator -(gPoint a, gPoint b) { return new gPoint(a.x - b.x, a.y - b.y, a.z - b.z); }
@@ -45,7 +43,6 @@ namespace VectorDraw.Geometry
     {
         public Vector() { }
         public Vector(double x, double y, double z) : base(x, y, z) { }
-        public double Length { get { return Math.Sqrt(x * x + y * y + z * z); } }
     }
 
     /// <summary>A list of points, such as the vertices of a polyline.</summary>
@@ -61,7 +58,6 @@ namespace VectorDraw.Geometry
 
         public Box() { }
         public Box(gPoint p1, gPoint p2) { AddPoint(p1); AddPoint(p2); }
-        public Box(Box b) { if (!b.IsEmpty) { AddPoint(b.Min); AddPoint(b.Max); } }
 
         public bool IsEmpty { get { return Min.x > Max.x; } }
         public double Left { get { return Min.x; } }
@@ -77,8 +73,6 @@ namespace VectorDraw.Geometry
             Min = new gPoint(Math.Min(Min.x, p.x), Math.Min(Min.y, p.y), Math.Min(Min.z, p.z));
             Max = new gPoint(Math.Max(Max.x, p.x), Math.Max(Max.y, p.y), Math.Max(Max.z, p.z));
         }
-
-        public void AddBox(Box b) { if (b != null && !b.IsEmpty) { AddPoint(b.Min); AddPoint(b.Max); } }
 
         /// <summary>Grows the box by w on every side.</summary>
         public void AddWidth(double w)

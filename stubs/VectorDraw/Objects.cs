@@ -148,7 +148,7 @@ namespace VectorDraw.Professional.vdObjects
         public double GridSpaceY { get; set; } = 1;
         public vdRender.GridDrawingStyle GridStyle { get; set; } = vdRender.GridDrawingStyle.Lines;
         /// <summary>The last 3D view or shading command given (the stand-in draws wireframe).</summary>
-        public string RenderMode { get; internal set; } = "";
+        internal string RenderMode = "";
 
         public vdLayout ActiveLayOut
         {
@@ -343,16 +343,15 @@ namespace VectorDraw.Professional.vdObjects
         public MARGINS margins { get; set; } = new MARGINS(50, 50, 50, 50);
         /// <summary>Paper size in hundredths of an inch.</summary>
         public Rectangle paperSize { get; set; } = new Rectangle(0, 0, 827, 1169);
-        public bool ScaleToFit { get; private set; }
-        public bool CenterDrawing { get; private set; }
 
         public void SetLayout(vdLayout layout) { this.layout = layout; }
 
         vdDocument Doc { get { return layout?.Document ?? Document; } }
 
         public void PrintExtents() { PrintWindow = layout.GetExtents(); }
-        public void PrintScaleToFit() { ScaleToFit = true; }
-        public void CenterDrawingToPaper() { CenterDrawing = true; }
+        /// <summary>Pages always fit the window to the paper and centre it.</summary>
+        public void PrintScaleToFit() { }
+        public void CenterDrawingToPaper() { }
         public void InitializePreviewFormProperties(bool a, bool b, bool c, bool d) { }
 
         /// <summary>Shows the printer dialog and takes the chosen printer.</summary>
