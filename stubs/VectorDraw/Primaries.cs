@@ -123,8 +123,16 @@ namespace VectorDraw.Professional.vdPrimaries
             {
                 fileName = value ?? "";
                 if (Name.Length == 0) Name = Path.GetFileName(fileName);
-                Image.Bitmap = File.Exists(fileName) ? new Bitmap(fileName) : null;
+                Image.Bitmap = File.Exists(fileName) ? Load(fileName) : null;
             }
+        }
+
+        // Read through a stream, so that the file stays free and backslash paths resolve as files do.
+        static Bitmap Load(string fileName)
+        {
+            using (var stream = File.OpenRead(fileName))
+            using (var bitmap = new Bitmap(stream))
+                return new Bitmap(bitmap);
         }
 
         /// <summary>Size in pixels.</summary>
