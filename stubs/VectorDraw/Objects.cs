@@ -333,7 +333,6 @@ namespace VectorDraw.Professional.vdObjects
     public class vdPrint : vdPrimary
     {
         vdLayout layout;
-        int page;
 
         public string PrinterName { get; set; } = "";
         public bool LandScape { get; set; }
@@ -387,12 +386,7 @@ namespace VectorDraw.Professional.vdObjects
         /// <summary>Prints one page; a printer name that is a .pdf or picture path writes that file.</summary>
         public void PrintOut()
         {
-            if (IsFile)
-            {
-                string name = PrinterName;
-                if (page++ > 0) name = Path.Combine(Path.GetDirectoryName(name) ?? "", Path.GetFileNameWithoutExtension(name) + "_" + page + Path.GetExtension(name));
-                DrawingFile.Write(Doc, layout, name, PrintWindow.IsEmpty ? null : PrintWindow, LandScape);
-            }
+            if (IsFile) DrawingFile.Write(Doc, layout, PrinterName, PrintWindow.IsEmpty ? null : PrintWindow, LandScape);
             else UpdatePrinterFromProperties().Print();
         }
 
