@@ -12,14 +12,14 @@ using System.Windows.Forms;
 
 namespace C1.Win.C1Ribbon
 {
-    public enum VisualStyle { Custom, Office2007Blue, Office2007Black, Office2007Silver, Office2010Blue, Office2010Black, Office2010Silver, Windows7 }
+    public enum VisualStyle { Custom, Office2007Blue, Office2010Blue }
 
     [Flags]
-    public enum SupportedGroupSizing { Default = 0, LargeImageOnly = 1, TextAlwaysVisible = 2 }
+    public enum SupportedGroupSizing { LargeImageOnly = 1, TextAlwaysVisible = 2 }
 
     public enum RibbonComboBoxStyle { Default, DropDownList }
 
-    public enum FontPadding { Default, Padding }
+    public enum FontPadding { Padding = 1 }
 
     public delegate void RibbonEventHandler(object sender, RibbonEventArgs e);
 
@@ -181,7 +181,6 @@ namespace C1.Win.C1Ribbon
 
         public event EventHandler Click;
         public event EventHandler MouseEnter;
-        public event EventHandler MouseLeave;
 
         protected virtual void OnClick(EventArgs e)
         {
@@ -214,7 +213,6 @@ namespace C1.Win.C1Ribbon
                 {
                     _view = CreateView();
                     _view.MouseEnter += (s, e) => MouseEnter?.Invoke(this, e);
-                    _view.MouseLeave += (s, e) => MouseLeave?.Invoke(this, e);
                 }
                 Apply(_view);
                 return _view;
@@ -252,11 +250,6 @@ namespace C1.Win.C1Ribbon
         {
             LargeLayout = large;
             target.Add(View);
-        }
-
-        public override string ToString()
-        {
-            return GetType().Name + " " + Name;
         }
     }
 
@@ -1258,9 +1251,6 @@ namespace C1.Win.C1Ribbon
 
 namespace C1.Win.C1Ribbon.Localization
 {
-    /// <summary>The ribbon's own captions (of the application menu button).</summary>
-    public static class RibbonStrings
-    {
-        public static string ApplicationMenu { get; set; } = "File";
-    }
+    /// <summary>Marks the namespace, which a program imports and calls nothing from.</summary>
+    public static class LocalizationNamespace { }
 }
