@@ -204,7 +204,7 @@ Friend Class Class_VD
     ''' here.
     ''' </summary>
     Public Sub newDocument()
-        doc.New()
+        doc.[New]()
         doc.EnsureDefaults()
         doc.ActiveLayOut.BkColorEx = Color.White
         doc.EnableAutoGripOn = False
@@ -242,7 +242,7 @@ Friend Class Class_VD
         m_fontname = "Tahoma"
         m_CurrentY = 0
 
-        doc.New()
+        doc.[New]()
         doc.EnsureDefaults()
         LayoutC = doc.ActiveLayOut
         LayoutC.BkColorEx = Color.White

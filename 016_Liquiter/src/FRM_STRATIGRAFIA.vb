@@ -493,7 +493,7 @@ ErrHand:
             ' After a paste, column 0 is renumbered from row 1 down to the first empty cell of the
             ' current column, that row included. For example, pasting into rows 1 to 4 with row 5
             ' empty numbers rows 1 to 5.
-            c = gr1.Col
+            Dim c As Integer = gr1.Col
             Dim Cellafin As Integer
             Dim NumCelle As Integer
             Cellafin = gr1.Rows.Count - 1

@@ -137,7 +137,7 @@ Module Module_FlexC1
     ''' This changes the shared "Fixed" style, so alignment and word wrap apply to every fixed cell
     ''' that uses it, not only to row 0.
     ''' </summary>
-    Public Sub Flex_HeaderGriglia(ByVal Gr As C1FlexGrid, ByVal al As TextAlignEnum, Optional ByVal H As Integer = 80)
+    Public Sub Flex_HeaderGriglia(ByVal Gr As C1FlexGrid, Optional ByVal al As TextAlignEnum = TextAlignEnum.CenterCenter, Optional ByVal H As Integer = 80)
         Dim st As Object
         Gr.Rows(0).Height = H
         Gr.AllowSorting = AllowSortingEnum.None
@@ -152,7 +152,7 @@ Module Module_FlexC1
         Gr.Styles.EmptyArea.BackColor = System.Drawing.Color.FromArgb(CType(156, Byte), CType(189, Byte), CType(232, Byte))
 
     End Sub
-    Public Sub Flex_Body(ByVal Gr As C1FlexGrid, ByVal al As TextAlignEnum)
+    Public Sub Flex_Body(ByVal Gr As C1FlexGrid, Optional ByVal al As TextAlignEnum = TextAlignEnum.CenterCenter)
         ' A Row below 0 means there is no current cell, so there is no range to style.
         If Gr.Row < 0 Then Exit Sub
         Dim c1r As CellRange

@@ -176,7 +176,7 @@ Module Module_Grafici
     Public Printer_ScaleWidth As Single
     Public Printer_ScaleHeight As Single
 
-    Public Sub RiempiRettangolo(ByRef canvas, ByRef x1, ByRef y1, ByRef x2, ByRef y2, ByRef scala, ByRef Picture As Image, Optional ByRef bordato As Boolean = False)
+    Public Sub RiempiRettangolo(ByRef canvas As Object, ByRef x1 As Object, ByRef y1 As Object, ByRef x2 As Object, ByRef y2 As Object, ByRef scala As Object, ByRef Picture As Image, Optional ByRef bordato As Boolean = False)
 
     End Sub
 
@@ -203,7 +203,7 @@ Module Module_Grafici
     ''' <param name="canvas">canvas</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ScalaFont(ByVal df As Single, ByRef canvas) As Single
+    Public Function ScalaFont(ByVal df As Single, ByRef canvas As Object) As Single
 
     End Function
 
@@ -228,7 +228,7 @@ Module Module_Grafici
     ''' <param name="Vz1">Vz1</param>
     ''' <param name="canvasVD">canvasVD</param>
     ''' <remarks></remarks>
-    Public Sub DrawGrafico(ByRef canvas, ByRef DXX As Single, ByRef Xop2 As Single, ByRef Yop As Single, ByRef V1p() _
+    Public Sub DrawGrafico(ByRef canvas As Object, ByRef DXX As Single, ByRef Xop2 As Single, ByRef Yop As Single, ByRef V1p() As Object _
                            , ByRef v1() As Object, ByRef Vz1(,) As Single, Optional ByRef canvasVD As Class_VD = Nothing)
 
         Dim Qs As Single, temp_ppp1 As Single, X4 As Single
@@ -365,7 +365,7 @@ Module Module_Grafici
                             .dwCircle(ni, y, x5, 0, CInt(V1p(2)), 0)
                             X6 = ni + x5
                         Case 1
-                            .DwRect(ni - x5 * 0.5, y - x5 * 0.5, ni + x5 * 0.5, y + x5 * 0.5, 0, 0, "", 0)
+                            .DwRect(ni - x5 * 0.5F, y - x5 * 0.5F, ni + x5 * 0.5F, y + x5 * 0.5F, 0, 0, "", 0)
                             X6 = ni + x5 * 0.5
                     End Select
 
@@ -419,7 +419,7 @@ Module Module_Grafici
     ''' <param name="Localita">localita</param>
     ''' <param name="DXF">dxf</param>
     ''' <remarks></remarks>
-    Public Sub Intestazione(ByRef Obj, ByRef COM As String, ByRef Qfalda As Single, ByRef Data, ByRef Cantiere As String, ByRef Localita As String, Optional ByRef DXF As Boolean = False)
+    Public Sub Intestazione(ByRef Obj As Object, ByRef COM As String, ByRef Qfalda As Single, ByRef Data As Object, ByRef Cantiere As String, ByRef Localita As String, Optional ByRef DXF As Boolean = False)
         Dim TabTitolo, TabDestra As Object
         Dim Residuo As String
         Dim Vincolo As String
@@ -467,18 +467,18 @@ Module Module_Grafici
     ''' <param name="Autore">autore</param>
     ''' <param name="Data">data</param>
     ''' <remarks></remarks>
-    Public Sub Draw_mod(ByRef canvas, Optional ByRef canvasVD As Class_VD = Nothing, Optional ByRef Autore As String = "", Optional ByRef Data As String = "")
+    Public Sub Draw_mod(ByRef canvas As Object, Optional ByRef canvasVD As Class_VD = Nothing, Optional ByRef Autore As String = "", Optional ByRef Data As String = "")
 
         Dim T As String
         Dim X4 As Single
-        Dim V2 As String
+        Dim V2_ As String
         Dim V As Object
 
         Dim R As String
         Dim X5 As Single, Q As Single, Xmax As Single, X6 As Single, Y6 As Single
         Dim Prof As Single, Yop1 As Single, X2 As Single, X3 As Single
         Dim X1 As Single, Y As Single
-        Dim a As Single, h5 As Single, s As VectorDraw.Professional.vdPrimaries.vdText
+        Dim a As Single, h5 As Single, s As VectorDraw.Professional.vdFigures.vdText
         Dim i As Short, GWidth As Single, GHeight As Single, WLine As Single, ScaleLine As Single
         Dim y1 As Single, GLeft As Single, GTop As Single, wIm As Single, hIm As Single
         Dim SR As System.Drawing.Rectangle
@@ -490,7 +490,7 @@ Module Module_Grafici
         Dim Xtesto As Single, Ytesto As Single
 
 
-        V2 = ""
+        V2_ = ""
         ViewSpessoreStrati = True
 
         Prof = UBound(Hstrato)
@@ -717,9 +717,9 @@ Module Module_Grafici
                 Xtesto = b1 - canvasVD.TextHeight(T)
                 Ytesto = a + canvasVD.Textwidth(T) * 0.5
 
-                If ViewSpessoreStrati And canvasVD.Textwidth("0" & V2 & "0") < Hstrato(i) / Plscala Then
+                If ViewSpessoreStrati And canvasVD.Textwidth("0" & V2_ & "0") < Hstrato(i) / Plscala Then
                     canvasVD.Fontsize = OpzioniGrafici_TestiFontSize
-                    canvasVD.PrintVD(V2, Xtesto, Ytesto, canvasVD.FontsizeUser, 90, 0, VdConstVerJust.VdTextVerBaseLine, VdConstHorJust.VdTextHorLeft)
+                    canvasVD.PrintVD(V2_, Xtesto, Ytesto, canvasVD.FontsizeUser, 90, 0, VdConstVerJust.VdTextVerBaseLine, VdConstHorJust.VdTextHorLeft)
                 End If
 
                 canvasVD.Fontsize = OpzioniGrafici_TestiFontSize

@@ -51,7 +51,7 @@ Namespace My.Resources
         Friend ReadOnly Property _Exit() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("Exit", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -61,7 +61,7 @@ Namespace My.Resources
         Friend ReadOnly Property AccessibilityChecker() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("AccessibilityChecker", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -71,7 +71,7 @@ Namespace My.Resources
         Friend ReadOnly Property AccessibilityChecker1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("AccessibilityChecker1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -81,7 +81,7 @@ Namespace My.Resources
         Friend ReadOnly Property AdpDiagramNewTable() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("AdpDiagramNewTable", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -91,7 +91,7 @@ Namespace My.Resources
         Friend ReadOnly Property AlignCenter() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("AlignCenter", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -101,7 +101,7 @@ Namespace My.Resources
         Friend ReadOnly Property AlignLeft() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("AlignLeft", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -111,7 +111,7 @@ Namespace My.Resources
         Friend ReadOnly Property AlignRight() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("AlignRight", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -121,7 +121,7 @@ Namespace My.Resources
         Friend ReadOnly Property ANAGRAFICA_STUDIO() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ANAGRAFICA STUDIO", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -131,7 +131,7 @@ Namespace My.Resources
         Friend ReadOnly Property ArrangeByCompany() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ArrangeByCompany", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -141,7 +141,7 @@ Namespace My.Resources
         Friend ReadOnly Property Bold() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("Bold", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -151,7 +151,7 @@ Namespace My.Resources
         Friend ReadOnly Property Breakpoint() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("Breakpoint", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -161,7 +161,7 @@ Namespace My.Resources
         Friend ReadOnly Property BroadcastSlideShow() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("BroadcastSlideShow", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -171,7 +171,7 @@ Namespace My.Resources
         Friend ReadOnly Property ButtonTaskOfficeDiagnostic() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ButtonTaskOfficeDiagnostic", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -181,7 +181,7 @@ Namespace My.Resources
         Friend ReadOnly Property ButtonTaskOfficeDiagnostic1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ButtonTaskOfficeDiagnostic1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -191,7 +191,7 @@ Namespace My.Resources
         Friend ReadOnly Property c() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("c", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -201,7 +201,7 @@ Namespace My.Resources
         Friend ReadOnly Property cedimento_accelerogramma() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("cedimento+accelerogramma", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -211,7 +211,7 @@ Namespace My.Resources
         Friend ReadOnly Property ChartAreaChart2() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ChartAreaChart2", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -221,7 +221,7 @@ Namespace My.Resources
         Friend ReadOnly Property ChartAreaChart21() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ChartAreaChart21", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -231,7 +231,7 @@ Namespace My.Resources
         Friend ReadOnly Property ChartChangeType() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ChartChangeType", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -241,7 +241,7 @@ Namespace My.Resources
         Friend ReadOnly Property ChartChangeType1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ChartChangeType1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -251,7 +251,7 @@ Namespace My.Resources
         Friend ReadOnly Property ChartTypeAreaInsertDialog() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ChartTypeAreaInsertDialog", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -261,7 +261,7 @@ Namespace My.Resources
         Friend ReadOnly Property CloseDocument() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("CloseDocument", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -271,7 +271,7 @@ Namespace My.Resources
         Friend ReadOnly Property CLViewDialogHelpID() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("CLViewDialogHelpID", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -281,7 +281,7 @@ Namespace My.Resources
         Friend ReadOnly Property CommunicationsManager() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("CommunicationsManager", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -291,7 +291,7 @@ Namespace My.Resources
         Friend ReadOnly Property ContactCardShareNow() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ContactCardShareNow", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -301,7 +301,7 @@ Namespace My.Resources
         Friend ReadOnly Property ContainerLock() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ContainerLock", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -311,7 +311,7 @@ Namespace My.Resources
         Friend ReadOnly Property Copy() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("Copy", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -321,7 +321,7 @@ Namespace My.Resources
         Friend ReadOnly Property Copy16() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("Copy16", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -331,7 +331,7 @@ Namespace My.Resources
         Friend ReadOnly Property cpt_ip() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("cpt_ip", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -341,7 +341,7 @@ Namespace My.Resources
         Friend ReadOnly Property cpt_ip1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("cpt_ip1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -351,7 +351,7 @@ Namespace My.Resources
         Friend ReadOnly Property Cut() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("Cut", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -361,7 +361,7 @@ Namespace My.Resources
         Friend ReadOnly Property d50() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("d50", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -371,7 +371,7 @@ Namespace My.Resources
         Friend ReadOnly Property dr() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("dr", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -381,7 +381,7 @@ Namespace My.Resources
         Friend ReadOnly Property DXF() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("DXF", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -391,7 +391,7 @@ Namespace My.Resources
         Friend ReadOnly Property exclamation34() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("exclamation34", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -401,7 +401,7 @@ Namespace My.Resources
         Friend ReadOnly Property FileMenuPublishHeader() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("FileMenuPublishHeader", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -411,7 +411,7 @@ Namespace My.Resources
         Friend ReadOnly Property GroupContentTypeWorkflowsEdit() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("GroupContentTypeWorkflowsEdit", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -421,7 +421,7 @@ Namespace My.Resources
         Friend ReadOnly Property GroupDataCalendarTool() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("GroupDataCalendarTool", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -431,7 +431,7 @@ Namespace My.Resources
         Friend ReadOnly Property GroupWorkflowDesignerManage() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("GroupWorkflowDesignerManage", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -441,7 +441,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c10_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c10_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -451,7 +451,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c11_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c11_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -461,7 +461,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c14_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c14_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -471,7 +471,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c15_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c15_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -481,7 +481,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c16_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c16_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -491,7 +491,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c17_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c17_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -501,7 +501,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c18_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c18_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -511,7 +511,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c20_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c20_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -521,7 +521,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c24_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c24_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -531,7 +531,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c25_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c25_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -541,7 +541,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c28_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c28_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -551,7 +551,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c38_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c38_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -561,7 +561,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c49_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c49_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -571,7 +571,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c5_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c5_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -581,7 +581,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c7_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c7_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -591,7 +591,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c9_s1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c9_s1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -601,7 +601,7 @@ Namespace My.Resources
         Friend ReadOnly Property img_liquiter_r1_c9_s11() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("img liquiter_r1_c9_s11", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -611,7 +611,7 @@ Namespace My.Resources
         Friend ReadOnly Property IP() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("IP", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -621,7 +621,7 @@ Namespace My.Resources
         Friend ReadOnly Property IP1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("IP1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -631,7 +631,7 @@ Namespace My.Resources
         Friend ReadOnly Property IP2() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("IP2", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -641,7 +641,7 @@ Namespace My.Resources
         Friend ReadOnly Property IP3() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("IP3", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -651,7 +651,7 @@ Namespace My.Resources
         Friend ReadOnly Property Italic() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("Italic", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -661,7 +661,7 @@ Namespace My.Resources
         Friend ReadOnly Property KeepMyVersion() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("KeepMyVersion", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -671,7 +671,7 @@ Namespace My.Resources
         Friend ReadOnly Property KeepMyVersion1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("KeepMyVersion1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -681,7 +681,7 @@ Namespace My.Resources
         Friend ReadOnly Property LanguageCommands() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("LanguageCommands", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -691,7 +691,7 @@ Namespace My.Resources
         Friend ReadOnly Property LanguageCommands1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("LanguageCommands1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -701,7 +701,7 @@ Namespace My.Resources
         Friend ReadOnly Property LanguageCommands32() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("LanguageCommands32", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -711,7 +711,7 @@ Namespace My.Resources
         Friend ReadOnly Property liquefazione_terreni() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("liquefazione_terreni", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -721,7 +721,7 @@ Namespace My.Resources
         Friend ReadOnly Property localizza_su_mappa() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("localizza_su_mappa", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -731,7 +731,7 @@ Namespace My.Resources
         Friend ReadOnly Property NetworkDiagramBoxFieldsCollapsed() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("NetworkDiagramBoxFieldsCollapsed", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -741,7 +741,7 @@ Namespace My.Resources
         Friend ReadOnly Property OutOfDateInvitation() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("OutOfDateInvitation", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -751,7 +751,7 @@ Namespace My.Resources
         Friend ReadOnly Property PageScaleToFitWidth() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("PageScaleToFitWidth", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -761,7 +761,7 @@ Namespace My.Resources
         Friend ReadOnly Property PagesMove() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("PagesMove", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -771,7 +771,7 @@ Namespace My.Resources
         Friend ReadOnly Property PagesMove32() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("PagesMove32", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -781,7 +781,7 @@ Namespace My.Resources
         Friend ReadOnly Property PanAndZoomWindow() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("PanAndZoomWindow", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -791,7 +791,7 @@ Namespace My.Resources
         Friend ReadOnly Property PanAndZoomWindow16() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("PanAndZoomWindow16", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -801,7 +801,7 @@ Namespace My.Resources
         Friend ReadOnly Property PanningHand() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("PanningHand", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -811,7 +811,7 @@ Namespace My.Resources
         Friend ReadOnly Property Paste() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("Paste", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -821,7 +821,7 @@ Namespace My.Resources
         Friend ReadOnly Property Paste16() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("Paste16", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -831,7 +831,7 @@ Namespace My.Resources
         Friend ReadOnly Property Pinned() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("Pinned", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -841,7 +841,7 @@ Namespace My.Resources
         Friend ReadOnly Property PrintAttach() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("PrintAttach", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -851,7 +851,7 @@ Namespace My.Resources
         Friend ReadOnly Property PrintDialogAccess() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("PrintDialogAccess", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -861,7 +861,7 @@ Namespace My.Resources
         Friend ReadOnly Property PrintListRange() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("PrintListRange", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -871,7 +871,7 @@ Namespace My.Resources
         Friend ReadOnly Property SaveAttachAs() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SaveAttachAs", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -881,7 +881,7 @@ Namespace My.Resources
         Friend ReadOnly Property SaveBusinessDataCatalogModel() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SaveBusinessDataCatalogModel", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -891,7 +891,7 @@ Namespace My.Resources
         Friend ReadOnly Property SaveItem() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SaveItem", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -901,7 +901,7 @@ Namespace My.Resources
         Friend ReadOnly Property SectionMove() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SectionMove", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -911,7 +911,7 @@ Namespace My.Resources
         Friend ReadOnly Property sposta_disegni() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("sposta disegni", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -921,7 +921,7 @@ Namespace My.Resources
         Friend ReadOnly Property Unpinned() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("Unpinned", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -931,7 +931,7 @@ Namespace My.Resources
         Friend ReadOnly Property VersionsAndCheckout() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("VersionsAndCheckout", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -941,7 +941,7 @@ Namespace My.Resources
         Friend ReadOnly Property ViewGoBack16() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("ViewGoBack16", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -951,7 +951,7 @@ Namespace My.Resources
         Friend ReadOnly Property ViewGoForward16() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("ViewGoForward16", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -961,7 +961,7 @@ Namespace My.Resources
         Friend ReadOnly Property Warning() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("Warning", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -971,7 +971,7 @@ Namespace My.Resources
         Friend ReadOnly Property ZoomCurrent100() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomCurrent100", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -981,7 +981,7 @@ Namespace My.Resources
         Friend ReadOnly Property ZoomCurrent100_16() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomCurrent100_16", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -991,7 +991,7 @@ Namespace My.Resources
         Friend ReadOnly Property ZoomCurrent1001() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomCurrent1001", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -1001,7 +1001,7 @@ Namespace My.Resources
         Friend ReadOnly Property ZoomIn() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomIn", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -1011,7 +1011,7 @@ Namespace My.Resources
         Friend ReadOnly Property ZoomIn1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomIn1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -1021,7 +1021,7 @@ Namespace My.Resources
         Friend ReadOnly Property ZoomIn16() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomIn16", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -1031,7 +1031,7 @@ Namespace My.Resources
         Friend ReadOnly Property ZoomOut() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomOut", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -1041,7 +1041,7 @@ Namespace My.Resources
         Friend ReadOnly Property ZoomOut1() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomOut1", resourceCulture)
-                Return CType(obj,System.Drawing.Bitmap)
+                Return If(CType(obj,System.Drawing.Bitmap), New System.Drawing.Bitmap(16, 16))
             End Get
         End Property
         
@@ -1051,7 +1051,7 @@ Namespace My.Resources
         Friend ReadOnly Property ZoomOut16() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomOut16", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -1061,7 +1061,7 @@ Namespace My.Resources
         Friend ReadOnly Property ZoomPageWidth() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomPageWidth", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
         
@@ -1071,7 +1071,7 @@ Namespace My.Resources
         Friend ReadOnly Property ZoomSelectedTasks() As System.Drawing.Icon
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomSelectedTasks", resourceCulture)
-                Return CType(obj,System.Drawing.Icon)
+                Return If(CType(obj,System.Drawing.Icon), New System.Drawing.Icon(System.Drawing.SystemIcons.Application, 16, 16))
             End Get
         End Property
     End Module
