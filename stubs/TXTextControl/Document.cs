@@ -50,10 +50,32 @@ namespace TXTextControl
         public int Start, Length;
     }
 
+    /// <summary>The text of a document: a plain character array, quick to index.</summary>
+    internal sealed class TextBuf
+    {
+        char[] _a = new char[1024];
+        public int Length { get; private set; }
+        public TextBuf(string s) { Insert(0, s); }
+        public char this[int i] { get => _a[i]; set => _a[i] = value; }
+        public void Insert(int pos, string s)
+        {
+            if (Length + s.Length > _a.Length) Array.Resize(ref _a, Math.Max(_a.Length * 2, Length + s.Length));
+            Array.Copy(_a, pos, _a, pos + s.Length, Length - pos);
+            s.CopyTo(0, _a, pos, s.Length);
+            Length += s.Length;
+        }
+        public void Remove(int pos, int len) { Array.Copy(_a, pos + len, _a, pos, Length - pos - len); Length -= len; }
+        public void Append(char c) => Insert(Length, c.ToString());
+        public void Append(object s) => Insert(Length, s.ToString());
+        public void Clear() => Length = 0;
+        public override string ToString() => new string(_a, 0, Length);
+        public string ToString(int start, int len) => new string(_a, start, len);
+    }
+
     internal sealed class Doc
     {
         public const char ImageChar = '\uFFFC', PageNumberChar = '\uE000';
-        public readonly StringBuilder T = new StringBuilder("\n");
+        public readonly TextBuf T = new TextBuf("\n");
         public readonly List<CharFmt> C = new List<CharFmt> { new CharFmt() };
         public readonly List<ParaFmt> P = new List<ParaFmt> { new ParaFmt() };
         public readonly List<Anchor> Anchors = new List<Anchor>();
@@ -64,6 +86,7 @@ namespace TXTextControl
         public event EventHandler Changed;
 
         public int Length => T.Length;
+        public int Version; // counts the text edits
 
         public IEnumerable<A> All<A>() where A : Anchor
         {
@@ -73,7 +96,7 @@ namespace TXTextControl
         public void Clear()
         {
             T.Clear(); T.Append('\n'); C.Clear(); C.Add(Default.Clone()); P.Clear(); P.Add(new ParaFmt());
-            Anchors.Clear(); SelStart = SelLength = 0; Caret = null;
+            Anchors.Clear(); SelStart = SelLength = 0; Caret = null; Version++;
             Changed?.Invoke(this, EventArgs.Empty);
         }
 
@@ -111,8 +134,11 @@ namespace TXTextControl
             var pBase = ParaAt(pos);
             T.Remove(pos, del); C.RemoveRange(pos, del); P.RemoveRange(pos, del);
             T.Insert(pos, ins);
-            for (int i = 0; i < ins.Length; i++) { C.Insert(pos + i, cf); P.Insert(pos + i, pf ?? pBase); }
+            var cs = new CharFmt[ins.Length]; var ps = new ParaFmt[ins.Length];
+            for (int i = 0; i < ins.Length; i++) { cs[i] = cf; ps[i] = pf ?? pBase; }
+            C.InsertRange(pos, cs); P.InsertRange(pos, ps);
             int d = ins.Length - del;
+            Version++;
             foreach (var a in Anchors.ToArray())
             {
                 if (a == inside) { a.Length += d; continue; }
@@ -160,7 +186,8 @@ namespace TXTextControl
 
         public Table TableAt(int pos)
         {
-            foreach (var t in Tables()) if (pos >= t.Start && pos < t.Start + t.Length) return t;
+            foreach (var a in Anchors)
+                if (a is TableAnchor t && pos >= t.Start && pos < t.Start + t.Length) return t.T;
             return null;
         }
 

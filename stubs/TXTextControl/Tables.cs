@@ -48,44 +48,40 @@ namespace TXTextControl
         public void Select() { D.SelStart = Start; D.SelLength = Length - 1; D.Caret = null; Host?.SelectionMoved(); }
         internal TextControl Host;
 
-        // Row r (1-based): start and length without its paragraph end.
-        internal List<int[]> RowRanges()
+        // Rows and cells as (start, length) pairs, worked out again after each edit of the text.
+        int _ver = -1, _vs, _vl;
+        List<int[]> _rows;
+        List<List<int[]>> _cells;
+        void Scan()
         {
-            var list = new List<int[]>();
+            if (_ver == D.Version && _vs == Start && _vl == Length) return;
+            _ver = D.Version; _vs = Start; _vl = Length;
+            _rows = new List<int[]>(); _cells = new List<List<int[]>>();
             int p = Start, end = Start + Length;
             while (p < end)
             {
-                int e = p;
-                while (e < end && D.T[e] != '\n') e++;
-                list.Add(new[] { p, e - p });
+                var cells = new List<int[]>();
+                int c = p, e = p;
+                for (; e < end && D.T[e] != '\n'; e++)
+                    if (D.T[e] == '\t') { cells.Add(new[] { c, e - c }); c = e + 1; }
+                cells.Add(new[] { c, e - c });
+                _rows.Add(new[] { p, e - p }); _cells.Add(cells);
                 p = e + 1;
             }
-            return list;
         }
+
+        // Row r (1-based): start and length without its paragraph end.
+        internal List<int[]> RowRanges() { Scan(); return _rows; }
 
         internal int[] CellRange(int row, int col)
         {
-            var rows = RowRanges();
-            if (row < 1 || row > rows.Count) throw new ArgumentOutOfRangeException(nameof(row));
-            int p = rows[row - 1][0], end = p + rows[row - 1][1];
-            for (int c = 1; c < col; c++)
-            {
-                while (p < end && D.T[p] != '\t') p++;
-                if (p >= end) throw new ArgumentOutOfRangeException(nameof(col));
-                p++;
-            }
-            int e = p;
-            while (e < end && D.T[e] != '\t') e++;
-            return new[] { p, e - p };
+            Scan();
+            if (row < 1 || row > _rows.Count) throw new ArgumentOutOfRangeException(nameof(row));
+            if (col < 1 || col > _cells[row - 1].Count) throw new ArgumentOutOfRangeException(nameof(col));
+            return _cells[row - 1][col - 1];
         }
 
-        internal int ColumnCount(int row)
-        {
-            var r = RowRanges()[row - 1];
-            int n = 1;
-            for (int i = r[0]; i < r[0] + r[1]; i++) if (D.T[i] == '\t') n++;
-            return n;
-        }
+        internal int ColumnCount(int row) { Scan(); return _cells[row - 1].Count; }
 
         internal void EnsureFmt()
         {

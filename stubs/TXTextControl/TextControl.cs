@@ -17,6 +17,7 @@ namespace TXTextControl
         internal readonly Doc Doc;
         readonly Timer _timer = new Timer { Interval = 150 };
         bool _dirty = true, _rendering, _statusDirty;
+        int _lastChange;
         string _viewText = "";
         string _file = "";
         int _zoom = 100;
@@ -35,7 +36,8 @@ namespace TXTextControl
             AcceptsTab = true;
             _timer.Tick += (s, e) =>
             {
-                if (_dirty && IsHandleCreated && Visible) Render();
+                // shown again once the document has been still for a moment (not while code fills it)
+                if (_dirty && IsHandleCreated && Visible && Environment.TickCount - _lastChange > 300) Render();
                 if (_statusDirty && StatusBar != null && StatusBar.Visible) { _statusDirty = false; StatusBar.Show(this); }
             };
             _timer.Start();
@@ -55,6 +57,7 @@ namespace TXTextControl
         internal void DocChanged()
         {
             if (!Doc.FromView) _dirty = true;
+            _lastChange = Environment.TickCount;
             Changed?.Invoke(this, EventArgs.Empty);
         }
 
