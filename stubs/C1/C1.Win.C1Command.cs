@@ -64,14 +64,24 @@ namespace C1.Win.C1Command
         }
     }
 
-    // A command that puts a control (a combo, a text box) on a toolbar.
+    // A command that puts a control (a combo, a text box) on a toolbar; TextChanged follows the control's text.
     public class C1CommandControl : C1Command
     {
         Control control;
-        public Control Control { get => control; set { control = value; OnStateChanged(); } }
+        public Control Control
+        {
+            get => control;
+            set
+            {
+                if (control != null) control.TextChanged -= OnControlTextChanged;
+                control = value;
+                if (control != null) control.TextChanged += OnControlTextChanged;
+                OnStateChanged();
+            }
+        }
         public bool CommandActive { get; set; } = true;
         public event EventHandler TextChanged;
-        public new string Text { get => base.Text; set { base.Text = value; TextChanged?.Invoke(this, EventArgs.Empty); } }
+        void OnControlTextChanged(object sender, EventArgs e) { TextChanged?.Invoke(this, e); }
     }
 
     // A command holding a list of links: a submenu, or the base of a context menu.
@@ -175,18 +185,11 @@ namespace C1.Win.C1Command
         }
     }
 
-    public class C1Commands : Collection<C1Command>
-    {
-        public void AddRange(C1Command[] commands) { foreach (var c in commands) Add(c); }
-    }
-
     // Holds a form's commands and joins context menus to controls.
     public class C1CommandHolder : Component, ISupportInitialize
     {
-        public C1Commands Commands { get; } = new C1Commands();
+        public Collection<C1Command> Commands { get; } = new Collection<C1Command>();
         public Control Owner { get; set; }
-        public VisualStyle VisualStyle { get; set; }
-        public VisualStyle VisualStyleBase { get; set; }
 
         public void SetC1ContextMenu(Control control, C1ContextMenu menu)
         {
@@ -247,8 +250,6 @@ namespace C1.Win.C1Command
         public C1CommandHolder CommandHolder { get; set; }
         public bool Movable { get; set; }
         public bool CustomizeButton { get; set; }
-        public VisualStyle VisualStyle { get; set; }
-        public VisualStyle VisualStyleBase { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
 

@@ -15,7 +15,6 @@ namespace C1.Win.C1Input
     public class C1TextBox : TextBox, ISupportInitialize
     {
         public Color DisabledForeColor { get; set; }
-        public VisualStyle VisualStyle { get; set; }
         public VisualStyle VisualStyleBaseStyle { get; set; }
 
         public object Value { get => Text; set => Text = Convert.ToString(value, CultureInfo.CurrentCulture); }
