@@ -1,6 +1,6 @@
 Imports System.Reflection
 Imports System.Xml
-Imports System.Xml.Serialization
+Imports System.Globalization
 ''' <summary>
 ''' Project file (.liq): the public data of the data modules (general data, stratigraphy,
 ''' method data, options, post-seismic data, grain sizes), one XML element per field.
@@ -17,6 +17,52 @@ Module Module_Progetto
         Next
     End Function
 
+    ''' <summary>A value as XML: text for numbers, strings and enums; V elements for array items (with their bounds) and structure fields.</summary>
+    Private Sub Scrivi(ByVal w As XmlWriter, ByVal v As Object)
+        If v Is Nothing Then Exit Sub
+        Dim t = v.GetType()
+        If t.IsArray Then
+            Dim a = CType(v, Array)
+            w.WriteAttributeString("Dim", String.Join(",", Enumerable.Range(0, a.Rank).Select(Function(k) a.GetLength(k))))
+            For Each e In a
+                w.WriteStartElement("V") : Scrivi(w, e) : w.WriteEndElement()
+            Next
+        ElseIf t.IsPrimitive OrElse t Is GetType(String) OrElse t.IsEnum OrElse t Is GetType(Decimal) Then
+            w.WriteString(Convert.ToString(v, CultureInfo.InvariantCulture))
+        Else
+            For Each f In t.GetFields(BindingFlags.Public Or BindingFlags.Instance)
+                w.WriteStartElement(f.Name) : Scrivi(w, f.GetValue(v)) : w.WriteEndElement()
+            Next
+        End If
+    End Sub
+
+    Private Function Leggi(ByVal n As XmlNode, ByVal t As Type) As Object
+        If t.IsArray Then
+            Dim lun = n.Attributes("Dim").Value.Split(","c).Select(Function(x) CInt(x)).ToArray()
+            Dim a = Array.CreateInstance(t.GetElementType(), lun)
+            Dim i As Integer = 0
+            For Each e As XmlNode In n.SelectNodes("V")
+                Dim idx(lun.Length - 1) As Integer, r As Integer = i
+                For k = lun.Length - 1 To 0 Step -1
+                    idx(k) = r Mod lun(k) : r \= lun(k)
+                Next
+                a.SetValue(Leggi(e, t.GetElementType()), idx)
+                i += 1
+            Next
+            Return a
+        ElseIf t.IsEnum Then
+            Return [Enum].Parse(t, n.InnerText)
+        ElseIf t.IsPrimitive OrElse t Is GetType(String) OrElse t Is GetType(Decimal) Then
+            Return Convert.ChangeType(n.InnerText, t, CultureInfo.InvariantCulture)
+        End If
+        Dim o As ValueType = CType(Activator.CreateInstance(t), ValueType)
+        For Each f In t.GetFields(BindingFlags.Public Or BindingFlags.Instance)
+            Dim c = n.SelectSingleNode(f.Name)
+            If c IsNot Nothing AndAlso (c.HasChildNodes OrElse c.Attributes.Count > 0) Then f.SetValue(o, Leggi(c, f.FieldType))
+        Next
+        Return o
+    End Function
+
     Public Sub SalvaProgetto(ByVal FileName As String)
         My.Forms.MDIFORM1.SalvaPaginaAttiva()
         Using w = XmlWriter.Create(FileName, New XmlWriterSettings With {.Indent = True})
@@ -26,7 +72,7 @@ Module Module_Progetto
                 If v Is Nothing Then Continue For
                 w.WriteStartElement("Campo")
                 w.WriteAttributeString("Nome", f.DeclaringType.Name & "." & f.Name)
-                Call New XmlSerializer(f.FieldType).Serialize(w, v)
+                Scrivi(w, v)
                 w.WriteEndElement()
             Next
             w.WriteEndElement()
@@ -45,9 +91,7 @@ Module Module_Progetto
         For Each f In Campi()
             Dim n As XmlNode = Nothing
             If nodi.TryGetValue(f.DeclaringType.Name & "." & f.Name, n) Then
-                Using r As New XmlNodeReader(n.FirstChild)
-                    f.SetValue(Nothing, New XmlSerializer(f.FieldType).Deserialize(r))
-                End Using
+                f.SetValue(Nothing, Leggi(n, f.FieldType))
             End If
         Next
         NomeProgetto = FileName

@@ -1,0 +1,69 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Liquiter
+Imports Xunit
+
+''' <summary>The program's jobs through its main form, pages and engine, on one small stratigraphy.</summary>
+<Collection("Liquiter")>
+Public Class LiquiterTests
+
+    ''' <summary>One sand layer 0-10 m (18/20 kN/m3, NSPT 10) typed into the stratigraphy page; site data as a project gives them.</summary>
+    Private Shared Function Programma() As MDIFORM1
+        Dim mdi = Liquiter.My.MyProject.Forms.MDIFORM1
+        mdi.Show()
+        mdi.Comando("STRATIGRAFIA")
+        Dim s = mdi.FRM_STRATIGRAFIA
+        s.gr1(1, 2) = "Sabbia" : s.gr1(1, 3) = "0" : s.gr1(1, 4) = "10"
+        s.gr1(1, 5) = "18" : s.gr1(1, 6) = "20" : s.gr1(1, 7) = "10"
+        s.gr1(2, 4) = ""
+        Profonditafaldagenerale = 1 : Accelerazionemax = 0.25 : Magnitudo1 = 6.5 : FattoreSicurezzaNormativa = 1.25
+        Return mdi
+    End Function
+
+    <Fact>
+    Public Sub SeedIdriss_FattoreDiSicurezza_ComeACalcoloAMano()
+        Dim mdi = Programma()
+        mdi.Comando("SEED")
+        Dim f = mdi.FRM_SEMPL_SEED
+        f.gr2(1, 1) = "0" : f.gr2(1, 2) = 1
+        f.PushButtonVerifica.PerformClick()
+
+        ' z = 1.2 m: sv = 18*1 + 20*0.2 = 22 kPa, u = 9.81*0.2, s'v = 20.038 kPa, CN = 1.7 (cap),
+        ' (N1)60 = 17, CRR = 1/17 + 17/135 + 50/215^2 - 1/200, rd = 1 - 0.00765*1.2,
+        ' CSR = 0.65*0.25*22/20.038*rd, MSF = 10^2.24/6.5^2.56, FS = CRR*MSF/CSR = 1.475
+        Dim sve = 22 - 9.81 * 0.2
+        Dim crr = 1 / 17 + 17 / 135 + 50 / 215 ^ 2 - 1 / 200
+        Dim csr = 0.65 * 0.25 * 22 / sve * (1 - 0.00765 * 1.2)
+        Dim fs = crr * (10 ^ 2.24 / 6.5 ^ 2.56) / csr
+        Assert.Equal(1, Strato.GetUpperBound(0))
+        Assert.Equal(22.0, CDbl(f.gr3(1, 2)), 3)
+        Assert.Equal(sve, CDbl(f.gr3(1, 3)), 3)
+        Assert.Equal(fs, CDbl(f.gr3(1, 9)), 2)
+        Assert.Equal(45, Rtot)
+        Assert.Equal(TERRENO_NON_SUSCETTIBILE_DI_LIQUEFAZIONE_RES, f.gr3(1, 10))
+    End Sub
+
+    <Fact>
+    Public Sub Progetto_SalvatoERiaperto_RiportaLaStratigrafia()
+        Dim mdi = Programma()
+        mdi.Comando("DATIGENERALI")
+        Dim nome = Path.Combine(Path.GetTempPath(), "liquiter-test.liq")
+        SalvaProgetto(nome)
+        NuovoProgetto()
+        Assert.Equal(0, NstratiGenerale)
+        ApriProgetto(nome, False)
+        Assert.Equal(1, NstratiGenerale)
+        Assert.Equal(10.0F, Strato(1).Numerocolpi)
+        Assert.Equal(0.25F, Accelerazionemax)
+        File.Delete(nome)
+    End Sub
+
+    <Fact>
+    Public Sub DatiGenerali_VersioneDiProva_NonSalvaIDati()
+        Dim mdi = Programma()
+        mdi.Comando("DATIGENERALI")
+        mdi.FRM_DATIGENERALI.TextBox_PGA.Text = "0.4"
+        mdi.Comando("STRATIGRAFIA")
+        Assert.Equal(0.25F, Accelerazionemax)
+    End Sub
+End Class
