@@ -142,8 +142,8 @@ namespace C1.Win.C1Command
         protected override void RemoveItem(int index) { this[index].Changed = null; base.RemoveItem(index); changed(); }
         protected override void ClearItems() { foreach (var l in this) l.Changed = null; base.ClearItems(); changed(); }
 
-        // Menu items (or toolbar buttons) for the visible links; picking one invokes its command.
-        // (menu items when no host is given for the controls of C1CommandControl commands).
+        // Toolbar buttons for the visible links, or menu items when no host for the controls of
+        // C1CommandControl commands is given; picking one invokes its command.
         internal static ToolStripItem[] BuildItems(IEnumerable<C1CommandLink> links, Func<C1CommandControl, ToolStripItem> host)
         {
             bool menu = host == null;
@@ -151,12 +151,19 @@ namespace C1.Win.C1Command
             foreach (var link in links)
             {
                 var cmd = link.Command;
+                if (cmd is C1CommandControl cc && cc.Control != null && !menu)
+                {
+                    // A hidden command hides its control too, which the form placed on the toolbar.
+                    var h = host(cc);
+                    h.Enabled = cmd.Enabled;
+                    h.Visible = cc.Control.Visible = cmd.Visible;
+                    items.Add(h);
+                    continue;
+                }
                 if (cmd == null || !cmd.Visible) continue;
                 if (cmd.Text == "-") { if (items.Count > 0) items.Add(new ToolStripSeparator()); continue; }
                 ToolStripItem item;
-                if (cmd is C1CommandControl cc && cc.Control != null && !menu)
-                    { item = host(cc); item.Enabled = cmd.Enabled; items.Add(item); continue; }
-                else if (cmd is C1CommandMenu sub)
+                if (cmd is C1CommandMenu sub)
                 {
                     var dd = menu ? new ToolStripMenuItem() : sub.DropDown ? new ToolStripSplitButton() : (ToolStripDropDownItem)new ToolStripDropDownButton();
                     dd.DropDownItems.AddRange(sub.BuildItems());
@@ -172,9 +179,9 @@ namespace C1.Win.C1Command
                 item.Image = cmd.Image;
                 if (menu && item is ToolStripMenuItem mi) mi.ShortcutKeyDisplayString = cmd.ShortcutText;
                 if (!menu)
-                        item.DisplayStyle = link.ButtonLook == ButtonLookFlags.Image && cmd.Image != null ? ToolStripItemDisplayStyle.Image
-                            : link.ButtonLook == ButtonLookFlags.Text || cmd.Image == null ? ToolStripItemDisplayStyle.Text
-                            : ToolStripItemDisplayStyle.ImageAndText;
+                    item.DisplayStyle = link.ButtonLook == ButtonLookFlags.Image && cmd.Image != null ? ToolStripItemDisplayStyle.Image
+                        : link.ButtonLook == ButtonLookFlags.Text || cmd.Image == null ? ToolStripItemDisplayStyle.Text
+                        : ToolStripItemDisplayStyle.ImageAndText;
                 item.ToolTipText = link.ToolTipText;
                 item.Enabled = cmd.Enabled;
                 var l = link;
@@ -214,7 +221,7 @@ namespace C1.Win.C1Command
                 if (strip == null)
                 {
                     strip = new ContextMenuStrip();
-                    strip.Items.Add(new ToolStripMenuItem());
+                    strip.Items.Add(new ToolStripMenuItem()); // an empty strip would not open; Opening fills it
                     strip.Opening += (s, e) =>
                     {
                         Popup?.Invoke(this, EventArgs.Empty);
