@@ -275,11 +275,8 @@ namespace C1.Win.C1Command
 
         ToolStripItem Host(C1CommandControl cmd)
         {
-            if (!hosts.TryGetValue(cmd.Control, out var h))
-            {
-                hosts[cmd.Control] = h = new ToolStripControlHost(cmd.Control);
-                h.Click += (s, e) => cmd.Invoke(new ClickEventArgs(cmd, null));
-            }
+            // The hosted control takes its own clicks; the command raises none for them.
+            if (!hosts.TryGetValue(cmd.Control, out var h)) hosts[cmd.Control] = h = new ToolStripControlHost(cmd.Control);
             return h;
         }
 
