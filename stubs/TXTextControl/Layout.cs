@@ -164,7 +164,7 @@ namespace TXTextControl
                     {
                         float stop = -1; TabType tt = TabType.Left;
                         for (int n = 0; n < pf.TabPos.Length; n++)
-                            if (pf.TabPos[n] > 0 && pf.TabPos[n] / 20f - li > lx + 0.1f) { stop = pf.TabPos[n] / 20f - li; tt = pf.TabTypes[n]; break; }
+                            if (pf.TabPos[n] > 0 && pf.TabPos[n] / 20f - li > lx + 0.1f && (stop < 0 || pf.TabPos[n] / 20f - li < stop)) { stop = pf.TabPos[n] / 20f - li; tt = pf.TabTypes[n]; }
                         if (stop < 0) stop = ((int)(lx / 36f) + 1) * 36f;
                         if (tt == TabType.Right || tt == TabType.Center)
                         {

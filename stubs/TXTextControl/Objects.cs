@@ -79,8 +79,8 @@ namespace TXTextControl
         public bool Add(Image image, int textPosition)
         {
             if (image?.Picture == null) return false;
-            int pos = textPosition < 0 ? _d.SelStart : Math.Min(textPosition, _d.Length - 1);
-            _d.Splice(pos, textPosition < 0 ? _d.SelLength : 0, Doc.ImageChar.ToString());
+            int pos = textPosition < 0 ? _d.SelStart + _d.SelLength : Math.Min(textPosition, _d.Length - 1);
+            _d.Splice(pos, 0, Doc.ImageChar.ToString());
             _d.Anchors.Add(new ImageAnchor { Start = pos, Length = 1, Image = image });
             _d.SelStart = pos + 1; _d.SelLength = 0;
             _host?.SelectionMoved();
@@ -323,6 +323,8 @@ namespace TXTextControl
         {
             var d = _host.Doc;
             int pos = textPosition < 0 ? d.SelStart : Math.Min(textPosition, d.Length - 1);
+            var t = d.TableAt(pos);
+            if (t != null) pos = t.Start + t.Length; // a section starts after the table
             int n = d.Splice(pos, 0, kind == SectionBreakKind.BeginAtNewPage ? "\f" : "\n");
             d.SelStart = pos + n; d.SelLength = 0;
             _host.SelectionMoved();

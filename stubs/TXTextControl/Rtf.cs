@@ -84,21 +84,21 @@ namespace TXTextControl
             if (p.RightIndent != 0) s.Append("\\ri").Append(p.RightIndent);
             if (p.Top != 0) s.Append("\\sb").Append(p.Top);
             if (p.Bottom != 0) s.Append("\\sa").Append(p.Bottom);
-            int last = 0;
-            for (int k = 0; k < p.TabPos.Length; k++)
-                if (p.TabPos[k] > last)
-                {
-                    var tt = p.TabTypes[k];
-                    s.Append(tt == TabType.Right ? "\\tqr" : tt == TabType.Center ? "\\tqc" : tt == TabType.Decimal ? "\\tqdec" : "").Append("\\tx").Append(p.TabPos[k]);
-                    last = p.TabPos[k];
-                }
+            var order = new List<int>();
+            for (int k = 0; k < p.TabPos.Length; k++) if (p.TabPos[k] > 0 && !order.Exists(o => p.TabPos[o] == p.TabPos[k])) order.Add(k);
+            order.Sort((a, b) => p.TabPos[a].CompareTo(p.TabPos[b]));
+            foreach (int k in order)
+            {
+                var tt = p.TabTypes[k];
+                s.Append(tt == TabType.Right ? "\\tqr" : tt == TabType.Center ? "\\tqc" : tt == TabType.Decimal ? "\\tqdec" : "").Append("\\tx").Append(p.TabPos[k]);
+            }
             if (!view)
             {
                 if ((p.Frame & Frame.TopLine) != 0) s.Append("\\brdrt\\brdrs\\brdrw10");
                 if ((p.Frame & Frame.BottomLine) != 0) s.Append("\\brdrb\\brdrs\\brdrw10");
                 if ((p.Frame & Frame.LeftLine) != 0) s.Append("\\brdrl\\brdrs\\brdrw10");
                 if ((p.Frame & Frame.RightLine) != 0) s.Append("\\brdrr\\brdrs\\brdrw10");
-                if (p.List == ListType.Bulleted) s.Append("\\fi-360\\li").Append(Math.Max(360, p.LeftIndent)).Append("{\\pntext\\'b7\\tab}{\\*\\pn\\pnlvlblt{\\pntxtb\\'b7}}");
+                if (p.List == ListType.Bulleted) return s.Append("\\fi-360\\li").Append(Math.Max(360, p.LeftIndent)).Append("{\\pntext\\'b7\\tab}{\\*\\pn\\pnlvlblt{\\pntxtb\\'b7}}").ToString();
             }
             return s.Append(' ').ToString();
         }
@@ -422,6 +422,7 @@ namespace TXTextControl
                     case "colortbl": Colors(w, end); break;
                     case "pict": Picture(w, end); break;
                     case "shppict": return false;
+                    case "pn": if (_s.Substring(w, end - w).Contains("\\pnlvlblt")) _pf.List = ListType.Bulleted; break;
                     case "field": return false;
                     case "fldinst":
                         _pageField = _s.Substring(w, end - w).Contains("PAGE") && !_s.Substring(w, end - w).Contains("NUMPAGES");

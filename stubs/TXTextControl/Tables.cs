@@ -222,7 +222,7 @@ namespace TXTextControl
         public bool Remove()
         {
             int r = _t.At(_t.D.SelStart)[0];
-            if (Count == 1) { _t.Host?.Tables.Remove(_t.ID); return true; }
+            if (Count == 1) { new TableCollection(_t.D, _t.Host).RemoveTable(_t); return true; }
             var rr = _t.RowRanges()[r - 1];
             _t.D.Splice(rr[0], rr[1] + 1, "", null, null, _t.A);
             _t.EnsureFmt(); _t.Fmt.RemoveAt(r - 1); _t.Widths.RemoveAt(r - 1);
@@ -256,7 +256,7 @@ namespace TXTextControl
         public bool Remove()
         {
             int c = _t.At(_t.D.SelStart)[1];
-            if (Count == 1) { _t.Host?.Tables.Remove(_t.ID); return true; }
+            if (Count == 1) { new TableCollection(_t.D, _t.Host).RemoveTable(_t); return true; }
             _t.EnsureFmt();
             for (int r = _t.RowRanges().Count; r >= 1; r--)
             {
@@ -306,10 +306,10 @@ namespace TXTextControl
             foreach (var t in _d.Tables()) if (t.ID == id) { t.Host = Host; return t; }
             return null;
         }
-        public bool Remove() { var t = _d.TableAt(_d.SelStart); return t != null && Remove(t.ID); }
-        public bool Remove(int id)
+        public bool Remove() => RemoveTable(_d.TableAt(_d.SelStart));
+        public bool Remove(int id) => RemoveTable(GetItem(id));
+        internal bool RemoveTable(Table t)
         {
-            var t = GetItem(id);
             if (t == null) return false;
             _d.Anchors.Remove(t.A);
             _d.Splice(t.Start, t.Length, "");
