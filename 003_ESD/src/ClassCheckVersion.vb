@@ -31,7 +31,7 @@ Public Class ClassCheckVersion
         ' has run once, which leaves it True for later calls.
         Me._async = False
     End Sub
-    Public Sub CheckUpdates()
+    Public Sub CheckUpdates() Implements ICheckVersion.CheckUpdates
         If Me._async = True Then
             Dim worker As New System.ComponentModel.BackgroundWorker()
             AddHandler worker.DoWork, Sub(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
@@ -51,7 +51,7 @@ Public Class ClassCheckVersion
         End If
     End Sub
 
-    Public Sub CheckAsyncUpdates()
+    Public Sub CheckAsyncUpdates() Implements ICheckVersion.CheckAsyncUpdates
         Me._async = True
         Dim worker As New System.ComponentModel.BackgroundWorker()
         AddHandler worker.DoWork, Sub(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
@@ -108,42 +108,42 @@ Public Class ClassCheckVersion
         End Try
         Return False
     End Function
-    Public ReadOnly Property Aggiornabile As Boolean
+    Public ReadOnly Property Aggiornabile As Boolean Implements ICheckVersion.Aggiornabile
         Get
             Return Me._aggiornabile
         End Get
     End Property
 
-    Public ReadOnly Property VersioneAggiornmento As String
+    Public ReadOnly Property VersioneAggiornmento As String Implements ICheckVersion.VersioneAggiornmento
         Get
             Return Me._versioneAggiornamento
         End Get
     End Property
 
-    Public ReadOnly Property UrlDownload As String
+    Public ReadOnly Property UrlDownload As String Implements ICheckVersion.UrlDownload
         Get
             Return Me._urlDownload
         End Get
     End Property
 
-    Public ReadOnly Property IsInizialized As Boolean
+    Public ReadOnly Property IsInizialized As Boolean Implements ICheckVersion.IsInizialized
         Get
             Return Me._isInizialized
         End Get
     End Property
 
-    Public ReadOnly Property IsAsync As Boolean
+    Public ReadOnly Property IsAsync As Boolean Implements ICheckVersion.IsAsync
         Get
             Return Me._async
         End Get
     End Property
 
-    Public ReadOnly Property AggiornamentoScadeIl As Date
+    Public ReadOnly Property AggiornamentoScadeIl As Date Implements ICheckVersion.AggiornamentoScadeIl
         Get
             Return Me._expire
         End Get
     End Property
-    Public ReadOnly Property Errore As String
+    Public ReadOnly Property Errore As String Implements ICheckVersion.Errore
         Get
             Return Me._errore
         End Get

@@ -13,7 +13,7 @@ Public Class ClassProgetto
     Public EmptyReservoirResult As StructVerificaSerbatoioVuoto
     Public RapidDrawdownResult As StructVerificaSerbatoioRapidamenteSvuotato
     Public HydraulicResult As StructVerificaIdrauliche
-    Private Shared _FileFilterDefault As String = "Stato Limite ESD (*.tasd)|*.tasd"
+    Private Shared _FileFilterDefault As String = "Stato Limite ESD (*.esd)|*.esd"
 
     Public Function Open(Optional ByVal FileName As String = "") As String
         If FileName.Length > 0 Then

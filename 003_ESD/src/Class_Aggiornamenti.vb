@@ -33,6 +33,7 @@ Public Class Class_Aggiornamenti
     Property ProductID As Integer
     Property KeyReg As String
     Property KeySectionSettings As String
+    Property KeyTrialEmail As String = "Email"
     'Proprietà che indica quale configurazione delle traduzioni caricare
     Private Property Language As String
     Public ReadOnly Property WarningText As String = ""

@@ -77,7 +77,7 @@ Partial Public Class MDI
             .TBRS.Text = CStr(_currentProject.Geometria.RsValue)
             .TBPianoCampagna.Text = CStr(_currentProject.Geometria.PianoCampagnaLivello)
 
-            .TBBaseWidth.Text = CStr(_currentProject.Geometria.LarghezzaCoronamentoB1)
+            .TBb1.Text = CStr(_currentProject.Geometria.LarghezzaCoronamentoB1)
             .TBH.Text = CStr(_currentProject.Geometria.AltezzaMassimoInvasoH)
             .TBFranco.Text = CStr(_currentProject.Geometria.FrancoF)
 
@@ -167,7 +167,7 @@ Partial Public Class MDI
         ' GEOMETRIA
         With UserControlGeometria2
             _currentProject.Geometria.RsValue = ValR(.TBRS.Text)
-            _currentProject.Geometria.LarghezzaCoronamentoB1 = ValR(.TBBaseWidth.Text)
+            _currentProject.Geometria.LarghezzaCoronamentoB1 = ValR(.TBb1.Text)
             _currentProject.Geometria.AltezzaMassimoInvasoH = ValR(.TBH.Text)
             _currentProject.Geometria.FrancoF = ValR(.TBFranco.Text)
             _currentProject.Geometria.InclinazioneMonteAlfa = ValR(.TBAngoloMonte.Text)
@@ -297,10 +297,10 @@ Partial Public Class MDI
                 ' face. The face above the ground is solid and the part below it is dashed.
                 If t >= 0 And t <= 1 And u >= 0 And u <= 1 Then
                     Canvas1.ActiveDocument.AddLine(X(4), Y(4), Px, Py, Color.Black)
-                    Canvas1.ActiveDocument.AddLine(Px, Py, X(5), Y(5), Color.Black).DashStyle = DashStyle.Dash
+                    Canvas1.ActiveDocument.AddLine(Px, Py, X(5), Y(5), Color.Black).DashStyle = Drawing2D.DashStyle.Dash
                 End If
             End If
-            Canvas1.ActiveDocument.AddLine(X(2), Y(2), X(5), Y(5), Color.BlueViolet).DashStyle = DashStyle.Dash
+            Canvas1.ActiveDocument.AddLine(X(2), Y(2), X(5), Y(5), Color.BlueViolet).DashStyle = Drawing2D.DashStyle.Dash
 
             ' The water level is the crest minus the freeboard, i.e. H. QHLT is where that level
             ' meets the upstream face.
@@ -342,7 +342,7 @@ Partial Public Class MDI
             ' the water entry point.
             Dim X5 As Double = QHLT - lineasat
             Dim Y5 As Double = QHL
-            Canvas1.ActiveDocument.AddLine(X5, Y5, X7, Y7, Color.Blue).DashStyle = DashStyle.Dash
+            Canvas1.ActiveDocument.AddLine(X5, Y5, X7, Y7, Color.Blue).DashStyle = Drawing2D.DashStyle.Dash
             Canvas1.ActiveDocument.AddBezier(QHLT, QHL, QHLT + 2, QHL - 2, X7, Y7, X7, Y7, Color.Blue)
 
 

@@ -20,7 +20,7 @@ Namespace My.Resources
         Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
                 If Object.ReferenceEquals(resourceMan, Nothing) Then
-                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("ESD.Resources", GetType(Resources).Assembly)
+                    Dim temp As Global.System.Resources.ResourceManager = New ImmaginiSegnaposto()
                     resourceMan = temp
                 End If
                 Return resourceMan
@@ -388,6 +388,76 @@ Namespace My.Resources
             Get
                 Dim obj As Object = ResourceManager.GetObject("ZoomSelectedTasks", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property alert() As System.Drawing.Bitmap
+            Get
+                Dim i As Object = ResourceManager.GetObject(StringResources.GetString(11316), resourceCulture)
+                Return CType(i, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property check_mark_icon_32() As System.Drawing.Bitmap
+            Get
+                Dim i As Object = ResourceManager.GetObject(StringResources.GetString(11514), resourceCulture)
+                Return CType(i, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property dormeto_logo_b() As System.Drawing.Bitmap
+            Get
+                Dim i As Object = ResourceManager.GetObject(StringResources.GetString(11439), resourceCulture)
+                Return CType(i, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property icons8_close_window_white() As System.Drawing.Bitmap
+            Get
+                Dim i As Object = ResourceManager.GetObject(StringResources.GetString(11446), resourceCulture)
+                Return CType(i, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property logo_dormeto_white_without_group() As System.Drawing.Bitmap
+            Get
+                Dim i As Object = ResourceManager.GetObject(StringResources.GetString(12154), resourceCulture)
+                Return CType(i, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property reg_close() As System.Drawing.Bitmap
+            Get
+                Dim i As Object = ResourceManager.GetObject(StringResources.GetString(12262), resourceCulture)
+                Return CType(i, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property reg_open() As System.Drawing.Bitmap
+            Get
+                Dim i As Object = ResourceManager.GetObject(StringResources.GetString(12182), resourceCulture)
+                Return CType(i, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property shutterstock_114542047() As System.Drawing.Bitmap
+            Get
+                Dim i As Object = ResourceManager.GetObject(StringResources.GetString(11853), resourceCulture)
+                Return CType(i, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property update() As System.Drawing.Bitmap
+            Get
+                Dim i As Object = ResourceManager.GetObject(StringResources.GetString(11891), resourceCulture)
+                Return CType(i, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property yes_ok_check_mark_checkmark_tick_green() As System.Drawing.Bitmap
+            Get
+                Dim i As Object = ResourceManager.GetObject(StringResources.GetString(11832), resourceCulture)
+                Return CType(i, System.Drawing.Bitmap)
             End Get
         End Property
     End Module
