@@ -184,6 +184,8 @@ namespace TXTextControl
             Changed?.Invoke(this, EventArgs.Empty);
         }
 
+        public void Touch() => Changed?.Invoke(this, EventArgs.Empty);
+
         public Table TableAt(int pos)
         {
             foreach (var a in Anchors)

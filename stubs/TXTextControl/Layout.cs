@@ -141,9 +141,11 @@ namespace TXTextControl
 
         /// <summary>Lays out the paragraph [s, e) in the column x..x+w, moving to a new page
         /// when the body reaches the bottom margin.</summary>
-        float Paragraph(Doc d, int s, int e, float x, float w, bool body, HorizontalAlignment? align = null)
+        float Paragraph(Doc d, int s, int e, float x, float w, bool body, TableCellFormat cell = null)
         {
             var pf = d.P[Math.Min(e, d.Length - 1)];
+            if (cell != null) { pf = pf.Clone(); pf.Align = cell.Align ?? pf.Align; pf.List = cell.List ?? pf.List; pf.TabPos = new int[14]; }
+            HorizontalAlignment? align = null;
             var al = align ?? pf.Align;
             float li = pf.LeftIndent / 20f, ri = pf.RightIndent / 20f, y0 = _y;
             _y += pf.Top / 20f;
@@ -217,7 +219,7 @@ namespace TXTextControl
                     float cw = t.CellWidth(r, c) / 20f, pad = Math.Max(2f, cf.LeftTextDistance / 20f), padR = Math.Max(2f, cf.RightTextDistance / 20f);
                     var cr = t.CellRange(r, c);
                     _page = new PageOut(); _y = ky + 1;
-                    h = Math.Max(h, Paragraph(_d, cr[0], cr[0] + cr[1], x + pad, cw - pad - padR, false, cf.Align ?? _d.P[rows[r - 1][0] + rows[r - 1][1]].Align) + 2);
+                    h = Math.Max(h, Paragraph(_d, cr[0], cr[0] + cr[1], x + pad, cw - pad - padR, false, cf) + 2);
                     scratch.Add(_page);
                     x += cw;
                 }

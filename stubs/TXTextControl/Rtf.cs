@@ -133,7 +133,7 @@ namespace TXTextControl
                 case '{': sb.Append("\\{"); return;
                 case '}': sb.Append("\\}"); return;
                 case '\t': sb.Append("\\tab "); return;
-                case '\n': sb.Append(view ? "\\line " : "\\line "); return;
+                case '\n': sb.Append("\\line "); return;
                 case '\f': sb.Append(view ? "\\'0c" : "\\page "); return;
                 case Doc.ImageChar:
                     ImageAnchor ia = null;
@@ -182,6 +182,7 @@ namespace TXTextControl
                     var pf = d.P[rows[r - 1][0] + rows[r - 1][1]].Clone();
                     var al = t.CellFmt(r, c).Align;
                     if (al.HasValue) pf.Align = al.Value;
+                    pf.List = t.CellFmt(r, c).List ?? pf.List;
                     pf.TabPos = new int[14];
                     sb.Append("\\pard\\intbl").Append(Para(pf, false));
                     Runs(d, cr[0], cr[0] + cr[1], false, fonts, colors, sb);
@@ -584,7 +585,7 @@ namespace TXTextControl
                         {
                             _intbl = true;
                             var f = _rowCell < _cellFmt.Count ? _cellFmt[_rowCell].Copy() : new TableCellFormat();
-                            f.Align = _pf.Align;
+                            f.Align = _pf.Align; f.List = _pf.List;
                             _rowFmt.Add(f); _rowCell++;
                             Emit('\t');
                             _inCellDef = false;

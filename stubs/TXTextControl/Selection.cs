@@ -39,10 +39,7 @@ namespace TXTextControl
                 // inside a table the alignment belongs to the cells touched
                 var t = _s.D.TableAt(_s.D.SelStart);
                 if (t == null) return;
-                int[] a = t.At(_s.D.SelStart), b = t.At(Math.Min(_s.D.SelStart + _s.D.SelLength, t.Start + t.Length - 1));
-                for (int r = a[0]; r <= b[0]; r++)
-                    for (int c = 1; c <= t.ColumnCount(r); c++)
-                        if (r > a[0] || c >= a[1]) if (r < b[0] || c <= b[1]) t.CellFmt(r, c).Align = value;
+                foreach (var c in _s.CellsOf(t)) t.CellFmt(c[0], c[1]).Align = value;
             }
         }
         public int LeftIndent { get => Get().LeftIndent; set => Set(p => p.LeftIndent = value); }
@@ -147,8 +144,23 @@ namespace TXTextControl
             set
             {
                 var t = value?.Type ?? ListType.None;
-                if (D == null) FreePara.Own.List = t; else D.ApplyPara(D.SelStart, D.SelLength, p => p.List = t);
+                if (D == null) { FreePara.Own.List = t; return; }
+                var tb = D.TableAt(D.SelStart);
+                if (tb == null) { D.ApplyPara(D.SelStart, D.SelLength, p => p.List = t); return; }
+                foreach (var c in CellsOf(tb)) tb.CellFmt(c[0], c[1]).List = t; // inside a table the list is the cells'
+                D.Touch();
             }
+        }
+
+        /// <summary>The cells (row, column) of table t that the selection touches.</summary>
+        internal System.Collections.Generic.List<int[]> CellsOf(Table t)
+        {
+            var l = new System.Collections.Generic.List<int[]>();
+            int[] a = t.At(D.SelStart), b = t.At(Math.Min(D.SelStart + D.SelLength, t.Start + t.Length - 1));
+            for (int r = a[0]; r <= b[0]; r++)
+                for (int c = 1; c <= t.ColumnCount(r); c++)
+                    if ((r > a[0] || c >= a[1]) && (r < b[0] || c <= b[1])) l.Add(new[] { r, c });
+            return l;
         }
 
         /// <summary>Puts a free piece of text in at this selection, with its formats.</summary>

@@ -14,7 +14,8 @@ namespace TXTextControl
     {
         internal Action<Action<TableCellFormat>> Sink; // set on a row's format: passes changes to its cells
         int _l, _r, _t, _b, _lt, _rt, _tt, _bt; Color _back = Color.Empty;
-        internal HorizontalAlignment? Align;
+        internal HorizontalAlignment? Align; // paragraph alignment and list type of the cell
+        internal ListType? List;
         void Set(Action<TableCellFormat> a) { a(this); Sink?.Invoke(a); }
         public int LeftBorderWidth { get => _l; set => Set(f => f._l = value); }
         public int RightBorderWidth { get => _r; set => Set(f => f._r = value); }
@@ -154,7 +155,7 @@ namespace TXTextControl
         public TableCellFormat CellFormat
         {
             get => _t.CellFmt(Row, Column);
-            set { _t.EnsureFmt(); _t.Fmt[Row - 1][Column - 1] = value.Copy(); _t.Host?.Invalidate(); }
+            set { _t.EnsureFmt(); _t.Fmt[Row - 1][Column - 1] = value.Copy(); _t.D.Touch(); }
         }
         public int Width
         {

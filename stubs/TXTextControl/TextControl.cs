@@ -76,7 +76,6 @@ namespace TXTextControl
             _rendering = true;
             try
             {
-                int fl = ZoomFactorSafe();
                 base.Rtf = DocIO.WriteRtf(Doc, this, true);
                 if (base.Text.Length != Doc.Length) base.Text = Doc.T.ToString().Replace(Doc.ImageChar, '\u25a1').Replace(Doc.PageNumberChar, '#');
                 _viewText = base.Text;
@@ -87,8 +86,6 @@ namespace TXTextControl
             finally { _rendering = false; }
             _statusDirty = true;
         }
-
-        int ZoomFactorSafe() => _zoom;
 
         void EnsureView() { if (_dirty && IsHandleCreated) Render(); }
 
