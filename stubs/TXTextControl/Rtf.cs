@@ -207,6 +207,67 @@ namespace TXTextControl
             }
         }
 
+        /// <summary>The document as a simple HTML page: paragraphs, tables, bold and italic, images inline.</summary>
+        public static string Html(Doc d)
+        {
+            var sb = new StringBuilder("<html><head><meta charset=\"utf-8\"></head><body>\n");
+            int i = 0;
+            while (i < d.Length)
+            {
+                var t = d.TableAt(i);
+                if (t != null && i == t.Start)
+                {
+                    sb.Append("<table border=\"1\" cellspacing=\"0\">\n");
+                    for (int r = 1; r <= t.RowRanges().Count; r++)
+                    {
+                        sb.Append("<tr>");
+                        for (int c = 1; c <= t.ColumnCount(r); c++)
+                        {
+                            var cr = t.CellRange(r, c); var bk = t.CellFmt(r, c).BackColor;
+                            sb.Append(bk.IsEmpty || bk.A == 0 ? "<td>" : "<td style=\"background:" + ColorTranslator.ToHtml(Color.FromArgb(bk.ToArgb())) + "\">");
+                            HtmlRuns(d, cr[0], cr[0] + cr[1], sb); sb.Append("</td>");
+                        }
+                        sb.Append("</tr>\n");
+                    }
+                    sb.Append("</table>\n");
+                    i = t.Start + t.Length;
+                    continue;
+                }
+                int e = d.ParaEnd(i);
+                var al = d.P[e].Align;
+                sb.Append("<p style=\"text-align:").Append(al == HorizontalAlignment.Right ? "right" : al == HorizontalAlignment.Center ? "center" : al == HorizontalAlignment.Justify ? "justify" : "left").Append("\">");
+                HtmlRuns(d, i, e, sb);
+                sb.Append("</p>\n");
+                i = e + 1;
+            }
+            return sb.Append("</body></html>\n").ToString();
+        }
+
+        static void HtmlRuns(Doc d, int from, int to, StringBuilder sb)
+        {
+            for (int k = from; k < to; k++)
+            {
+                var f = d.C[k]; char c = d.T[k];
+                if (f.Bold && (k == from || !d.C[k - 1].Bold)) sb.Append("<b>");
+                if (f.Italic && (k == from || !d.C[k - 1].Italic)) sb.Append("<i>");
+                if (c == '\t') sb.Append("&emsp;");
+                else if (c == '\f') sb.Append("<hr>");
+                else if (c == Doc.ImageChar)
+                {
+                    foreach (var a in d.All<ImageAnchor>())
+                        if (a.Start == k && a.Image.Picture != null)
+                            using (var ms = new MemoryStream())
+                            {
+                                a.Image.Picture.Save(ms, System.Drawing.Imaging.ImageFormat.Png);
+                                sb.Append("<img src=\"data:image/png;base64,").Append(Convert.ToBase64String(ms.ToArray())).Append("\">");
+                            }
+                }
+                else sb.Append(System.Net.WebUtility.HtmlEncode(c.ToString()));
+                if (f.Italic && (k == to - 1 || !d.C[k + 1].Italic)) sb.Append("</i>");
+                if (f.Bold && (k == to - 1 || !d.C[k + 1].Bold)) sb.Append("</b>");
+            }
+        }
+
         public static string PlainText(Doc d)
         {
             var sb = new StringBuilder();

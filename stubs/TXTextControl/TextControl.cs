@@ -375,6 +375,7 @@ namespace TXTextControl
             {
                 case StreamType.AdobePDF: PageLayout.SavePdf(Doc, this, path); break;
                 case StreamType.PlainText: File.WriteAllText(path, DocIO.PlainText(Doc), Encoding.UTF8); break;
+                case StreamType.HTMLFormat: File.WriteAllText(path, DocIO.Html(Doc), Encoding.UTF8); break;
                 default: File.WriteAllText(path, DocIO.WriteRtf(Doc, this, false), Encoding.GetEncoding(1252)); break;
             }
             _file = path;
