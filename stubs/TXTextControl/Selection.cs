@@ -185,7 +185,8 @@ namespace TXTextControl
         public void Load(string path, StreamType type)
         {
             var src = DocIO.Read(path, type);
-            DocIO.Insert(D, D.SelStart, D.SelLength, src);
+            int at = D.SelStart;
+            D.SelStart = at + DocIO.Insert(D, at, D.SelLength, src); D.SelLength = 0; D.Caret = null;
             Host?.SelectionMoved();
         }
     }
