@@ -293,7 +293,7 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub RibbonButtonInvioEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RibbonButtonInvioEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButtonInvioEmail.Click
 
         ' Nothing happens unless FunzioneAbilitata returns True.
         If ClassRegistrazione.FunzioneAbilitata(NotifyIcon1, -1) = True Then
@@ -407,7 +407,7 @@ Partial Public Class MDI
         End If
     End Sub
 
-    Private Sub RibbonButtonApriCartellaPrincipale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RibbonButtonApriCartellaPrincipale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButtonApriCartellaPrincipale.Click
         ' Opens the Examples folder next to the executable.
         Apri("", System.Windows.Forms.Application.StartupPath & "\Examples")
     End Sub

@@ -17,7 +17,7 @@ Partial Public Class MDI
     ''' seismic history, hazard tables per grid node, site coefficients, then the elastic and design
     ''' spectra. Nothing is produced unless the feature check passes.
     ''' </summary>
-    Private Sub RibbonButtonEsportaRtf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RibbonButtonEsportaRtf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButtonEsportaRtf.Click, RibbonButtonREsportaRtf.Click
         ' The whole body sits inside this check, so a disabled feature returns without saving data
         ' or opening a report window.
         If ClassRegistrazione.FunzioneAbilitata(Me.NotifyIcon1, -1) Then

@@ -412,47 +412,47 @@ Partial Public Class MDI
     End Sub
 
 
-    Private Sub ButtonRegistrazione_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonRegistrazione_Click(sender As Object, e As EventArgs) Handles ButtonRegistrazione.Click
 
         ClassRegistrazione.MostraFinestraAttivazioneGPA_WP()
 
     End Sub
 
-    Private Sub RibbonButton3_Click(sender As Object, e As EventArgs)
+    Private Sub RibbonButton3_Click(sender As Object, e As EventArgs) Handles RibbonButton3.Click
         System.Diagnostics.Process.Start("http://www.dormeto.com")
     End Sub
 
-    Private Sub RibbonButton4_Click(sender As Object, e As EventArgs)
+    Private Sub RibbonButton4_Click(sender As Object, e As EventArgs) Handles RibbonButton4.Click
         System.Diagnostics.Process.Start("http://www.dormeto.com/RSS/IT.xml")
     End Sub
 
-    Private Sub RibbonButtonVersioneEControllo_Click(sender As Object, e As EventArgs)
+    Private Sub RibbonButtonVersioneEControllo_Click(sender As Object, e As EventArgs) Handles RibbonButtonVersioneEControllo.Click
 
         ClassPub.ShowControlloVersioneAgg(checkUpd)
 
     End Sub
 
-    Private Sub RibbonButton7_Click(sender As Object, e As EventArgs)
+    Private Sub RibbonButton7_Click(sender As Object, e As EventArgs) Handles RibbonButton7.Click
         System.Diagnostics.Process.Start("http://www.dormeto.com/IT/faq.aspx")
     End Sub
 
-    Private Sub RibbonButton6_Click(sender As Object, e As EventArgs)
+    Private Sub RibbonButton6_Click(sender As Object, e As EventArgs) Handles RibbonButton6.Click
         System.Diagnostics.Process.Start("http://support.dormeto.info/")
     End Sub
 
-    Private Sub ButtonDormeToOnline_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonDormeToOnline_Click(sender As Object, e As EventArgs) Handles ButtonDormeToOnline.Click
 
         ClassPub.ShowGeoApp()
 
     End Sub
 
-    Private Sub ButtonHelpInLinea_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonHelpInLinea_Click(sender As Object, e As EventArgs) Handles ButtonHelpInLinea.Click
 
         ClassPub.ShowHelp(Me)
 
     End Sub
 
-    Private Sub ButtonInfoProgramma_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonInfoProgramma_Click(sender As Object, e As EventArgs) Handles ButtonInfoProgramma.Click
         If Not ClassRegistrazione.NascondiInfoLicenza() Then ClassRegistrazione.LicenzaGPA_WP.ShowAbout(ClassRegistrazione.LicenzaGPA_WP, 1)
     End Sub
 
@@ -468,8 +468,8 @@ Partial Public Class MDI
 
         ComboBoxIsola.Items.Clear()
         ComboBoxIsola.Items.Add("-- Seleziona --")
-        ' Adds every enum value from ArcipelagoToscano to Egadi inclusive, in enum order.
-        For isola As EIsola = EIsola.ArcipelagoToscano To EIsola.Egadi
+        ' Adds every enum value from ArcipelagoToscano to Salina (the last) inclusive, in enum order.
+        For isola As EIsola = EIsola.ArcipelagoToscano To EIsola.Salina
             ComboBoxIsola.Items.Add(GetNomeIsola(isola, 0, 0))
         Next
 
@@ -481,7 +481,7 @@ Partial Public Class MDI
     ''' Enables controls by state on every tick. Pages and exports need a seismic point, search and
     ''' calculation need the connection, and the font and legend controls work only on tab 2.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         Me.RibbonButtonEsportaRtf.Enabled = _prj.PuntoSismico IsNot Nothing
         Me.C1DockingTabPageParametriSismiciSito.Enabled = _prj.PuntoSismico IsNot Nothing
@@ -510,7 +510,7 @@ Partial Public Class MDI
     End Sub
 
 
-    Private Sub RibbonButtonSalva_Click(sender As Object, e As EventArgs)
+    Private Sub RibbonButtonSalva_Click(sender As Object, e As EventArgs) Handles RibbonButtonSalva.Click, RibbonButtonRSalva.Click
 
         ' Saving happens only when FunzioneAbilitata returns True.
         If ClassRegistrazione.FunzioneAbilitata(Me.NotifyIcon1, -1) Then

@@ -18,7 +18,7 @@ Partial Public Class MDI
 
 #Region "   Controlli con codice aggiuntivo "
 
-    Private Sub RibbonButtonNuovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RibbonButtonNuovo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButtonNuovo.Click, RibbonButtonRNuovo.Click
 
         ' Yes saves to the current file and goes on, Cancel aborts, and No discards the changes.
         If (_fileModificato) Then
@@ -40,7 +40,7 @@ Partial Public Class MDI
     End Sub
 
 
-    Private Sub RibbonButtonApri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RibbonButtonApri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButtonApri.Click, RibbonButtonRApri.Click
 
         ' Same save prompt as Nuovo. Cancel leaves the open project untouched.
         If (_fileModificato) Then
@@ -59,7 +59,7 @@ Partial Public Class MDI
         Apri("", "")
 
     End Sub
-    Private Sub RibbonButtonSalvaConNome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RibbonButtonSalvaConNome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButtonSalvaConNome.Click, RibbonButtonRSalvaConNome.Click
         If ((ClassRegistrazione.FunzioneAbilitata(NotifyIcon1, -1))) Then
 
 
@@ -76,33 +76,33 @@ Partial Public Class MDI
     Private Sub C1Ribbon1_RibbonEvent(ByVal sender As Object, ByVal e As C1.Win.C1Ribbon.RibbonEventArgs)
     End Sub
 
-    Private Sub RibbonButtonEsci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RibbonButtonEsci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonButtonEsci.Click, RibbonButtonREsci.Click
         Close()
     End Sub
 
     ''' <summary>
     ''' Both buttons show the missing-connection text on hover. MouseLeave hides it.
     ''' </summary>
-    Private Sub C1ButtonCercaZona_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub C1ButtonCercaZona_MouseEnter(sender As Object, e As EventArgs) Handles C1ButtonCercaZona.MouseEnter
         Dim tt As String = getToolTipText("Connessione mancante", _sConnessioneMancante)
         C1SuperTooltip1.Show(tt, C1ButtonCercaZona)
     End Sub
 
-    Private Sub C1ButtonCercaZona_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub C1ButtonCercaZona_MouseLeave(sender As Object, e As EventArgs) Handles C1ButtonCercaZona.MouseLeave
         C1SuperTooltip1.Hide()
     End Sub
 
-    Private Sub C1ButtonCalcola_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub C1ButtonCalcola_MouseEnter(sender As Object, e As EventArgs) Handles C1ButtonCalcola.MouseEnter
         Dim tt As String = getToolTipText("Connessione mancante", _sConnessioneMancante)
         C1SuperTooltip1.Show(tt, C1ButtonCalcola)
     End Sub
 
-    Private Sub C1ButtonCalcola_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub C1ButtonCalcola_MouseLeave(sender As Object, e As EventArgs) Handles C1ButtonCalcola.MouseLeave
         C1SuperTooltip1.Hide()
     End Sub
 
 
-    Private Sub ComboBoxVitaNominale_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxVitaNominale_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxVitaNominale.SelectedIndexChanged
 
 
         ' The markers are added after recalculation so they reflect the new parameters. The file
@@ -116,7 +116,7 @@ Partial Public Class MDI
         _fileModificato = True
     End Sub
 
-    Private Sub ComboBoxInterpolazione_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxInterpolazione_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxInterpolazione.SelectedIndexChanged, ComboBoxIsola.SelectedIndexChanged
         CalcolaParametriSismici()
 
 
@@ -352,7 +352,7 @@ Partial Public Class MDI
     ''' A soil change is applied only when the feature is enabled. A topographic change below is not
     ''' gated.
     ''' </summary>
-    Private Sub ComboBoxCategoriaSottosuolo_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxCategoriaSottosuolo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxCategoriaSottosuolo.SelectedIndexChanged
         If ((ClassRegistrazione.FunzioneAbilitata(NotifyIcon1, -1))) Then
 
 
@@ -362,7 +362,7 @@ Partial Public Class MDI
         End If
     End Sub
 
-    Private Sub ComboBoxCategoriaTopografica_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBoxCategoriaTopografica_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxCategoriaTopografica.SelectedIndexChanged
         AggiornaCategoriaTopografica()
         ElaboraParametriSismiciSito()
     End Sub

@@ -13,7 +13,7 @@ Partial Public Class MDI
     Dim _descVitaNominale As String
     Private _service As com.dormeto.www.Service
     Dim _prj As ClassProgetto
-    Dim checkUpd As ICheckVersion
+    Dim checkUpd As ClassCheckVersion
 #End Region
     ''' <summary>
     ''' The proxy settings start as False and Nothing until assigned. Code that reads the user name
