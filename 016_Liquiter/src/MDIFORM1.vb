@@ -105,6 +105,7 @@ Public Class MDIFORM1
         Attiva = p
         p.Visible = True
         p.BringToFront()
+        DimensionaStrati()
         Esegui(p, "LoadDati")
     End Sub
 
@@ -116,8 +117,9 @@ Public Class MDIFORM1
         If Attiva IsNot Nothing Then Esegui(Attiva, "LoadDati")
     End Sub
 
-    Private Shared Sub Esegui(ByVal o As Object, ByVal metodo As String)
-        If o.GetType().GetMethod(metodo, Type.EmptyTypes) IsNot Nothing Then CallByName(o, metodo, CallType.Method)
+    Public Shared Sub Esegui(ByVal o As Object, ByVal metodo As String)
+        Dim m = o.GetType().GetMethod(metodo, Type.EmptyTypes)
+        If m IsNot Nothing Then m.Invoke(o, Nothing)
     End Sub
 
     Public Sub New()

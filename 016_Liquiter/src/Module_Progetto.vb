@@ -103,8 +103,8 @@ Module Module_Progetto
     Public Sub NuovoProgetto()
         With My.Forms.MDIFORM1
             For Each p As Control In {.FRM_DATIGENERALI, .FRM_STRATIGRAFIA, .Pagina_(Of FRM_OPZIONI_ANALISI)(), .Pagina_(Of FRM_GRANULOMETRICA)()}
-                CallByName(p, "Nuovo", CallType.Method)
-                CallByName(p, "SalvaDati", CallType.Method)
+                MDIFORM1.Esegui(p, "Nuovo")
+                MDIFORM1.Esegui(p, "SalvaDati")
             Next
             .CaricaPaginaAttiva()
         End With

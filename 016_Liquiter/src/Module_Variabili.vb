@@ -106,6 +106,29 @@ Module Module_Variabili
         OPZIONEattiva = 1
     End Enum
 
+    ''' <summary>
+    ''' Sizes the method tables Strato1..Strato12 to the layer count, keeping what they hold; a new
+    ''' layer starts valid (Validita, Consistenza and TipoSuolo "1", other texts empty).
+    ''' </summary>
+    Public Sub DimensionaStrati()
+        Dimensiona(Strato1) : Dimensiona(Strato2) : Dimensiona(Strato3) : Dimensiona(Strato4)
+        Dimensiona(Strato5) : Dimensiona(Strato6) : Dimensiona(Strato7) : Dimensiona(Strato8)
+        Dimensiona(Strato9) : Dimensiona(Strato10) : Dimensiona(Strato11) : Dimensiona(Strato12)
+    End Sub
+
+    Private Sub Dimensiona(Of T As Structure)(ByRef a() As T)
+        ReDim Preserve a(NstratiGenerale)
+        For i = 1 To NstratiGenerale
+            Dim o As ValueType = a(i)
+            For Each f In GetType(T).GetFields()
+                If f.FieldType Is GetType(String) AndAlso f.GetValue(o) Is Nothing Then
+                    f.SetValue(o, If(f.Name = "Validita" Or f.Name = "Consistenza" Or f.Name = "TipoSuolo", "1", ""))
+                End If
+            Next
+            a(i) = CType(o, T)
+        Next
+    End Sub
+
     Public Function Lr(ByVal ID As Integer, Optional ByVal [Default] As String = "") As String
         Return Dormeto.Translation.ClassTranslate.Translate().Lr(ID, [Default])
     End Function

@@ -1,4 +1,7 @@
 Imports System.IO
+Imports System.Linq
+Imports System.Reflection
+Imports C1.Win.C1FlexGrid
 Imports System.Windows.Forms
 Imports Liquiter
 Imports Xunit
@@ -15,8 +18,10 @@ Public Class LiquiterTests
         Dim s = mdi.FRM_STRATIGRAFIA
         s.gr1(1, 2) = "Sabbia" : s.gr1(1, 3) = "0" : s.gr1(1, 4) = "10"
         s.gr1(1, 5) = "18" : s.gr1(1, 6) = "20" : s.gr1(1, 7) = "10"
+        s.gr1(1, 9) = "3000" : s.gr1(1, 10) = "30" : s.gr1(1, 11) = "120"
         s.gr1(2, 4) = ""
         Profonditafaldagenerale = 1 : Accelerazionemax = 0.25 : Magnitudo1 = 6.5 : FattoreSicurezzaNormativa = 1.25
+        DatiGenerali_AccelerazioneBedRock = 0.25
         Return mdi
     End Function
 
@@ -41,6 +46,66 @@ Public Class LiquiterTests
         Assert.Equal(fs, CDbl(f.gr3(1, 9)), 2)
         Assert.Equal(45, Rtot)
         Assert.Equal(TERRENO_NON_SUSCETTIBILE_DI_LIQUEFAZIONE_RES, f.gr3(1, 10))
+    End Sub
+
+    ''' <summary>A control or grid of a page, whatever its access.</summary>
+    Private Shared Function Membro(ByVal f As Object, ByVal nome As String) As Object
+        Const b = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim p = f.GetType().GetProperty(nome, b)
+        Return If(p IsNot Nothing, p.GetValue(f), f.GetType().GetField(nome, b).GetValue(f))
+    End Function
+
+    Private Shared Function Pagina(ByVal mdi As MDIFORM1) As Control
+        Return mdi.Pagina.Controls.Cast(Of Control)().First(Function(c) c.Visible)
+    End Function
+
+    <Fact>
+    Public Sub OgniMetodo_DaIlFattoreDiSicurezzaAlPrimoPasso()
+        Dim mdi = Programma()
+        For Each m In {"SEED", "BOULANGER", "IWASAKI", "TOKI", "FINN", "CORTE", "NTC2008", "EC8SPT", "EC8CPT", "ROBERTSON", "EC8VS", "ANDRUS"}
+            mdi.Comando(m)
+            Dim f = Pagina(mdi)
+            CType(Membro(f, "PushButtonVerifica"), Button).PerformClick()
+            Dim t = CType(Membro(f, "grtemp"), C1FlexGrid)
+            Assert.Equal("1.20", CStr(t(1, 1)))
+            Assert.True(ValR(CStr(t(1, 2))) > 0, m)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Report_SeedIdriss_SalvatoInRtf()
+        Dim mdi = Programma()
+        mdi.Comando("SEED")
+        Dim f = mdi.FRM_SEMPL_SEED
+        f.PushButtonVerifica.PerformClick()
+        f.PushButtonReport.PerformClick()
+        Dim nome = Path.Combine(Path.GetTempPath(), "liquiter-report.rtf")
+        TXTextControl1_Save(nome, f.TXTextControl1)
+        Dim rtf = File.ReadAllText(nome)
+        File.Delete(nome)
+        Assert.StartsWith("{\rtf", rtf)
+        Assert.Contains("Seed", rtf)
+    End Sub
+
+    <Fact>
+    Public Sub ControlloDati_SenzaStrati_MostraIlMessaggio()
+        Dim mdi = Programma()
+        mdi.FRM_STRATIGRAFIA.gr1(1, 4) = ""
+        mdi.Comando("SEED")
+        Dim titolo As String = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal)
+                               If d Is Nothing Then Return
+                               t.Stop()
+                               titolo = d.Text
+                               d.Close()
+                           End Sub
+        t.Start()
+        CType(Membro(mdi.FRM_SEMPL_SEED, "PushButton1"), Button).PerformClick()
+        t.Dispose()
+        Assert.Equal(0, NstratiGenerale)
+        Assert.Equal(Liquiter.My.MyProject.Application.Info.Title, titolo)
     End Sub
 
     <Fact>

@@ -121,7 +121,7 @@ Namespace Global.LiquiterCore
 
         ''' <summary>EC8 (EN 1998-5, Annex B): (N1)60 with energy ratio, fines correction, CSR 0.65 amax sv/s'v, MSF of Table B.1.</summary>
         Public Sub EC8_N160(ByVal amax As Single, ByVal FSnormativa As Single, ByVal sv As Single, ByVal sve As Single, ByVal Limo As Single, ByVal Argilla As Single,
-                            ByVal N As Single, ByVal z As Single, ByVal amaxBedRock As Single, ByVal ER As Single, ByVal IPin As Single, ByVal M As Single, ByVal TipoSuolo As Object,
+                            ByVal N As Single, ByVal z As Single, ByVal amaxBedRock As Single, ByVal ER As Single, ByVal IPin As Object, ByVal M As Single, ByVal TipoSuolo As Object,
                             ByRef rd As Single, ByRef CNout As Single, ByRef CEout As Single, ByRef Validita As String,
                             ByRef CRR As Single, ByRef CSR As Single, ByRef FS As Single, ByRef IL As Single, ByRef N160 As Single, ByRef MSF As Single)
             CNout = CSng(Math.Min(2, Math.Max(0.5, Math.Sqrt(100 / sve))))
@@ -139,7 +139,7 @@ Namespace Global.LiquiterCore
         ''' <summary>NTC 2008 check with the NCEER procedure: all SPT corrections, K-sigma, MSF as the options give it.</summary>
         Public Sub NTC_N160(ByVal FSnormativa As Single, ByVal amax As Single, ByVal NonStandard As Boolean, ByVal sv As Single, ByVal sve As Single,
                             ByVal Limo As Single, ByVal Argilla As Single, ByVal N As Single, ByVal z As Single, ByVal amax2 As Single, ByVal ER As Single,
-                            ByVal IPin As Single, ByVal M As Single, ByVal Tipo As Object, ByVal DiametroForo As Short, ByVal Standard As Boolean,
+                            ByVal IPin As Object, ByVal M As Single, ByVal Tipo As Object, ByVal DiametroForo As Short, ByVal Standard As Boolean,
                             ByRef rd As Single, ByRef CRout As Single, ByRef CEout As Single, ByRef CBout As Single, ByRef CS As Single, ByRef Ksigma As Single,
                             ByRef Esito As String, ByRef CRR As Single, ByRef CSR As Single, ByRef FS As Single, ByRef IL As Single,
                             ByRef N160 As Single, ByVal MSF As Single, ByRef CNout As Single)

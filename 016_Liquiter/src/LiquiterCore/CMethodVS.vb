@@ -27,7 +27,7 @@ Namespace Global.LiquiterCore
 
         ''' <summary>EC8 with the Vs curve: CSR 0.65 amax sv/s'v (rd 1), MSF as given.</summary>
         Public Sub EC8_VS(ByVal sv As Single, ByVal sve As Single, ByVal Limo As Single, ByVal Argilla As Single, ByVal Vs As Single, ByVal z As Single,
-                          ByVal amax As Single, ByVal FSnormativa As Single, ByVal amaxBedRock As Single, ByVal IP As Single, ByVal M As Single, ByVal Tipo As Object,
+                          ByVal amax As Single, ByVal FSnormativa As Single, ByVal amaxBedRock As Single, ByVal IP As Object, ByVal M As Single, ByVal Tipo As Object,
                           ByRef rd As Single, ByRef MSF As Single, ByRef Esito As String, ByRef Vs1 As Single, ByRef CSR As Single, ByRef CRR As Single,
                           ByRef FS As Single, ByRef IL As Single, ByRef Vs1s As Single)
             If MSF <= 0 Then MSF = CMethodFC.MSFEC8(M)
