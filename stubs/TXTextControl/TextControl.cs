@@ -76,7 +76,8 @@ namespace TXTextControl
             _rendering = true;
             try
             {
-                base.Rtf = DocIO.WriteRtf(Doc, this, true);
+                try { base.Rtf = DocIO.WriteRtf(Doc, this, true); }
+                catch (Exception) { base.Text = ""; } // shown as plain text below
                 if (base.Text.Length != Doc.Length) base.Text = Doc.T.ToString().Replace(Doc.ImageChar, '\u25a1').Replace(Doc.PageNumberChar, '#');
                 _viewText = base.Text;
                 base.Select(Math.Min(Doc.SelStart, _viewText.Length), Doc.SelLength);
@@ -129,9 +130,14 @@ namespace TXTextControl
 
         // ---------- document ----------
 
+        string _text; int _textVer = -1;
         public new string Text
         {
-            get => Doc.T.ToString();
+            get
+            {
+                if (_text == null || _textVer != Doc.Version || _text.Length != Doc.Length) { _text = Doc.T.ToString(); _textVer = Doc.Version; }
+                return _text;
+            }
             set
             {
                 Doc.Clear(); TextFields.Clear(); DocumentLinks.Clear();
