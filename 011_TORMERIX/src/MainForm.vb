@@ -19,12 +19,9 @@ Partial Friend Class MainForm
     Friend WithEvents _fifthMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _sixthMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents _mainMenuStrip As System.Windows.Forms.MenuStrip
-    Friend WithEvents _firstButton As System.Windows.Forms.Button
-    Friend WithEvents _secondButton As System.Windows.Forms.Button
     Friend WithEvents _firstGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents _secondGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents _thirdGroupBox As System.Windows.Forms.GroupBox
-    Friend WithEvents _thirdButton As System.Windows.Forms.Button
     Friend WithEvents _fourthButton As System.Windows.Forms.Button
     Friend WithEvents _fifthButton As System.Windows.Forms.Button
     Friend WithEvents _sixthButton As System.Windows.Forms.Button
@@ -70,24 +67,12 @@ Partial Friend Class MainForm
     Friend WithEvents _eighteenthLabel As System.Windows.Forms.Label
     Friend WithEvents _nineteenthLabel As System.Windows.Forms.Label
     Friend WithEvents _twentiethLabel As System.Windows.Forms.Label
-    Friend WithEvents _headerLabel As System.Windows.Forms.Label
-    Friend WithEvents _promptLabel As System.Windows.Forms.Label
-    Friend WithEvents _statusLabel As System.Windows.Forms.Label
-    Friend WithEvents _firstGroup As System.Windows.Forms.GroupBox
     Friend WithEvents _firstButton2 As System.Windows.Forms.Button
     Friend WithEvents _eighthGroupBox As System.Windows.Forms.GroupBox
     Friend WithEvents _secondButton2 As System.Windows.Forms.Button
     Friend WithEvents _eleventhButton As System.Windows.Forms.Button
-    Friend WithEvents _inputBox As System.Windows.Forms.TextBox
-    Friend WithEvents _hintLabel As System.Windows.Forms.Label
-    Friend WithEvents _navTree As System.Windows.Forms.TreeView
     Friend WithEvents _firstGrid As C1.Win.C1FlexGrid.C1FlexGrid
-    Friend WithEvents _detailGrid As C1.Win.C1FlexGrid.C1FlexGrid
-    Friend WithEvents _summaryGrid As C1.Win.C1FlexGrid.C1FlexGrid
     Friend WithEvents _iconImageList As System.Windows.Forms.ImageList
-    Friend WithEvents _filterBox As System.Windows.Forms.ComboBox
-    Friend WithEvents _okButton As System.Windows.Forms.Button
-    Friend WithEvents _cancelButton As System.Windows.Forms.Button
 #Region "conversione"
     ''' <summary>
     ''' At class level Dim makes these fields private to MainForm, unlike the Public and Friend

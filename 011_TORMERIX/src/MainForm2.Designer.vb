@@ -76,7 +76,6 @@ Partial Friend Class MainForm2
     Public ImportFileDialog As OpenFileDialog
     Public ExportFileDialog As SaveFileDialog
 
-    Friend WithEvents _applicationMenu1 As C1.Win.C1Ribbon.RibbonApplicationMenu
     Friend WithEvents _ribbonButton1 As C1.Win.C1Ribbon.RibbonButton
     Friend WithEvents _ribbonSeparator1 As C1.Win.C1Ribbon.RibbonSeparator
     Friend WithEvents _ribbonButton2 As C1.Win.C1Ribbon.RibbonButton
@@ -89,7 +88,6 @@ Partial Friend Class MainForm2
     Friend WithEvents _ribbonButton6 As C1.Win.C1Ribbon.RibbonButton
     Friend WithEvents _ribbonSeparator5 As C1.Win.C1Ribbon.RibbonSeparator
     Friend WithEvents _ribbonButton7 As C1.Win.C1Ribbon.RibbonButton
-    Friend WithEvents _configToolBar1 As C1.Win.C1Ribbon.RibbonConfigToolBar
     Friend WithEvents _quickAccessToolBar1 As C1.Win.C1Ribbon.RibbonQat
     Friend WithEvents _ribbonTab1 As C1.Win.C1Ribbon.RibbonTab
     Friend WithEvents _ribbonGroup1 As C1.Win.C1Ribbon.RibbonGroup
@@ -286,11 +284,9 @@ Partial Friend Class MainForm2
     Friend WithEvents _toolStripMenuItem73 As ToolStripMenuItem
     Friend WithEvents _toolStripMenuItem74 As ToolStripMenuItem
     Friend WithEvents _ribbon As C1.Win.C1Ribbon.C1Ribbon
-    Friend WithEvents _mainSplitContainer As SplitContainer
     Friend WithEvents _drawingControl As VectorDraw.Professional.Control.VectorDrawBaseControl
     Friend WithEvents _mainTabControl As TabControl
     Friend WithEvents _secondaryTabControl As TabControl
-    Friend WithEvents _firstTabPage As TabPage
     Friend WithEvents _ribbonToggleButton1 As C1.Win.C1Ribbon.RibbonToggleButton
     Friend WithEvents _ribbonToggleButton2 As C1.Win.C1Ribbon.RibbonToggleButton
     Friend WithEvents _ribbonToggleButton3 As C1.Win.C1Ribbon.RibbonToggleButton
