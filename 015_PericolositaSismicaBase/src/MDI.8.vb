@@ -57,6 +57,17 @@ Partial Public Class MDI
         ComboBoxStatoLimiteProgetto.Items.Clear()
         ComboBoxStatoLimiteProgetto.Items.AddRange(_statiLimite)
         CaricaComboIsole()
+        Dim titoli() As String = {"Punto", "Stato limite", "Tr" & vbCrLf & "[anni]", "ag" & vbCrLf & "[g]", "F0" & vbCrLf & "[-]", "Tc*" & vbCrLf & "[s]"}
+        C1FlexGrid1.Cols.Count = titoli.Length
+        For j As Integer = 0 To titoli.Length - 1
+            C1FlexGrid1(0, j) = titoli(j)
+        Next
+        C1FlexGridSpettriProgetto.Cols.Count = 5
+        C1FlexGridSpettriProgetto(1, 0) = "khi"
+        C1FlexGridSpettriProgetto(2, 0) = "kv"
+        For j As Integer = 0 To 3
+            C1FlexGridSpettriProgetto(0, j + 1) = _statiLimite(j)
+        Next
         AddHandler ControlWebBrowser2.getWebBrowser().DocumentCompleted, AddressOf WebBrowser1_DocumentCompleted
 
         RibbonLabelVersione.Text = "Versione " & Application.ProductVersion
