@@ -36,7 +36,7 @@ Partial Friend Class CacheSettingsPanel
     End Sub
 
     Private Sub BrowseButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BrowseButton.Click
-        My.Forms.MainWindow.ShowDialog()
+        My.Forms.ColorPickerForm.ShowDialog()
     End Sub
 
     Private Sub ResetButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResetButton.Click
@@ -47,7 +47,7 @@ Partial Friend Class CacheSettingsPanel
         ' Passes Nothing for both arguments; the handler ignores them, so closing always saves and
         ' runs the apply step first.
         ApplyButton_Click(Nothing, Nothing)
-        My.Forms.ErrorWindow.atu(ResourceStrings.LookupString(59093))
+        My.Forms.MainForm2.ClosePanel(ResourceStrings.LookupString(59093))
     End Sub
 
 End Class

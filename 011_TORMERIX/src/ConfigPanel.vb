@@ -140,7 +140,7 @@ Partial Friend Class ConfigPanel
     Private Sub MainButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MainButton.Click
         ' Passes Nothing for both arguments. ApplyButton_Click reads neither of them.
         Call ApplyButton_Click(Nothing, Nothing)
-        ModuleAccessors.Forms.ErrorWindow.atu("")
+        My.Forms.MainForm2.ClosePanel("")
     End Sub
 
 End Class

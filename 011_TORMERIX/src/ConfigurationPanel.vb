@@ -157,7 +157,7 @@ Friend Partial Class ConfigurationPanel
     Private Sub OnCancelClicked(ByVal sender As Object, ByVal e As EventArgs) Handles CancelButton.Click
         ' Cancel goes through the same store-and-refresh path as OK before it shows its message.
         Call OnCloseClicked(Nothing, Nothing)
-        ModuleAccessors.Forms.ErrorWindow.ShowMessage(ResourceStrings.LookupString(64103))
+        My.Forms.MainForm2.ClosePanel(ResourceStrings.LookupString(64103))
 
     End Sub
 #End Region

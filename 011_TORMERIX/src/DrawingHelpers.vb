@@ -109,7 +109,7 @@ Partial Module DrawingHelpers
         ' Nodes are one-based. The markers use the raw node coordinates, without offsetX and
         ' offsetY.
         For n = 1 To UBound(FrameSolver.Model.Nodes)
-            Call RibbonHelper.DrawingHost.AddCircle(FrameSolver.Model.Nodes(n).X, FrameSolver.Model.Nodes(n).Y, 0.1, Color.Blue.ToArgb())
+            Call RibbonHelper.DrawingHost.AddCircle(FrameSolver.Model.Nodes(n).Gamma, FrameSolver.Model.Nodes(n).Delta, 0.1, Color.Blue.ToArgb())
         Next
 
         ' Diagrams and nodal forces are added before the single RedrawView, so everything shows in
@@ -333,35 +333,35 @@ Partial Module DrawingHelpers
 
         For i = 1 To UBound(FrameSolver.Model.Nodes)
 
-            forceX = FrameSolver.Model.Nodes(i).Fx
-            forceY = FrameSolver.Model.Nodes(i).Fy
-            moment = FrameSolver.Model.Nodes(i).Mz
-            nodeX = FrameSolver.Model.Nodes(i).X
-            nodeY = FrameSolver.Model.Nodes(i).Y
+            forceX = FrameSolver.Model.Nodes(i).Alpha
+            forceY = FrameSolver.Model.Nodes(i).Beta
+            moment = FrameSolver.Model.Nodes(i).Epsilon
+            nodeX = FrameSolver.Model.Nodes(i).Gamma
+            nodeY = FrameSolver.Model.Nodes(i).Delta
             forceXLen = forceX * forceScale
             forceYLen = forceY * forceScale
 
             ' Zero components draw nothing. Angle 0 points the arrow along +X and 180 along -X,
             ' with the tip always on the node.
             If forceX > 0 Then
-                Call DrawLabel(nodeX, nodeY, 0.1, forceXLen, 0, Color.Black.ToArgb(), labelOffsetX, labelOffsetY, Format(FrameSolver.Model.Nodes(i).Fx, ResourceStrings.LookupString(54276)) & ResourceStrings.LookupString(54303), textHeight)
+                Call DrawLabel(nodeX, nodeY, 0.1, forceXLen, 0, Color.Black.ToArgb(), labelOffsetX, labelOffsetY, Format(FrameSolver.Model.Nodes(i).Alpha, ResourceStrings.LookupString(54276)) & ResourceStrings.LookupString(54303), textHeight)
             ElseIf forceX < 0 Then
-                Call DrawLabel(nodeX, nodeY, 0.1, forceXLen, 180, Color.Black.ToArgb(), labelOffsetX, labelOffsetY, Format(FrameSolver.Model.Nodes(i).Fx, ResourceStrings.LookupString(54276)) & ResourceStrings.LookupString(54303), textHeight)
+                Call DrawLabel(nodeX, nodeY, 0.1, forceXLen, 180, Color.Black.ToArgb(), labelOffsetX, labelOffsetY, Format(FrameSolver.Model.Nodes(i).Alpha, ResourceStrings.LookupString(54276)) & ResourceStrings.LookupString(54303), textHeight)
             End If
 
             ' Rotating the +X arrow by 270 makes it point along -Y, and by 90 along +Y.
             If forceY > 0 Then
-                Call DrawLabel(nodeX, nodeY, 0.1, forceYLen, 270, Color.Black.ToArgb(), labelOffsetX, labelOffsetY, Format(FrameSolver.Model.Nodes(i).Fy, ResourceStrings.LookupString(54276)) & ResourceStrings.LookupString(54303), textHeight)
+                Call DrawLabel(nodeX, nodeY, 0.1, forceYLen, 270, Color.Black.ToArgb(), labelOffsetX, labelOffsetY, Format(FrameSolver.Model.Nodes(i).Beta, ResourceStrings.LookupString(54276)) & ResourceStrings.LookupString(54303), textHeight)
             ElseIf forceY < 0 Then
-                Call DrawLabel(nodeX, nodeY, 0.1, forceYLen, 90, Color.Black.ToArgb(), labelOffsetX, labelOffsetY, Format(FrameSolver.Model.Nodes(i).Fy, ResourceStrings.LookupString(54276)) & ResourceStrings.LookupString(54303), textHeight)
+                Call DrawLabel(nodeX, nodeY, 0.1, forceYLen, 90, Color.Black.ToArgb(), labelOffsetX, labelOffsetY, Format(FrameSolver.Model.Nodes(i).Beta, ResourceStrings.LookupString(54276)) & ResourceStrings.LookupString(54303), textHeight)
             End If
 
             ' A positive moment draws the counter-clockwise arc and a negative one the clockwise
             ' arc. Zero draws nothing.
             If moment > 0 Then
-                Call DrawDimension(nodeX, nodeY, 0.2, False, Color.Black.ToArgb(), Format(FrameSolver.Model.Nodes(i).Mz, ResourceStrings.LookupString(54276)) & ResourceStrings.LookupString(54291), textHeight, labelOffsetX, labelOffsetY)
+                Call DrawDimension(nodeX, nodeY, 0.2, False, Color.Black.ToArgb(), Format(FrameSolver.Model.Nodes(i).Epsilon, ResourceStrings.LookupString(54276)) & ResourceStrings.LookupString(54291), textHeight, labelOffsetX, labelOffsetY)
             ElseIf moment < 0 Then
-                Call DrawDimension(nodeX, nodeY, 0.2, True, Color.Black.ToArgb(), Format(FrameSolver.Model.Nodes(i).Mz, ResourceStrings.LookupString(54276)) & ResourceStrings.LookupString(54291), textHeight, labelOffsetX, labelOffsetY)
+                Call DrawDimension(nodeX, nodeY, 0.2, True, Color.Black.ToArgb(), Format(FrameSolver.Model.Nodes(i).Epsilon, ResourceStrings.LookupString(54276)) & ResourceStrings.LookupString(54291), textHeight, labelOffsetX, labelOffsetY)
             End If
 
         Next

@@ -4,10 +4,10 @@ Partial Module FrameSolver
 
 	Public Structure ModelData
 		Dim Nodes() As ReportUtilities.ProfileItem
-		Dim Joints() As ReportUtilities.ProfileItem
-		Dim Segments() As ReportUtilities.ColumnRecord
-		Dim Sections() As ReportUtilities.SoilLayer
-		Dim Beams() As ConstantLookup.SampleRecord
+		Dim ProfileItems() As ReportUtilities.ProfileItem
+		Dim ColumnRecords() As ReportUtilities.ColumnRecord
+		Dim Layers() As ReportUtilities.SoilLayer
+		Dim Records() As ConstantLookup.SampleRecord
 		Dim Members() As ConstantLookup.SampleRecord
 
 		''' <summary>
@@ -98,11 +98,11 @@ Partial Module FrameSolver
 		isSpecialMode = ReportUtilities.ProjectInfo.bjd = 2 Or ReportUtilities.ProjectInfo.bjd = 3
 
 		If isSpecialMode Then
-			pointCount = CShort(UBound(ReportUtilities.ProjectInfo.bjb.Points))
+			pointCount = CShort(UBound(ReportUtilities.ProjectInfo.Surface.Points))
 			For index = 1 To pointCount
-				thickness = ReportUtilities.ProjectInfo.bjb.Points(index).Level * ReportUtilities.ProjectInfo.bjb.Points(index).Segment.bhy
-				lowerLevel = ReportUtilities.ChooseValue(lowerLevel, ReportUtilities.ProjectInfo.bjb.Points(index).Elevation)
-				loadValue = ReportUtilities.ProjectInfo.bjb.Points(index).Elevation + thickness
+				thickness = ReportUtilities.ProjectInfo.Surface.Points(index).Level * ReportUtilities.ProjectInfo.Surface.Points(index).Segment.bhy
+				lowerLevel = ReportUtilities.ChooseValue(lowerLevel, ReportUtilities.ProjectInfo.Surface.Points(index).Elevation)
+				loadValue = ReportUtilities.ProjectInfo.Surface.Points(index).Elevation + thickness
 				upperLevel = ReportUtilities.ResolveBoundary(upperLevel, loadValue)
 			Next
 		Else
@@ -110,24 +110,24 @@ Partial Module FrameSolver
 			upperLevel = ReportUtilities.ProjectInfo.bja.bha
 		End If
 
-		For index = 1 To UBound(Model.Joints)
+		For index = 1 To UBound(Model.ProfileItems)
 			' Only joints whose x position (Gamma) falls inside the window are added.
-			If Model.Joints(index).Gamma >= lowerLevel And Model.Joints(index).Gamma <= upperLevel Then
+			If Model.ProfileItems(index).Gamma >= lowerLevel And Model.ProfileItems(index).Gamma <= upperLevel Then
 				ReDim Preserve items(UBound(items) + 1)
 				itemIndex = CShort(UBound(items))
-				items(itemIndex).Alpha = Model.Joints(index).Alpha * layer.Strains(itemIndex)
-				items(itemIndex).Beta = Model.Joints(index).Beta * layer.Strains(itemIndex)
+				items(itemIndex).Alpha = Model.ProfileItems(index).Alpha * layer.Strains(itemIndex)
+				items(itemIndex).Beta = Model.ProfileItems(index).Beta * layer.Strains(itemIndex)
 				' Adding 13 keeps the joints' Kind clear of the fixed slots 1–13.
-				items(itemIndex).Kind = Model.Joints(index).Kind + 13
+				items(itemIndex).Kind = Model.ProfileItems(index).Kind + 13
 				items(itemIndex).Code = Format(itemIndex, ResourceStrings.LookupString(8793)) & ResourceStrings.LookupString(8799)
-				items(itemIndex).Epsilon = Model.Joints(index).Epsilon * layer.Strains(itemIndex)
-				items(itemIndex).Description = Model.Joints(index).Description
-				items(itemIndex).Gamma = Model.Joints(index).Gamma
-				items(itemIndex).Delta = Model.Joints(index).Delta
+				items(itemIndex).Epsilon = Model.ProfileItems(index).Epsilon * layer.Strains(itemIndex)
+				items(itemIndex).Description = Model.ProfileItems(index).Description
+				items(itemIndex).Gamma = Model.ProfileItems(index).Gamma
+				items(itemIndex).Delta = Model.ProfileItems(index).Delta
 			End If
 		Next
 
-		For index = 1 To UBound(Model.Segments)
+		For index = 1 To UBound(Model.ColumnRecords)
 			ReDim Preserve items(UBound(items) + 1)
 			itemIndex = CShort(UBound(items))
 			ReDim Preserve layer.Strains(itemIndex)
@@ -135,12 +135,12 @@ Partial Module FrameSolver
 			' Segment loads use the same static coefficient as slot 2, scaled by each Ratio and
 			' the full height depth + baseDepth, and they act at mid-height.
 			coefficient = CSng(ComputePressureCoefficient(mode, 0, CSng(phi), CSng(referenceAngle), CSng(beta), CSng(seismicFactor)))
-			items(itemIndex).Alpha = coefficient * Model.Segments(index).Ratio * (depth + baseDepth) * layer.Strains(itemIndex)
+			items(itemIndex).Alpha = coefficient * Model.ColumnRecords(index).Ratio * (depth + baseDepth) * layer.Strains(itemIndex)
 			items(itemIndex).Beta = 0
 			items(itemIndex).Kind = itemIndex
 			items(itemIndex).Code = Format(itemIndex, ResourceStrings.LookupString(8793)) & ResourceStrings.LookupString(8799)
 			items(itemIndex).Epsilon = 0
-			items(itemIndex).Description = Model.Segments(index).Label
+			items(itemIndex).Description = Model.ColumnRecords(index).Label
 			items(itemIndex).Gamma = 0
 			items(itemIndex).Delta = (depth + baseDepth) / 2
 		Next
@@ -184,10 +184,10 @@ Partial Module FrameSolver
 		If mode = 1 Then
 			result = ReportUtilities.ProjectInfo.bja.bho
 		Else
-			lastIndex = CShort(UBound(ReportUtilities.ProjectInfo.bjb.Points))
+			lastIndex = CShort(UBound(ReportUtilities.ProjectInfo.Surface.Points))
 			For index = 1 To lastIndex
-				momentSum += ReportUtilities.ProjectInfo.bjb.Points(index).Level * ReportUtilities.ProjectInfo.bjb.Points(index).Segment.bhy * ReportUtilities.ProjectInfo.bjb.Points(index).Segment.bhz * ReportUtilities.ProjectInfo.bjb.Points(index).Segment.bib
-				weightSum += ReportUtilities.ProjectInfo.bjb.Points(index).Level * ReportUtilities.ProjectInfo.bjb.Points(index).Segment.bhy * ReportUtilities.ProjectInfo.bjb.Points(index).Segment.bhz
+				momentSum += ReportUtilities.ProjectInfo.Surface.Points(index).Level * ReportUtilities.ProjectInfo.Surface.Points(index).Segment.bhy * ReportUtilities.ProjectInfo.Surface.Points(index).Segment.bhz * ReportUtilities.ProjectInfo.Surface.Points(index).Segment.bib
+				weightSum += ReportUtilities.ProjectInfo.Surface.Points(index).Level * ReportUtilities.ProjectInfo.Surface.Points(index).Segment.bhy * ReportUtilities.ProjectInfo.Surface.Points(index).Segment.bhz
 			Next
 			result = momentSum / weightSum
 		End If
@@ -196,7 +196,7 @@ Partial Module FrameSolver
 	End Function
 
 	''' <summary>
-	''' Sums bhz over the points after bjb.bit (mode 0) or up to it (mode 1). kind 1 reads the
+	''' Sums bhz over the points after Surface.PointCount (mode 0) or up to it (mode 1). kind 1 reads the
 	''' stored value instead, and any other mode gives 0.
 	''' </summary>
 	Public Function ComputeMoment(ByRef mode As Short, ByRef kind As Short) As Double
@@ -209,16 +209,16 @@ Partial Module FrameSolver
 				If kind = 1 Then
 					total = ReportUtilities.ProjectInfo.bja.bhh
 				Else
-					For index = CShort(ReportUtilities.ProjectInfo.bjb.bit + 1) To UBound(ReportUtilities.ProjectInfo.bjb.Points)
-						total += ReportUtilities.ProjectInfo.bjb.Points(index).Segment.bhz
+					For index = CShort(ReportUtilities.ProjectInfo.Surface.PointCount + 1) To UBound(ReportUtilities.ProjectInfo.Surface.Points)
+						total += ReportUtilities.ProjectInfo.Surface.Points(index).Segment.bhz
 					Next
 				End If
 			Case 1
 				If kind = 1 Then
 					total = ReportUtilities.ProjectInfo.bja.bhd
 				Else
-					For index = 1 To CShort(ReportUtilities.ProjectInfo.bjb.bit)
-						total += ReportUtilities.ProjectInfo.bjb.Points(index).Segment.bhz
+					For index = 1 To CShort(ReportUtilities.ProjectInfo.Surface.PointCount)
+						total += ReportUtilities.ProjectInfo.Surface.Points(index).Segment.bhz
 					Next
 				End If
 		End Select
@@ -235,8 +235,8 @@ Partial Module FrameSolver
 			result = ReportUtilities.ProjectInfo.bja.bha
 		Else
 			' Returns the larger of MaxX and the first point's Level·bhy.
-			result = ReportUtilities.ProjectInfo.bjb.MaxX
-			candidate = ReportUtilities.ProjectInfo.bjb.Points(1).Segment.bhy * ReportUtilities.ProjectInfo.bjb.Points(1).Level
+			result = ReportUtilities.ProjectInfo.Surface.MaxX
+			candidate = ReportUtilities.ProjectInfo.Surface.Points(1).Segment.bhy * ReportUtilities.ProjectInfo.Surface.Points(1).Level
 			isGreater = candidate > result
 			If isGreater Then result = candidate
 		End If
@@ -250,17 +250,17 @@ Partial Module FrameSolver
 
 		' Skipped when Beams holds only index 0. UBound(records) sets the loop length, so Beams
 		' must be at least that long.
-		If UBound(Model.Beams) > 0 Then
+		If UBound(Model.Records) > 0 Then
 			lastIndex = CShort(UBound(records))
 			For index = 1 To lastIndex
-				records(index).Label = Model.Beams(index).Label
-				records(index).Code = Model.Beams(index).Code
-				records(index).Minimum = Model.Beams(index).Minimum / layer.Stresses(1)
-				records(index).Maximum = Model.Beams(index).Maximum / layer.Stresses(2)
-				records(index).Mean = 180 / Pi * Math.Atan(Math.Tan(ReportUtilities.ToRadians(Model.Beams(index).Mean)) / layer.Stresses(3))
-				records(index).Spread = Model.Beams(index).Spread / layer.Stresses(4)
-				records(index).Offset = Model.Beams(index).Offset / layer.Stresses(5)
-				records(index).Adesione = Model.Beams(index).Adesione / layer.Stresses(6)
+				records(index).Label = Model.Records(index).Label
+				records(index).Code = Model.Records(index).Code
+				records(index).Minimum = Model.Records(index).Minimum / layer.Stresses(1)
+				records(index).Maximum = Model.Records(index).Maximum / layer.Stresses(2)
+				records(index).Mean = 180 / Pi * Math.Atan(Math.Tan(ReportUtilities.ToRadians(Model.Records(index).Mean)) / layer.Stresses(3))
+				records(index).Spread = Model.Records(index).Spread / layer.Stresses(4)
+				records(index).Offset = Model.Records(index).Offset / layer.Stresses(5)
+				records(index).Adesione = Model.Records(index).Adesione / layer.Stresses(6)
 			Next
 		End If
 	End Sub
@@ -273,8 +273,8 @@ Partial Module FrameSolver
 		If ReportUtilities.ProjectInfo.bjd = 1 Then
 			total = ReportUtilities.ProjectInfo.bja.bhd
 		Else
-			For index = 1 To CShort(ReportUtilities.ProjectInfo.bjb.bit)
-				total += ReportUtilities.ProjectInfo.bjb.Points(index).Segment.bhz
+			For index = 1 To CShort(ReportUtilities.ProjectInfo.Surface.PointCount)
+				total += ReportUtilities.ProjectInfo.Surface.Points(index).Segment.bhz
 			Next
 		End If
 
@@ -287,7 +287,7 @@ Partial Module FrameSolver
 		If mode = 1 Then
 			result = ReportUtilities.ProjectInfo.bja.bhk
 		Else
-			result = ReportUtilities.ProjectInfo.bjb.Points(UBound(ReportUtilities.ProjectInfo.bjb.Points)).Level * ReportUtilities.ProjectInfo.bjb.Points(UBound(ReportUtilities.ProjectInfo.bjb.Points)).Segment.bhy
+			result = ReportUtilities.ProjectInfo.Surface.Points(UBound(ReportUtilities.ProjectInfo.Surface.Points)).Level * ReportUtilities.ProjectInfo.Surface.Points(UBound(ReportUtilities.ProjectInfo.Surface.Points)).Segment.bhy
 		End If
 
 		Return result
@@ -299,7 +299,7 @@ Partial Module FrameSolver
 		If mode = 1 Then
 			result = ReportUtilities.ProjectInfo.bja.bhg
 		Else
-			result = ReportUtilities.ProjectInfo.bjb.Points(UBound(ReportUtilities.ProjectInfo.bjb.Points)).Elevation
+			result = ReportUtilities.ProjectInfo.Surface.Points(UBound(ReportUtilities.ProjectInfo.Surface.Points)).Elevation
 		End If
 
 		Return result
@@ -516,7 +516,7 @@ Partial Module FrameSolver
 		' Only bjd = 2 takes the depth from bjb.MinY; every other value uses bja.bhe.
 		isSpecialMode = ReportUtilities.ProjectInfo.bjd = 2
 		If isSpecialMode Then
-			values(4) = ReportUtilities.ProjectInfo.bjb.MinY
+			values(4) = ReportUtilities.ProjectInfo.Surface.MinY
 		Else
 			values(4) = ReportUtilities.ProjectInfo.bja.bhe
 		End If
@@ -555,7 +555,7 @@ Partial Module FrameSolver
 		total = 0
 		lastIndex = point.Number
 		For index = 1 To lastIndex
-			total += ReportUtilities.ProjectInfo.bjb.Points(index).Segment.bhz
+			total += ReportUtilities.ProjectInfo.Surface.Points(index).Segment.bhz
 		Next
 		depths(1) = total - point.Segment.bhz
 		depths(2) = depths(1)
@@ -575,7 +575,7 @@ Partial Module FrameSolver
 		item.Alpha = 0 * layer.Strains(1)
 		isSpecialMode = ReportUtilities.ProjectInfo.bjd = 2 Or ReportUtilities.ProjectInfo.bjd = 3
 		' bjd 2 and 3 add the product MaxX·MinY to the polygon area before weighing.
-		If isSpecialMode Then extraArea = CSng(ReportUtilities.ProjectInfo.bjb.MaxX * ReportUtilities.ProjectInfo.bjb.MinY)
+		If isSpecialMode Then extraArea = CSng(ReportUtilities.ProjectInfo.Surface.MaxX * ReportUtilities.ProjectInfo.Surface.MinY)
 		item.Beta = (area + extraArea) * unitWeight * layer.Strains(1)
 		item.Epsilon = 0
 		item.Gamma = centroidX
@@ -933,29 +933,29 @@ Partial Module FrameSolver
 			Model.Length = 0
 			Model.Width = 0
 			Model.Height = 0
-			ReDim Model.Sections(1)
-			Model.Sections(1).LayerName = ResourceStrings.LookupString(56896)
+			ReDim Model.Layers(1)
+			Model.Layers(1).LayerName = ResourceStrings.LookupString(56896)
 			' One factor per fixed load slot 1–13, each set to 1 so every load enters at full
 			' value.
-			ReDim Model.Sections(1).Strains(13)
-			For index = 1 To UBound(Model.Sections(1).Strains)
-				Model.Sections(1).Strains(index) = 1
+			ReDim Model.Layers(1).Strains(13)
+			For index = 1 To UBound(Model.Layers(1).Strains)
+				Model.Layers(1).Strains(index) = 1
 			Next
-			For index = 1 To UBound(Model.Sections(1).Stresses)
-				Model.Sections(1).Stresses(index) = 1
+			For index = 1 To UBound(Model.Layers(1).Stresses)
+				Model.Layers(1).Stresses(index) = 1
 			Next
-			Model.Sections(1).LayerNumber = 1
+			Model.Layers(1).LayerNumber = 1
 
 			' Nodes 1–13 mirror the fixed load slots. Joints(0) means no extra joints get
 			' appended.
 			ReDim Model.Nodes(13)
-			ReDim Model.Joints(0)
+			ReDim Model.ProfileItems(0)
 			' Indices 1 and 2 match records(1) (above the base) and records(2) (below it) in
 			' FillResultTable.
-			ReDim Model.Beams(2)
+			ReDim Model.Records(2)
 			ReDim Model.Members(2)
-			Model.Beams(1).Label = AppHelper.Translate(567, ResourceStrings.LookupString(56915))
-			Model.Beams(2).Label = AppHelper.Translate(568, ResourceStrings.LookupString(55720))
+			Model.Records(1).Label = AppHelper.Translate(567, ResourceStrings.LookupString(56915))
+			Model.Records(2).Label = AppHelper.Translate(568, ResourceStrings.LookupString(55720))
 			Model.Members(1).Label = AppHelper.Translate(567, ResourceStrings.LookupString(56915))
 			Model.Members(2).Label = AppHelper.Translate(568, ResourceStrings.LookupString(55720))
 			For index = 1 To UBound(Model.Nodes)
@@ -1079,7 +1079,7 @@ Partial Module FrameSolver
 		dkaLower = kaeLower * (1 + kv) - kaLower
 		dkpLower = kpeLower * (1 + kv) - kpLower
 
-		With ReportUtilities.ProjectInfo.bjb
+		With ReportUtilities.ProjectInfo.Surface
 			lastIndex = CShort(UBound(.Points))
 			For index = 1 To lastIndex
 				totalDepth += .Points(index).Segment.bhz
@@ -1087,7 +1087,7 @@ Partial Module FrameSolver
 
 			' When bit ≤ layerIndex, one triangle covers the whole height below. Otherwise the
 			' part below bit is a triangle and the part between layerIndex and bit is a trapezoid.
-			If .bit <= layerIndex Then
+			If .PointCount <= layerIndex Then
 				For index = 1 To layerIndex
 					topDepth += .Points(index).Segment.bhz
 				Next
@@ -1101,7 +1101,7 @@ Partial Module FrameSolver
 				moment = moment + force * layer.Strains(2) * Math.Cos(ReportUtilities.ToRadians(slope)) * arm
 			Else
 				topDepth = 0
-				For index = 1 To CShort(.bit)
+				For index = 1 To CShort(.PointCount)
 					topDepth += .Points(index).Segment.bhz
 				Next
 				bottomDepth = totalDepth
@@ -1149,7 +1149,7 @@ Partial Module FrameSolver
 				moment = moment + force * layer.Strains(5) * arm
 			End If
 
-			If .bit <= layerIndex Then
+			If .PointCount <= layerIndex Then
 				topDepth = 0
 				For index = 1 To layerIndex
 					topDepth += .Points(layerIndex).Segment.bhz
@@ -1164,7 +1164,7 @@ Partial Module FrameSolver
 				moment = moment + force * layer.Strains(6) * Math.Cos(ReportUtilities.ToRadians(slope)) * arm
 			Else
 				topDepth = 0
-				For index = 1 To CShort(.bit)
+				For index = 1 To CShort(.PointCount)
 					topDepth += .Points(layerIndex).Segment.bhz
 				Next
 				bottomDepth = totalDepth

@@ -16,6 +16,15 @@ Module GridHelpers
       Saving
       Closing
       Closed
+      Final
+      Copy
+      Paste
+      Add
+      Remove
+      Clear
+      Reset
+      Export
+      Import
    End Enum
 
    Public Sub SetRowCount(ByRef grid As C1FlexGrid, ByRef count As Integer)

@@ -190,7 +190,7 @@ Partial Class GridSettingsControl
     ''' </summary>
     Private Sub OnCancelButtonClicked(sender As Object, e As EventArgs) Handles CancelButton.Click
         OnSaveClicked(Nothing, Nothing)
-        ModuleAccessors.Forms.Console.AppendMessage("")
+        My.Forms.MainForm2.ClosePanel("")
     End Sub
 
     ''' <summary>

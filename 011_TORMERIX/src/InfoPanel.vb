@@ -72,6 +72,6 @@ Friend Class InfoPanel
         ' Exit runs the confirm handler first, so leaving the panel also stores the values and
         ' turns the grid on before the message is written.
         OnConfirmClick(Nothing, Nothing)
-        ModuleAccessors.Forms.Console.WriteMessage(ResourceStrings.LookupString(36325))
+        My.Forms.MainForm2.ClosePanel(ResourceStrings.LookupString(36325))
     End Sub
 End Class

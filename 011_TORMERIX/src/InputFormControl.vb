@@ -78,7 +78,7 @@ Partial Class InputFormControl
     Private Sub CloseButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
         ' ExtraButton_Click never reads sender or e, so passing Nothing is enough.
         ExtraButton_Click(Nothing, Nothing)
-        ModuleAccessors.Diagnostics2.Console.atu("")
+        My.Forms.MainForm2.ClosePanel("")
     End Sub
 
 End Class

@@ -23,7 +23,7 @@ Partial Friend Class ItemEditorForm
     Private Sub ApplyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApplyButton.Click
         Dim index As Short
         Dim command As String
-        ModuleAccessors.Forms.deu.yv(Nothing, New System.EventArgs())
+        My.Forms.SettingsForm.SummaryButtonClick(Nothing, New System.EventArgs())
         ' The list is rebuilt before entry 0 is selected, so the selection points at the reloaded
         ' items.
         PopulateItemList()

@@ -15,7 +15,7 @@ Partial Friend Class MainForm
         ' Both values are set before Close so they are already in place once the window has shut.
         ReportUtilities.ShowGrid = True
         ' SelectedIndex is -1 when nothing is chosen, so "-1" is stored in that case.
-        ReportUtilities.Labels.bgl = CStr(FilterBox.SelectedIndex)
+        ReportUtilities.Labels.Language = CStr(FilterBox.SelectedIndex)
         Close()
     End Sub
     Private Sub ApplyTemplate(ByVal sender As Object, ByVal e As EventArgs) Handles dmo.Click

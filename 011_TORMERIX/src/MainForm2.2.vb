@@ -159,7 +159,7 @@ Partial Class MainForm2
             Case 518
                 ' ShowDialog blocks until the window closes, unlike the help and options windows
                 ' opened with Show.
-                My.Forms.LoginWindow.ShowDialog()
+                Controls.ShowLoginForm()
             Case 668
                 ' 668, 198 and 199 reset the project type and differ in SectionType (3, 1, 2). 668
                 ' also marks the project ready and sets shape type 4. Each one clears UseMetric
@@ -249,21 +249,21 @@ Partial Class MainForm2
             Case 233
                 OnShowDeuDialogClick(MenuItem35, New EventArgs())
             Case 234
-                My.Forms.HelpWindow.Show()
+                My.Forms.ItemEditorForm.Show()
             Case 235
-                My.Forms.OptionsWindow.Show()
+                My.Forms.MainForm.Show()
             Case 236
-                My.Forms.StartupWindow.ShowDialog()
+                My.Forms.ParametersForm.ShowDialog()
             Case 251
                 ' Export, print preview, save-as and 632 run only when the VersioneDiprovaGPA_WP
                 ' check returns False. Otherwise nothing further happens here.
-                If Not AppHub.ClassRegistrazione.VersioneDiprovaGPA_WP(_trayIcon, CStr(False), False) Then OnExportDocumentClick(MenuItem39, New EventArgs())
+                If Not TORMERIX.ClassRegistrazione.VersioneDiprovaGPA_WP(_trayIcon, CStr(False), False) Then OnExportDocumentClick(MenuItem39, New EventArgs())
             Case 252
-                If Not AppHub.ClassRegistrazione.VersioneDiprovaGPA_WP(_trayIcon, CStr(False), False) Then OpenPrintPreview(MenuItem38, New EventArgs())
+                If Not TORMERIX.ClassRegistrazione.VersioneDiprovaGPA_WP(_trayIcon, CStr(False), False) Then OpenPrintPreview(MenuItem38, New EventArgs())
             Case 488
-                If Not AppHub.ClassRegistrazione.VersioneDiprovaGPA_WP(_trayIcon, CStr(False), False) Then OnSaveAsClick(MenuItem40, New EventArgs())
+                If Not TORMERIX.ClassRegistrazione.VersioneDiprovaGPA_WP(_trayIcon, CStr(False), False) Then OnSaveAsClick(MenuItem40, New EventArgs())
             Case 632
-                If Not AppHub.ClassRegistrazione.VersioneDiprovaGPA_WP(_trayIcon, CStr(False), False) Then OnShowDewClick(MenuItem42, New EventArgs())
+                If Not TORMERIX.ClassRegistrazione.VersioneDiprovaGPA_WP(_trayIcon, CStr(False), False) Then OnShowDewClick(MenuItem42, New EventArgs())
             Case 489
                 OnPrintClick(MenuItem41, New EventArgs())
             Case 261
@@ -278,9 +278,9 @@ Partial Class MainForm2
             Case 268
                 OnHelpIndexClick(MenuItem58, New EventArgs())
             Case 269
-                AppHub.ClassPub.Aggiornamenti.EseguiAggiornamentoGPA_WP()
+                TORMERIX.ClassPub.Aggiornamenti.EseguiAggiornamentoGPA_WP()
             Case 100317
-                AppHub.ClassRegistrazione.MostraAbout()
+                TORMERIX.ClassRegistrazione.MostraAbout()
             Case 266
                 ' The language is captured before the dialog so the main window closes only on an
                 ' actual change. Cancelling or picking the same language leaves it open.
@@ -288,7 +288,7 @@ Partial Class MainForm2
                 Dormeto.Translation.ClassTranslate.Translate().showFormSelectLanguage()
                 If previousLanguage <> Dormeto.Translation.ClassTranslate.Translate().CurrentLanguage Then Close()
             Case 271
-                AppHub.ClassRegistrazione.MostraFinestraAttivazioneGPA_WP(Dormeto.Translation.ClassTranslate.Translate().CurrentLanguage)
+                TORMERIX.ClassRegistrazione.MostraFinestraAttivazioneGPA_WP(Dormeto.Translation.ClassTranslate.Translate().CurrentLanguage)
             Case 100301
                 Process.Start(My.Settings.supporto)
             Case 625

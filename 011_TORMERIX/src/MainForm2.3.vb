@@ -31,7 +31,7 @@ Partial Friend Class MainForm2
     End Function
 
     Public Sub SetWindowTitle()
-        Text = ResourceStrings.LookupString(11244) & ModuleAccessors.Application.Info.Title
+        Text = ResourceStrings.LookupString(11244) & My.Application.Info.Title
         ' The project name is appended only when one is set.
         If ReportUtilities.ProjectName <> "" Then
             Text = Text & ResourceStrings.LookupString(11250) & ReportUtilities.ProjectName
@@ -119,8 +119,8 @@ Partial Friend Class MainForm2
         OpenTab(ResourceStrings.LookupString(11055), AppHelper.Translate(224, ResourceStrings.LookupString(11066)))
 
         ' Relative paths used later resolve against the application folder from here on.
-        ChDir(ModuleAccessors.Application.Info.DirectoryPath)
-        ModuleAccessors.Forms.SplashWindow.Close()
+        ChDir(My.Application.Info.DirectoryPath)
+        My.Forms.FormSplsh.Close()
 
         With SecondTextBox
             .Text = AppHelper.Translate(100332, ResourceStrings.LookupString(11211))
@@ -252,16 +252,16 @@ Partial Friend Class MainForm2
         useLocalized = lang = ResourceStrings.LookupString(11095) Or lang = ResourceStrings.LookupString(11092)
 
         If useLocalized Then
-            filePath = ModuleAccessors.Application.Info.DirectoryPath & ResourceStrings.LookupString(10921) & lang & ResourceStrings.LookupString(10940)
+            filePath = My.Application.Info.DirectoryPath & ResourceStrings.LookupString(10921) & lang & ResourceStrings.LookupString(10940)
         Else
-            filePath = ModuleAccessors.Application.Info.DirectoryPath & ResourceStrings.LookupString(10934)
+            filePath = My.Application.Info.DirectoryPath & ResourceStrings.LookupString(10934)
         End If
 
         ' If the start document fails to open, the about info, ribbon refresh and zoom are all
         ' skipped.
         If Not OpenDocumentFile(filePath, False) Then Return
 
-        ModuleAccessors.Forms.AboutWindow.RefreshInfo()
+        My.Forms.MainForm2.SetWindowTitle()
 
         RibbonHelper.DrawingHost.ExecuteEntityCommand()
         OpenTab(ResourceStrings.LookupString(10898), AppHelper.Translate(224, ResourceStrings.LookupString(10989)))

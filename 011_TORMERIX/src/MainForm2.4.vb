@@ -74,7 +74,7 @@ Partial Friend Class MainForm2
 
     Public Sub OnShowDeuDialogClick(sender As Object, e As System.EventArgs)
 
-        My.Forms.SettingsWindow.ShowDialog()
+        My.Forms.SettingsForm.ShowDialog()
 
     End Sub
 
@@ -120,7 +120,7 @@ Partial Friend Class MainForm2
 
     Public Sub OnShowDeyClick(sender As Object, e As System.EventArgs)
 
-        My.Forms.HelpWindow.Show()
+        My.Forms.ItemEditorForm.Show()
 
     End Sub
 
@@ -132,7 +132,7 @@ Partial Friend Class MainForm2
 
     Public Sub OnShowDewClick(sender As Object, e As System.EventArgs)
 
-        My.Forms.ReportWindow.ShowDialog()
+        My.Forms.ReportForm.ShowDialog()
 
     End Sub
 

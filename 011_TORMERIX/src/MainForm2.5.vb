@@ -14,7 +14,7 @@ Partial Friend Class MainForm2
         If ShowConfirmation() = -1 Then Return
         If Not LoadProject(fileName, False) Then Return
 
-        ModuleAccessors.Forms.AboutWindow.ResetState()
+        My.Forms.MainForm2.SetWindowTitle()
         RibbonHelper.RefreshFirstTab()
         RibbonHelper.DrawingHost.ExecuteEntityCommand()
         OpenTab(ResourceStrings.LookupString(9585), AppHelper.Translate(224, ResourceStrings.LookupString(9548)))
@@ -121,7 +121,7 @@ Partial Friend Class MainForm2
     End Sub
 
     Public Sub ShowDependencyWindow(sender As Object, e As EventArgs)
-        ModuleAccessors.Forms.OptionsWindow.Show()
+        My.Forms.MainForm.Show()
     End Sub
 
     ''' <summary>

@@ -100,7 +100,7 @@ Partial Friend Class MainForm2
     RibbonHelper.StoredState.IsSet = False
     ' Only the two zoom zones end on button release; any other zone is kept.
     If ReportUtilities.Zone = ReportUtilities.ZoneKind.ZoomReal Or ReportUtilities.Zone = ReportUtilities.ZoneKind.ZoomMovimento Then
-      ReportUtilities.Zone = ReportUtilities.ZoneKind.Nessuna
+      ReportUtilities.Zone = ReportUtilities.ZoneKind.None
     End If
   End Sub
 

@@ -28,7 +28,7 @@ Partial Friend Class MainForm2
         Next
         ' The shared context is cleared before the recent-files list is written.
         WeightMath.SharedContext = Nothing
-        AppHub.RecentDocument.WriteRecentFile()
+        TORMERIX.RecentDocument.WriteRecentFile()
     End Sub  'Private Sub HandleFormClosing(sender As Object, e As FormClosingEventArgs)
 
     Private Sub OnKeyPressIgnored(sender As Object, e As KeyPressEventArgs)
@@ -38,7 +38,7 @@ Partial Friend Class MainForm2
     Private Sub HandleEnterKeyPress(sender As Object, e As KeyPressEventArgs) Handles SecondTextBox.KeyPress
         ' Enter sends the whole current text to the status-bar handler.
         If (e.KeyChar = ChrW(Keys.Return)) Then
-            AppHub.ClassPub.BarraNavigazione.BarraStato_TxtInfo_KeyPress(SecondTextBox.[Text])
+            TORMERIX.ClassPub.BarraNavigazione.BarraStato_TxtInfo_KeyPress(SecondTextBox.[Text])
         End If
     End Sub  'Private Sub HandleEnterKeyPress(sender As Object, e As KeyPressEventArgs) Handles SecondTextBox.KeyPress
 
@@ -46,9 +46,9 @@ Partial Friend Class MainForm2
         ' The handler reacts only while the text contains this marker.
         If (SecondTextBox.[Text].Contains(ResourceStrings.LookupString(8197))) Then
             ' If the handler returns an empty string, the text stays as typed.
-            If (Not AppHub.ClassPub.BarraNavigazione Is Nothing) Then
+            If (Not TORMERIX.ClassPub.BarraNavigazione Is Nothing) Then
                 Dim newText As String
-                newText = AppHub.ClassPub.BarraNavigazione.BarraStato_TxtInfo_Change(SecondTextBox.Text)
+                newText = TORMERIX.ClassPub.BarraNavigazione.BarraStato_TxtInfo_Change(SecondTextBox.Text)
                 If (Len(newText) > 0) Then
                     ' Assigning Text raises TextChanged again, so this handler runs once more on
                     ' the new text.
@@ -82,7 +82,7 @@ Partial Friend Class MainForm2
 
         '---------------------------------------------------------------------------
         Dim hideLicenseInfo As Boolean
-        hideLicenseInfo = AppHub.ClassRegistrazione.NascondiInfoLicenza()
+        hideLicenseInfo = TORMERIX.ClassRegistrazione.NascondiInfoLicenza()
         ' When license info is hidden, both the cloud explorer button and the login button are
         ' hidden.
         If (hideLicenseInfo) Then
@@ -134,11 +134,11 @@ Partial Friend Class MainForm2
     End Sub  'Private Sub OnOpenExplorerClick(sender As Object, e As EventArgs) Handles SixthRibbonButton2.Click
 
     Private Sub ShowAbout(sender As Object, e As EventArgs) Handles AboutButton.Click
-        AppHub.ClassRegistrazione.MostraAbout()
+        TORMERIX.ClassRegistrazione.MostraAbout()
     End Sub  'Private Sub ShowAbout(sender As Object, e As EventArgs) Handles AboutButton.Click
 
     Private Sub RunUpdate(sender As Object, e As EventArgs) Handles UpdateButton.Click
-        AppHub.ClassPub.Aggiornamenti.EseguiAggiornamentoGPA_WP()
+        TORMERIX.ClassPub.Aggiornamenti.EseguiAggiornamentoGPA_WP()
     End Sub  'Private Sub RunUpdate(sender As Object, e As EventArgs) Handles UpdateButton.Click
 
 End Class  'Partial Friend Class MainForm2

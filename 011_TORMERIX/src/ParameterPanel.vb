@@ -107,7 +107,7 @@ Partial Friend Class ParameterPanel
         ' Fields are saved first so the refresh and redraw use the values now on screen.
         SaveFieldsToModel()
         ReportUtilities.ShowGrid = True
-        My.Forms.ErrorWindow.RefreshPanels()
+        RibbonHelper.UpdateAllTabs()
         RibbonHelper.RedrawView()
         RibbonHelper.DrawingHost.ApplyZoomCommand("", 0, 0, 0, 0)
     End Sub
@@ -119,7 +119,7 @@ Partial Friend Class ParameterPanel
     Private Sub CloseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseButton.Click
         ' Closing reuses the reset path, so edits are saved and redrawn before the panel closes.
         ResetButton_Click(Nothing, Nothing)
-        My.Forms.ErrorWindow.ClosePanel("")
+        My.Forms.MainForm2.ClosePanel("")
     End Sub
 
     Private Sub ComputeButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComputeButton.Click

@@ -43,7 +43,7 @@ Partial Friend Class ParametersPanel
     End Sub
 
     Public Sub OnCloseClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ClosePanel()
+        My.Forms.MainForm2.ClosePanel("")
     End Sub
 
     ''' <summary>
@@ -100,8 +100,8 @@ Partial Friend Class ParametersPanel
 
         ' Index 0 is skipped. There is no early exit, so the last matching name wins. If nothing
         ' matches, the default value is returned.
-        For i = 1 To UBound(ReportUtilities.ProjectInfo.bjb.bir, 1)
-            If ReportUtilities.ProjectInfo.bjb.bir(i).Name = segmentName Then found = ReportUtilities.ProjectInfo.bjb.bir(i)
+        For i = 1 To UBound(ReportUtilities.ProjectInfo.Surface.Segments, 1)
+            If ReportUtilities.ProjectInfo.Surface.Segments(i).Name = segmentName Then found = ReportUtilities.ProjectInfo.Surface.Segments(i)
         Next
 
         Return found
@@ -109,8 +109,8 @@ Partial Friend Class ParametersPanel
 
     Private Sub AddSurfacePoint()
         ' The array grows by one, and the new element's Number is set to its own index.
-        ReDim Preserve ReportUtilities.ProjectInfo.bjb.bis(UBound(ReportUtilities.ProjectInfo.bjb.bis, 1) + 1)
-        ReportUtilities.ProjectInfo.bjb.bis(UBound(ReportUtilities.ProjectInfo.bjb.bis, 1)).Number = UBound(ReportUtilities.ProjectInfo.bjb.bis, 1)
+        ReDim Preserve ReportUtilities.ProjectInfo.Surface.Points(UBound(ReportUtilities.ProjectInfo.Surface.Points, 1) + 1)
+        ReportUtilities.ProjectInfo.Surface.Points(UBound(ReportUtilities.ProjectInfo.Surface.Points, 1)).Number = UBound(ReportUtilities.ProjectInfo.Surface.Points, 1)
         RefreshGrids()
     End Sub
 
@@ -124,9 +124,9 @@ Partial Friend Class ParametersPanel
 
             ' The console menu works on the grid it is given, so the grid is set only for the
             ' duration of the call and cleared afterwards.
-            ModuleAccessors.Forms.Console.Grid = DetailGrid
-            ModuleAccessors.Forms.Console.ShowGridContextMenu(False, False, False, False)
-            ModuleAccessors.Forms.Console.Grid = Nothing
+            My.Forms.MainForm2.Grid = DetailGrid
+            My.Forms.MainForm2.ShowGridContextMenu(False, False, False, False)
+            My.Forms.MainForm2.Grid = Nothing
         End If
 
     End Sub
@@ -139,7 +139,7 @@ Partial Friend Class ParametersPanel
         Grid = CType(sender, C1FlexGrid)
         clicked = e.Button = MouseButtons.Right
         If clicked Then
-            ModuleAccessors.Forms.Console.ShowGridContextMenu(False, False, False, False)
+            My.Forms.MainForm2.ShowGridContextMenu(False, False, False, False)
         End If
     End Sub
 
@@ -149,7 +149,7 @@ Partial Friend Class ParametersPanel
         Grid = CType(sender, C1FlexGrid)
         clicked = e.Button = MouseButtons.Right
         If clicked Then
-            ModuleAccessors.Forms.Console.ShowGridContextMenu(False, False, False, False)
+            My.Forms.MainForm2.ShowGridContextMenu(False, False, False, False)
         End If
     End Sub
 
@@ -217,13 +217,13 @@ Partial Friend Class ParametersPanel
 
     Private Sub DetailGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DetailGrid.KeyDown
         If e.KeyData = Keys.Delete Then
-            GridHelpers.brt(sender, GridHelpers.Stage.Export, False)
+            GridHelpers.DeleteGridData(sender, GridHelpers.Stage.Export, False)
         End If
     End Sub
 
     Private Sub MainGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MainGrid.KeyDown
         If e.KeyData = Keys.Delete Then
-            GridHelpers.brt(sender, GridHelpers.Stage.Export, False)
+            GridHelpers.DeleteGridData(sender, GridHelpers.Stage.Export, False)
         End If
     End Sub
 
@@ -272,7 +272,7 @@ Partial Friend Class ParametersPanel
         ' Closing first runs the full reset handler, so parameters are applied and saved before
         ' the tab is removed.
         ResetButton_Click(Nothing, Nothing)
-        ModuleAccessors.Forms.Console.RemoveTabPage(ResourceStrings.LookupString(59607))
+        My.Forms.MainForm2.RemoveTabPage(ResourceStrings.LookupString(59607))
     End Sub
 
 #End Region
@@ -280,23 +280,23 @@ Partial Friend Class ParametersPanel
 #Region "CONTEXT MENU"
 
     Private Sub CopyMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyMenuItem.Click
-        GridHelpers.bry(Grid, GridHelpers.Stage.Copy, False)
+        GridHelpers.ApplyGridAction(Grid, GridHelpers.Stage.Copy, False)
     End Sub
 
     Private Sub PasteMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteMenuItem.Click
-        GridHelpers.bry(Grid, GridHelpers.Stage.Paste, False)
+        GridHelpers.ApplyGridAction(Grid, GridHelpers.Stage.Paste, False)
     End Sub
 
     Private Sub ResetMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetMenuItem.Click
-        GridHelpers.bry(Grid, GridHelpers.Stage.Reset, False)
+        GridHelpers.ApplyGridAction(Grid, GridHelpers.Stage.Reset, False)
     End Sub
 
     Private Sub ExportMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportMenuItem.Click
-        GridHelpers.bry(Grid, GridHelpers.Stage.Export, False)
+        GridHelpers.ApplyGridAction(Grid, GridHelpers.Stage.Export, False)
     End Sub
 
     Private Sub ImportMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportMenuItem.Click
-        GridHelpers.bry(Grid, GridHelpers.Stage.Import, False)
+        GridHelpers.ApplyGridAction(Grid, GridHelpers.Stage.Import, False)
     End Sub
 #End Region
 

@@ -16,7 +16,7 @@ Module ReportPrinter
 
         ' GetSetting returns the empty default when the key is absent, and that empty value is
         ' what ResolveTemplateName receives.
-        templateKey = GetSetting(AppHub.ClassPub.Aggiornamenti.KeyReg, ResourceStrings.LookupString(52391), ResourceStrings.LookupString(52414), "")
+        templateKey = GetSetting(TORMERIX.ClassPub.Aggiornamenti.KeyReg, ResourceStrings.LookupString(52391), ResourceStrings.LookupString(52414), "")
         language = Dormeto.Translation.ClassTranslate.Translate().CurrentLanguage
         templateName = AppHelper.ResolveTemplateName(templateKey, "")
         isReady = ReportUtilities.IsReady

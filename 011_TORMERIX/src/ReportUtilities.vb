@@ -163,7 +163,7 @@ Module ReportUtilities
     End Function
 
     ''' <summary>
-    ''' Rebuilds the ten factor entries of FrameSolver.Model.Sections with their names and default
+    ''' Rebuilds the ten factor entries of FrameSolver.Model.Layers with their names and default
     ''' values. Running it again discards any values set on them since.
     ''' </summary>
     Public Sub InitializeLayers()
@@ -176,42 +176,42 @@ Module ReportUtilities
         With FrameSolver.Model
 
             ' New SoilLayer(10) gives indices 0 to 10. Element 0 keeps Nothing arrays and no name,
-            ' so loops over Sections must start at 1.
-            .Sections = New SoilLayer(10) {}
+            ' so loops over Layers must start at 1.
+            .Layers = New SoilLayer(10) {}
 
             ' Entries 1 to 5 take the first suffix and 6 to 10 the second, with the same five base
             ' names in the same order.
-            .Sections(1).LayerName = ResourceStrings.LookupString(54074) & firstSuffix
-            .Sections(2).LayerName = ResourceStrings.LookupString(54030) & firstSuffix
-            .Sections(3).LayerName = ResourceStrings.LookupString(54034) & firstSuffix
-            .Sections(4).LayerName = ResourceStrings.LookupString(54118) & firstSuffix
-            .Sections(5).LayerName = ResourceStrings.LookupString(54090) & firstSuffix
+            .Layers(1).LayerName = ResourceStrings.LookupString(54074) & firstSuffix
+            .Layers(2).LayerName = ResourceStrings.LookupString(54030) & firstSuffix
+            .Layers(3).LayerName = ResourceStrings.LookupString(54034) & firstSuffix
+            .Layers(4).LayerName = ResourceStrings.LookupString(54118) & firstSuffix
+            .Layers(5).LayerName = ResourceStrings.LookupString(54090) & firstSuffix
 
-            .Sections(6).LayerName = ResourceStrings.LookupString(54074) & secondSuffix
-            .Sections(7).LayerName = ResourceStrings.LookupString(54030) & secondSuffix
-            .Sections(8).LayerName = ResourceStrings.LookupString(54034) & secondSuffix
-            .Sections(9).LayerName = ResourceStrings.LookupString(54118) & secondSuffix
-            .Sections(10).LayerName = ResourceStrings.LookupString(54090) & secondSuffix
+            .Layers(6).LayerName = ResourceStrings.LookupString(54074) & secondSuffix
+            .Layers(7).LayerName = ResourceStrings.LookupString(54030) & secondSuffix
+            .Layers(8).LayerName = ResourceStrings.LookupString(54034) & secondSuffix
+            .Layers(9).LayerName = ResourceStrings.LookupString(54118) & secondSuffix
+            .Layers(10).LayerName = ResourceStrings.LookupString(54090) & secondSuffix
 
             ' Strains gets indices 0 to 13, Stresses 0 to 6 and Weights 0 to 4, matching the
             ' VBFixedArray sizes on SoilLayer. Slot 0 of each is never set and stays 0. All three
             ' arrays must exist before the assignments below, or those raise
             ' NullReferenceException.
-            FrameSolver.Model.Sections(1).Strains = New Double(13) {}
-            FrameSolver.Model.Sections(2).Strains = New Double(13) {}
-            FrameSolver.Model.Sections(3).Strains = New Double(13) {}
-            FrameSolver.Model.Sections(4).Strains = New Double(13) {}
-            FrameSolver.Model.Sections(5).Strains = New Double(13) {}
-            FrameSolver.Model.Sections(6).Strains = New Double(13) {}
-            FrameSolver.Model.Sections(7).Strains = New Double(13) {}
-            FrameSolver.Model.Sections(8).Strains = New Double(13) {}
-            FrameSolver.Model.Sections(9).Strains = New Double(13) {}
-            FrameSolver.Model.Sections(10).Strains = New Double(13) {}
+            FrameSolver.Model.Layers(1).Strains = New Double(13) {}
+            FrameSolver.Model.Layers(2).Strains = New Double(13) {}
+            FrameSolver.Model.Layers(3).Strains = New Double(13) {}
+            FrameSolver.Model.Layers(4).Strains = New Double(13) {}
+            FrameSolver.Model.Layers(5).Strains = New Double(13) {}
+            FrameSolver.Model.Layers(6).Strains = New Double(13) {}
+            FrameSolver.Model.Layers(7).Strains = New Double(13) {}
+            FrameSolver.Model.Layers(8).Strains = New Double(13) {}
+            FrameSolver.Model.Layers(9).Strains = New Double(13) {}
+            FrameSolver.Model.Layers(10).Strains = New Double(13) {}
 
             For index As Integer = 1 To 10
 
-                FrameSolver.Model.Sections(index).Stresses = New Double(6) {}
-                FrameSolver.Model.Sections(index).Weights = New Double(4) {}
+                FrameSolver.Model.Layers(index).Stresses = New Double(6) {}
+                FrameSolver.Model.Layers(index).Weights = New Double(4) {}
 
             Next
 
@@ -219,257 +219,257 @@ Module ReportUtilities
             ' Strains(3). A change to entry n usually needs its partner n+5 checked too.
             ' Stresses(3) and Stresses(4) are 1.25 in entries 3, 4, 5, 8, 9 and 10 and 1
             ' elsewhere. Every Weights slot is 1.
-            .Sections(1).Strains(1) = 1
-            .Sections(1).Strains(2) = 0
-            .Sections(1).Strains(3) = 0
-            .Sections(1).Strains(4) = 0
-            .Sections(1).Strains(5) = 1.5
-            .Sections(1).Strains(6) = 1.5
-            .Sections(1).Strains(7) = 0
-            .Sections(1).Strains(8) = 0
-            .Sections(1).Strains(9) = 0
-            .Sections(1).Strains(10) = 0
-            .Sections(1).Strains(11) = 0
-            .Sections(1).Strains(12) = 1.5
-            .Sections(1).Strains(13) = 0
-            .Sections(1).Stresses(1) = 1
-            .Sections(1).Stresses(2) = 1
-            .Sections(1).Stresses(3) = 1
-            .Sections(1).Stresses(4) = 1
-            .Sections(1).Stresses(5) = 1
-            .Sections(1).Stresses(6) = 1
-            .Sections(1).Weights(1) = 1
-            .Sections(1).Weights(2) = 1
-            .Sections(1).Weights(3) = 1
-            .Sections(1).Weights(4) = 1
+            .Layers(1).Strains(1) = 1
+            .Layers(1).Strains(2) = 0
+            .Layers(1).Strains(3) = 0
+            .Layers(1).Strains(4) = 0
+            .Layers(1).Strains(5) = 1.5
+            .Layers(1).Strains(6) = 1.5
+            .Layers(1).Strains(7) = 0
+            .Layers(1).Strains(8) = 0
+            .Layers(1).Strains(9) = 0
+            .Layers(1).Strains(10) = 0
+            .Layers(1).Strains(11) = 0
+            .Layers(1).Strains(12) = 1.5
+            .Layers(1).Strains(13) = 0
+            .Layers(1).Stresses(1) = 1
+            .Layers(1).Stresses(2) = 1
+            .Layers(1).Stresses(3) = 1
+            .Layers(1).Stresses(4) = 1
+            .Layers(1).Stresses(5) = 1
+            .Layers(1).Stresses(6) = 1
+            .Layers(1).Weights(1) = 1
+            .Layers(1).Weights(2) = 1
+            .Layers(1).Weights(3) = 1
+            .Layers(1).Weights(4) = 1
 
-            .Sections(2).Strains(1) = 1.3
-            .Sections(2).Strains(2) = 0
-            .Sections(2).Strains(3) = 0
-            .Sections(2).Strains(4) = 1.5
-            .Sections(2).Strains(5) = 1.5
-            .Sections(2).Strains(6) = 1.5
-            .Sections(2).Strains(7) = 1.5
-            .Sections(2).Strains(8) = 0
-            .Sections(2).Strains(9) = 0
-            .Sections(2).Strains(10) = 0
-            .Sections(2).Strains(11) = 1.5
-            .Sections(2).Strains(12) = 0
-            .Sections(2).Strains(13) = 1.5
-            .Sections(2).Stresses(1) = 1
-            .Sections(2).Stresses(2) = 1
-            .Sections(2).Stresses(3) = 1
-            .Sections(2).Stresses(4) = 1
-            .Sections(2).Stresses(5) = 1
-            .Sections(2).Stresses(6) = 1
-            .Sections(2).Weights(1) = 1
-            .Sections(2).Weights(2) = 1
-            .Sections(2).Weights(3) = 1
-            .Sections(2).Weights(4) = 1
+            .Layers(2).Strains(1) = 1.3
+            .Layers(2).Strains(2) = 0
+            .Layers(2).Strains(3) = 0
+            .Layers(2).Strains(4) = 1.5
+            .Layers(2).Strains(5) = 1.5
+            .Layers(2).Strains(6) = 1.5
+            .Layers(2).Strains(7) = 1.5
+            .Layers(2).Strains(8) = 0
+            .Layers(2).Strains(9) = 0
+            .Layers(2).Strains(10) = 0
+            .Layers(2).Strains(11) = 1.5
+            .Layers(2).Strains(12) = 0
+            .Layers(2).Strains(13) = 1.5
+            .Layers(2).Stresses(1) = 1
+            .Layers(2).Stresses(2) = 1
+            .Layers(2).Stresses(3) = 1
+            .Layers(2).Stresses(4) = 1
+            .Layers(2).Stresses(5) = 1
+            .Layers(2).Stresses(6) = 1
+            .Layers(2).Weights(1) = 1
+            .Layers(2).Weights(2) = 1
+            .Layers(2).Weights(3) = 1
+            .Layers(2).Weights(4) = 1
 
-            .Sections(3).Strains(1) = 1
-            .Sections(3).Strains(2) = 0
-            .Sections(3).Strains(3) = 0
-            .Sections(3).Strains(4) = 0
-            .Sections(3).Strains(5) = 1.3
-            .Sections(3).Strains(6) = 1.3
-            .Sections(3).Strains(7) = 0
-            .Sections(3).Strains(8) = 0
-            .Sections(3).Strains(9) = 0
-            .Sections(3).Strains(10) = 0
-            .Sections(3).Strains(11) = 0
-            .Sections(3).Strains(12) = 1.3
-            .Sections(3).Strains(13) = 0
-            .Sections(3).Stresses(1) = 1
-            .Sections(3).Stresses(2) = 1
-            .Sections(3).Stresses(3) = 1.25
-            .Sections(3).Stresses(4) = 1.25
-            .Sections(3).Stresses(5) = 1
-            .Sections(3).Stresses(6) = 1
-            .Sections(3).Weights(1) = 1
-            .Sections(3).Weights(2) = 1
-            .Sections(3).Weights(3) = 1
-            .Sections(3).Weights(4) = 1
+            .Layers(3).Strains(1) = 1
+            .Layers(3).Strains(2) = 0
+            .Layers(3).Strains(3) = 0
+            .Layers(3).Strains(4) = 0
+            .Layers(3).Strains(5) = 1.3
+            .Layers(3).Strains(6) = 1.3
+            .Layers(3).Strains(7) = 0
+            .Layers(3).Strains(8) = 0
+            .Layers(3).Strains(9) = 0
+            .Layers(3).Strains(10) = 0
+            .Layers(3).Strains(11) = 0
+            .Layers(3).Strains(12) = 1.3
+            .Layers(3).Strains(13) = 0
+            .Layers(3).Stresses(1) = 1
+            .Layers(3).Stresses(2) = 1
+            .Layers(3).Stresses(3) = 1.25
+            .Layers(3).Stresses(4) = 1.25
+            .Layers(3).Stresses(5) = 1
+            .Layers(3).Stresses(6) = 1
+            .Layers(3).Weights(1) = 1
+            .Layers(3).Weights(2) = 1
+            .Layers(3).Weights(3) = 1
+            .Layers(3).Weights(4) = 1
 
-            .Sections(4).Strains(1) = 1
-            .Sections(4).Strains(2) = 0
-            .Sections(4).Strains(3) = 0
-            .Sections(4).Strains(4) = 1.3
-            .Sections(4).Strains(5) = 1.3
-            .Sections(4).Strains(6) = 1.3
-            .Sections(4).Strains(7) = 1.3
-            .Sections(4).Strains(8) = 0
-            .Sections(4).Strains(9) = 0
-            .Sections(4).Strains(10) = 0
-            .Sections(4).Strains(11) = 1.3
-            .Sections(4).Strains(12) = 0
-            .Sections(4).Strains(13) = 1.3
-            .Sections(4).Stresses(1) = 1
-            .Sections(4).Stresses(2) = 1
-            .Sections(4).Stresses(3) = 1.25
-            .Sections(4).Stresses(4) = 1.25
-            .Sections(4).Stresses(5) = 1
-            .Sections(4).Stresses(6) = 1
-            .Sections(4).Weights(1) = 1
-            .Sections(4).Weights(2) = 1
-            .Sections(4).Weights(3) = 1
-            .Sections(4).Weights(4) = 1
+            .Layers(4).Strains(1) = 1
+            .Layers(4).Strains(2) = 0
+            .Layers(4).Strains(3) = 0
+            .Layers(4).Strains(4) = 1.3
+            .Layers(4).Strains(5) = 1.3
+            .Layers(4).Strains(6) = 1.3
+            .Layers(4).Strains(7) = 1.3
+            .Layers(4).Strains(8) = 0
+            .Layers(4).Strains(9) = 0
+            .Layers(4).Strains(10) = 0
+            .Layers(4).Strains(11) = 1.3
+            .Layers(4).Strains(12) = 0
+            .Layers(4).Strains(13) = 1.3
+            .Layers(4).Stresses(1) = 1
+            .Layers(4).Stresses(2) = 1
+            .Layers(4).Stresses(3) = 1.25
+            .Layers(4).Stresses(4) = 1.25
+            .Layers(4).Stresses(5) = 1
+            .Layers(4).Stresses(6) = 1
+            .Layers(4).Weights(1) = 1
+            .Layers(4).Weights(2) = 1
+            .Layers(4).Weights(3) = 1
+            .Layers(4).Weights(4) = 1
 
-            .Sections(5).Strains(1) = 0.9
-            .Sections(5).Strains(2) = 0
-            .Sections(5).Strains(3) = 0
-            .Sections(5).Strains(4) = 0
-            .Sections(5).Strains(5) = 1.5
-            .Sections(5).Strains(6) = 1.5
-            .Sections(5).Strains(7) = 0
-            .Sections(5).Strains(8) = 0
-            .Sections(5).Strains(9) = 0
-            .Sections(5).Strains(10) = 0
-            .Sections(5).Strains(11) = 1.3
-            .Sections(5).Strains(12) = 1.5
-            .Sections(5).Strains(13) = 0
-            .Sections(5).Stresses(1) = 1
-            .Sections(5).Stresses(2) = 1
-            .Sections(5).Stresses(3) = 1.25
-            .Sections(5).Stresses(4) = 1.25
-            .Sections(5).Stresses(5) = 1
-            .Sections(5).Stresses(6) = 1
-            .Sections(5).Weights(1) = 1
-            .Sections(5).Weights(2) = 1
-            .Sections(5).Weights(3) = 1
-            .Sections(5).Weights(4) = 1
+            .Layers(5).Strains(1) = 0.9
+            .Layers(5).Strains(2) = 0
+            .Layers(5).Strains(3) = 0
+            .Layers(5).Strains(4) = 0
+            .Layers(5).Strains(5) = 1.5
+            .Layers(5).Strains(6) = 1.5
+            .Layers(5).Strains(7) = 0
+            .Layers(5).Strains(8) = 0
+            .Layers(5).Strains(9) = 0
+            .Layers(5).Strains(10) = 0
+            .Layers(5).Strains(11) = 1.3
+            .Layers(5).Strains(12) = 1.5
+            .Layers(5).Strains(13) = 0
+            .Layers(5).Stresses(1) = 1
+            .Layers(5).Stresses(2) = 1
+            .Layers(5).Stresses(3) = 1.25
+            .Layers(5).Stresses(4) = 1.25
+            .Layers(5).Stresses(5) = 1
+            .Layers(5).Stresses(6) = 1
+            .Layers(5).Weights(1) = 1
+            .Layers(5).Weights(2) = 1
+            .Layers(5).Weights(3) = 1
+            .Layers(5).Weights(4) = 1
 
-            .Sections(6).Strains(1) = 1
-            .Sections(6).Strains(2) = 1.5
-            .Sections(6).Strains(3) = 0
-            .Sections(6).Strains(4) = 0
-            .Sections(6).Strains(5) = 1.5
-            .Sections(6).Strains(6) = 1.5
-            .Sections(6).Strains(7) = 0
-            .Sections(6).Strains(8) = 0
-            .Sections(6).Strains(9) = 0
-            .Sections(6).Strains(10) = 0
-            .Sections(6).Strains(11) = 0
-            .Sections(6).Strains(12) = 1.5
-            .Sections(6).Strains(13) = 0
-            .Sections(6).Stresses(1) = 1
-            .Sections(6).Stresses(2) = 1
-            .Sections(6).Stresses(3) = 1
-            .Sections(6).Stresses(4) = 1
-            .Sections(6).Stresses(5) = 1
-            .Sections(6).Stresses(6) = 1
-            .Sections(6).Weights(1) = 1
-            .Sections(6).Weights(2) = 1
-            .Sections(6).Weights(3) = 1
-            .Sections(6).Weights(4) = 1
+            .Layers(6).Strains(1) = 1
+            .Layers(6).Strains(2) = 1.5
+            .Layers(6).Strains(3) = 0
+            .Layers(6).Strains(4) = 0
+            .Layers(6).Strains(5) = 1.5
+            .Layers(6).Strains(6) = 1.5
+            .Layers(6).Strains(7) = 0
+            .Layers(6).Strains(8) = 0
+            .Layers(6).Strains(9) = 0
+            .Layers(6).Strains(10) = 0
+            .Layers(6).Strains(11) = 0
+            .Layers(6).Strains(12) = 1.5
+            .Layers(6).Strains(13) = 0
+            .Layers(6).Stresses(1) = 1
+            .Layers(6).Stresses(2) = 1
+            .Layers(6).Stresses(3) = 1
+            .Layers(6).Stresses(4) = 1
+            .Layers(6).Stresses(5) = 1
+            .Layers(6).Stresses(6) = 1
+            .Layers(6).Weights(1) = 1
+            .Layers(6).Weights(2) = 1
+            .Layers(6).Weights(3) = 1
+            .Layers(6).Weights(4) = 1
 
-            .Sections(7).Strains(1) = 1.3
-            .Sections(7).Strains(2) = 1.5
-            .Sections(7).Strains(3) = 1.5
-            .Sections(7).Strains(4) = 1.5
-            .Sections(7).Strains(5) = 1.5
-            .Sections(7).Strains(6) = 1.5
-            .Sections(7).Strains(7) = 1.5
-            .Sections(7).Strains(8) = 0
-            .Sections(7).Strains(9) = 0
-            .Sections(7).Strains(10) = 0
-            .Sections(7).Strains(11) = 1.5
-            .Sections(7).Strains(12) = 0
-            .Sections(7).Strains(13) = 1.5
-            .Sections(7).Stresses(1) = 1
-            .Sections(7).Stresses(2) = 1
-            .Sections(7).Stresses(3) = 1
-            .Sections(7).Stresses(4) = 1
-            .Sections(7).Stresses(5) = 1
-            .Sections(7).Stresses(6) = 1
-            .Sections(7).Weights(1) = 1
-            .Sections(7).Weights(2) = 1
-            .Sections(7).Weights(3) = 1
-            .Sections(7).Weights(4) = 1
+            .Layers(7).Strains(1) = 1.3
+            .Layers(7).Strains(2) = 1.5
+            .Layers(7).Strains(3) = 1.5
+            .Layers(7).Strains(4) = 1.5
+            .Layers(7).Strains(5) = 1.5
+            .Layers(7).Strains(6) = 1.5
+            .Layers(7).Strains(7) = 1.5
+            .Layers(7).Strains(8) = 0
+            .Layers(7).Strains(9) = 0
+            .Layers(7).Strains(10) = 0
+            .Layers(7).Strains(11) = 1.5
+            .Layers(7).Strains(12) = 0
+            .Layers(7).Strains(13) = 1.5
+            .Layers(7).Stresses(1) = 1
+            .Layers(7).Stresses(2) = 1
+            .Layers(7).Stresses(3) = 1
+            .Layers(7).Stresses(4) = 1
+            .Layers(7).Stresses(5) = 1
+            .Layers(7).Stresses(6) = 1
+            .Layers(7).Weights(1) = 1
+            .Layers(7).Weights(2) = 1
+            .Layers(7).Weights(3) = 1
+            .Layers(7).Weights(4) = 1
 
-            .Sections(8).Strains(1) = 1
-            .Sections(8).Strains(2) = 1.3
-            .Sections(8).Strains(3) = 1
-            .Sections(8).Strains(4) = 0
-            .Sections(8).Strains(5) = 1.3
-            .Sections(8).Strains(6) = 1.3
-            .Sections(8).Strains(7) = 0
-            .Sections(8).Strains(8) = 0
-            .Sections(8).Strains(9) = 0
-            .Sections(8).Strains(10) = 0
-            .Sections(8).Strains(11) = 0
-            .Sections(8).Strains(12) = 1.3
-            .Sections(8).Strains(13) = 0
-            .Sections(8).Stresses(1) = 1
-            .Sections(8).Stresses(2) = 1
-            .Sections(8).Stresses(3) = 1.25
-            .Sections(8).Stresses(4) = 1.25
-            .Sections(8).Stresses(5) = 1
-            .Sections(8).Stresses(6) = 1
-            .Sections(8).Weights(1) = 1
-            .Sections(8).Weights(2) = 1
-            .Sections(8).Weights(3) = 1
-            .Sections(8).Weights(4) = 1
+            .Layers(8).Strains(1) = 1
+            .Layers(8).Strains(2) = 1.3
+            .Layers(8).Strains(3) = 1
+            .Layers(8).Strains(4) = 0
+            .Layers(8).Strains(5) = 1.3
+            .Layers(8).Strains(6) = 1.3
+            .Layers(8).Strains(7) = 0
+            .Layers(8).Strains(8) = 0
+            .Layers(8).Strains(9) = 0
+            .Layers(8).Strains(10) = 0
+            .Layers(8).Strains(11) = 0
+            .Layers(8).Strains(12) = 1.3
+            .Layers(8).Strains(13) = 0
+            .Layers(8).Stresses(1) = 1
+            .Layers(8).Stresses(2) = 1
+            .Layers(8).Stresses(3) = 1.25
+            .Layers(8).Stresses(4) = 1.25
+            .Layers(8).Stresses(5) = 1
+            .Layers(8).Stresses(6) = 1
+            .Layers(8).Weights(1) = 1
+            .Layers(8).Weights(2) = 1
+            .Layers(8).Weights(3) = 1
+            .Layers(8).Weights(4) = 1
 
-            .Sections(9).Strains(1) = 1
-            .Sections(9).Strains(2) = 1
-            .Sections(9).Strains(3) = 1
-            .Sections(9).Strains(4) = 1.3
-            .Sections(9).Strains(5) = 1.3
-            .Sections(9).Strains(6) = 1.3
-            .Sections(9).Strains(7) = 1.3
-            .Sections(9).Strains(8) = 0
-            .Sections(9).Strains(9) = 0
-            .Sections(9).Strains(10) = 0
-            .Sections(9).Strains(11) = 1.3
-            .Sections(9).Strains(12) = 0
-            .Sections(9).Strains(13) = 1.3
-            .Sections(9).Stresses(1) = 1
-            .Sections(9).Stresses(2) = 1
-            .Sections(9).Stresses(3) = 1.25
-            .Sections(9).Stresses(4) = 1.25
-            .Sections(9).Stresses(5) = 1
-            .Sections(9).Stresses(6) = 1
-            .Sections(9).Weights(1) = 1
-            .Sections(9).Weights(2) = 1
-            .Sections(9).Weights(3) = 1
-            .Sections(9).Weights(4) = 1
+            .Layers(9).Strains(1) = 1
+            .Layers(9).Strains(2) = 1
+            .Layers(9).Strains(3) = 1
+            .Layers(9).Strains(4) = 1.3
+            .Layers(9).Strains(5) = 1.3
+            .Layers(9).Strains(6) = 1.3
+            .Layers(9).Strains(7) = 1.3
+            .Layers(9).Strains(8) = 0
+            .Layers(9).Strains(9) = 0
+            .Layers(9).Strains(10) = 0
+            .Layers(9).Strains(11) = 1.3
+            .Layers(9).Strains(12) = 0
+            .Layers(9).Strains(13) = 1.3
+            .Layers(9).Stresses(1) = 1
+            .Layers(9).Stresses(2) = 1
+            .Layers(9).Stresses(3) = 1.25
+            .Layers(9).Stresses(4) = 1.25
+            .Layers(9).Stresses(5) = 1
+            .Layers(9).Stresses(6) = 1
+            .Layers(9).Weights(1) = 1
+            .Layers(9).Weights(2) = 1
+            .Layers(9).Weights(3) = 1
+            .Layers(9).Weights(4) = 1
 
-            .Sections(10).Strains(1) = 0.9
-            .Sections(10).Strains(2) = 1.1
-            .Sections(10).Strains(3) = 0
-            .Sections(10).Strains(4) = 0
-            .Sections(10).Strains(5) = 1.5
-            .Sections(10).Strains(6) = 1.5
-            .Sections(10).Strains(7) = 0
-            .Sections(10).Strains(8) = 0
-            .Sections(10).Strains(9) = 0
-            .Sections(10).Strains(10) = 0
-            .Sections(10).Strains(11) = 1.3
-            .Sections(10).Strains(12) = 1.5
-            .Sections(10).Strains(13) = 0
-            .Sections(10).Stresses(1) = 1
-            .Sections(10).Stresses(2) = 1
-            .Sections(10).Stresses(3) = 1.25
-            .Sections(10).Stresses(4) = 1.25
-            .Sections(10).Stresses(5) = 1
-            .Sections(10).Stresses(6) = 1
-            .Sections(10).Weights(1) = 1
-            .Sections(10).Weights(2) = 1
-            .Sections(10).Weights(3) = 1
-            .Sections(10).Weights(4) = 1
+            .Layers(10).Strains(1) = 0.9
+            .Layers(10).Strains(2) = 1.1
+            .Layers(10).Strains(3) = 0
+            .Layers(10).Strains(4) = 0
+            .Layers(10).Strains(5) = 1.5
+            .Layers(10).Strains(6) = 1.5
+            .Layers(10).Strains(7) = 0
+            .Layers(10).Strains(8) = 0
+            .Layers(10).Strains(9) = 0
+            .Layers(10).Strains(10) = 0
+            .Layers(10).Strains(11) = 1.3
+            .Layers(10).Strains(12) = 1.5
+            .Layers(10).Strains(13) = 0
+            .Layers(10).Stresses(1) = 1
+            .Layers(10).Stresses(2) = 1
+            .Layers(10).Stresses(3) = 1.25
+            .Layers(10).Stresses(4) = 1.25
+            .Layers(10).Stresses(5) = 1
+            .Layers(10).Stresses(6) = 1
+            .Layers(10).Weights(1) = 1
+            .Layers(10).Weights(2) = 1
+            .Layers(10).Weights(3) = 1
+            .Layers(10).Weights(4) = 1
 
             ' After this call Sections(n).LayerNumber equals n for n from 1 to 10.
-            .Sections(1).LayerNumber = 1
-            .Sections(2).LayerNumber = 2
-            .Sections(3).LayerNumber = 3
-            .Sections(4).LayerNumber = 4
-            .Sections(5).LayerNumber = 5
-            .Sections(6).LayerNumber = 6
-            .Sections(7).LayerNumber = 7
-            .Sections(8).LayerNumber = 8
-            .Sections(9).LayerNumber = 9
-            .Sections(10).LayerNumber = 10
+            .Layers(1).LayerNumber = 1
+            .Layers(2).LayerNumber = 2
+            .Layers(3).LayerNumber = 3
+            .Layers(4).LayerNumber = 4
+            .Layers(5).LayerNumber = 5
+            .Layers(6).LayerNumber = 6
+            .Layers(7).LayerNumber = 7
+            .Layers(8).LayerNumber = 8
+            .Layers(9).LayerNumber = 9
+            .Layers(10).LayerNumber = 10
 
         End With
 
@@ -1006,6 +1006,14 @@ Module ReportUtilities
         Chart
         Note
         Logo
+        Top
+        Bottom
+        Front
+        Back
+        Left
+        Right
+        Isometric
+        Landscape
 
     End Enum
     Public Enum PageEdge
@@ -1046,6 +1054,10 @@ Module ReportUtilities
         Low
         Medium
         High
+        Pan
+        Third
+        ZoomReal
+        ZoomMovimento
     End Enum
 
 End Module

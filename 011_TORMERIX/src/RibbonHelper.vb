@@ -13,8 +13,8 @@ Module RibbonHelper
         ' Each pass removes page 0, so the loop ends only when RemoveTabPage shrinks the
         ' collection.
         Do While GetTabCount() > 0
-            Dim objForm As MainForm2 = ModuleAccessors.Forms.ErrorWindow
-            objForm.RemoveTabPage(ModuleAccessors.Forms.ErrorWindow.FirstTabControl.TabPages.Item(0).Name)
+            Dim objForm As MainForm2 = My.Forms.MainForm2
+            objForm.RemoveTabPage(My.Forms.MainForm2.FirstTabControl.TabPages.Item(0).Name)
         Loop
 
     End Sub
@@ -26,7 +26,7 @@ Module RibbonHelper
 
         ' The loop is 1-based, so i - 1 is the page index.
         For i = 1 To GetTabCount()
-            Dim objControl As UserControl = FindTabControl(ModuleAccessors.Forms.ErrorWindow.FirstTabControl.TabPages.Item(i - 1).Name)
+            Dim objControl As UserControl = FindTabControl(My.Forms.MainForm2.FirstTabControl.TabPages.Item(i - 1).Name)
             objControl.Update()
         Next
 
@@ -35,7 +35,7 @@ Module RibbonHelper
 
     Function GetTabCount() As Integer
 
-        Return ModuleAccessors.Forms.ErrorWindow.FirstTabControl.TabPages.Count
+        Return My.Forms.MainForm2.FirstTabControl.TabPages.Count
 
     End Function
 
@@ -44,8 +44,8 @@ Module RibbonHelper
         Dim i As Integer
 
 
-        For i = 1 To ModuleAccessors.Forms.ErrorWindow.FirstTabControl.TabPages.Count
-            Dim objTabPage As TabPage = ModuleAccessors.Forms.ErrorWindow.FirstTabControl.TabPages.Item(i - 1)
+        For i = 1 To My.Forms.MainForm2.FirstTabControl.TabPages.Count
+            Dim objTabPage As TabPage = My.Forms.MainForm2.FirstTabControl.TabPages.Item(i - 1)
             If (objTabPage.Name = cvf) Then
                 ' The page's first control is the one returned. CType throws InvalidCastException
                 ' if it is not a UserControl.
@@ -188,7 +188,7 @@ Module RibbonHelper
 
     Public Function GetRibbon() As C1Ribbon
 
-        Return CType(ModuleAccessors.Forms.ErrorWindow.GetRibbon(), C1Ribbon)
+        Return CType(My.Forms.MainForm2.GetRibbon(), C1Ribbon)
 
     End Function
 
@@ -269,7 +269,7 @@ Module RibbonHelper
 
                 Else
 
-                    If UBound(ReportUtilities.ProjectInfo.bjb.bis) = 0 Or ReportUtilities.SlopeData.bkd = 0 Then
+                    If UBound(ReportUtilities.ProjectInfo.Surface.Points) = 0 Or ReportUtilities.SlopeData.bkd = 0 Then
                         codiceErrore = 0
                     End If
 

@@ -101,15 +101,15 @@ Friend Module SectionReport
             firstWidth = 0
             totalDepth = 0
 
-            ' partialDepth sums bhz over the first surface.bit entries, and totalDepth sums it
+            ' partialDepth sums bhz over the first surface.PointCount entries, and totalDepth sums it
             ' over all of them.
             For k = 1 To UBound(surface.Points)
-                If k <= surface.bit Then partialDepth = partialDepth + surface.Points(k).bim.bhz
-                totalDepth = totalDepth + surface.Points(k).bim.bhz
+                If k <= surface.PointCount Then partialDepth = partialDepth + surface.Points(k).Segment.bhz
+                totalDepth = totalDepth + surface.Points(k).Segment.bhz
             Next k
 
             ' surface.Points must hold at least index 1, otherwise this read fails.
-            firstWidth = surface.Points(1).bim.bhy * surface.Points(1).bik
+            firstWidth = surface.Points(1).Segment.bhy * surface.Points(1).bik
             pointCount = 4
 
             ReDim outlineX(pointCount)
@@ -120,8 +120,8 @@ Friend Module SectionReport
             ' With a single entry both edges keep their initial 0, so edgeShift is 0 and points 1
             ' and 2 share the same x.
             If UBound(surface.Points) > 1 Then
-                secondEdge = ReportUtilities.ProjectInfo.bjb.Points(2).bil + ReportUtilities.ProjectInfo.bjb.Points(2).bik * ReportUtilities.ProjectInfo.bjb.Points(2).bim.bhy
-                firstEdge = ReportUtilities.ProjectInfo.bjb.Points(1).bil + ReportUtilities.ProjectInfo.bjb.Points(1).bik * ReportUtilities.ProjectInfo.bjb.Points(1).bim.bhy
+                secondEdge = ReportUtilities.ProjectInfo.Surface.Points(2).bil + ReportUtilities.ProjectInfo.Surface.Points(2).bik * ReportUtilities.ProjectInfo.Surface.Points(2).Segment.bhy
+                firstEdge = ReportUtilities.ProjectInfo.Surface.Points(1).bil + ReportUtilities.ProjectInfo.Surface.Points(1).bik * ReportUtilities.ProjectInfo.Surface.Points(1).Segment.bhy
             End If
             edgeShift = secondEdge - firstEdge
 
@@ -140,15 +140,15 @@ Friend Module SectionReport
 
         With FrameSolver.Model
             ' If the model has no beams, all eight size values stay 0 and are written as 0.
-            If UBound(.Beams) > 0 Then
-                maxLength1 = .Beams(1).baj
-                maxHeight1 = .Beams(1).bak
-                minLength1 = .Beams(1).bam
-                minHeight1 = .Beams(1).bal
-                maxLength2 = .Beams(2).baj
-                maxHeight2 = .Beams(2).bak
-                minLength2 = .Beams(2).bam
-                minHeight2 = .Beams(2).bal
+            If UBound(.Records) > 0 Then
+                maxLength1 = .Records(1).baj
+                maxHeight1 = .Records(1).bak
+                minLength1 = .Records(1).bam
+                minHeight1 = .Records(1).bal
+                maxLength2 = .Records(2).baj
+                maxHeight2 = .Records(2).bak
+                minLength2 = .Records(2).bam
+                minHeight2 = .Records(2).bal
             End If
             modelLength = .Length
             modelWidth = .Width

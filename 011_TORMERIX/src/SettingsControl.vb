@@ -244,7 +244,7 @@ Friend Class SettingsControl
     Private Sub OkButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
         ' ApplyChanges ignores its arguments, so Nothing is passed.
         ApplyChanges(Nothing, Nothing)
-        My.Forms.Console.WriteMessage("...")
+        My.Forms.MainForm2.ClosePanel("...")
     End Sub
 
     Private Sub ProfileGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ProfileGrid.KeyDown

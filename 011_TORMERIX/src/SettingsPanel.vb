@@ -37,7 +37,7 @@ Partial Friend Class SettingsPanel
         ' HandleSearch ignores sender and e, so passing Nothing runs the same search, grid and
         ' ribbon steps as ThirdButton.
         HandleSearch(Nothing, Nothing)
-        ModuleAccessors.Forms.Console.AppendLine(ResourceStrings.LookupString(61563))
+        My.Forms.MainForm2.ClosePanel(ResourceStrings.LookupString(61563))
     End Sub
 
 End Class

@@ -27,7 +27,7 @@ Partial Friend Class SettingsPanel2
         ' This counts parts only, so "a*b" passes. The button is enabled here but never disabled.
         hasOptions = ReportUtilities.AppSettings.OptionValues.Split(New Char() {"*"c}).Length >= 2
         If hasOptions Then
-            ModuleAccessors.Forms.Console.StartButton.Enabled = True
+            My.Forms.MainForm2.StartButton.Enabled = True
         End If
 
         ReportUtilities.ShowGrid = True
@@ -85,12 +85,12 @@ Partial Friend Class SettingsPanel2
     Private Sub CancelButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton.Click
         ' Passes Nothing because SaveButton_Click never reads its arguments.
         SaveButton_Click(Nothing, Nothing)
-        ModuleAccessors.Forms.Console.RunCommand(ResourceStrings.LookupString(57383))
+        My.Forms.MainForm2.ClosePanel(ResourceStrings.LookupString(57383))
     End Sub
 
     Private Sub BrowseButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles BrowseButton.Click
         Call SaveSettings()
-        ModuleAccessors.Forms.Console.ApplySettings()
+        RibbonHelper.UpdateAllTabs()
     End Sub
 
     Private Sub UseDefaultsCheck_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles UseDefaultsCheck.CheckedChanged
