@@ -649,7 +649,7 @@ Partial Friend Class FormOutput
 
     End Sub
 
-    Private Sub ExecuteRibbon(ByVal sender As System.Object, ByVal e As C1.Win.C1Command.ClickEventArgs) Handles C1Command8.Click, C1CommandRight.Click, C1CommandLeft.Click, C1CommandItalic.Click, C1CommandCenter.Click, C1CommandBold.Click, C1CommandControl2.Click, C1CommandControl1.Click
+    Private Sub ExecuteRibbon(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1Command8.Click, C1CommandRight.Click, C1CommandLeft.Click, C1CommandItalic.Click, C1CommandCenter.Click, C1CommandBold.Click, C1CommandControl2.Click, C1CommandControl1.Click
         ' Items are told apart by name; those with a handler of their own are not listed. Saving,
         ' exporting and printing are not available in the DEMO, TRIAL and LITE versions.
         Select Case sender.Name

@@ -1,4 +1,5 @@
 Imports System.Drawing
+Imports System.Linq
 Imports System.IO
 Imports System.Windows.Forms
 Imports Dormeto.Report
@@ -19,6 +20,36 @@ Public Class ReportTests
     Private Shared Function Editor(ByVal r As ClassPrintReport) As FormOutput
         Return DirectCast(r.getTxTextControl().FindForm(), FormOutput)
     End Function
+
+    ''' <summary>Answers the modal windows the editor opens next, one action for each window in turn.</summary>
+    Private Shared Function Rispondi(ParamArray azioni As Action(Of Form)()) As Timer
+        Dim n As Integer = 0, ultima As Form = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso x IsNot ultima)
+                               If d Is Nothing Then Return
+                               ultima = d
+                               n += 1
+                               If n = azioni.Length Then t.Dispose()
+                               azioni(n - 1)(d)
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    Private Shared Function Controlli(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Controlli(x)))
+    End Function
+
+    ''' <summary>Types the name in a file dialog and confirms.</summary>
+    Private Shared Sub NomeFile(ByVal d As Form, ByVal nome As String)
+        Controlli(d).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = nome
+        d.AcceptButton.PerformClick()
+    End Sub
+
+    Private Shared Sub Premi(ByVal d As Form, ByVal testo As String)
+        Controlli(d).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = testo).PerformClick()
+    End Sub
 
     <Fact>
     Public Sub Job1_ReportFromCode_TextTablesImagesBookmarksIndex()
@@ -58,6 +89,140 @@ Public Class ReportTests
         Assert.Equal("Capitolo 1", albero.Nodes(0).Text)
         Assert.Equal("Paragrafo 1.1", albero.Nodes(0).Nodes(0).Text)
         r.closeForm()
+    End Sub
+
+    <Fact>
+    Public Sub Job2_TemplateFilledByFindAndReplace()
+        Dim modello As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".doc")
+        File.WriteAllText(modello, "{\rtf1\ansi{\fonttbl{\f0 Times New Roman;}}\f0\fs24 Relazione di [NOME] del [DATA]\par Luogo: [NOME]\par [TABELLA]\par Figura: [IMMAGINE]\par}")
+        Dim r As New ClassPrintReport()
+        r.LoadDoc(modello)
+        r.FindAndReplace("[NOME]", "Mario Rossi", True)
+        r.FindAndReplace("[DATA]", "1 marzo")
+        r.FindAndReplaceTale("[TABELLA]", {{"Strato", "Vs"}, {"1", "180"}}, Allinea(2, 2), Color.LightGray, Color.Black, Color.White, Color.Black, True)
+        r.FindAndReplaceImage("[IMMAGINE]", New Bitmap(80, 60))
+
+        Dim tx = r.getTxTextControl()
+        Assert.StartsWith("Relazione di Mario Rossi del 1 marzo" & vbLf & "Luogo: Mario Rossi" & vbLf, tx.Text)
+        Assert.DoesNotContain("[", tx.Text)
+        Assert.Equal(1, tx.Tables.Count)
+        Assert.Equal("180", tx.Tables.GetItem(11).Cells.GetItem(2, 2).Text)
+        Assert.Equal(1, tx.Images.Count)
+        r.closeForm()
+        File.Delete(modello)
+    End Sub
+
+    <Fact>
+    Public Sub Job3_Editor_SaveNewOpenAndCloseAskingToSave()
+        ClassPrintReport.DEMO = False
+        Dim nome As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".rtf")
+        Dim r As New ClassPrintReport()
+        r.Write("Relazione geotecnica" & vbNewLine, ClassPrintReport.EnumAlign.Left, True)
+        r.showForm(FormWindowState.Normal)
+        Dim f = Editor(r)
+        Rispondi(Sub(d) NomeFile(d, nome))
+        f.RibbonButtonSalvaConNome.PerformClick()
+        Assert.StartsWith("{\rtf", File.ReadAllText(nome))
+        f.RibbonButtonNuovo.PerformClick()
+        Assert.Equal("", f.TextControl1.Text.Trim())
+        Rispondi(Sub(d) Premi(d, "No"), Sub(d) NomeFile(d, nome))
+        f.RibbonButtonApri.PerformClick()
+        Assert.StartsWith("Relazione geotecnica", f.TextControl1.Text)
+        f.TextControl1.Selection.Text = "Bozza: "
+        Rispondi(Sub(d) Premi(d, "Cancel"))
+        f.Close()
+        Assert.True(f.Visible)
+        Rispondi(Sub(d) Premi(d, "No"))
+        f.Close()
+        Assert.True(ClassPrintReport.IsClosed)
+        File.Delete(nome)
+        ClassPrintReport.DEMO = True
+    End Sub
+
+    <Fact>
+    Public Sub Job3_Editor_FormatFindInsertBookmarksZoomAndViews()
+        Dim r As New ClassPrintReport()
+        r.Write("Premessa" & vbNewLine, ClassPrintReport.EnumAlign.Left)
+        r.InsertBookMark("Capitolo 1")
+        r.Write("Testo di prova" & vbNewLine, ClassPrintReport.EnumAlign.Left)
+        r.Stampa()
+        r.showForm(FormWindowState.Normal)
+        Dim f = Editor(r), tx = f.TextControl1
+        tx.Selection.Start = 0 : tx.Selection.Length = 5
+        f.ToggleBold.PerformClick()
+        f.ToggleTextCenter.PerformClick()
+        tx.Selection.Start = 2
+        Assert.True(tx.Selection.Bold)
+        Assert.Equal(TXTextControl.HorizontalAlignment.Center, tx.Selection.ParagraphFormat.Alignment)
+        f.RibbonMarginSup.Value = 3
+        Assert.Equal(118, CInt(tx.Sections.GetItem().Format.PageMargins.Top))
+
+        Rispondi(Sub(d)
+                     Dim testi = Controlli(d).OfType(Of TextBox)().ToArray()
+                     testi(0).Text = "prova" : testi(1).Text = "collaudo"
+                     Rispondi(Sub(m) Premi(m, "OK"))
+                     Premi(d, "Replace all")
+                     Premi(d, "Close")
+                 End Sub)
+        f.ButtonSostituisci.PerformClick()
+        Assert.Contains("Testo di collaudo", tx.Text)
+
+        Rispondi(Sub(d) d.Close())
+        f.ButtonIntestazionePiepagina.PerformClick()
+        Assert.NotNull(tx.Sections.GetItem().HeadersAndFooters.GetItem(TXTextControl.HeaderFooterType.Header))
+        tx.Selection.Start = tx.Text.Length - 1
+        Rispondi(Sub(d)
+                     Dim t = DirectCast(d, frmInsertTable)
+                     t.NumericRighe.Value = 3
+                     t.ButtonOK.PerformClick()
+                 End Sub)
+        f.RibbonInserisciTabella.PerformClick()
+        Assert.Equal(3, tx.Tables.GetItem(0).Rows.Count)
+
+        tx.Selection.Start = 0
+        f.ToolStripMenuItem1.PerformClick()
+        Dim segnalibri = Application.OpenForms.OfType(Of FormSegnalibri)().Single()
+        segnalibri.ListBoxSegnalibri.SelectedIndex = 0
+        segnalibri.ButtonVai.PerformClick()
+        segnalibri.Close()
+        Assert.Equal(tx.TextFields.Cast(Of TXTextControl.TextField)().Single().Start - 1, tx.Selection.Start)
+
+        f.RibbonZoomTracker.Value = 150
+        Assert.Equal(150, tx.ZoomFactor)
+        Assert.Equal("150%", f.RibbonLabelZoom.Text)
+        f.RibbonBozza.PerformClick()
+        Assert.Equal(TXTextControl.ViewMode.Normal, tx.ViewMode)
+        f.RibbonLayout.PerformClick()
+        Assert.Equal(TXTextControl.ViewMode.PageView, tx.ViewMode)
+        Rispondi(Sub(d) d.Close())
+        f.RibbonAnteprima.PerformClick()
+        ClassPrintReport.NonchiedereSalvataggio = True
+        r.closeForm()
+        ClassPrintReport.NonchiedereSalvataggio = False
+    End Sub
+
+    <Fact>
+    Public Sub Job4_DemoVersionNeitherSavesNorPrintsNorAsksToSave()
+        ClassPrintReport.DEMO = True
+        Dim r As New ClassPrintReport()
+        r.Write("Relazione" & vbNewLine, ClassPrintReport.EnumAlign.Left)
+        r.showForm(FormWindowState.Normal)
+        Dim f = Editor(r)
+        Dim aperte As Integer = 0
+        Using t = Rispondi(Sub(d)
+                               aperte += 1
+                               d.Close()
+                           End Sub)
+            f.RibbonButtonSalva.PerformClick()
+            f.RibbonPDF.PerformClick()
+            f.RibbonButtonStampa.PerformClick()
+            Assert.Equal("TRIAL", f.NotifyIcon1.BalloonTipTitle)
+            f.Close()
+            Application.DoEvents()
+        End Using
+        Assert.Equal(0, aperte)
+        Assert.False(f.Visible)
+        Assert.True(ClassPrintReport.IsClosed)
     End Sub
 
 End Class
