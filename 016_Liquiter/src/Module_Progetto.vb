@@ -12,7 +12,7 @@ Module Module_Progetto
     Private Iterator Function Campi() As IEnumerable(Of FieldInfo)
         For Each m In ModuliDati
             For Each f In m.GetFields(BindingFlags.Public Or BindingFlags.Static)
-                If Not f.IsLiteral AndAlso Not f.IsInitOnly AndAlso Not f.FieldType.Namespace = "LiquiterCore" AndAlso f.FieldType IsNot GetType(Object) Then Yield f
+                If Not f.IsLiteral AndAlso Not f.IsInitOnly AndAlso Not f.FieldType.Namespace = "LiquiterCore" Then Yield f
             Next
         Next
     End Function
@@ -72,6 +72,7 @@ Module Module_Progetto
                 If v Is Nothing Then Continue For
                 w.WriteStartElement("Campo")
                 w.WriteAttributeString("Nome", f.DeclaringType.Name & "." & f.Name)
+                If f.FieldType Is GetType(Object) Then w.WriteAttributeString("Tipo", v.GetType().FullName)
                 Scrivi(w, v)
                 w.WriteEndElement()
             Next
@@ -91,7 +92,8 @@ Module Module_Progetto
         For Each f In Campi()
             Dim n As XmlNode = Nothing
             If nodi.TryGetValue(f.DeclaringType.Name & "." & f.Name, n) Then
-                f.SetValue(Nothing, Leggi(n, f.FieldType))
+                Dim tipo = If(f.FieldType Is GetType(Object) AndAlso n.Attributes("Tipo") IsNot Nothing, Type.GetType(n.Attributes("Tipo").Value), f.FieldType)
+                f.SetValue(Nothing, Leggi(n, tipo))
             End If
         Next
         NomeProgetto = FileName

@@ -20,7 +20,7 @@ Public Class LiquiterTests
         s.gr1(1, 5) = "18" : s.gr1(1, 6) = "20" : s.gr1(1, 7) = "10"
         s.gr1(1, 9) = "3000" : s.gr1(1, 10) = "30" : s.gr1(1, 11) = "120"
         s.gr1(2, 4) = ""
-        Profonditafaldagenerale = 1 : Accelerazionemax = 0.25 : Magnitudo1 = 6.5 : FattoreSicurezzaNormativa = 1.25
+        Profonditafaldagenerale = 1.0 : Accelerazionemax = 0.25 : Magnitudo1 = 6.5 : FattoreSicurezzaNormativa = 1.25
         DatiGenerali_AccelerazioneBedRock = 0.25
         Return mdi
     End Function
@@ -115,11 +115,13 @@ Public Class LiquiterTests
         Dim nome = Path.Combine(Path.GetTempPath(), "liquiter-test.liq")
         SalvaProgetto(nome)
         NuovoProgetto()
+        Profonditafaldagenerale = 0 : Accelerazionemax = 0
         Assert.Equal(0, NstratiGenerale)
         ApriProgetto(nome, False)
         Assert.Equal(1, NstratiGenerale)
         Assert.Equal(10.0F, Strato(1).Numerocolpi)
         Assert.Equal(0.25F, Accelerazionemax)
+        Assert.Equal(1.0, CDbl(Profonditafaldagenerale))
         File.Delete(nome)
     End Sub
 
