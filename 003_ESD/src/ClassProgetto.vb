@@ -3,7 +3,7 @@
 ''' to and read from the project file; the result fields are not saved.
 ''' </summary>
 Public Class ClassProgetto
-    Public Property FileName As String
+    Public Property FileName As String = ""
     Public DatiGenerali As StructDatigenerali
     Public Geometria As StructGeometria
     Public Localizzazione As StructLocalizzazione

@@ -57,7 +57,7 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub MDI_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub MDI_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
 
         ' Choosing Cancel in the save prompt keeps the form open. Any other answer lets it close.
@@ -68,7 +68,7 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub Form2_Load(sender As Object, e As EventArgs)
+    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim checkResult As Short
         Dim checkFlag1 As Boolean
         Dim checkFlag2 As Boolean

@@ -441,6 +441,11 @@ Partial Public Class MDI
         ClassPub.ShowHelp(Me)
     End Sub
 
+    Private Sub RibbonButton1_Click(sender As Object, e As EventArgs) Handles RibbonButton1.Click
+        ' The errata corrige of the report is part of the program's guide.
+        ClassPub.ShowHelp(Me)
+    End Sub
+
     Private Sub ButtonInfoProgramma_Click(sender As System.Object, e As System.EventArgs) Handles ButtonInfoProgramma.Click
         ClassRegistrazione.LicenzaGPA_WP.ShowAbout(ClassRegistrazione.LicenzaGPA_WP, 1)
     End Sub

@@ -27,9 +27,9 @@ Module MLString
     ''' <param name="id">The string's ID.</param>
     Public Function ml_resource(ByVal id As Integer) As String
         ' The resource name is the prefix followed by the id, e.g. id 8 gives
-        ' "MultiLanguage.String8". A missing entry returns Nothing, and the lookup follows the
-        ' thread's CurrentUICulture.
-        Return _resourceManager.GetString("MultiLanguage.String" & id.ToString)
+        ' "MultiLanguage.String8". The table's texts are not in the project: a missing entry gives
+        ' back the id as text. The lookup follows the thread's CurrentUICulture.
+        Return If(_resourceManager.GetString("MultiLanguage.String" & id.ToString), id.ToString)
     End Function
 
 #End Region

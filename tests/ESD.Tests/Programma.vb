@@ -1,0 +1,85 @@
+Imports System.Reflection
+Imports ESD
+
+''' <summary>
+''' The program as Module_Main starts it (the update and licence objects), then its MDI shown
+''' unlicensed; message boxes are closed and their texts kept.
+''' </summary>
+Public Class Programma
+    Implements IDisposable
+
+    Public ReadOnly Mdi As MDI
+    Public ReadOnly Messaggi As New List(Of String)
+    Public ReadOnly Errori As New List(Of Exception)
+    Private ReadOnly _timer As New Timer With {.Interval = 100}
+
+    Public Sub New()
+        AddHandler _timer.Tick, AddressOf ChiudiMessaggi
+        ' As Module_Main: errors of the event handlers go to the program's handler.
+        AddHandler Application.ThreadException, AddressOf Errore
+        _timer.Start()
+        ClassPub.Aggiornamenti = New Class_Aggiornamenti("ESD", "Slope Design", 54)
+        ClassRegistrazione.LicenzaGPA_WP = New RenbeRel.Class_WPActivation
+        ClassRegistrazione.LicenzaGPA_WP.Init("54", "EN-US", ClassRegistrazione.URLPATH)
+        Mdi = New MDI()
+        Mdi.Show()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Closes every message box open now, keeping its text.</summary>
+    Private Sub ChiudiMessaggi(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            If campo IsNot Nothing Then
+                Messaggi.Add(CStr(campo.GetValue(f)))
+                f.DialogResult = DialogResult.No
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The MDI's open project.</summary>
+    Public ReadOnly Property Progetto As ClassProgetto
+        Get
+            Return CType(GetType(MDI).GetField("_currentProject", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Mdi), ClassProgetto)
+        End Get
+    End Property
+
+    ''' <summary>The user clicks tab i of the docking tab.</summary>
+    Public Sub Scheda(ByVal i As Integer)
+        Mdi.C1DockingTab1.SelectedIndex = i
+        Try
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Mdi.C1DockingTab1, {EventArgs.Empty})
+        Catch ex As TargetInvocationException
+            ' As in the program, an error of the handler goes to the thread's error handler.
+            Errori.Add(ex.InnerException)
+        End Try
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The user types a project: general data and the section of a 10 m embankment.</summary>
+    Public Sub ScriviProgetto()
+        With Mdi.UserControlDatiGenerali2
+            .TbAccMax.Text = "0.2" : .TbCoeffSiSmOrizz.Text = "0.1" : .TbCoeffSiSmaVert.Text = "0.05"
+            .TB_FS_SP.Text = "1.3" : .TB_FS_SV.Text = "1.3" : .TB_FS_SRS.Text = "1.2" : .TB_FS_SF.Text = "100"
+        End With
+        With Mdi.UserControlGeometria2
+            .TBRS.Text = "20" : .TBb1.Text = "6" : .TBH.Text = "10" : .TBFranco.Text = "2"
+            .TBAngoloMonte.Text = "30" : .TBAngoloValle.Text = "30" : .TBPianoCampagna.Text = "0"
+            .TBPUVSaturo.Text = "20" : .TBPUVAcqua.Text = "10" : .TBPUVAsciutto.Text = "18"
+            .TBFiCD.Text = "30" : .TBFiCU.Text = "25" : .TBCoesioneCD.Text = "0" : .TBCoesioneCU.Text = "0"
+            .TBPermeabilitaVert.Text = "0.0001" : .TBPermeabilitaOrizz.Text = "0.0001" : .TBCostanteBling.Text = "1"
+        End With
+    End Sub
+
+    Private Sub Errore(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        Errori.Add(e.Exception)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        RemoveHandler Application.ThreadException, AddressOf Errore
+        _timer.Stop()
+        Mdi.Dispose()
+        _timer.Dispose()
+    End Sub
+End Class
