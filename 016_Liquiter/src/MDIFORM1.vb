@@ -209,7 +209,13 @@ Public Class MDIFORM1
             Case "CEDIMENTI" : Mostra(Pagina_(Of FRM_CEDIMENTIPOSTSISMICI)())
             Case "LATERAL" : Mostra(Pagina_(Of FRM_LATERALSPREADING)())
             Case "INTERVENTI" : Mostra(Pagina_(Of FRM_INTERVENTI)())
-            Case "SISMICA" : My.Forms.FRM_SISMICA.Show(Me)
+            Case "SISMICA"
+                ' The method page shown hands its results to the check form; otherwise it opens empty.
+                If Attiva IsNot Nothing AndAlso Attiva.GetType().GetMethod("SISMICA_CARICADATI") IsNot Nothing Then
+                    Esegui(Attiva, "SISMICA_CARICADATI")
+                Else
+                    My.Forms.FRM_SISMICA.ShowDialog(Me)
+                End If
         End Select
     End Sub
 

@@ -108,6 +108,42 @@ Public Class LiquiterTests
         Assert.Equal(Liquiter.My.MyProject.Application.Info.Title, titolo)
     End Sub
 
+    ''' <summary>Closes the next modal window after reading it with leggi.</summary>
+    Private Shared Function AlProssimoDialogo(ByVal leggi As Action(Of Form)) As Timer
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal)
+                               If d Is Nothing Then Return
+                               t.Stop()
+                               leggi(d)
+                               d.Close()
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    <Fact>
+    Public Sub PostSisma_CedimentiEControlliSismica()
+        Dim mdi = Programma()
+        mdi.Comando("SEED")
+        mdi.FRM_SEMPL_SEED.PushButtonVerifica.PerformClick()
+        Dim esito As String = Nothing
+        Using AlProssimoDialogo(Sub(d) esito = CStr(CType(Membro(d, "fg2"), C1FlexGrid)(1, 8)))
+            mdi.Comando("SISMICA")
+        End Using
+        Assert.Equal("Ok", esito)
+
+        mdi.Comando("CEDIMENTI")
+        Dim c = Pagina(mdi)
+        Dim fg2 = CType(Membro(c, "Fg2"), C1FlexGrid)
+        fg2.SetData(1, 1, 1) : fg2(1, 3) = "60"
+        CType(Membro(c, "ComboBoxAutoreFS"), ComboBox).SelectedIndex = 0
+        CType(Membro(c, "PushButtonCalcola"), Button).PerformClick()
+        Dim fg3 = CType(Membro(c, "Fg3"), C1FlexGrid)
+        Assert.Equal("1.48", CStr(fg3(1, 4)))
+        Assert.True(ValR(CStr(fg3(1, 6))) > 0)
+    End Sub
+
     <Fact>
     Public Sub Progetto_SalvatoERiaperto_RiportaLaStratigrafia()
         Dim mdi = Programma()
