@@ -123,6 +123,11 @@ Public Class ReportTests
         Rispondi(Sub(d) NomeFile(d, nome))
         f.RibbonButtonSalvaConNome.PerformClick()
         Assert.StartsWith("{\rtf", File.ReadAllText(nome))
+        Rispondi(Sub(d) NomeFile(d, nome & ".pdf"))
+        f.RibbonPDF.PerformClick()
+        Assert.StartsWith("%PDF", File.ReadAllText(nome & ".pdf"))
+        Rispondi(Sub(d) d.Close())
+        f.RibbonButtonStampa.PerformClick()
         f.RibbonButtonNuovo.PerformClick()
         Assert.Equal("", f.TextControl1.Text.Trim())
         Rispondi(Sub(d) Premi(d, "No"), Sub(d) NomeFile(d, nome))
@@ -136,6 +141,7 @@ Public Class ReportTests
         f.Close()
         Assert.True(ClassPrintReport.IsClosed)
         File.Delete(nome)
+        File.Delete(nome & ".pdf")
         ClassPrintReport.DEMO = True
     End Sub
 
