@@ -2,24 +2,9 @@ using C1.Win.C1Chart;
 using C1.Win.C1FlexGrid;
 using C1.Win.C1Ribbon;
 using C1.Win.C1SuperTooltip;
-using ClassFFT;
-using ClassToSismica;
-using ConversioniSistemaRiferimento;
 using Data_Analysis;
-using GeoDropBox;
-using Dormeto.BLL;
-using Dormeto.Struct;
-using Dormeto.Struct.LIBZY;
-using Dormeto.Struct.LIBZY.SEG2;
 using Dormeto.Translation;
-using Dormeto.WebBrowser.ClassWebBrowser;
-using Dormeto.WebBrowser.FormWebBrowser;
-using DormetoLicence;
-using MathNet.Numerics.Tools;
 using Microsoft.Win32;
-using MyUtility;
-using SettingsXmlParser;
-using Stream;
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -27,10 +12,6 @@ using System.IO;
 using System.Linq;
 using System.Web;
 using System.Windows.Forms;
-using Tools;
-using UtilityAttivazione;
-using UtilitySito;
-using _3DInterpolation;
 
 namespace EasyRefract
 {

@@ -7,20 +7,14 @@ using System.Windows.Forms;
 using C1.Win.C1Command;
 using C1.Win.C1Ribbon;
 
-using RicercaOnde;
 //AGGIORNAMENTI
 using GeoDropBoxLogin;
 using Dormeto.xDirectCad;
-using Dormeto.xDirectCad.GCadPrint;
-using Dormeto.xDirectCad.GCadPrintEntities;
+using static Dormeto.xDirectCad.GCadPrint;
 using Dormeto.Report;
 using Dormeto.xDirectCad.DormeToCad;
-using Dormeto.xDirectCad.DormeToCad.Enums;
 using Dormeto.xDirectCad.DormeToCad.Objects;
-using Dormeto.xDirectCad.DormeToCad.Objects.ClassEnum;
-using Dormeto.xDirectCad.GPA;
-using Dormeto.xDirectCad.GPA.Entities;
-using Dormeto.xDirectCad.GPAHpa.Entities;
+using static Dormeto.xDirectCad.DormeToCad.Objects.ClassEnum;
 using System.Diagnostics;
 
 namespace EasyRefract
@@ -31,7 +25,14 @@ namespace EasyRefract
 		{
 			SEMIONDA = 0,
 			SEZIONE = 1,
-			DROMOCRONA = 2
+			DROMOCRONA = 2,
+			Dromo,
+			nessuno,
+			normale,
+			importazioneTracce,
+			inserisciRette,
+			spostaRette,
+			eliminaRette
 		}
 
 		private void ribbonColorPickerSemionda_Click(object sender, EventArgs e)
@@ -186,7 +187,7 @@ namespace EasyRefract
 
 		private void AxVDPro1_MouseDown(object sender, MouseEventArgs e)
 		{
-			GCadObjBase itemPremuto = userControl11.axVDPro1.ActiveDocument.GetEntityFromPoint(e.X, e.Y, EnumObjectType.OBJ_NULL);
+			GCadObjBase itemPremuto = userControl11.axVDPro1.ActiveDocument.GetEntityFromPoint(e.X, e.Y, EnumObjectType.EArc);
 			if (itemPremuto != null)
 			{
 				// Only a press on the caption entity starts a drag; presses on other entities

@@ -18,18 +18,11 @@ using C1.Win.C1Chart;
 using C1.Win.C1Chart3D;
 using C1.Win.C1FlexGrid;
 using C1.Win.C1Input;
-using Dormeto.GlobalData;
 using Dormeto.Report;
-using Dormeto.Setting;
 using Dormeto.Translation;
-using static Dormeto.Files.Irac;
-using TranslationLanguages = Dormeto.Translation.TranslationLanguages;
 
 using TXTextControl;
 
-using Interp3D;
-using Dormeto.Grafica;
-using static Filtri.CalcoliFiltri;
 
 namespace EasyRefract
 {

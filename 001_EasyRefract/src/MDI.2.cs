@@ -1,17 +1,11 @@
 using C1.Win.C1Ribbon;
-using ClassCalcoli;
-using ClassCartografia;
-using ClassParallelogram;
-using ClassUtilityNP;
-using DBManager;
-using DbTresureInfo;
 using FileStandard;
+using SEG1 = FileStandard.SEG1;
+using SEG2 = FileStandard.SEG2;
+using SEGY = FileStandard.SEGY;
+using SU = FileStandard.SU;
+using Ambrogeo = FileStandard.Ambrogeo;
 using FileStandard.SEG2;
-using Dormeto.WebManager;
-using DormetoLogin;
-using NuovoFormatoProgetto;
-using ScintaModelN;
-using SubStratigrafiaSismica;
 using System;
 using System.Collections.Generic;
 using System.Diagnostics;
@@ -23,7 +17,6 @@ using System.Linq;
 using System.Threading;
 using System.Windows.Forms;
 using System.Xml.Serialization;
-using TreeViewLib;
 
 namespace EasyRefract
 {

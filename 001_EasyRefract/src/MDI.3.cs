@@ -1,6 +1,6 @@
 using Dormeto.xDirectCad;
-using Dormeto.xDirectCad.GCadPrint;
-using Dormeto.xDirectCad.PrintValues;
+using static Dormeto.xDirectCad.GCadPrint;
+using static Dormeto.xDirectCad.PrintValues;
 using System;
 using System.Collections.Generic;
 using System.Collections.Specialized;
@@ -255,7 +255,7 @@ namespace EasyRefract
                                     if (ClassOpzioniDisegno.Istanza().DromocroneTraslate)
                                         c = Color.FromArgb(80, (int)c.R, (int)c.G, (int)c.B);
                                     serie.SymbolStyle.Color = c;
-                                    Double v2 = ClassOpzioniDisegno.Istanza().Velocita;
+                                    bool v2 = ClassOpzioniDisegno.Istanza().Velocita;
                                 }
                             }
                         }
@@ -630,7 +630,7 @@ namespace EasyRefract
                 RibbonLabelVersione.Text = "";
                 RibbonButtonAggiornamento.Text = "";
                 // Print defaults: current language, metres, scale range 0..100, fit to frame.
-                printSettings = new GCadPrintSettings(ClassTranslate.Translate().CurrentLanguage, DrawMeasureUnits.m, 0f, 100f, DrawingPosition.FitToFrame, 1, 1f);
+                printSettings = new GCadPrintSettings(ClassTranslate.Translate().CurrentLanguage, DrawMeasureUnits.METERS, 0f, 100f, DrawingPosition.CENTER, 1, 1f);
                 ClassBarraNavigazione.Setup(this, Program.HelpFile);
                 ribbonTextBox1.TextChanged += ClassBarraNavigazione.textBox_TextChanged;
                 ribbonTextBox1.KeyPress += ClassBarraNavigazione.textBox_KeyPress;
@@ -676,7 +676,7 @@ namespace EasyRefract
                     {
                         System.IO.FileInfo fi = new System.IO.FileInfo(Program.cArgs[0]);
                         if (fi.Extension.ToUpper().Contains(".RFT"))
-                            Open(Program.cArgs[0]);
+                            Open(Program.cArgs[0], "");
                     }
                     catch (Exception)
                     {
@@ -686,7 +686,7 @@ namespace EasyRefract
                 {
                    // With no file argument, demo builds open the bundled example project.
                    if (ClassRegistrazione.VersionWP() == ClassRegistrazione.EVersion.DEMO)
-                        Open(System.Windows.Forms.Application.StartupPath + "\\Examples\\DefaultExample.rft");
+                        Open(System.Windows.Forms.Application.StartupPath + "\\Examples\\DefaultExample.rft", "");
                 }
                 ribbonButtonCSV.Click += ribbonButtonEsportaCSV_Click;
                 ((Control)userControl11.axVDPro1).MouseDown += AxVDPro1_MouseDown;

@@ -3,24 +3,13 @@ using System.Collections.Generic;
 using System.Drawing;
 using System.IO;
 using System.Windows.Forms;
-using Dormeto.ClassGDB;
-using Dormeto.GIS.Geometries;
-using Dormeto.MathNet;
 using C1.Win.C1Chart;
 using C1.Win.C1List;
-using Dormeto.Plot.Interp;
-using Dormeto.Plot.Interp.Konturen;
 using Dormeto.WebBrowser;
-using Dormeto.Registrazione;
-using GeoDropBox;
 using System.Linq;
 using C1.Util.Licensing;
-using Dormeto.Plot.Interp.Triangulation;
-using Dormeto.Plot.Interp.Colormaps;
 using FileStandard.SEG2;
-using ProtocolloLicensing;
 using C1.Win.C1Ribbon;
-using FFT;
 
 namespace EasyRefract
 {
@@ -181,7 +170,7 @@ namespace EasyRefract
 
                     // The reference point is converted to UTM, then shifted east by the point's
                     // distance along the line.
-                    new ConversioniSysRiferimento.Class1().LLtoUTM(23, lat, lon, ref y, ref x, ref fuso);
+                    new ConversioniSysRiferimento.GeoConverter().LLtoUTM(23, lat, lon, ref y, ref x, ref fuso);
 
 
                     x += vetX[indBattuta - 1];//L'asse x dei profili sismici parte da o)

@@ -15,29 +15,13 @@ using					  C1.Framework;
 using C1.Win.C1Themes;
 using C1.Win.C1Ribbon.Localization;
 using C1.Win.C1Chart3D;
-using  Dormeto.clsRipres;
-using Dormeto.clsDxf4;
-using Dormeto.clsPolyLine;
-using Dormeto.WPNet20;
-using Dormeto.clsConnClause;
-using GeoDASRipres;
 using Microsoft.VisualBasic.FileIO;
 using Data_Analysis;
 using FileStandard.SEG2;
-using Dormeto.Translator11;
  
 
- using Dormeto.clsApplicationBase.NuGet;
 using TXTextControl;
-using Dormeto.SendMail;
-using Dormeto.LangRes;
-using Dormeto.WebService;
 using Dormeto.WebBrowser;
-using Dormeto.InternetConnection;
-using Dormeto.UserRegistry;
-using Dormeto.clsDropboxIntegration;
-using Dormeto.clsLog;
-using Dormeto.CAD10.clsCad10;
 using System.Net.NetworkInformation;
 
 
@@ -662,7 +646,7 @@ private void button2_Click(object sender, EventArgs e)
 				resetComboBattute();
 				setMinMax();
 				DisegnaDromocrone();
-				if (ClassPub.Progetto.TipoOnde == ETipoOnda.Diretta)
+				if (ClassPub.Progetto.TipoOnde == ETipoOnde.VP)
 				{
 					ribbonComboBoxTipoOnde.SelectedIndex = 0;
 				}

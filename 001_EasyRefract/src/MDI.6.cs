@@ -12,22 +12,12 @@ using C1.Win.C1Chart;
 using C1.Win.C1Input;
 using C1.Win.C1Themes;
 using C1.Framework; 
-using GeoDropbox;
-using Dropbox.Api;
-using Dropbox.Api.Files;
 using System.Diagnostics.CodeAnalysis;
 using Dormeto.WebBrowser;
-using Dormeto.Window;
-using GeoDropbox.SharingRm;
-using Dormeto.Chart3D;
 using System.Linq;  
 using FileStandard.SEG2;
-using Dormeto.Report.Utility;
 using Dormeto.Report;
-using Dormeto.Bento; 
 
-using Dormeto.Window.Utility;
-using GeoZip = Dormeto.Zip;
 
 namespace EasyRefract
 {
@@ -745,7 +735,7 @@ namespace EasyRefract
             _durataFinestraAutopick = 0.02;
             ribbonTextBoxTmaxPick.Text = (_tMaxAutopick * 1000.0).ToString("0.0");
             ribbonTextBoxLarghezzaFinestraPick.Text = (_durataFinestraAutopick * 1000).ToString("0.0");
-            if (ClassPub.Progetto.TipoOnde == ETipoOnde.P)
+            if (ClassPub.Progetto.TipoOnde == ETipoOnde.VP)
                 ribbonComboBoxTipoOnde.SelectedIndex = 0;
             else
                 ribbonComboBoxTipoOnde.SelectedIndex = 1;
@@ -818,7 +808,7 @@ namespace EasyRefract
                 ribbonComboBoxEvidenziaOnda.SelectedIndex = 0;
             if (ClassOpzioniDisegno.Istanza().EvidenziaOnda == EEvidenziaOnda.Negativa)
                 ribbonComboBoxEvidenziaOnda.SelectedIndex = 1;
-            if (ClassOpzioniDisegno.Istanza().EvidenziaOnda == EEvidenziaOnda.No)
+            if (ClassOpzioniDisegno.Istanza().EvidenziaOnda == EEvidenziaOnda.Nessuna)
                 ribbonComboBoxEvidenziaOnda.SelectedIndex = 2;
         }
         #endregion

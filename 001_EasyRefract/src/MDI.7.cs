@@ -4,14 +4,9 @@ using System.Drawing;
 using System.Drawing.Imaging;
 using System.Windows.Forms;
 using Dormeto.Report;
-using XDirectCad;
 using Dormeto.Translation;
-using EasyRefract.Panel;
 using System.Collections.Generic;
 using Dormeto;
-using Dormeto.Web.Messages;
-using GeoDropBox;
-using Dormeto.License;
 
 namespace EasyRefract
 {
@@ -439,10 +434,10 @@ namespace EasyRefract
 						c1FlexGridModuli.SetCellStyle(2, n, styleNormale);
 					}
 					double Vp, Vs;
-					// The layer velocity is treated as Vp when TipoOnde is GRM. Otherwise it is
+					// The layer velocity is treated as Vp for P waves. Otherwise it is
 					// treated as Vs, and the other wave speed is derived through the Poisson
 					// ratio.
-					if (ClassPub.Progetto.TipoOnde == ETipoElaborazione.GRM)
+					if (ClassPub.Progetto.TipoOnde == ETipoOnde.VP)
 					{
 						Vp = dVelocitaPrimoStrato;
 						Vs = ClassPub.Progetto.ParametriTerreno.Vs(dVelocitaPrimoStrato, ClassPub.Progetto.stratiGRM[(int)iStr].Poisson);

@@ -251,7 +251,7 @@ namespace EasyRefract
 				{
 					if (i != j && ClassPub.Progetto.pick[i].PosizioneSorgente == ClassPub.Progetto.pick[j].PosizioneSorgente)
 					{
-						MessageBox.Show(this.Lr(5062, "L'input dei dati non è corretto.") + " " + this.Lr(5069, "Verificare la posizione delle sorgenti."), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+						MessageBox.Show(Lr(5062, "L'input dei dati non è corretto.") + " " + Lr(5069, "Verificare la posizione delle sorgenti."), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
 						return;
 					}
 				}
@@ -424,21 +424,21 @@ namespace EasyRefract
 				}
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				classPrintReport.InserisciInterruzionePagina();
-				classPrintReport.Write(this.Lr(501, "Dati generali") + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
-				classPrintReport.InsertBookMark(this.Lr(501, "Dati generali"), true);
+				classPrintReport.Write(Lr(501, "Dati generali") + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
+				classPrintReport.InsertBookMark(Lr(501, "Dati generali"), true);
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				classPrintReport.setTabs(3.0, 4.0, 5.0, 6.0, TXTextControl.TabType.LeftTab, TXTextControl.TabType.LeftTab, TXTextControl.TabType.LeftTab, TXTextControl.TabType.LeftTab);
 				string text = "";
-				text += this.CombineString(this.Lr(900, "Descrizione"), ClassPub.Progetto.Descrizione, "", true);
-				text += this.CombineString(this.Lr(2716, "Committente"), ClassPub.Progetto.Committente, "", true);
-				text += this.CombineString(this.Lr(2721, "Zona"), ClassPub.Progetto.Cantiere, "", true);
-				text += this.CombineString(this.Lr(2719, "Operatore"), ClassPub.Progetto.Operatore, "", true);
-				text += this.CombineString(this.Lr(2720, "Responsabile"), ClassPub.Progetto.Responsabile, "", true);
-				text += this.CombineString(this.Lr(2722, "Data"), ClassPub.Progetto.Data.ToString("dd/MM/yyyy"), "", true);
-				text += this.CombineString(this.Lr(2703, "Via"), ClassPub.Progetto.Via, "", true);
-				text += this.CombineString(this.Lr(2723, "Latitudine"), ClassPub.Progetto.Latitudine, "°", true);
-				text += this.CombineString(this.Lr(2724, "Longitutine"), ClassPub.Progetto.Longitudine, "°", true);
-				text += this.CombineString(this.Lr(2813, "Altitudine"), ClassPub.Progetto.Altitudine, "m", true);
+				text += this.CombineString(Lr(900, "Descrizione"), ClassPub.Progetto.Descrizione, "", true);
+				text += this.CombineString(Lr(2716, "Committente"), ClassPub.Progetto.Committente, "", true);
+				text += this.CombineString(Lr(2721, "Zona"), ClassPub.Progetto.Cantiere, "", true);
+				text += this.CombineString(Lr(2719, "Operatore"), ClassPub.Progetto.Operatore, "", true);
+				text += this.CombineString(Lr(2720, "Responsabile"), ClassPub.Progetto.Responsabile, "", true);
+				text += this.CombineString(Lr(2722, "Data"), ClassPub.Progetto.Data.ToString("dd/MM/yyyy"), "", true);
+				text += this.CombineString(Lr(2703, "Via"), ClassPub.Progetto.Via, "", true);
+				text += this.CombineString(Lr(2723, "Latitudine"), ClassPub.Progetto.Latitudine, "°", true);
+				text += this.CombineString(Lr(2724, "Longitutine"), ClassPub.Progetto.Longitudine, "°", true);
+				text += this.CombineString(Lr(2813, "Altitudine"), ClassPub.Progetto.Altitudine, "m", true);
 				classPrintReport.Write(text, ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				Bitmap bitmap = null;
 				bitmap = ClassPub.Progetto.LocalizationImage;
@@ -449,8 +449,8 @@ namespace EasyRefract
 				}
 				Application.DoEvents();
 				classPrintReport.InserisciInterruzionePagina();
-				classPrintReport.Write(this.Lr(5070, "Geometria geofoni") + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
-				classPrintReport.InsertBookMark(this.Lr(5070, "Geometria geofoni"), true);
+				classPrintReport.Write(Lr(5070, "Geometria geofoni") + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
+				classPrintReport.InsertBookMark(Lr(5070, "Geometria geofoni"), true);
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				double[] positionsX = ClassPub.Progetto.PosizioniXGeofoni;
 				double[] positionsZ = ClassPub.Progetto.PosizioniZGeofoni;
@@ -460,9 +460,9 @@ namespace EasyRefract
 				ClassPrintReport.EnumAlign[,] array = new ClassPrintReport.EnumAlign[positionsX.Length + 1, 3];
 				text2[0, 0] = "";
 				array[0, 0] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
-				text2[0, 1] = this.Lr(5042, "Posizione") + " X \r\n [m]";
+				text2[0, 1] = Lr(5042, "Posizione") + " X \r\n [m]";
 				array[0, 1] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
-				text2[0, 2] = this.Lr(5042, "Posizione") + " Z \r\n [m]";
+				text2[0, 2] = Lr(5042, "Posizione") + " Z \r\n [m]";
 				array[0, 2] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
 				// Upper bound is inclusive, so the loop runs over every geophone; with no
 				// geophones only the header row is printed.
@@ -476,12 +476,12 @@ namespace EasyRefract
 					text2[i + 1, 2] = positionsZ[i].ToString("0.0");
 					array[i + 1, 2] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
 				}
-				classPrintReport.PrintMatrix(text2, array, Color.AliceBlue, Color.Black, Color.White, Color.Black, true);
+				classPrintReport.PrintMatrix(text2, array, Color.AliceBlue, Color.Black, Color.White, Color.Black, true, ref idt);
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				Application.DoEvents();
 				classPrintReport.setTabs(0.5, 6.0, 6.3, 6.0, TXTextControl.TabType.LeftTab, TXTextControl.TabType.RightTab, TXTextControl.TabType.LeftTab, TXTextControl.TabType.LeftTab);
-				classPrintReport.Write(this.Lr(5071, "Dati battute") + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
-				classPrintReport.InsertBookMark(this.Lr(5071, "Dati battute"), true);
+				classPrintReport.Write(Lr(5071, "Dati battute") + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
+				classPrintReport.InsertBookMark(Lr(5071, "Dati battute"), true);
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				text = "";
 				int indexSel = this._indexSel;
@@ -493,9 +493,9 @@ namespace EasyRefract
 				int num9 = ClassPub.Progetto.pick.Count - 1;
 				for (int i = 0; i <= num9; i++)
 				{
-					text = this.Lr(5041, "Battuta") + " " + (i + 1).ToString() + "\r\n";
-					text += this.CombineString("\t " + this.Lr(5022, "Posizione sorgente") + " X", ClassPub.Progetto.pick[i].PosizioneSorgente.ToString("0") + "\t", "m", true);
-					text += this.CombineString("\t " + this.Lr(5022, "Posizione sorgente") + " Z", ClassPub.Progetto.pick[i].PosizioneSorgenteZ.ToString("0") + "\t", "m", true);
+					text = Lr(5041, "Battuta") + " " + (i + 1).ToString() + "\r\n";
+					text += this.CombineString("\t " + Lr(5022, "Posizione sorgente") + " X", ClassPub.Progetto.pick[i].PosizioneSorgente.ToString("0") + "\t", "m", true);
+					text += this.CombineString("\t " + Lr(5022, "Posizione sorgente") + " Z", ClassPub.Progetto.pick[i].PosizioneSorgenteZ.ToString("0") + "\t", "m", true);
 					text += "\r\n";
 					classPrintReport.Write(text, ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 					// Drawing a shot depends on _indexSel, so it is set before DisegnaTracce and
@@ -509,9 +509,9 @@ namespace EasyRefract
 					classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 					text2 = new string[positionsX.Length + 1, 2];
 					array = new ClassPrintReport.EnumAlign[positionsX.Length + 1, 2];
-					text2[0, 0] = this.Lr(5072, "Posizione geofono") + " \r\n [m]";
+					text2[0, 0] = Lr(5072, "Posizione geofono") + " \r\n [m]";
 					array[0, 0] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
-					text2[0, 1] = this.Lr(1731, "Tempo") + " \r\n [ms]";
+					text2[0, 1] = Lr(1731, "Tempo") + " \r\n [ms]";
 					array[0, 1] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
 					int num10 = ClassPub.Progetto.pick[i].List.Count - 1;
 					// Rows follow the pick list of this shot but read geophone X by the same
@@ -526,7 +526,7 @@ namespace EasyRefract
 						text2[j + 1, 1] = (ClassPub.Progetto.pick[i].List[j].Time * 1000.0).ToString("0.0000");
 						array[j + 1, 1] = ClassPrintReport.EnumAlign.ALIGN_LEFT;
 					}
-					classPrintReport.PrintMatrix(text2, array, Color.AliceBlue, Color.Black, Color.White, Color.Black, true);
+					classPrintReport.PrintMatrix(text2, array, Color.AliceBlue, Color.Black, Color.White, Color.Black, true, ref idt);
 					classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				}
 				// Puts the user's shot and tab back as they were before the report loop.
@@ -534,8 +534,8 @@ namespace EasyRefract
 				this.c1DockingTabtracceDromocrone.SelectedIndex = selectedIndex;
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				Application.DoEvents();
-				classPrintReport.Write(this.Lr(5013, "Dromocrone") + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
-				classPrintReport.InsertBookMark(this.Lr(5013, "Dromocrone"), true);
+				classPrintReport.Write(Lr(5013, "Dromocrone") + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
+				classPrintReport.InsertBookMark(Lr(5013, "Dromocrone"), true);
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				// The plain travel-time chart is forced on and the shifted one off for the
 				// picture, and both drawing options are put back after the image is taken, so the
@@ -559,8 +559,8 @@ namespace EasyRefract
 				// Shifted travel-time curves are added only for the reciprocal and GRM methods.
 				if (ClassPub.Progetto.TipoEaborazione == ETipoElaborazione.Reciproco || ClassPub.Progetto.TipoEaborazione == ETipoElaborazione.GRM)
 				{
-					classPrintReport.Write(this.Lr(5015, "Dromocrone traslate") + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
-					classPrintReport.InsertBookMark(this.Lr(5015, "Dromocrone traslate"), true);
+					classPrintReport.Write(Lr(5015, "Dromocrone traslate") + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
+					classPrintReport.InsertBookMark(Lr(5015, "Dromocrone traslate"), true);
 					classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 					dromocrone = ClassOpzioniDisegno.Istanza().Dromocrone;
 					dromocroneTraslate = ClassOpzioniDisegno.Istanza().DromocroneTraslate;
@@ -585,7 +585,7 @@ namespace EasyRefract
 				}
 				// GRM is the default heading; the chain below replaces it for the intercept,
 				// critical distance and reciprocal methods.
-				text = this.Lr(5073, "Interpretazione G.R.M.");
+				text = Lr(5073, "Interpretazione G.R.M.");
 				ETipoElaborazione tipoEaborazione = ClassPub.Progetto.TipoEaborazione;
 				if (tipoEaborazione != ETipoElaborazione.Intercetta)
 				{
@@ -595,22 +595,22 @@ namespace EasyRefract
 						{
 							if (tipoEaborazione == ETipoElaborazione.GRM)
 							{
-								text = this.Lr(5073, "Interpretazione G.R.M.");
+								text = Lr(5073, "Interpretazione G.R.M.");
 							}
 						}
 						else
 						{
-							text = this.Lr(5075, "Interpretazione col metodo reciproco");
+							text = Lr(5075, "Interpretazione col metodo reciproco");
 						}
 					}
 					else
 					{
-						text = this.Lr(5145, "Interpretazione col metodo Critical Distance");
+						text = Lr(5145, "Interpretazione col metodo Critical Distance");
 					}
 				}
 				else
 				{
-					text = this.Lr(5074, "Interpretazione col metodo dell'intercetta");
+					text = Lr(5074, "Interpretazione col metodo dell'intercetta");
 				}
 				classPrintReport.Write(text + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
 				classPrintReport.InsertBookMark(text, true);
@@ -622,20 +622,20 @@ namespace EasyRefract
 					classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				}
 				this.CreaMatriceRisultati(out text2, out array);
-				classPrintReport.PrintMatrix(text2, array, Color.AliceBlue, Color.Black, Color.White, Color.Black, true);
+				classPrintReport.PrintMatrix(text2, array, Color.AliceBlue, Color.Black, Color.White, Color.Black, true, ref idt);
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
-				text = this.Lr(5076, "Altri parametri geotecnici");
+				text = Lr(5076, "Altri parametri geotecnici");
 				classPrintReport.Write(text + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
 				classPrintReport.InsertBookMark(text, true);
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				this.CreaMatriceAltriParametri(out text2, out array);
-				classPrintReport.PrintMatrix(text2, array, Color.AliceBlue, Color.Black, Color.White, Color.Black, true);
+				classPrintReport.PrintMatrix(text2, array, Color.AliceBlue, Color.Black, Color.White, Color.Black, true, ref idt);
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
-				classPrintReport.Write("G0: " + this.Lr(5077, "Modulo di deformazione al taglio") + ";\n", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
-				classPrintReport.Write("Ed: " + this.Lr(5078, "Modulo edometrico") + ";\n", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
-				classPrintReport.Write("M0: " + this.Lr(5079, "Modulo di compressibilità volumetrica") + ";\n", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
-				classPrintReport.Write("Ey: " + this.Lr(5080, "Modulo di Young") + ";\n", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
+				classPrintReport.Write("G0: " + Lr(5077, "Modulo di deformazione al taglio") + ";\n", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
+				classPrintReport.Write("Ed: " + Lr(5078, "Modulo edometrico") + ";\n", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
+				classPrintReport.Write("M0: " + Lr(5079, "Modulo di compressibilità volumetrica") + ";\n", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
+				classPrintReport.Write("Ey: " + Lr(5080, "Modulo di Young") + ";\n", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				if (ClassPub.Progetto.TipoEaborazione == ETipoElaborazione.GRM)

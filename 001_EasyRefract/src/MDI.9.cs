@@ -142,7 +142,7 @@ namespace EasyRefract
                 // With P waves the picked velocity is Vp. Otherwise the picked velocity is treated
                 // as Vs and Vp comes from Poisson's ratio. Either way velPrecedente is the
                 // velocity of the layer above this interface.
-                if (ClassPub.Progetto.TipoOnde == ETipoOnde.P)
+                if (ClassPub.Progetto.TipoOnde == ETipoOnde.VP)
                 {
                     vp = velPrecedente;
                     ClassPub.Progetto.ParametriTerreno.Vs(velPrecedente,ClassPub.Progetto.stratiGRM[(int)str].Poisson);

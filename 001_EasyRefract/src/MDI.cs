@@ -3,16 +3,13 @@ using System.Collections.Generic;
 using System.IO;
 using System.Windows.Forms;
 using C1.Win.C1Chart;
-using ComplexFFT;
 using C1.Win.C1Ribbon;
 using Dormeto.WebBrowser;
 using System.Threading;
-using EasyRefract.Report;
 using C1.Win.C1Command;
 using Microsoft.VisualBasic.FileIO;
 using System.Xml.Serialization;
 using C1.Win.C1FlexGrid;
-using static EasyRefract.ClassInfoLingua;
 using System.Collections.Specialized;
 using System.Net.Mail;
 using C1.Win.C1Input;
@@ -31,7 +28,6 @@ namespace EasyRefract
         private double _minx, _miny, _maxx, _maxy;
         bool _panAttivo;
         int _xMovePix, _yMovePix;
-        float _xMoveUser, _yMoveUser;
         private double _xOldBlocco;
         private double _yOldBlocco;
         EContesto _contesto = EContesto.Dromo;
@@ -41,7 +37,6 @@ namespace EasyRefract
         int _indexPrint;
         private int counter;
 
-        private System.ComponentModel.IContainer components;
         private System.Windows.Forms.SplitContainer splitContainer1;
         private C1.Win.C1FlexGrid.C1FlexGrid c1FlexGrid1;
         private System.Windows.Forms.Panel panel1;

@@ -96,7 +96,7 @@ namespace EasyRefract
             return SenEmail(email, mailTo, mailSubject, szQuestion, "");
         }
 
-        static private bool SenEmail(string mailFrom, string mailTo, string mailSubject, string mailBody, string FileName)
+        static internal bool SenEmail(string mailFrom, string mailTo, string mailSubject, string mailBody, string FileName)
         {
             try
             {
