@@ -1,3 +1,5 @@
+Namespace My
+
 <Global.Microsoft.VisualBasic.HideModuleName(), _
  Global.System.Diagnostics.DebuggerNonUserCode()> _
 Friend Module AppSettingsModule
@@ -11,3 +13,5 @@ Friend Module AppSettingsModule
     End Property
 
 End Module
+
+End Namespace

@@ -124,22 +124,22 @@ Public NotInheritable Class ClassPub
     Public Shared Sub showSplash(Optional ByVal Application_ProductName As String = "")
         Dim prname As String
         Dim condition As Boolean
-        frmSplash.ShowInTaskbar = False
-        frmSplash.TopMost = True
-        frmSplash.StartPosition = FormStartPosition.CenterScreen
+        My.Forms.FormSplsh.ShowInTaskbar = False
+        My.Forms.FormSplsh.TopMost = True
+        My.Forms.FormSplsh.StartPosition = FormStartPosition.CenterScreen
         prname = "Geonizer"
         prname = prname & " " & Application.ProductName & " " & Application.ProductVersion & " © "
-        frmSplash.drz.Text = prname
+        My.Forms.FormSplsh.CompanyLabel.Text = prname
         condition = Application_ProductName.Length > 0
         If condition Then
-            frmSplash.dsa.Text = Application_ProductName
+            My.Forms.FormSplsh.ProductNameLabel.Text = Application_ProductName
         Else
-            frmSplash.dsa.Text = Application.ProductName
+            My.Forms.FormSplsh.ProductNameLabel.Text = Application.ProductName
         End If
         ' Aggiornamenti must be assigned before the splash is shown.
-        frmSplash.dsd.Text = "Serial: " & Aggiornamenti.ProductID & " Versione: " & Application.ProductVersion
-        frmSplash.dsf.Text = Application.ProductVersion.Substring(0, 4)
-        frmSplash.Show()
+        My.Forms.FormSplsh.DescriptionLabel.Text = "Serial: " & Aggiornamenti.ProductID & " Versione: " & Application.ProductVersion
+        My.Forms.FormSplsh.VersionLabel.Text = Application.ProductVersion.Substring(0, 4)
+        My.Forms.FormSplsh.Show()
     End Sub
 
 

@@ -26,7 +26,7 @@ Friend Partial Class ConfigurationPanel
     Public Sub OnCopyClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ApplyButton.Click
         BuildSummary()
     End Sub
-    Private Sub OnPanelEnter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPanelEnter(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Call Dormeto.Translation.ClassTranslate.Translate().translateControls(Me.Controls)
         ShowValues()
     End Sub

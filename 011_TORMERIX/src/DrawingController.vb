@@ -113,7 +113,7 @@ Friend Class DrawingController
         _document = Control.ActiveDocument
         HasChanges = invertY
         _lineY = 0
-        _document.New()
+        _document.[New]()
         _document.EnsureDefaults()
         _document.ActiveLayOut.BkColorEx = Color.White
         _document.EnableAutoGripOn = False

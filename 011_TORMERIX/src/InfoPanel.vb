@@ -14,7 +14,7 @@ Friend Class InfoPanel
         Me.CopyValues()
     End Sub
 
-    Private Sub InfoPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InfoPanel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dormeto.Translation.ClassTranslate.Translate().translateControls(Me.Controls)
 
         LoadValues()

@@ -21,7 +21,7 @@ Partial Class InputFormControl
         ExportValues()
     End Sub
 
-    Private Sub InputFormControl_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InputFormControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ButtonPanel.BorderStyle = System.Windows.Forms.BorderStyle.None
         Dormeto.Translation.ClassTranslate.Translate().translateControls(Me.Controls)
         chr()

@@ -49,7 +49,7 @@ Partial Friend Class ItemEditorForm
         LoadItemValues(index)
     End Sub
 #End Region
-    Private Sub PrepareForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrepareForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim index As Short
         Dim hasItems As Boolean
         AppHelper.TranslateForm(Me)

@@ -11,26 +11,26 @@ Partial Friend Class MainForm
     Friend WithEvents OkButton2 As Button
     Friend WithEvents CancelButton2 As Button
 #End Region
-    Private Sub ConfirmClick(ByVal sender As Object, ByVal e As EventArgs) Handles dmq.Click
+    Private Sub ConfirmClick(ByVal sender As Object, ByVal e As EventArgs) Handles OkButton.Click
         ' Both values are set before Close so they are already in place once the window has shut.
         ReportUtilities.ShowGrid = True
         ' SelectedIndex is -1 when nothing is chosen, so "-1" is stored in that case.
         ReportUtilities.Labels.Language = CStr(FilterBox.SelectedIndex)
         Close()
     End Sub
-    Private Sub ApplyTemplate(ByVal sender As Object, ByVal e As EventArgs) Handles dmo.Click
-        RemoveItemAt(FrameSolver.Model.ayo)
+    Private Sub ApplyTemplate(ByVal sender As Object, ByVal e As EventArgs) Handles FirstButton.Click
+        RemoveItemAt(FrameSolver.Model.Layers)
         ' The tree is rebuilt from the model after the removal so it no longer lists the removed
         ' item.
-        PopulateTree(FrameSolver.Model.ayo)
-        yr()
+        PopulateTree(FrameSolver.Model.Layers)
+        RefreshGrids()
     End Sub
-    Private Sub ResetLayout(ByVal sender As Object, ByVal e As EventArgs) Handles dmp.Click
-        zf()
-        PopulateTree(FrameSolver.Model.ayo)
-        yr()
+    Private Sub ResetLayout(ByVal sender As Object, ByVal e As EventArgs) Handles CancelButton.Click
+        ReportUtilities.InitializeLayers()
+        PopulateTree(FrameSolver.Model.Layers)
+        RefreshGrids()
     End Sub
-    Private Sub HandleIdle(ByVal sender As Object, ByVal e As EventArgs) Handles dmi.Click
+    Private Sub HandleIdle(ByVal sender As Object, ByVal e As EventArgs) Handles ThirdButton.Click
     End Sub
     Private Sub LoadHeaders()
 

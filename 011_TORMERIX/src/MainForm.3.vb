@@ -221,7 +221,7 @@ Partial Friend Class MainForm
         ActiveNode = NavTree.Nodes(NavTree.Nodes.Count - 1)
     End Sub
 
-    Public Sub OnApplyClick(ByVal e As Object, ByVal i As System.EventArgs) Handles ApplyMenuItem.Click
+    Public Sub OnApplyClick(ByVal e As Object, ByVal i As System.EventArgs) Handles SecondButton.Click
         ReloadLayers()
         PopulateTree(FrameSolver.Model.Layers)
         RefreshGrids()
@@ -253,7 +253,7 @@ Partial Friend Class MainForm
         PopulateTree(FrameSolver.Model.Layers)
     End Sub
 
-    Public Sub OnResetClick(ByVal e As Object, ByVal i As System.EventArgs) Handles ResetMenuItem.Click
+    Public Sub OnResetClick(ByVal e As Object, ByVal i As System.EventArgs) Handles RefreshButton.Click
         ' Layers change first; tree, grids and node images are then rebuilt from them in this
         ' order.
         Call RemoveItemAt(FrameSolver.Model.Layers)
@@ -262,12 +262,12 @@ Partial Friend Class MainForm
         Call UpdateNodeImages()
     End Sub
 
-    Private Sub OnMenuClick(ByVal e As Object, ByVal i As System.EventArgs) Handles TotalMenuItem.Click
+    Private Sub OnMenuClick(ByVal e As Object, ByVal i As System.EventArgs) Handles FileSaveMenuItem.Click
         ' OkButton is passed as the sender.
         UpdateTotalDisplay(OkButton, New System.EventArgs)
     End Sub
 
-    Private Sub OnHelpClick(ByVal e As Object, ByVal i As System.EventArgs) Handles EditMenuItem.Click
+    Private Sub OnHelpClick(ByVal e As Object, ByVal i As System.EventArgs) Handles FileOpenMenuItem.Click
         Call SaveNodeEdit()
     End Sub
 

@@ -31,7 +31,7 @@ Partial Friend Class MainForm
     ''' <summary>
     ''' The ratio is kept in MinDepth before display, so other code reads the same value shown here.
     ''' </summary>
-    Private Sub UpdateTotalDisplay(ByVal sender As Object, ByVal e As EventArgs) Handles CalculateButton.Click
+    Private Sub UpdateTotalDisplay(ByVal sender As Object, ByVal e As EventArgs) Handles ClearButton.Click
         ReportUtilities.MinDepth = CDbl(Me.ComputeRatio())
         Me.CommentTextBox.Text = Format(ReportUtilities.MinDepth, ResourceStrings.LookupString(26069))
     End Sub
@@ -142,11 +142,11 @@ Partial Friend Class MainForm
     ''' Every edit in any of the three grids, and leaving the summary grid, stores the table values
     ''' straight away.
     ''' </summary>
-    Private Sub OnGridRowColChanged(ByVal sender As Object, ByVal e As RowColEventArgs) Handles MainGrid.AfterEdit
+    Private Sub OnGridRowColChanged(ByVal sender As Object, ByVal e As RowColEventArgs) Handles ResultGrid.AfterEdit
         Me.SaveTableValues()
     End Sub
 
-    Private Sub OnGridMouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MainGrid.MouseMove
+    Private Sub OnGridMouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ResultGrid.MouseMove
     End Sub
     Private Sub OnGridRowColEntered(ByVal sender As Object, ByVal e As RowColEventArgs) Handles DetailGrid.AfterEdit
         Me.SaveTableValues()

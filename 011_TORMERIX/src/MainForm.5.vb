@@ -17,19 +17,19 @@ Partial Friend Class MainForm
         End If
 
     End Function
-    Private Sub CloseForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles dmq.Click
+    Private Sub CloseForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton.Click
 
         Me.Close()
 
     End Sub
-    Private Sub ForwardEventArgs(ByVal sender As Object, ByVal e As System.EventArgs) Handles dow.Click
+    Private Sub ForwardEventArgs(ByVal sender As Object, ByVal e As System.EventArgs) Handles OkButton2.Click
 
 
         OnConfirmClick(sender, New EventArgs)
 
 
     End Sub
-    Private Sub OpenStartupFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles dox.Click
+    Private Sub OpenStartupFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles CancelButton2.Click
         Process.Start(Application.StartupPath() & "\Manuale_italiano.pdf")
     End Sub
 

@@ -100,6 +100,7 @@ Partial Friend Class MainForm
     Public Sub New()
         'This call is required by the designer.
         InitializeControls()
+        AddHandler Load, AddressOf LoadOptions
     End Sub
 
     'Form overrides dispose to clean up the component list.

@@ -109,10 +109,10 @@ Partial Friend Class MainForm2
         FrameSolver.InitializePaths()
         ConstantLookup.LoadConstants()
 
-        AddHandler SecondRibbonButton2.Click, AddressOf OnStatusButtonClicked
-        AddHandler ThirdRibbonButton2.Click, AddressOf OnStatusButtonClicked
-        AddHandler FirstRibbonButton2.Click, AddressOf OnStatusButtonClicked
-        AddHandler LastRibbonButton.Click, AddressOf OnStatusButtonClicked
+        AddHandler SecondRibbonButton2.Click, AddressOf OnCommandClicked
+        AddHandler ThirdRibbonButton2.Click, AddressOf OnCommandClicked
+        AddHandler FirstRibbonButton2.Click, AddressOf OnCommandClicked
+        AddHandler LastRibbonButton.Click, AddressOf OnCommandClicked
 
         RibbonHelper.DrawingHost = New DrawingController()
         RibbonHelper.DrawingHost.InitializeDocument(DrawingView, False)
@@ -148,14 +148,14 @@ Partial Friend Class MainForm2
 
         TenthRibbonButton.Enabled = False
 
-        TORMERIX.ClassPub.Aggiornamenti.Check(SecondRibbonButton2, ThirdRibbonButton2, TenthRibbonButton, Dormeto.Translation.ClassTranslate.Translate().CurrentLanguage, Me)
+        TORMERIX.ClassPub.Aggiornamenti.Initialize(SecondRibbonButton2, ThirdRibbonButton2, TenthRibbonButton, Dormeto.Translation.ClassTranslate.Translate().CurrentLanguage, Me)
 
         ThirdRibbonButton2.Visible = False
     End Sub
 
     Public Sub OpenUpdateUrl()
 
-        Dim server As String = AppSettingsModule.Settings.urllocalizzazione
+        Dim server As String = My.Settings.urllocalizzazione
         Dim param, p1, p2, p3 As String
         ' Stored as the text "17" and inserted into the URL.
         param = 17

@@ -8,32 +8,32 @@ Partial Friend Class MainForm2
     ''' report options.
     ''' </summary>
     Public Sub OnView3DClick(sender As Object, e As EventArgs)
-        RibbonHelper.DrawingHost.DrawingControl.ActiveDocument.CommandAction.View3D(ResourceStrings.LookupString(9328))
+        RibbonHelper.DrawingHost.Control.ActiveDocument.CommandAction.View3D(ResourceStrings.LookupString(9328))
         ReportUtilities.Options.Sheet = SheetKind.Front
     End Sub
 
     Public Sub OnViewModeClick(sender As Object, e As EventArgs)
-        RibbonHelper.DrawingHost.DrawingControl.ActiveDocument.CommandAction.View3D(ResourceStrings.LookupString(9291))
+        RibbonHelper.DrawingHost.Control.ActiveDocument.CommandAction.View3D(ResourceStrings.LookupString(9291))
         ReportUtilities.Options.Sheet = SheetKind.Top
     End Sub
 
     Public Sub OnView3DModeClick(sender As Object, e As EventArgs)
-        RibbonHelper.DrawingHost.DrawingControl.ActiveDocument.CommandAction.View3D(ResourceStrings.LookupString(9294))
+        RibbonHelper.DrawingHost.Control.ActiveDocument.CommandAction.View3D(ResourceStrings.LookupString(9294))
         ReportUtilities.Options.Sheet = SheetKind.Isometric
     End Sub
 
     Public Sub OnViewSettingClick(sender As Object, e As EventArgs)
-        RibbonHelper.DrawingHost.DrawingControl.ActiveDocument.CommandAction.View3D(ResourceStrings.LookupString(9287))
+        RibbonHelper.DrawingHost.Control.ActiveDocument.CommandAction.View3D(ResourceStrings.LookupString(9287))
         ReportUtilities.Options.Edge = PageEdge.Left
     End Sub
 
     Public Sub OnZoomClick2(sender As Object, e As EventArgs)
-        RibbonHelper.DrawingHost.DrawingControl.ActiveDocument.CommandAction.Zoom(ResourceStrings.LookupString(9306), Nothing, Nothing)
+        RibbonHelper.DrawingHost.Control.ActiveDocument.CommandAction.Zoom(ResourceStrings.LookupString(9306), Nothing, Nothing)
     End Sub
 
     Public Sub OnExitClick2(sender As Object, e As EventArgs)
-        RibbonHelper.DrawingHost.ExitCommand()
-        RibbonHelper.DrawingHost.ExitCommand()
+        RibbonHelper.DrawingHost.CancelCommand()
+        RibbonHelper.DrawingHost.CancelCommand()
     End Sub
 
     Private Function MatchesLastSegment(path As String) As Object

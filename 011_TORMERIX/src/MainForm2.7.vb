@@ -107,7 +107,7 @@ Partial Friend Class MainForm2
   Private Sub HandleMouseDown(sender As Object, e As MouseEventArgs) Handles DrawingView.MouseDown
     If e.Button = MouseButtons.Left Then
       ' Left press hit-tests the entity under the cursor, using client pixel coordinates.
-      RibbonHelper.StoredState.Payload = RibbonHelper.DrawingHost.op.ActiveDocument.Model.GetEntityFromPoint(New Point(e.X, e.Y), 0, False)
+      RibbonHelper.StoredState.Payload = RibbonHelper.DrawingHost.Control.ActiveDocument.Model.GetEntityFromPoint(New Point(e.X, e.Y), 0, False)
       If RibbonHelper.StoredState.Payload IsNot Nothing Then
         ' The property is read late-bound by name; only entities whose value equals the looked-up
         ' string arm a drag, and all others clear the stored state.
@@ -194,7 +194,7 @@ Partial Friend Class MainForm2
     ' formatted with the current culture.
     FirstTextBox.Text = ResourceStrings.LookupString(8226) + CType(System.Math.Round(posX, 3), String) + ResourceStrings.LookupString(8230) + CType(System.Math.Round(posY, 3), String)
     Dim cursorShape As Short = 1
-    Dim t As Object = RibbonHelper.DrawingHost.dkc.Model.GetEntityFromPoint(New Point(e.X, e.Y), 0, False)
+    Dim t As Object = RibbonHelper.DrawingHost.Control.ActiveDocument.Model.GetEntityFromPoint(New Point(e.X, e.Y), 0, False)
     If t IsNot Nothing Then
       If CallByName(t, ResourceStrings.LookupString(8248), CallType.Get) = ResourceStrings.LookupString(8242) Then cursorShape = 3
     End If
@@ -207,7 +207,7 @@ Partial Friend Class MainForm2
     End If
   End Sub
 
-  Private Sub ForwardActivate(sender As Object, e As EventArgs) Handles dzd.SelectedIndexChanged
+  Private Sub ForwardActivate(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
     ' The original sender is passed on so OnCommandClicked can tell which control raised the
     ' event.
     OnCommandClicked(sender, e)

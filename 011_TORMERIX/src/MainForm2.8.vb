@@ -1,9 +1,9 @@
 Partial Friend Class MainForm2
     Inherits Form
 
-    Private Sub RunStartupSequence(sender As Object, e As EventArgs) Handles RunButton.Click
+    Private Sub RunStartupSequence(sender As Object, e As EventArgs) Handles LastRibbonButton.Click
         OnCommandClicked(sender, e)
-    End Sub  'Private Sub RunStartupSequence(sender As Object, e As EventArgs) Handles RunButton.Click
+    End Sub  'Private Sub RunStartupSequence(sender As Object, e As EventArgs) Handles LastRibbonButton.Click
 
     Private Sub HandleFormClosing(sender As Object, e As FormClosingEventArgs)
 
@@ -38,7 +38,7 @@ Partial Friend Class MainForm2
     Private Sub HandleEnterKeyPress(sender As Object, e As KeyPressEventArgs) Handles SecondTextBox.KeyPress
         ' Enter sends the whole current text to the status-bar handler.
         If (e.KeyChar = ChrW(Keys.Return)) Then
-            TORMERIX.ClassPub.BarraNavigazione.BarraStato_TxtInfo_KeyPress(SecondTextBox.[Text])
+            TORMERIX.ClassPub.BarraNavigazione.BarraStato_TxtInfo_Change(SecondTextBox.[Text])
         End If
     End Sub  'Private Sub HandleEnterKeyPress(sender As Object, e As KeyPressEventArgs) Handles SecondTextBox.KeyPress
 
@@ -59,17 +59,17 @@ Partial Friend Class MainForm2
         End If
     End Sub  'Private Sub HandleInfoTextChanged(sender As Object, e As EventArgs) Handles SecondTextBox.TextChanged
 
-    Private Sub HandleKeyPressFilter(sender As Object, e As KeyPressEventArgs) Handles CommandTextBox.KeyPress
+    Private Sub HandleKeyPressFilter(sender As Object, e As KeyPressEventArgs) Handles FirstTextBox.KeyPress
         ' The key character is compared as a one-character string, so it can match only when the
         ' looked-up string has a single character.
         If (CStr(e.KeyChar) = ResourceStrings.LookupString(8219)) Then
             OnCommandClicked(sender, e)
         End If
-    End Sub  'Private Sub HandleKeyPressFilter(sender As Object, e As KeyPressEventArgs) Handles CommandTextBox.KeyPress
+    End Sub  'Private Sub HandleKeyPressFilter(sender As Object, e As KeyPressEventArgs) Handles FirstTextBox.KeyPress
 
-    Private Sub OpenWebsite(sender As Object, e As EventArgs) Handles WebsiteButton.Click
+    Private Sub OpenWebsite(sender As Object, e As EventArgs) Handles FifthRibbonButton2.Click
         System.Diagnostics.Process.Start(ResourceStrings.LookupString(8217))
-    End Sub  'Private Sub OpenWebsite(sender As Object, e As EventArgs) Handles WebsiteButton.Click
+    End Sub  'Private Sub OpenWebsite(sender As Object, e As EventArgs) Handles FifthRibbonButton2.Click
 
     Private Sub InitializeRibbon(sender As Object, e As EventArgs)
         Dim currentLanguage As String = Dormeto.Translation.ClassTranslate.Translate().CurrentLanguage
@@ -133,12 +133,12 @@ Partial Friend Class MainForm2
         OpenExplorer()
     End Sub  'Private Sub OnOpenExplorerClick(sender As Object, e As EventArgs) Handles SixthRibbonButton2.Click
 
-    Private Sub ShowAbout(sender As Object, e As EventArgs) Handles AboutButton.Click
+    Private Sub ShowAbout(sender As Object, e As EventArgs) Handles SecondRibbonButton2.Click
         TORMERIX.ClassRegistrazione.MostraAbout()
-    End Sub  'Private Sub ShowAbout(sender As Object, e As EventArgs) Handles AboutButton.Click
+    End Sub  'Private Sub ShowAbout(sender As Object, e As EventArgs) Handles SecondRibbonButton2.Click
 
-    Private Sub RunUpdate(sender As Object, e As EventArgs) Handles UpdateButton.Click
+    Private Sub RunUpdate(sender As Object, e As EventArgs) Handles ThirdRibbonButton2.Click
         TORMERIX.ClassPub.Aggiornamenti.EseguiAggiornamentoGPA_WP()
-    End Sub  'Private Sub RunUpdate(sender As Object, e As EventArgs) Handles UpdateButton.Click
+    End Sub  'Private Sub RunUpdate(sender As Object, e As EventArgs) Handles ThirdRibbonButton2.Click
 
 End Class  'Partial Friend Class MainForm2

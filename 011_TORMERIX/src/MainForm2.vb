@@ -17,6 +17,9 @@ Partial Friend Class MainForm2
     <System.Diagnostics.DebuggerNonUserCode()>
     Public Sub New()
         InitializeComponent()
+        AddHandler Load, AddressOf BuildRibbonLayout
+        AddHandler Load, AddressOf InitializeRibbon
+        AddHandler FormClosing, AddressOf HandleFormClosing
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>

@@ -108,7 +108,7 @@ Partial Friend Class ParameterPanel
         SaveFieldsToModel()
         ReportUtilities.ShowGrid = True
         RibbonHelper.UpdateAllTabs()
-        RibbonHelper.RedrawView()
+        RibbonHelper.DrawingHost.RedrawView()
         RibbonHelper.DrawingHost.ApplyZoomCommand("", 0, 0, 0, 0)
     End Sub
 

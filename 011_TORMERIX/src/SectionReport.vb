@@ -371,9 +371,9 @@ Friend Module SectionReport
 
         ' The grid source depends on bjd: azd when it is 1, otherwise aze.
         If ReportUtilities.ProjectInfo.bjd = 1 Then
-            Call DrawingHelpers.azd(gridX, gridY, status)
+            Call DrawingHelpers.GetGridGeometry(gridX, gridY, status)
         Else
-            Call DrawingHelpers.aze(gridX, gridY, status)
+            Call DrawingHelpers.GetGridGeometryAlt(gridX, gridY, status)
         End If
 
         If status = 0 Then
@@ -418,7 +418,7 @@ Friend Module SectionReport
         Dim k As Short
 
         If ReportUtilities.ProjectInfo.bjd > 1 Then
-            Call DrawingHelpers.azp(gridX, gridY, status)
+            Call DrawingHelpers.GetSectionGeometryAlt(gridX, gridY, status)
         Else
             status = 1
         End If

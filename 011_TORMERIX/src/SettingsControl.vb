@@ -45,7 +45,7 @@ Friend Class SettingsControl
         AppHelper.ShowContextMenu(ColumnGrid, GridContextMenu)
     End Sub
 
-    Private Sub SettingsControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SettingsControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim hidePreview As Boolean
 
         Dormeto.Translation.ClassTranslate.Translate().translateControls(Me.Controls)
