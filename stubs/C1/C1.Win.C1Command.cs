@@ -312,8 +312,34 @@ namespace C1.Win.C1Command
         public VisualStyle VisualStyle { get; set; }
         public VisualStyle VisualStyleBase { get; set; }
 
+        bool makingPages;
+
+        // All pages' controls are made with the tab, as user controls on pages not yet shown fill
+        // themselves in their Load, which the form's code may count on: each page is selected once,
+        // quietly, and the designer's page selected again.
+        protected override void OnCreateControl()
+        {
+            base.OnCreateControl();
+            int selected = SelectedIndex;
+            if (selected < 0) return;
+            makingPages = true;
+            try
+            {
+                for (int i = 0; i < TabCount; i++)
+                    if (!TabPages[i].Created) SelectedIndex = i;
+                SelectedIndex = selected;
+            }
+            finally { makingPages = false; }
+        }
+
+        protected override void OnSelectedIndexChanged(EventArgs e) { if (!makingPages) base.OnSelectedIndexChanged(e); }
+        protected override void OnSelected(TabControlEventArgs e) { if (!makingPages) base.OnSelected(e); }
+        protected override void OnDeselecting(TabControlCancelEventArgs e) { if (!makingPages) base.OnDeselecting(e); }
+        protected override void OnDeselected(TabControlEventArgs e) { if (!makingPages) base.OnDeselected(e); }
+
         protected override void OnSelecting(TabControlCancelEventArgs e)
         {
+            if (makingPages) return;
             if (e.TabPage != null && !e.TabPage.Enabled) e.Cancel = true;
             if (!e.Cancel && SelectedIndexChanging != null)
             {
