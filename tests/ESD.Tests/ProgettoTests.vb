@@ -5,24 +5,27 @@ Imports Xunit
 Public Class ProgettoTests
 
     <Fact>
-    Public Sub Salva_ThenOpenGivesBackTheProjectAndClosingAsksToSave()
+    Public Sub SalvaCome_ThenApriGivesBackTheProjectAndClosingAsksToSave()
         Dim file As String = Path.Combine(Path.GetTempPath(), "esd-" & Guid.NewGuid().ToString("N") & ClassProgetto_Esd_file_extension)
         Try
             Using p As New Programma()
                 p.ScriviProgetto()
                 p.Mdi.UserControlLocalizzazione1.TbDescrizioneZona.Text = "Diga di prova"
-                p.Progetto.FileName = file
-                p.Mdi.RibbonButtonSave.PerformClick()
+                p.NomeFile = file
+                p.Mdi.RibbonButtonSaveAs.PerformClick()
                 Assert.Equal(file, p.Mdi.Text)
+                Assert.True(IO.File.Exists(file))
 
                 p.Mdi.RibbonButtonNewFile.PerformClick()
                 Assert.Equal("0", p.Mdi.UserControlGeometria2.TBH.Text)
 
-                ' As the command line and the cloud open a file.
-                p.Progetto.Open(file)
-                Assert.Equal(10.0F, p.Progetto.Geometria.AltezzaMassimoInvasoH)
-                Assert.Equal(0.2F, p.Progetto.DatiGenerali.Amax)
-                Assert.Equal("Diga di prova", p.Progetto.Localizzazione.DescrizioneZona)
+                p.Mdi.RibbonButtonOpen.PerformClick()
+                Assert.Equal(file, p.Mdi.Text)
+                Assert.Equal("10", p.Mdi.UserControlGeometria2.TBH.Text)
+                Assert.Equal("0.2", p.Mdi.UserControlDatiGenerali2.TbAccMax.Text)
+                Assert.Equal("Diga di prova", p.Mdi.UserControlLocalizzazione1.TbDescrizioneZona.Text)
+                ' The dialogs offer the extension the command line and the cloud use.
+                Assert.All(p.Filtri, Sub(f) Assert.EndsWith("|*" & ClassProgetto_Esd_file_extension, f))
 
                 Dim n As Integer = p.Messaggi.Count
                 p.Mdi.Close()

@@ -26,13 +26,43 @@ Public Class Programma
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Closes every message box open now, keeping its text.</summary>
+    ''' <summary>The name the user types in the next file dialog (Nothing: the user cancels it).</summary>
+    Public NomeFile As String
+    ''' <summary>The filters of the file dialogs shown.</summary>
+    Public ReadOnly Filtri As New List(Of String)
+    ''' <summary>Other windows shown, each closed once seen.</summary>
+    Public ReadOnly Finestre As New List(Of String)
+    ''' <summary>The language the user picks in the language dialog (Nothing: the dialog is closed).</summary>
+    Public Lingua As String
+
+    ''' <summary>Answers the dialogs open now: message boxes are closed keeping their text, a file
+    ''' dialog gets NomeFile, other windows but the MDI are closed.</summary>
     Private Sub ChiudiMessaggi(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            Dim dialogo = TryCast(f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f), FileDialog)
+            If dialogo IsNot Nothing Then
+                Filtri.Add(dialogo.Filter)
+                Dim t = GetType(FileDialog)
+                If NomeFile Is Nothing Then
+                    t.GetMethod("OnClickCancelButton", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialogo, {Nothing, EventArgs.Empty})
+                Else
+                    CType(t.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialogo), ComboBox).Text = NomeFile
+                    t.GetMethod("OnClickOpenSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialogo, {Nothing, EventArgs.Empty})
+                End If
+                Continue For
+            End If
             Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If campo IsNot Nothing Then
                 Messaggi.Add(CStr(campo.GetValue(f)))
                 f.DialogResult = DialogResult.No
+                f.Close()
+            ElseIf TypeOf f Is SelectLanguage AndAlso Lingua IsNot Nothing Then
+                ' The user picks Lingua in the language dialog.
+                Dim d = CType(f, SelectLanguage)
+                d.ListLingue.SelectedIndex = d.ListLingue.Items.IndexOf(New Globalization.CultureInfo(Lingua).NativeName)
+                d.BtnOK.PerformClick()
+            ElseIf f IsNot Mdi AndAlso f.Visible AndAlso f.Modal Then
+                Finestre.Add(f.GetType().Name)
                 f.Close()
             End If
         Next
@@ -53,6 +83,16 @@ Public Class Programma
         Catch ex As TargetInvocationException
             ' As in the program, an error of the handler goes to the thread's error handler.
             Errori.Add(ex.InnerException)
+        End Try
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The user clicks a ribbon button; as in the program, an error goes to the error handler.</summary>
+    Public Sub Clic(ByVal b As C1.Win.C1Ribbon.RibbonItem)
+        Try
+            b.PerformClick()
+        Catch ex As Exception
+            Errori.Add(ex)
         End Try
         Application.DoEvents()
     End Sub

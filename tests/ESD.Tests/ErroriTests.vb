@@ -1,0 +1,31 @@
+Imports System.IO
+Imports ESD
+Imports Xunit
+
+Public Class ErroriTests
+
+    <Fact>
+    Public Sub DatiErrati_AreRefusedByTheChecksAndAnUnwritableFileGetsTheSaveMessage()
+        Using p As New Programma()
+            p.ScriviProgetto()
+            Assert.True(p.Mdi.SalvaDati())
+            ' An empty crest width or a zero height fails the data check.
+            p.Mdi.UserControlGeometria2.TBb1.Text = ""
+            Assert.False(p.Mdi.SalvaDati())
+            p.Mdi.UserControlGeometria2.TBb1.Text = "6"
+            p.Mdi.UserControlGeometria2.TBH.Text = "0"
+            Assert.False(p.Mdi.SalvaDati())
+            ' An empty latitude stops the copy of the data.
+            p.Mdi.UserControlLocalizzazione1.TbLatitudine.Text = ""
+            Assert.Throws(Of InvalidCastException)(Function() p.Mdi.SalvaDati())
+            p.Mdi.UserControlLocalizzazione1.TbLatitudine.Text = "45"
+
+            p.Progetto.FileName = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"), "p.esd")
+            Dim n As Integer = p.Messaggi.Count
+            p.Clic(p.Mdi.RibbonButtonSave)
+            Assert.Equal(n + 1, p.Messaggi.Count)
+            Assert.Contains("p.esd", p.Messaggi.Last())
+        End Using
+    End Sub
+
+End Class
