@@ -6,6 +6,7 @@ Module Module_Main
 
     <STAThread()> Sub Main()
         Application.EnableVisualStyles()
+        AddHandler Application.ThreadException, AddressOf ErrorHandler
 
         ClassPub.Aggiornamenti = New Class_Aggiornamenti("TORMERIX", "Settings", 11)
 
@@ -21,6 +22,9 @@ Module Module_Main
         Application.DoEvents()
 
         Application.Run(My.Forms.MainForm2)
+    End Sub
+
+    Private Sub ErrorHandler(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
     End Sub
 
 End Module
