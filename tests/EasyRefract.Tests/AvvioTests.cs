@@ -1,0 +1,32 @@
+using System;
+using System.IO;
+using System.Linq;
+using EasyRefract;
+using Xunit;
+
+public class AvvioTests
+{
+    [Fact]
+    public void Avvio_MdiStartsUnlicensedWithANewProjectThatSavesAndReopensFromTheRecentList()
+    {
+        using (Programma p = new Programma())
+        {
+            // The licence check of the start throws (hidden strings) and the start's catch shows it.
+            Assert.Single(p.Messaggi);
+            Assert.Single(p.Progetto.pick);
+            p.Campo<System.Windows.Forms.TextBox>("TbDescrizione").Text = "Linea 1";
+            string f = Path.Combine(Path.GetTempPath(), "er-" + Guid.NewGuid().ToString("N") + ".rft");
+            p.NomeFile = f;
+            p.Clic("ribbonButtonSalvaConNome_Click");
+            Assert.True(File.Exists(f));
+            p.Clic("ù_Click");
+            Assert.Equal("", p.Progetto.Descrizione);
+            var recenti = p.Campo<System.Collections.Specialized.StringCollection>("_ListaRecenti");
+            Assert.Equal(f, recenti[0]);
+            p.Chiama("Rbi_Click", new C1.Win.C1Ribbon.RibbonListItem { Tag = f }, EventArgs.Empty);
+            Assert.Equal("Linea 1", p.Progetto.Descrizione);
+            Assert.Contains(Path.GetFileName(f), p.Mdi.Text);
+            Assert.Empty(p.Errori);
+        }
+    }
+}

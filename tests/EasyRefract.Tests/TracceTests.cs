@@ -1,0 +1,59 @@
+using System;
+using System.Linq;
+using EasyRefract;
+using Xunit;
+
+public class TracceTests
+{
+    /// <summary>The user imports the shot written with its source at xSorgente into the selected shot.</summary>
+    internal static void Importa(Programma p, double xSorgente)
+    {
+        p.Campo<C1.Win.C1Command.C1DockingTab>("c1DockingTab1").SelectedIndex = 1;
+        p.NomeFile = Programma.ScriviScoppio(xSorgente);
+        p.Clic("c1CommandImportaTracceVP_Click");
+    }
+
+    [Fact]
+    public void Importa_ASeg2ShotGivesItsTracesGeophonesAndSourceAndShotsAreAddedAndRemoved()
+    {
+        using (Programma p = new Programma())
+        {
+            Importa(p, 0);
+            Assert.Equal(24, p.Progetto.fle[0].Tracce.Count);
+            Assert.Equal(Enumerable.Range(1, 24).Select(i => 2.0 * i), p.Progetto.PosizioniXGeofoni);
+            Assert.Equal(0, p.Progetto.pick[0].PosizioneSorgente);
+            Assert.Equal(24, p.Campo<C1.Win.C1Chart.C1Chart>("c1ChartTracce").ChartGroups.Group0.ChartData.SeriesList.Count - 2);
+
+            p.Clic("c1CommandAdd_Click");
+            Assert.Equal(1, p.Campo<int>("_indexSel"));
+            Importa(p, 50);
+            Assert.Equal(2, p.Progetto.fle.Count);
+            Assert.Equal(50, p.Progetto.pick[1].PosizioneSorgente);
+            Assert.Equal(24, p.Progetto.fle[1].Tracce.Count);
+            p.Clic("c1CommandRemove_Click");
+            Assert.Single(p.Progetto.fle);
+
+            // Filter: the filtered traces differ from the acquired ones and are shown.
+            p.Clic("c1Command9_Click");
+            Assert.NotEqual(p.Progetto.fle[0].Tracce[5].Samples, p.Progetto.fleFiltrate[0].Tracce[5].Samples);
+            Assert.Equal(1, p.Campo<C1.Win.C1List.C1Combo>("c1ComboVisTracce").SelectedIndex);
+            Assert.Empty(p.Errori);
+        }
+    }
+
+    [Fact]
+    public void Autopick_PicksTheFirstArrivalOfEveryTrace()
+    {
+        using (Programma p = new Programma())
+        {
+            Importa(p, 0);
+            p.Campo<C1.Win.C1Ribbon.RibbonTextBox>("ribbonTextBoxLarghezzaFinestraPick").Text = "2";
+            p.Clic("ribbonButtonPickingAutomatico_Click");
+            ClassPick pick = p.Progetto.pick[0];
+            Assert.Equal(24, pick.List.Count);
+            foreach (Node n in pick.List)
+                Assert.InRange(n.Time, Programma.PrimoArrivo(n.X) - 0.0006, Programma.PrimoArrivo(n.X) + 0.0006);
+            Assert.Empty(p.Errori);
+        }
+    }
+}
