@@ -1,0 +1,88 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using EasyRefract;
+using Xunit;
+
+public class ElaborazioneTests
+{
+    /// <summary>The user imports the shot with its source at xSorgente and picks it automatically.</summary>
+    internal static void ImportaEPicca(Programma p, double xSorgente)
+    {
+        TracceTests.Importa(p, xSorgente);
+        p.Campo<C1.Win.C1Ribbon.RibbonTextBox>("ribbonTextBoxLarghezzaFinestraPick").Text = "2";
+        p.Clic("ribbonButtonPickingAutomatico_Click");
+    }
+
+    static double Velocita(Node a, Node b)
+    {
+        return Math.Abs((b.X - a.X) / (b.Time - a.Time));
+    }
+
+    [Fact]
+    public void Dromocrone_TwoLayersSplitAutomaticallyAtTheCrossoverWithTheirVelocities()
+    {
+        using (Programma p = new Programma())
+        {
+            ImportaEPicca(p, 0);
+            p.Campo<C1.Win.C1Command.C1DockingTab>("c1DockingTabtracceDromocrone").SelectedIndex = 1;
+            p.Clic("c1CommandCalcoloAutomatrico2Strati_Click");
+            ClassPick pick = p.Progetto.pick[0];
+            Assert.Equal(1, pick.getNumInterruzioni());
+            double[] x, t;
+            List<Node> v = pick.VerticiRegressione(0, out x, out t);
+            Assert.Equal(3, v.Count);
+            Assert.InRange(v[1].X, 11, 15);
+            Assert.InRange(Velocita(v[0], v[1]), 480, 520);
+            Assert.InRange(Velocita(v[1], v[2]), 1900, 2100);
+            Assert.InRange(pick.velocitaPrimoStrato(0), 480, 520);
+            Assert.Equal(ENomeStrato.Str1, pick.List[0].StratoID);
+            Assert.Equal(ENomeStrato.Str2, pick.List[23].StratoID);
+            Assert.NotEmpty(p.Campo<C1.Win.C1Chart.C1Chart>("c1ChartDromocrone").ChartGroups.Group0.ChartData.SeriesList.Cast<object>());
+            Assert.Empty(p.Errori);
+        }
+    }
+
+    [Fact]
+    public void Intercetta_OneShotGivesTheLayerThicknessVelocitiesModuliAndTheSection()
+    {
+        using (Programma p = new Programma())
+        {
+            ImportaEPicca(p, 0);
+            p.Clic("c1CommandCalcoloAutomatrico2Strati_Click");
+            p.Campo<C1.Win.C1Command.C1DockingTab>("c1DockingTab1").SelectedIndex = 2;
+            Assert.Empty(p.Messaggi.Skip(1));
+            Assert.InRange(p.Progetto.stratiGRM[2].Zg[0], 4.5, 5.5);
+            Assert.InRange(p.Progetto.stratiGRM[2].Vn, 1900, 2100);
+            var ris = p.Campo<C1.Win.C1FlexGrid.C1FlexGrid>("c1FlexGridRis");
+            Assert.Equal(3, ris.Cols.Count);
+            Assert.InRange(double.Parse((string)ris[1, 1]), 4.5, 5.5);
+            var moduli = p.Campo<C1.Win.C1FlexGrid.C1FlexGrid>("c1FlexGridModuli");
+            Assert.InRange(double.Parse((string)moduli[3, 1]), 480, 520);
+            Assert.True(double.Parse((string)moduli[5, 1]) > 0);
+            Assert.NotEmpty(p.Mdi.GetType().GetField("userControl11", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance)
+                .GetValue(p.Mdi) is UserControl1 u ? u.axVDPro1.ActiveDocument.Entities : null);
+            Assert.Empty(p.Errori);
+        }
+    }
+
+    [Fact]
+    public void Reciproco_TwoOppositeShotsGiveTheRefractorDepthUnderTheGeophones()
+    {
+        using (Programma p = new Programma())
+        {
+            ImportaEPicca(p, 0);
+            p.Clic("c1CommandAdd_Click");
+            ImportaEPicca(p, 50);
+            p.Clic("c1CommandCalcoloAutomatrico2Strati_Click");
+            p.Campo<C1.Win.C1Command.C1DockingTab>("c1DockingTab1").SelectedIndex = 2;
+            Assert.Equal(ETipoElaborazione.Reciproco, p.Progetto.TipoEaborazione);
+            Assert.Empty(p.Messaggi.Skip(1));
+            double[] z = p.Progetto.stratiGRM[2].Zg;
+            Assert.All(z.Skip(8).Take(8), d => Assert.InRange(d, 4, 6));
+            Assert.InRange(p.Progetto.stratiGRM[2].Vn, 1800, 2200);
+            Assert.InRange(p.Progetto.VelocitaPrimoStrato, 450, 550);
+            Assert.Empty(p.Errori);
+        }
+    }
+}
