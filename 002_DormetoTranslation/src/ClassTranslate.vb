@@ -83,7 +83,8 @@ Public Class ClassTranslate
 
     Public Sub translateControls(controls As System.Windows.Forms.Control.ControlCollection) Implements ITranslate.translateControls
         For Each c As Windows.Forms.Control In controls
-            c.Text = TestoDi(c.Tag, c.Text)
+            Dim testo As String = TestoDi(c.Tag, c.Text)
+            If testo <> c.Text Then c.Text = testo
             If TypeOf c Is C1.Win.C1Ribbon.C1Ribbon Then translateRibbon(c)
             If TypeOf c Is Windows.Forms.ToolStrip Then translateItems(CType(c, Windows.Forms.ToolStrip).Items)
             If c.ContextMenuStrip IsNot Nothing Then translateContextMenu(c.ContextMenuStrip)

@@ -43,7 +43,8 @@ Public Class TranslateTests
             Dim b As New Button With {.Tag = "10", .Text = "?"}
             Dim p As New Panel
             Dim l As New Label With {.Text = "fisso"}
-            p.Controls.Add(b) : p.Controls.Add(l) : f.Controls.Add(p)
+            ' A browser refuses any Text set: the controls left as they are aren't touched.
+            p.Controls.Add(b) : p.Controls.Add(l) : p.Controls.Add(New WebBrowser) : f.Controls.Add(p)
             Dim menu As New ContextMenuStrip
             menu.Items.Add(New ToolStripMenuItem("?") With {.Tag = "12"})
             t.translateForm(f)
