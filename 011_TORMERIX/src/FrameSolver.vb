@@ -934,6 +934,7 @@ Partial Module FrameSolver
 			Model.Width = 0
 			Model.Height = 0
 			ReDim Model.Layers(1)
+			Model.Layers(1).Initialize()
 			Model.Layers(1).LayerName = ResourceStrings.LookupString(56896)
 			' One factor per fixed load slot 1–13, each set to 1 so every load enters at full
 			' value.

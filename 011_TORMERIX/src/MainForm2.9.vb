@@ -50,7 +50,6 @@ Partial Friend Class MainForm2
     Public Function NewDocument(ByVal fileName As String, ByVal demo As Boolean) As Boolean
         ReportUtilities.InitializeProject(True)
         ReportUtilities.ProjectName = fileName
-        RibbonHelper.DrawingHost.ClearEntities()
         SetWindowTitle()
         Return True
     End Function
@@ -67,7 +66,7 @@ Partial Friend Class MainForm2
         End Try
         ReportUtilities.ProjectName = fileName
         ReportUtilities.IsSaved = True
-        AppHelper.UpdateRecentDocuments(fileName)
+        If RecentDocument.recentDocuments IsNot Nothing Then AppHelper.UpdateRecentDocuments(fileName)
         SetWindowTitle()
         Return True
     End Function
@@ -86,7 +85,7 @@ Partial Friend Class MainForm2
         ReportUtilities.ProjectName = fileName
         ReportUtilities.IsSaved = True
         ReportUtilities.ShowGrid = False
-        AppHelper.UpdateRecentDocuments(fileName)
+        If RecentDocument.recentDocuments IsNot Nothing Then AppHelper.UpdateRecentDocuments(fileName)
         SetWindowTitle()
         Return True
     End Function

@@ -70,7 +70,8 @@ Module ProjectFile
             If type.IsEnum Then Return [Enum].ToObject(type, Convert.ToInt64(values(path), Globalization.CultureInfo.InvariantCulture))
             Return Convert.ChangeType(values(path), type, Globalization.CultureInfo.InvariantCulture)
         End If
-        Dim result As Object = If(start, Activator.CreateInstance(type))
+        ' Held as ValueType: an Object variable would get a copy of the record at each assignment.
+        Dim result As ValueType = CType(If(start, Activator.CreateInstance(type)), ValueType)
         For Each field As FieldInfo In type.GetFields(BindingFlags.Public Or BindingFlags.Instance)
             field.SetValue(result, Read(values, path & "." & field.Name, field.FieldType, field.GetValue(result)))
         Next
