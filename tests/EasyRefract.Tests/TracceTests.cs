@@ -53,6 +53,10 @@ public class TracceTests
             Assert.Equal(24, pick.List.Count);
             foreach (Node n in pick.List)
                 Assert.InRange(n.Time, Programma.PrimoArrivo(n.X) - 0.0006, Programma.PrimoArrivo(n.X) + 0.0006);
+            p.Clic("ribbonButtonAnnulla_Click");
+            Assert.Empty(p.Progetto.pick[0].List);
+            p.Clic("ribbonButtonRipristina_Click");
+            Assert.Equal(24, p.Progetto.pick[0].List.Count);
             Assert.Empty(p.Errori);
         }
     }
