@@ -1,0 +1,33 @@
+Imports TORMERIX
+Imports Xunit
+
+Public Class CalcoliTests
+
+    <Fact>
+    Public Sub Idraulica_TheDialogRunsTheChannelCalculation()
+        Using p As New Programma()
+            p.Finestra.NewDocument("", False)
+            ' A rectangular channel 4 m wide carrying 10 m3/s over a 1 km reach falling 1 m.
+            ReportUtilities.SlopeData.Discharge = 10
+            ReportUtilities.SlopeData.BottomWidth = 4
+            ReportUtilities.SlopeData.UpstreamLevel = 101
+            ReportUtilities.SlopeData.DownstreamLevel = 100
+            ReportUtilities.SlopeData.ReachLength = 1000
+            ReportUtilities.SlopeData.BedLevel = 100
+            ReportUtilities.ProjectInfo.Roughness = 0.02
+            Dim dialogo = TORMERIX.My.MyProject.Forms.SettingsForm
+            dialogo.Show()
+            Application.DoEvents()
+            dialogo.SaveButton.PerformClick()
+            dialogo.Close()
+            ' Critical depth of a rectangle: (Q² / (g b²))^(1/3).
+            Assert.Equal((100 / (9.806 * 16)) ^ (1 / 3), ReportUtilities.ProjectInfo.Result2, 4)
+            ' Normal depth: the code's Strickler relation holds at the depth found.
+            Dim y As Double = ReportUtilities.ProjectInfo.Result1
+            Assert.Equal(10.0, 1 / 0.02 * 0.001 ^ 0.5 * 4 ^ (5 / 3) * y ^ (2 / 3) / (4 + 2 * y) ^ (2 / 3), 6)
+            Assert.Equal(100 + y, ReportUtilities.ProjectInfo.Result5, 9)
+            Assert.True(ReportUtilities.ShowGrid)
+        End Using
+    End Sub
+
+End Class
