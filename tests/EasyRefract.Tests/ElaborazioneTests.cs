@@ -39,8 +39,25 @@ public class ElaborazioneTests
             Assert.Equal(ENomeStrato.Str1, pick.List[0].StratoID);
             Assert.Equal(ENomeStrato.Str2, pick.List[23].StratoID);
             Assert.NotEmpty(p.Campo<C1.Win.C1Chart.C1Chart>("c1ChartDromocrone").ChartGroups.Group0.ChartData.SeriesList.Cast<object>());
+
+            // The user deletes the break, then assigns one at 20 m, clicking the shot's curve.
+            p.Clic("c1CommandElimina_Click");
+            ClicSullaCurva(p, v[1].X);
+            Assert.Equal(0, pick.getNumInterruzioni());
+            p.Clic("c1CommandAssegna_Click");
+            ClicSullaCurva(p, 20);
+            Assert.True(pick.findInterruzione(20));
+            Assert.Equal(ENomeStrato.Str12, pick.List[9].StratoID);
             Assert.Empty(p.Errori);
         }
+    }
+
+    static void ClicSullaCurva(Programma p, double x)
+    {
+        var chart = p.Campo<C1.Win.C1Chart.C1Chart>("c1ChartDromocrone");
+        int px = 0, py = 0;
+        chart.ChartGroups.Group1.DataCoordToCoord(x, Programma.PrimoArrivo(x), ref px, ref py);
+        p.Chiama("c1Chart1_MouseDown", chart, new System.Windows.Forms.MouseEventArgs(System.Windows.Forms.MouseButtons.Left, 1, px, py, 0));
     }
 
     [Fact]
