@@ -78,6 +78,12 @@ namespace TXTextControl
         /// <summary>Puts the image in the text at position pos, or at the input position when pos is -1.</summary>
         public bool Add(Image image, int textPosition)
         {
+            if (image != null && image.Picture == null) // an image without picture: the user picks its file
+                using (var dlg = new System.Windows.Forms.OpenFileDialog { Filter = "Images|*.bmp;*.gif;*.jpg;*.jpeg;*.png;*.tif;*.tiff;*.wmf;*.emf|All files|*.*" })
+                {
+                    if (dlg.ShowDialog(_host?.FindForm()) != System.Windows.Forms.DialogResult.OK) return false;
+                    using (var f = System.Drawing.Image.FromFile(dlg.FileName)) image.Picture = new Bitmap(f);
+                }
             if (image?.Picture == null) return false;
             int pos = textPosition < 0 ? _d.SelStart + _d.SelLength : Math.Min(textPosition, _d.Length - 1);
             _d.Splice(pos, 0, Doc.ImageChar.ToString());

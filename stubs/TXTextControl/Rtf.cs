@@ -134,7 +134,7 @@ namespace TXTextControl
                 case '}': sb.Append("\\}"); return;
                 case '\t': sb.Append("\\tab "); return;
                 case '\n': sb.Append("\\line "); return;
-                case '\f': sb.Append(view ? "\\'0c" : "\\page "); return;
+                case '\f': sb.Append(view ? " " : "\\page "); return; // a blank in the view, so its text keeps the document's length
                 case Doc.ImageChar:
                     ImageAnchor ia = null;
                     foreach (var a in d.All<ImageAnchor>()) if (a.Start == k) ia = a;

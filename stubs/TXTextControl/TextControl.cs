@@ -102,9 +102,12 @@ namespace TXTextControl
             while (p < max && now[p] == old[p]) p++;
             int s = 0;
             while (s < max - p && now[now.Length - 1 - s] == old[old.Length - 1 - s]) s++;
+            var edit = new Edit { Pos = p, Old = Doc.T.ToString(p, old.Length - p - s), OldFmt = Doc.C.GetRange(p, old.Length - p - s) };
             Doc.FromView = true;
             try { Doc.Splice(p, old.Length - p - s, now.Substring(p, now.Length - p - s)); }
             finally { Doc.FromView = false; }
+            edit.New = Doc.T.ToString(p, now.Length - p - s); edit.NewFmt = Doc.C.GetRange(p, edit.New.Length);
+            _undo.Push(edit); _redo.Clear(); _editVer = Doc.Version;
             _viewText = now;
             if (Doc.Length != now.Length) _dirty = true;
         }
@@ -261,8 +264,32 @@ namespace TXTextControl
 
         // ---------- editing commands ----------
 
-        public new void Undo() { EnsureView(); base.Undo(); }
-        public new void Redo() { EnsureView(); base.Redo(); }
+        // what the user typed in the view, undone on the document (the base control's own undo loses a character here)
+        sealed class Edit { public int Pos; public string Old, New; public System.Collections.Generic.List<CharFmt> OldFmt, NewFmt; }
+        readonly System.Collections.Generic.Stack<Edit> _undo = new System.Collections.Generic.Stack<Edit>(), _redo = new System.Collections.Generic.Stack<Edit>();
+        int _editVer;
+
+        public new void Undo() => Swap(_undo, _redo);
+        public new void Redo() => Swap(_redo, _undo);
+
+        void Swap(System.Collections.Generic.Stack<Edit> from, System.Collections.Generic.Stack<Edit> to)
+        {
+            if (Doc.Version != _editVer) { _undo.Clear(); _redo.Clear(); } // the document changed since: the edits no longer fit
+            if (from.Count == 0) return;
+            var e = from.Pop();
+            Doc.Splice(e.Pos, e.New.Length, e.Old);
+            for (int i = 0; i < e.Old.Length; i++) Doc.C[e.Pos + i] = e.OldFmt[i];
+            to.Push(new Edit { Pos = e.Pos, Old = e.New, OldFmt = e.NewFmt, New = e.Old, NewFmt = e.OldFmt });
+            _editVer = Doc.Version;
+            Select(e.Pos + e.Old.Length, 0);
+        }
+
+        protected override bool ProcessCmdKey(ref Message msg, Keys keyData)
+        {
+            if (keyData == (Keys.Control | Keys.Z)) { Undo(); return true; }
+            if (keyData == (Keys.Control | Keys.Y)) { Redo(); return true; }
+            return base.ProcessCmdKey(ref msg, keyData);
+        }
         public new void Cut() { EnsureView(); base.Cut(); }
         public new void Copy() { EnsureView(); base.Copy(); }
         public new void Paste() { EnsureView(); base.Paste(); }

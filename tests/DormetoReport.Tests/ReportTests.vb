@@ -172,6 +172,13 @@ Public Class ReportTests
                  End Sub)
         f.ButtonSostituisci.PerformClick()
         Assert.Contains("Testo di collaudo", tx.Text)
+        For i As Integer = 1 To 10 : Application.DoEvents() : Threading.Thread.Sleep(60) : Next
+        Dim vista = DirectCast(tx, RichTextBox)
+        vista.SelectionStart = tx.Text.IndexOf("collaudo") : vista.SelectedText = "XYZ"
+        f.ButtonAnnulla.PerformClick()
+        Assert.Contains("Testo di collaudo", tx.Text)
+        f.ButtonRipeti.PerformClick()
+        Assert.Contains("Testo di XYZcollaudo", tx.Text)
 
         Rispondi(Sub(d) d.Close())
         f.ButtonIntestazionePiepagina.PerformClick()
@@ -184,6 +191,17 @@ Public Class ReportTests
                  End Sub)
         f.RibbonInserisciTabella.PerformClick()
         Assert.Equal(3, tx.Tables.GetItem(0).Rows.Count)
+        Dim figura As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".png")
+        Using b As New Bitmap(40, 30)
+            b.Save(figura, Imaging.ImageFormat.Png)
+        End Using
+        Rispondi(Sub(d) Premi(d, "Cancel"))
+        f.RibbonButton1.PerformClick()
+        Assert.Equal(0, tx.Images.Count)
+        Rispondi(Sub(d) NomeFile(d, figura))
+        f.RibbonButton1.PerformClick()
+        Assert.Equal(1, tx.Images.Count)
+        File.Delete(figura)
 
         tx.Selection.Start = 0
         f.ToolStripMenuItem1.PerformClick()
