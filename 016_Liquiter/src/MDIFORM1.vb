@@ -226,6 +226,11 @@ Public Class MDIFORM1
         End If
     End Sub
 
+    Private Sub MDIFORM1_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Pagina_(Of FRM_GRANULOMETRICA)().Init()
+        NuovoProgetto()
+    End Sub
+
     Private Sub MDIFORM1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         RecentDocument.WriteRecentFile()
     End Sub

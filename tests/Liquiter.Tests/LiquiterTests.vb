@@ -145,6 +145,20 @@ Public Class LiquiterTests
     End Sub
 
     <Fact>
+    Public Sub Granulometria_CurvaPassante()
+        Dim mdi = Programma()
+        mdi.Comando("GRANULOMETRIA")
+        Dim g = Pagina(mdi)
+        Dim grid = CType(Membro(g, "VSFlexGrid1"), C1FlexGrid)
+        grid(1, 1) = "2" : grid(1, 2) = "10"
+        grid(2, 1) = "0.5" : grid(2, 2) = "60"
+        grid(3, 1) = "0.075" : grid(3, 2) = "90"
+        CType(Membro(g, "TbPesoCampione"), TextBox).Text = "100"
+        CType(Membro(g, "PushButton1"), Button).PerformClick()
+        Assert.Equal({90.0F, 40.0F, 10.0F}, PassanteCumulativo)
+    End Sub
+
+    <Fact>
     Public Sub Progetto_SalvatoERiaperto_RiportaLaStratigrafia()
         Dim mdi = Programma()
         mdi.Comando("DATIGENERALI")
