@@ -1038,6 +1038,7 @@ Public Class MyCirc
         Dim rcWin As System.Drawing.Rectangle = wb.ClientRectangle
         Dim bmp As New Bitmap(rcWin.Width, wb.ClientRectangle.Height)
         Dim g As Graphics = Graphics.FromImage(bmp)
+        bmp.SetResolution(g.DpiX, g.DpiY) ' the screen's, as a new bitmap has on Windows (libgdiplus gives 0)
         ' CopyFromScreen copies the pixels on screen at the browser's position. The browser must
         ' therefore be visible, and any control or window lying over it at that moment is copied
         ' too.

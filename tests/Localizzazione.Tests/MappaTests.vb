@@ -97,6 +97,16 @@ Public Class MappaTests
     End Sub
 
     <Fact>
+    Public Sub CatturaVista_TheCroppedViewBecomesTheDrawingsBackground()
+        _mappa.Navigate("41,12", "16,875", True, Nothing, False)
+        _mappa.CmdCatturaVista_click(Nothing, EventArgs.Empty)
+        Dim vista = DirectCast(_mappa.Container(0), Image)
+        Dim browser = _mappa.getWebBrowser()
+        Assert.Equal(CInt((browser.Height - 40) * CInt(browser.Width / (browser.Width - 65) * 100) / 100), vista.Height)
+        Assert.False(_mappa.CmdCatturaVista.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub Navigate_EmptyOrUnknownPlaceGetsTheControlsMessage()
         Assert.Equal("No place found for ''", Messaggio(Sub() _mappa.Navigate("", True, Nothing, False)))
         Assert.Equal("No place found for 'Atlantide'", Messaggio(Sub() _mappa.Navigate("Atlantide", True, Nothing, False)))
