@@ -586,7 +586,7 @@ Partial Class GCadPrint
         Me.PPCanvas.Cursor = System.Windows.Forms.Cursors.Cross
         Me.PPCanvas.DrawColor = System.Drawing.Color.Black
         Me.PPCanvas.DrawSmoothingMode = System.Drawing.Drawing2D.SmoothingMode.AntiAlias
-        Me.PPCanvas.DrawStyle = Dormeto.xDirectCad.LineStyle.NONE
+        Me.PPCanvas.DrawStyle = Dormeto.xDirectCad.DrawStyle.STYLE_DEFAULT
         Me.PPCanvas.ForeColor = System.Drawing.Color.Black
         Me.PPCanvas.GuideLines = False
         Me.PPCanvas.License = ""

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Line styles of the Canvas DrawStyle property.
+''' Styles of the Canvas DrawStyle property.
 ''' </summary>
-Public Enum LineStyle
-    NONE = 0
+Public Enum DrawStyle
+    STYLE_DEFAULT = 0
 End Enum
