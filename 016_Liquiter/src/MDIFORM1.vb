@@ -227,6 +227,8 @@ Public Class MDIFORM1
     End Sub
 
     Private Sub MDIFORM1_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ShortCodeInit()
+        Pagina_(Of FRM_OPZIONI)().Init()
         Pagina_(Of FRM_GRANULOMETRICA)().Init()
         NuovoProgetto()
     End Sub

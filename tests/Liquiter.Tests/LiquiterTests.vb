@@ -159,6 +159,25 @@ Public Class LiquiterTests
     End Sub
 
     <Fact>
+    Public Sub Grafico_SeedIdriss_EsportatoInDxfEImmagine()
+        Dim mdi = Programma()
+        mdi.Comando("SEED")
+        Dim f = mdi.FRM_SEMPL_SEED
+        f.PushButtonVerifica.PerformClick()
+        f.PushButtonGrafico.PerformClick()
+        Dim vd = CType(Membro(f, "canvasVD"), Class_VD)
+        Dim png = Path.Combine(Path.GetTempPath(), "liquiter-grafico.png")
+        Dim dxf = Path.ChangeExtension(png, ".dxf")
+        vd.ExportImage(png)
+        vd.ExportImage(dxf)
+        Dim testa = File.ReadAllBytes(png).Take(4).ToArray()
+        Dim testo = File.ReadAllText(dxf)
+        File.Delete(png) : File.Delete(dxf)
+        Assert.Equal(New Byte() {&H89, &H50, &H4E, &H47}, testa)
+        Assert.Contains("ENTITIES", testo)
+    End Sub
+
+    <Fact>
     Public Sub Progetto_SalvatoERiaperto_RiportaLaStratigrafia()
         Dim mdi = Programma()
         mdi.Comando("DATIGENERALI")
