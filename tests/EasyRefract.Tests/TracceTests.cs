@@ -33,6 +33,12 @@ public class TracceTests
             p.Clic("c1CommandRemove_Click");
             Assert.Single(p.Progetto.fle);
 
+            // Polarity of the trace of the selected grid row.
+            double campione = p.Progetto.fle[0].Tracce[2].Samples[200];
+            p.Campo<C1.Win.C1FlexGrid.C1FlexGrid>("c1FlexGrid1").Rows[3].Selected = true;
+            p.Clic("c1CommandInvertiPolaritaTraccia_Click");
+            Assert.Equal(-campione, p.Progetto.fle[0].Tracce[2].Samples[200]);
+
             // Filter: the filtered traces differ from the acquired ones and are shown.
             p.Clic("c1Command9_Click");
             Assert.NotEqual(p.Progetto.fle[0].Tracce[5].Samples, p.Progetto.fleFiltrate[0].Tracce[5].Samples);
