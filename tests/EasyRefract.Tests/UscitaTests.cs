@@ -40,7 +40,7 @@ public class UscitaTests
     }
 
     [Fact]
-    public void Servizi_SendEmailDialogAndVersionCheckOpen()
+    public void Servizi_SendEmailDialogVersionCheckAndLanguageChoice()
     {
         using (Programma p = new Programma())
         {
@@ -49,6 +49,11 @@ public class UscitaTests
             p.Clic("RibbonButtonVersioneEControllo_Click");
             Assert.Contains(p.Messaggi, m => m.Contains(System.Windows.Forms.Application.ProductVersion));
             Assert.Empty(p.Errori);
+            // The language is chosen in its window, then the program closes.
+            int finestre = p.Finestre.Count;
+            p.Clic("ribbonButtonLingua_Click");
+            Assert.Equal(finestre + 1, p.Finestre.Count);
+            Assert.False(p.Mdi.Visible);
         }
     }
 
