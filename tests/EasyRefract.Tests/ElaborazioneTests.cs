@@ -102,4 +102,27 @@ public class ElaborazioneTests
             Assert.Empty(p.Errori);
         }
     }
+
+    [Fact]
+    public void Grm_ThreeShotsGiveTheRefractorAtTheOptimumXY()
+    {
+        using (Programma p = new Programma())
+        {
+            ImportaEPicca(p, 0);
+            p.Clic("c1CommandAdd_Click");
+            ImportaEPicca(p, 25);
+            p.Clic("c1CommandAdd_Click");
+            ImportaEPicca(p, 50);
+            p.Clic("c1CommandCalcoloAutomatrico2Strati_Click");
+            p.Campo<C1.Win.C1Command.C1DockingTab>("c1DockingTab1").SelectedIndex = 2;
+            Assert.Equal(ETipoElaborazione.GRM, p.Progetto.TipoEaborazione);
+            p.Chiama("c1ButtonXY_Click", null, EventArgs.Empty);
+            Assert.InRange(p.Progetto.XY, 0, 24);
+            Assert.All(p.Progetto.stratiGRM[2].Zg.Skip(6).Take(6), d => Assert.InRange(d, 4, 6));
+            Assert.InRange(p.Progetto.stratiGRM[2].Vn, 1800, 2200);
+            Assert.NotEmpty(p.Campo<C1.Win.C1Chart.C1Chart>("c1ChartTV").ChartGroups.Group0.ChartData.SeriesList.Cast<object>());
+            Assert.Empty(p.Messaggi.Skip(1));
+            Assert.Empty(p.Errori);
+        }
+    }
 }
