@@ -99,6 +99,15 @@ public class ElaborazioneTests
             Assert.All(z.Skip(8).Take(8), d => Assert.InRange(d, 4, 6));
             Assert.InRange(p.Progetto.stratiGRM[2].Vn, 1800, 2200);
             Assert.InRange(p.Progetto.VelocitaPrimoStrato, 450, 550);
+
+            // Saved and opened again, the project keeps its breaks and is computed again.
+            string f = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "er-" + Guid.NewGuid().ToString("N") + ".rft");
+            p.NomeFile = f;
+            p.Clic("ribbonButtonSalvaConNome_Click");
+            p.Chiama("Open", f, "");
+            Assert.Equal(2, p.Progetto.pick.Count);
+            Assert.Equal(1, p.Progetto.pick[1].getNumInterruzioni());
+            Assert.Equal(z, p.Progetto.stratiGRM[2].Zg);
             Assert.Empty(p.Errori);
         }
     }
