@@ -474,7 +474,7 @@ Public Class ClassProgetto
         M(39) = MLString.ml_string(170, "Anchoarage") & vbTab & RapidDrawdownResult.ResistenzaAmmassoRm_rapvuoto.ToString("0.00") & "kN"
         M(40) = MLString.ml_string(171, "Safety factor, sliding") & vbTab & RapidDrawdownResult.FattoreSicurezzaScorrimentoEta_rapvuoto.ToString("0.00") & "m3/s"
         M(41) = MLString.ml_string(174, "Hydraulic")
-        M(42) = MLString.ml_string(123, "Flow Rate") & vbTab & HydraulicResult.PortataFiltrazione_Q.ToString("0.00E-0.0") & "l/s"
+        M(42) = MLString.ml_string(123, "Flow Rate") & vbTab & HydraulicResult.PortataFiltrazione_Q.ToString("0.00E+00") & "l/s"
         M(43) = MLString.ml_string(175, "Lunghezza") & vbTab & HydraulicResult.LunghezzaMediaFiltrazione_Lf.ToString("0.00") & "m"
         M(44) = MLString.ml_string(176, "Safety Factor, Sifonamento") & vbTab & HydraulicResult.FattoreSicurezzaSifonamento.ToString("0.00") & "m"
 
