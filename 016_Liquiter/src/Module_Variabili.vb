@@ -79,27 +79,29 @@ Module Module_Variabili
     Public GSMethodVs As New LiquiterCore.CMethodVS
     Public GSSeismicSettlement As New LiquiterCore.cSeismicSettlement
 
-    ' Command codes the context menus carry in their Tag
-    Public Const stampa_Schema As Integer = 101, stampa_Anteprima As Integer = 102, stampa_pagina_setup As Integer = 103
-    Public Const stampa_grassetto As Integer = 104, stampa_corsivo As Integer = 105, stampa_allineasinistra As Integer = 106
-    Public Const stampa_allineadestra As Integer = 107, stampa_allineacentro As Integer = 108, ChiudiFinestra As Integer = 109
-    Public Const Grafico_Mostra_Coordinate As Integer = 110, Grafico_Snap As Integer = 111, zoomRealtime As Integer = 112
-    Public Const Grafico_copia As Integer = 113, Grafico_taglia As Integer = 114, Grafico_incolla As Integer = 115
+    ' Command codes the context menus carry in their Tag (the ID_ values of CreateContextMenu's items)
+    Public Const stampa_Schema As Integer = ID_FILE_STAMPA, stampa_grassetto As Integer = ID_EDITOR_FORMATO_GRASSETTO
+    Public Const stampa_corsivo As Integer = ID_EDITOR_FORMATO_CORSIVO, stampa_allineasinistra As Integer = ID_EDITOR_FORMATO_ALLINEASINISTRA
+    Public Const stampa_allineadestra As Integer = ID_EDITOR_FORMATO_ALLINEADESTRA, stampa_allineacentro As Integer = ID_EDITOR_FORMATO_CENTRATO
+    Public Const ChiudiFinestra As Integer = ID_CHIUDI
+    Public Const stampa_Anteprima As Integer = 2101, stampa_pagina_setup As Integer = 2102, Grafico_Mostra_Coordinate As Integer = 2103
+    Public Const Grafico_Snap As Integer = 2104, zoomRealtime As Integer = 2105, Grafico_copia As Integer = 2106
+    Public Const Grafico_taglia As Integer = 2107, Grafico_incolla As Integer = 2108
 
     Public Enum Options
-        Assegna_tutti = 100
+        Assegna_tutti = ID_ASSEGNA_TUTTI
     End Enum
     Public Enum ComandoFlex
-        Taglia = 120
-        copia
-        incolla
+        Taglia = ID_EDIT_CUT
+        copia = ID_EDIT_COPY
+        incolla = ID_EDIT_PASTE
     End Enum
     Public Enum ComandoVd
-        ZoomPiu = 130
-        ZoomMeno
-        ZoomE
-        Pan
-        ZoomT
+        ZoomPiu = ID_VISUALIZZA_ZOOMP
+        ZoomMeno = ID_VISUALIZZA_ZOOMM
+        ZoomE = ID_VISUALIZZA_ZOOLARG
+        Pan = ID_VISUALIZZA_SPOSTA
+        ZoomT = ID_VISUALIZZA_ZOOMT
     End Enum
     Public Enum opzione
         OPZIONEdisattiva = 0
