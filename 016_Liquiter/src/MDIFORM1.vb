@@ -235,5 +235,6 @@ Public Class MDIFORM1
 
     Private Sub MDIFORM1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         RecentDocument.WriteRecentFile()
+        ClassPub.RegisterUseEnd()
     End Sub
 End Class

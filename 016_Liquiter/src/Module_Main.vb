@@ -17,6 +17,7 @@ Module Module_Main
         ClassRegistrazione.LicenzaGPA_WP.Init(ClassPub.PRODUCTID.ToString(), Language, ClassRegistrazione.URLPATH)
         ClassRegistrazione.LicenzaGPA_WP.version = Application.ProductVersion
 
+        ClassPub.RegisterUseStart()
         ClassPub.showSplash("")
         Application.DoEvents()
         Dim check As New ClassCheckVersion(ClassRegistrazione.LicenzaGPA_WP, Application.ProductVersion)
