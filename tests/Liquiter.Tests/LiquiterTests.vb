@@ -178,6 +178,21 @@ Public Class LiquiterTests
     End Sub
 
     <Fact>
+    Public Sub Motore_SovraccaricoEMsfERegoleLimite()
+        ' A 2 x 2 m footing with 100 kPa adds 4 * 0.1752 * 100 kPa (Newmark chart, m = n = 1) at
+        ' 1 m under its centre; the stresses of one dry 18 kN/m3 layer come on top.
+        Dim p As New LiquiterCore.cPressure
+        p.PressureInizializzaSovraccarico(2, 2, 1, 0.3, 100)
+        Dim sv, sve As Single
+        p.CalcPress(0.3, {0.0F, 10}, {0.0F, 18}, {0.0F, 20}, 1, 1, 0, 5, sv, sve)
+        Assert.Equal(18 + 70.08, sv, 1)
+        Assert.Equal(sv, sve)
+        ' An assigned MSF wins over the methods; dense sand ((N1)60cs 30 on) has no CRR.
+        Assert.Equal(1.2F, New LiquiterCore.cMSF().MSFCalcolo(6.5, True, 1.2, 1, True, False, False, LiquiterCore.MSFMETODI.MSF_IDRISS1990))
+        Assert.Equal(0.0F, LiquiterCore.CMethodFC.CRR75(30))
+    End Sub
+
+    <Fact>
     Public Sub Progetto_SalvatoERiaperto_RiportaLaStratigrafia()
         Dim mdi = Programma()
         mdi.Comando("DATIGENERALI")
