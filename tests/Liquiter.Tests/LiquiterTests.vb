@@ -193,6 +193,24 @@ Public Class LiquiterTests
     End Sub
 
     <Fact>
+    Public Sub Stratigrafia_ImportaProvaPenetrometrica()
+        Dim mdi = Programma()
+        Dim nome = Path.Combine(Path.GetTempPath(), "liquiter-prova.txt")
+        File.WriteAllLines(nome, {"""FILE"",""DYNAMIC""", """NUMERO DEGLI STRATI"",""2""",
+                                  """SPESSORE DELLO STRATO"",""3""", """NSPT"",""8""", """GAMMA"",""18""", """GAMMA SATURO"",""19""", """DESCRIZIONE DELLO STRATO"",""Limo""",
+                                  """SPESSORE DELLO STRATO"",""5""", """NSPT"",""15""", """GAMMA"",""19""", """GAMMA SATURO"",""20""", """DESCRIZIONE DELLO STRATO"",""Sabbia"""})
+        Dim tipo As String = ""
+        Open_Prova_PenetrometricaE(nome, mdi.FRM_STRATIGRAFIA.gr1, tipo)
+        File.Delete(nome)
+        mdi.FRM_STRATIGRAFIA.SalvaDati()
+        Assert.Equal("DYNAMIC", tipo)
+        Assert.Equal(2, NstratiGenerale)
+        Assert.Equal(8.0F, Strato(2).Qf)
+        Assert.Equal(15.0F, Strato(2).Numerocolpi)
+        Assert.Equal("1", Strato1(2).Validita)
+    End Sub
+
+    <Fact>
     Public Sub Progetto_SalvatoERiaperto_RiportaLaStratigrafia()
         Dim mdi = Programma()
         mdi.Comando("DATIGENERALI")
