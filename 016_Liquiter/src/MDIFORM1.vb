@@ -135,7 +135,8 @@ Public Class MDIFORM1
         Gruppo(home, Lr(9011, "File"), "NUOVO|" & Lr(9012, "Nuovo"), "APRI|" & Lr(9013, "Apri"), "SALVA|" & Lr(9014, "Salva"))
         Gruppo(home, Lr(9015, "Dati"), "DATIGENERALI|" & Lr(9016, "Dati generali"), "STRATIGRAFIA|" & Lr(9017, "Stratigrafia"),
                "GRANULOMETRIA|" & Lr(9018, "Granulometria"), "OPZIONIANALISI|" & Lr(9019, "Opzioni analisi"), "OPZIONI|" & Lr(9020, "Opzioni grafici"),
-               "ANAGRAFICA|" & Lr(9021, "Dati studio"))
+               "ANAGRAFICA|" & Lr(9021, "Dati studio"), "PARAMETRISISMICI|" & Lr(9028, "Parametri sismici"),
+               "ZONESISMOGENETICHE|" & Lr(9029, "Zone sismogenetiche"))
         Gruppo(home, "?", "LINGUA|" & Lr(9022, "Lingua"), "HELP|Help", "AGGIORNA|" & Lr(9023, "Aggiornamenti"))
         Dim metodi = Scheda(Lr(9024, "Metodi"))
         Gruppo(metodi, "NSPT", "SEED|Seed-Idriss", "BOULANGER|Idriss-Boulanger", "IWASAKI|Iwasaki", "TOKI|Tokimatsu-Yoshimi",
@@ -184,6 +185,8 @@ Public Class MDIFORM1
             Case "GRANULOMETRIA" : Mostra(Pagina_(Of FRM_GRANULOMETRICA)())
             Case "OPZIONIANALISI" : Mostra(Pagina_(Of FRM_OPZIONI_ANALISI)())
             Case "OPZIONI" : Mostra(Pagina_(Of FRM_OPZIONI)())
+            Case "PARAMETRISISMICI" : Mostra(Pagina_(Of FRM_SISMAPARAMETRI)())
+            Case "ZONESISMOGENETICHE" : Mostra(Pagina_(Of FRM_SISMAZONESISMOGENETICHE)())
             Case "ANAGRAFICA"
                 Using f As New FRM_ANAGRAFICA
                     f.ShowDialog(Me)
