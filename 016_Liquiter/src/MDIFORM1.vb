@@ -135,9 +135,8 @@ Public Class MDIFORM1
         Gruppo(home, Lr(9011, "File"), "NUOVO|" & Lr(9012, "Nuovo"), "APRI|" & Lr(9013, "Apri"), "SALVA|" & Lr(9014, "Salva"))
         Gruppo(home, Lr(9015, "Dati"), "DATIGENERALI|" & Lr(9016, "Dati generali"), "STRATIGRAFIA|" & Lr(9017, "Stratigrafia"),
                "GRANULOMETRIA|" & Lr(9018, "Granulometria"), "OPZIONIANALISI|" & Lr(9019, "Opzioni analisi"), "OPZIONI|" & Lr(9020, "Opzioni grafici"),
-               "ANAGRAFICA|" & Lr(9021, "Dati studio"), "PARAMETRISISMICI|" & Lr(9028, "Parametri sismici"),
-               "ZONESISMOGENETICHE|" & Lr(9029, "Zone sismogenetiche"))
-        Gruppo(home, "?", "LINGUA|" & Lr(9022, "Lingua"), "HELP|Help", "AGGIORNA|" & Lr(9023, "Aggiornamenti"))
+               "ANAGRAFICA|" & Lr(9021, "Dati studio"))
+        Gruppo(home, Lr(9030, "Uscita"), "Stampa|" & Lr(9031, "Stampa"), "Esporta|" & Lr(9032, "Esporta"), "Copia|" & Lr(9033, "Copia"))
         Dim metodi = Scheda(Lr(9024, "Metodi"))
         Gruppo(metodi, "NSPT", "SEED|Seed-Idriss", "BOULANGER|Idriss-Boulanger", "IWASAKI|Iwasaki", "TOKI|Tokimatsu-Yoshimi",
                "FINN|Finn", "CORTE|Cortè", "NTC2008|NTC2008", "EC8SPT|EC8 SPT")
@@ -145,6 +144,8 @@ Public Class MDIFORM1
         Dim post = Scheda(Lr(9025, "Post sisma"))
         Gruppo(post, Lr(9025, "Post sisma"), "CEDIMENTI|" & Lr(492, "Cedimenti post sismici"), "LATERAL|Lateral spreading",
                "INTERVENTI|" & Lr(9026, "Interventi"), "SISMICA|" & Lr(9027, "Sismica"))
+        Gruppo(post, Lr(9027, "Sismica"), "PARAMETRISISMICI|" & Lr(9028, "Parametri sismici"), "ZONESISMOGENETICHE|" & Lr(9029, "Zone sismogenetiche"))
+        Gruppo(post, "?", "LINGUA|" & Lr(9022, "Lingua"), "HELP|Help", "AGGIORNA|" & Lr(9023, "Aggiornamenti"))
         RecentDocument.InitializeRecentDocumentList(Ribbon.ApplicationMenu.RightPaneItems, AddressOf ApriProgetto)
     End Sub
 
@@ -197,6 +198,9 @@ Public Class MDIFORM1
                 Dim check As New ClassCheckVersion(ClassRegistrazione.LicenzaGPA_WP, Application.ProductVersion)
                 AddHandler check.Complete, Sub(s, ev) ClassPub.EseguiAggiornamentoGPA_WP(check)
                 check.CheckAsyncUpdates()
+            Case "Stampa", "Esporta", "Copia"
+                ' The page shown prints, exports or copies what it shows (report, chart or grid).
+                If Attiva IsNot Nothing Then Esegui(Attiva, nome)
             Case "SEED" : Mostra(FRM_SEMPL_SEED)
             Case "BOULANGER" : Mostra(FRM_SEMPL_BOULANGER_N160)
             Case "IWASAKI" : Mostra(FRM_SEMPL_IWASAKI)
