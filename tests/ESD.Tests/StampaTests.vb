@@ -9,7 +9,7 @@ Public Class StampaTests
     End Function
 
     <Fact>
-    Public Sub Relazione_WritesTheDataAndResultsAndTheDrawingGoesToPreviewAndDxf()
+    Public Sub Relazione_WritesTheDataAndResultsAndTheDrawingGoesToPreviewClipboardAndDxf()
         Dim dxf As String = Path.Combine(Path.GetTempPath(), "esd-" & Guid.NewGuid().ToString("N") & ".dxf")
         Try
             Using p As New Programma()
@@ -28,6 +28,9 @@ Public Class StampaTests
                 p.Clic(p.Mdi.RibbonButtonPreview)
                 ' The preview's canvas, as the MDI's, refuses to draw without its component key (014).
                 Assert.Equal("DirectCad - Invalid license", Assert.Single(p.Errori).Message)
+
+                p.Clic(p.Mdi.RibbonButtonCopy)
+                Assert.True(Clipboard.ContainsImage())
 
                 p.NomeFile = dxf
                 p.Clic(p.Mdi.RibbonButton4)
