@@ -19,7 +19,7 @@ Public Class DisegnoTests
     End Sub
 
     <Fact>
-    Public Sub Zoom_ButtonsChangeTheViewAndTheDistanceToggleShowsTheReadout()
+    Public Sub Zoom_ButtonsChangeTheViewPanTogglesAndTheDistanceToggleShowsTheReadout()
         Using p As New Programma()
             p.ScriviProgetto()
             p.Scheda(2)
@@ -35,6 +35,10 @@ Public Class DisegnoTests
             p.Clic(p.Mdi.RibbonButtonM)
             p.Clic(p.Mdi.RibbonButtonZoomP)
             p.Clic(p.Mdi.RibbonButtonRidisegna)
+            p.Clic(p.Mdi.RibbonButtonPan)
+            Assert.Equal(Cursors.NoMove2D, p.Mdi.Canvas1.Cursor)
+            p.Clic(p.Mdi.RibbonButtonPan)
+            Assert.NotEqual(Cursors.NoMove2D, p.Mdi.Canvas1.Cursor)
             p.Clic(p.Mdi.RibbonToggleButtonDistanza)
             Assert.True(p.Mdi.RibbonToggleButtonDistanza.Pressed)
             GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.Mdi.Canvas1, {New MouseEventArgs(MouseButtons.None, 0, 100, 100, 0)})
