@@ -76,6 +76,7 @@ Partial Public Class MDI
         TestConnessione()
         Nuovo()
         CaricaDati()
+        _fileModificato = False
         Timer1.Start()
 
         If ClassRegistrazione.DEMO OrElse ClassRegistrazione.VersioneGPA_WP() = ClassRegistrazione.EVersion.DEMO Then
@@ -333,7 +334,7 @@ Partial Public Class MDI
     ''' <summary>
     ''' Sets a field of a boxed result structure by its name (any letter case).
     ''' </summary>
-    Private Shared Sub Imposta(ByVal struttura As Object, ByVal campo As String, ByVal valore As Object)
+    Private Shared Sub Imposta(ByVal struttura As ValueType, ByVal campo As String, ByVal valore As Object)
         Dim f = struttura.GetType().GetField(campo, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
         f.SetValue(struttura, Convert.ChangeType(valore, f.FieldType))
     End Sub
@@ -344,7 +345,7 @@ Partial Public Class MDI
     ''' </summary>
     Private Sub CalcolaSpettriElastici()
         Dim eta As Double = _prj.CoefficientiSismici.Eta
-        Dim o As Object = _prj.OutSpettroElastico
+        Dim o As ValueType = _prj.OutSpettroElastico
         For i As Integer = 0 To 3
             For Each verticale As Boolean In {False, True}
                 Dim p() As Double = ParametriSpettro(i, verticale)
@@ -389,7 +390,7 @@ Partial Public Class MDI
         Dim eta As Double = If(verticale, c.EtaVProgetto, c.EtaHProgetto)
         q = 1 / eta
         Dim T As Double = c.PeriodoRiferimento
-        Dim o As Object = _prj.OutSpettroProgetto
+        Dim o As ValueType = _prj.OutSpettroProgetto
         Dim comp As String = If(verticale, "Ver", "Hor")
         For i As Integer = 0 To 3
             Dim p() As Double = ParametriSpettro(i, verticale)
@@ -410,7 +411,7 @@ Partial Public Class MDI
     End Sub
 
     Private Function CampoProgetto(ByVal nome As String, ByVal i As Integer) As Double
-        Dim o As Object = _prj.OutSpettroProgetto
+        Dim o As ValueType = _prj.OutSpettroProgetto
         Dim campo = o.GetType().GetFields().First(Function(f) String.Compare(f.Name, nome & If(i = 0, "", "_" & _statiLimite(i)), True) = 0)
         Return CDbl(campo.GetValue(o))
     End Function
@@ -425,7 +426,7 @@ Partial Public Class MDI
         Dim intestazioni() As String = {"", "cu", "ag" & vbCrLf & "[g]", "Fv" & vbCrLf & "[-]", "Tc*" & vbCrLf & "[s]", "Ss" & vbCrLf & "[-]", "Cc" & vbCrLf & "[-]", _
                                         "St" & vbCrLf & "[-]", "S" & vbCrLf & "[-]", ChrW(_Eta) & vbCrLf & "[-]", "TB" & vbCrLf & "[s]", "TC" & vbCrLf & "[s]", _
                                         "TD" & vbCrLf & "[s]", "Se(0)" & vbCrLf & "[g]", "Se(TB)" & vbCrLf & "[g]"}
-        Dim o As Object = _prj.OutSpettroElastico
+        Dim o As ValueType = _prj.OutSpettroElastico
         For j As Integer = 0 To 14
             M(0, j) = intestazioni(j)
             Align(0, j) = ClassPrintReport.EnumAlign.Center
@@ -644,11 +645,11 @@ Partial Public Class MDI
     End Sub
 
     Private Sub C1TextBoxPeriodoRiferimento_TextChanged(sender As Object, e As EventArgs) Handles C1TextBoxPeriodoRiferimento.TextChanged
-        _fileModificato = True
+        If _prj IsNot Nothing AndAlso Valr(C1TextBoxPeriodoRiferimento.Text) <> _prj.CoefficientiSismici.PeriodoRiferimento Then _fileModificato = True
     End Sub
 
     Private Sub C1TextBoxHParatia_TextChanged(sender As Object, e As EventArgs) Handles C1TextBoxHParatia.TextChanged
-        _fileModificato = True
+        If _prj IsNot Nothing AndAlso Valr(C1TextBoxHParatia.Text) <> _prj.CoefficientiSismici.H Then _fileModificato = True
     End Sub
 
     Private Sub C1TextBoxHParatia_MouseEnter(sender As Object, e As EventArgs) Handles C1TextBoxHParatia.MouseEnter
@@ -672,7 +673,9 @@ Partial Public Class MDI
         If _prj Is Nothing Then Exit Sub
         Dim opere() As CheckBox = {CheckBoxMuriDiSostegno, CheckBoxMuriSostegnoNoSpostamenti, CheckBoxParatie, CheckBoxStabilitaPendiiFondazioni, _
                                    CheckBoxMuriDiSostegno2018, CheckBoxFrontiscavoRilevati, CheckBoxParatie2018}
-        _prj.CoefficientiSismici.CalcoloAbilitato(Array.IndexOf(opere, sender)) = CType(sender, CheckBox).Checked
+        Dim k As Integer = Array.IndexOf(opere, sender)
+        If CBool(_prj.CoefficientiSismici.CalcoloAbilitato(k)) = CType(sender, CheckBox).Checked Then Exit Sub
+        _prj.CoefficientiSismici.CalcoloAbilitato(k) = CType(sender, CheckBox).Checked
         If _prj.PuntoSismico IsNot Nothing Then
             CalcolakHkvAmaxBeta()
             toGridSsCcSt()
@@ -726,7 +729,7 @@ Partial Public Class MDI
 
     Private Sub EsportaParametri(ByVal fileName As String)
         Dim c = _prj.CoefficientiSismici
-        Dim o As Object = New ClassDefinizioni.TipoParametriSismici
+        Dim o As ValueType = New ClassDefinizioni.TipoParametriSismici
         Imposta(o, "CategoriaSuolo", _descCatSuolo(Math.Max(c.CategoriaSottosuolo, 0)).Split(" "c)(0))
         Imposta(o, "Categoriatopografica", _descCatTopografica(Math.Max(c.CategoriaTopografica, 0)).Split(" "c)(0))
         Imposta(o, "ParatieH", c.H)
