@@ -235,4 +235,20 @@ Public Class LiquiterTests
         mdi.Comando("STRATIGRAFIA")
         Assert.Equal(0.25F, Accelerazionemax)
     End Sub
+
+    <Fact>
+    Public Sub Lingua_IlNastroMostraITestiDelFileDellaLinguaScelta()
+        Dim t = Dormeto.Translation.ClassTranslate.Translate()
+        t.Init(ClassPub.PRODUCTID, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Language"), ";", True)
+        Dim prima = t.CurrentLanguage
+        t.CurrentLanguage = "EN"
+        Try
+            Using f As New MDIFORM1
+                Dim schede = f.Ribbon.Tabs.Cast(Of C1.Win.C1Ribbon.RibbonTab)().Select(Function(x) x.Text).ToList()
+                Assert.Equal({"Project", "Methods", "Post-earthquake"}, schede)
+            End Using
+        Finally
+            t.CurrentLanguage = prima
+        End Try
+    End Sub
 End Class
