@@ -127,6 +127,7 @@ Public Class LavoriTests
         Assert.Equal(c.SLV_ag * c.SLV_F0 * TC / 3, c.Khi_SLV, 4)
 
         Dim file As String = Path.Combine(Path.GetTempPath(), "psb-job4.txt")
+        If IO.File.Exists(file) Then IO.File.Delete(file)
         Rispondi(Sub(d) CType(d, DialogEsportaSpettro).C1ButtonOK.PerformClick(), Sub(d) NomeFile(d, file))
         f.RibbonButtonEsportaSpettro.PerformClick()
         Dim righe = IO.File.ReadAllLines(file)
