@@ -865,7 +865,8 @@ namespace C1.Win.C1Ribbon
         protected override Control CreateEditor()
         {
             NumericUpDown n = new NumericUpDown();
-            n.ValueChanged += (s, e) => Value = n.Value;
+            // The editor's own set-up (range, then value) is no change of the box's value.
+            n.ValueChanged += (s, e) => { if (!_applying) Value = n.Value; };
             return n;
         }
 
@@ -874,13 +875,17 @@ namespace C1.Win.C1Ribbon
         protected override void ApplyEditor()
         {
             NumericUpDown n = (NumericUpDown)Editor;
+            _applying = true;
             n.Minimum = Math.Min(Minimum, _value);
             n.Maximum = Math.Max(Maximum, _value);
             n.Increment = Increment;
             n.DecimalPlaces = DecimalPlaces;
             n.TextAlign = TextAlign;
             n.Value = _value;
+            _applying = false;
         }
+
+        private bool _applying;
     }
 
     /// <summary>A track bar.</summary>

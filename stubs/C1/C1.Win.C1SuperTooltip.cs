@@ -39,6 +39,12 @@ namespace C1.Win.C1SuperTooltip
             _shownOn = null;
         }
 
+        public void Hide(Control control)
+        {
+            _tip.Hide(control);
+            if (_shownOn == control) _shownOn = null;
+        }
+
         private Control _shownOn;
 
         protected override void Dispose(bool disposing)
