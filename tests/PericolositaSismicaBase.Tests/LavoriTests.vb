@@ -43,6 +43,23 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
+    Public Sub Job1_DemoSessionClosesAfterTwentySeconds()
+        ClassRegistrazione.DEMO = True
+        Try
+            Dim f = NuovaFinestra()
+            Assert.True(f.TimerDemo.Enabled)
+            For s As Integer = 1 To 19
+                Chiama(f, "TimerDemo_Tick", f.TimerDemo, EventArgs.Empty)
+            Next
+            Assert.True(f.Visible)
+            Chiama(f, "TimerDemo_Tick", f.TimerDemo, EventArgs.Empty)
+            Assert.False(f.Visible)
+        Finally
+            ClassRegistrazione.DEMO = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Job2_Site_WGS84_ED50_AndIsland()
         Dim f = NuovaFinestra()
         Calcola(f, "41.9", "12.5")
