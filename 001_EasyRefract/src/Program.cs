@@ -105,9 +105,9 @@ namespace EasyRefract
 
                 smtp.Credentials = new System.Net.NetworkCredential("mailer@contoso.example", "<SMTP_PASSWORD>");
                 // And config the rest of the connection
-                smtp.Port = 587;
-                smtp.Host = "smtp.gmail.com";
-                smtp.EnableSsl = true;
+                smtp.Port = Properties.Settings.Default.SmtpPort;
+                smtp.Host = Properties.Settings.Default.SmtpHost;
+                smtp.EnableSsl = Properties.Settings.Default.SmtpEnableSsl;
 
                 email = new System.Net.Mail.MailMessage();
                 email.From = new System.Net.Mail.MailAddress(mailFrom);

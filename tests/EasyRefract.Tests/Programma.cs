@@ -22,6 +22,8 @@ public class Programma : IDisposable
     public string NomeFile;
     /// <summary>The button pressed in the next message boxes (Yes or No).</summary>
     public DialogResult Risposta = DialogResult.No;
+    /// <summary>What the user does in the next modal window (null: closes it).</summary>
+    public Action<Form> Modale;
     private readonly Timer _timer = new Timer { Interval = 100 };
 
     public Programma(params string[] args)
@@ -65,7 +67,9 @@ public class Programma : IDisposable
             else if (f != Mdi && f.Visible && f.Modal)
             {
                 Finestre.Add(f.GetType().Name);
-                f.Close();
+                Action<Form> azione = Modale ?? (x => x.Close());
+                Modale = null;
+                azione(f);
             }
         }
     }

@@ -44,8 +44,26 @@ public class UscitaTests
     {
         using (Programma p = new Programma())
         {
+            // The project is attached and the message goes to the mail server of the settings.
+            string posta = Temp("");
+            System.Net.Sockets.TcpListener server = SmtpServer.Program.Start(2501, posta);
+            EasyRefract.Properties.Settings.Default["SmtpPort"] = 2501;
+            p.Risposta = System.Windows.Forms.DialogResult.Yes;
+            p.NomeFile = Temp(".rft");
+            p.Modale = f => f.BeginInvoke((Action)(() =>
+            {
+                ((DialogSendEmail)f).C1TextBoxDa.Text = "utente@studio.example";
+                ((System.Windows.Forms.Button)f.AcceptButton).PerformClick();
+            }));
             p.Clic("ribbonButtonInviaEmail_Click");
+            server.Stop();
+            p.Risposta = System.Windows.Forms.DialogResult.No;
             Assert.Contains("DialogSendEmail", p.Finestre);
+            Assert.Contains("Email inviata correttamente", p.Messaggi);
+            string mail = File.ReadAllText(Directory.GetFiles(posta).Single());
+            Assert.Contains("X-Envelope-From: utente@studio.example", mail);
+            Assert.Contains("support@contoso.example", mail);
+            Assert.Contains("filename=" + Path.GetFileName(p.NomeFile), mail);
             p.Clic("RibbonButtonVersioneEControllo_Click");
             Assert.Contains(p.Messaggi, m => m.Contains(System.Windows.Forms.Application.ProductVersion));
             Assert.Empty(p.Errori);

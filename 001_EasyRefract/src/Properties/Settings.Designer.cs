@@ -44,5 +44,31 @@ namespace EasyRefract.Properties {
                 return ((string)(this["EasyRefract_com_dormeto_www_DormeToService"]));
             }
         }
+
+        // The mail server SenEmail sends through: the local stand-in (stubs/SmtpServer) on this
+        // machine; the .config file beside the program may point it elsewhere.
+        [global::System.Configuration.ApplicationScopedSettingAttribute()]
+        [global::System.Configuration.DefaultSettingValueAttribute("127.0.0.1")]
+        public string SmtpHost {
+            get {
+                return ((string)(this["SmtpHost"]));
+            }
+        }
+        
+        [global::System.Configuration.ApplicationScopedSettingAttribute()]
+        [global::System.Configuration.DefaultSettingValueAttribute("2525")]
+        public int SmtpPort {
+            get {
+                return ((int)(this["SmtpPort"]));
+            }
+        }
+        
+        [global::System.Configuration.ApplicationScopedSettingAttribute()]
+        [global::System.Configuration.DefaultSettingValueAttribute("False")]
+        public bool SmtpEnableSsl {
+            get {
+                return ((bool)(this["SmtpEnableSsl"]));
+            }
+        }
     }
 }
