@@ -220,10 +220,10 @@ ErrHand:
       Dim smtp As New System.Net.Mail.SmtpClient()
       Dim msg As New System.Net.Mail.MailMessage()
       smtp.Credentials = New Net.NetworkCredential("sender@mail.example", "YOUR_SMTP_PASSWORD")
-      smtp.Port = 587
+      smtp.Port = My.MySettings.Default.SmtpPort
       smtp.Timeout = 60000
-      smtp.Host = "smtp.gmail.com"
-      smtp.EnableSsl = True
+      smtp.Host = My.MySettings.Default.SmtpHost
+      smtp.EnableSsl = My.MySettings.Default.SmtpEnableSsl
 
       msg = New System.Net.Mail.MailMessage()
 

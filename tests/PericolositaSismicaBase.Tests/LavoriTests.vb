@@ -10,6 +10,11 @@ Public Class LavoriTests
         Return True
     End Function
 
+    Private Shared Sub Risposta(ByVal d As Form, ByVal testo As String)
+        Controlli(d).OfType(Of TextBox)().Single().Text = testo
+        d.AcceptButton.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub Job1_Start_NewSaveOpenExitAskingToSave()
         Dim f = NuovaFinestra()
@@ -122,7 +127,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job4_ElasticAndDesignSpectra_Export()
+    Public Sub Job4_ElasticAndDesignSpectra_EstimateT_Export()
         Dim f = NuovaFinestra()
         Calcola(f, "41.9", "12.5")
         Dim p = Progetto(f)
@@ -142,6 +147,11 @@ Public Class LavoriTests
         f.C1TextBoxQH.Value = "3"
         f.C1Button1.PerformClick()
         Assert.Equal(c.SLV_ag * c.SLV_F0 * TC / 3, c.Khi_SLV, 4)
+        ' Estimate of T from H = 16 m and C1 = 0.05: T1 = C1 H^(3/4) = 0.05 * 8.
+        Rispondi(Sub(d) Risposta(d, "16"), Sub(d) Risposta(d, "0.05"))
+        f.C1ButtonStimaT.PerformClick()
+        Assert.Equal("0.400", f.C1TextBoxPeriodoRiferimento.Text)
+        Assert.Equal(0.4F, c.PeriodoRiferimento)
 
         Dim file As String = Path.Combine(Path.GetTempPath(), "psb-job4.txt")
         If IO.File.Exists(file) Then IO.File.Delete(file)
@@ -184,7 +194,7 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
-    Public Sub Job6_ReportAndEmailRefusedInTrial_ProxyAndConnection()
+    Public Sub Job6_ReportAndEmailRefusedInTrial_Suggestion_ProxyAndConnection()
         Dim f = NuovaFinestra()
         Calcola(f, "41.9", "12.5")
         f.RibbonButtonEsportaRtf.PerformClick()
@@ -192,6 +202,32 @@ Public Class LavoriTests
         Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(x) x.GetType().Name = "FormOutput")
         Assert.Empty(Application.OpenForms.OfType(Of DialogSendEmail)())
         Assert.Equal("TRIAL", f.NotifyIcon1.BalloonTipTitle)
+
+        ' A suggestion goes to the mail server of the settings.
+        Dim posta As String = Path.Combine(Path.GetTempPath(), "psb-job6")
+        If Directory.Exists(posta) Then Directory.Delete(posta, True)
+        Dim server = SmtpServer.Program.Start(2515, posta)
+        PericolositaSismicaBase.My.MySettings.Default("SmtpPort") = 2515
+        Dim oggetto As String = "", messaggio As String = ""
+        Rispondi(Sub(d)
+                     Dim s = CType(d, FormSuggerimento)
+                     oggetto = s.TextBoxOggetto.Text
+                     s.TextBoxTesto.Text = "Esportare anche in CSV"
+                     s.BeginInvoke(Sub()                   ' after this tick: the message comes next
+                                       s.C1ButtonInvia.PerformClick()
+                                       s.C1ButtonAnnulla.PerformClick()
+                                   End Sub)
+                 End Sub,
+                 Sub(d)
+                     messaggio = CStr(d.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d))
+                     d.Close()
+                 End Sub)
+        f.RibbonButtonSuggerimento.PerformClick()
+        server.Stop()
+        Assert.Equal("Grazie della collaborazione.", messaggio)
+        Dim mail As String = IO.File.ReadAllText(Directory.GetFiles(posta).Single())
+        Assert.Contains("Subject: " & oggetto, mail)
+        Assert.Contains("Esportare anche in CSV", mail)
 
         Rispondi(Sub(d)
                      CType(d, FormProxy).CheckBoxProxy.Checked = False

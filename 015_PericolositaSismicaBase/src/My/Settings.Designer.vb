@@ -24,5 +24,31 @@ Namespace My
                 Return CType(Me("ParametriSismici_com_dormeto_www_Service"), String)
             End Get
         End Property
+
+        ' The mail server SenEmail sends through: the local stand-in (stubs/SmtpServer) on this
+        ' machine; the .config file beside the program may point it elsewhere.
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")> _
+        Public ReadOnly Property SmtpHost() As String
+            Get
+                Return CType(Me("SmtpHost"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("2525")> _
+        Public ReadOnly Property SmtpPort() As Integer
+            Get
+                Return CType(Me("SmtpPort"), Integer)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")> _
+        Public ReadOnly Property SmtpEnableSsl() As Boolean
+            Get
+                Return CType(Me("SmtpEnableSsl"), Boolean)
+            End Get
+        End Property
     End Class
 End Namespace
