@@ -178,8 +178,7 @@ Partial Friend Class FRM_SEMPL_EC8CPT
         Dim AccVal As Single
         Dim GliSI As Single
         Dim Chiave As String
-        CalcolaEC8CPT = True
-        AccVal = DatiGenerali_AccelerazioneBedRock
+        AccVal = Accelerazione()
         LabelMSF2.Text = ""
         ''Pulizia griglia
         Dim rng As C1.Win.C1FlexGrid.CellRange
@@ -266,8 +265,7 @@ Partial Friend Class FRM_SEMPL_EC8CPT
                     ' Zero effective pressure skips EC8_CPT. Resistance, stress and safety factor
                     ' are set to 0, which Format1 then shows as "--".
                     If Pressioneeffettiva = 0 Then GoTo L00
-                    GSMethodCPT.EC8_CPT(FattoreSicurezzaNormativa, Pressionetotale, Pressioneeffettiva, Strato7(Cfn).Frazionelimosa, Strato7(Cfn).Frazioneargillosa, Strato(Cfn).ResistenzaQc, _
-                         Profonditastrato, AccVal, Strato7(Cfn).IP, Magnitudo1, Ipl, Coefficienteriduttivo, norcsi, C, Resistenza, SforzoTaglio, GliSI, Ic, Cu, coefficientecorrettivo)
+                    Metodo(Cfn, Pressionetotale, Pressioneeffettiva, Profonditastrato, AccVal, Ipl, Coefficienteriduttivo, norcsi, C, Resistenza, SforzoTaglio, GliSI, Ic, Cu, coefficientecorrettivo)
                     GoTo L01
 L00:
                     Resistenza = 0
@@ -545,6 +543,34 @@ ExitSave:
 
 #End Region
 
+#Region "Metodo"
+    ' What another CPT method's page (FRM_SEMPL_ROBERTSON) changes: the acceleration, the method
+    ' of a row, the data it needs, its theory file and its report title.
+    Protected Overridable Function Accelerazione() As Single
+        CalcolaEC8CPT = True
+        Return DatiGenerali_AccelerazioneBedRock
+    End Function
+
+    Protected Overridable Sub Metodo(ByVal Cfn As Short, ByVal sv As Single, ByVal sve As Single, ByVal z As Single, ByVal amax As Single, ByVal TipoSuolo As String,
+                                     ByRef rd As Single, ByRef MSF As Single, ByRef Esito As String, ByRef CRR As Single, ByRef CSR As Single,
+                                     ByRef FS As Single, ByRef Ic As Single, ByRef qc1Ncs As Single, ByRef qc1N As Single)
+        GSMethodCPT.EC8_CPT(FattoreSicurezzaNormativa, sv, sve, Strato7(Cfn).Frazionelimosa, Strato7(Cfn).Frazioneargillosa, Strato(Cfn).ResistenzaQc, _
+             z, amax, Strato7(Cfn).IP, Magnitudo1, TipoSuolo, rd, MSF, Esito, CRR, CSR, FS, Ic, qc1Ncs, qc1N)
+    End Sub
+
+    Protected Overridable Function DatiRichiesti() As String
+        Return Lr(353, "Qc")
+    End Function
+
+    Protected Overridable Function FileTeoria() As String
+        Return "Eurocodice-8_"
+    End Function
+
+    Protected Overridable Function Titolo() As String
+        Return "EC8 (CPT) (1998)"
+    End Function
+#End Region
+
 #Region "Form Load"
     Public Sub FRM_SEMPL_EC8CPT_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim Infobox As String
@@ -554,7 +580,7 @@ ExitSave:
         Dim Limo As String
         Dim Argilla As String
         'infobox
-        Infobox = " " & Lr(334, "Dati richiesti") & ": " & Lr(353, "Qc")
+        Infobox = " " & Lr(334, "Dati richiesti") & ": " & DatiRichiesti()
         LabelInfo_panel.Text = Lr(373, "Valido per sabbie pulite e sabbie con fini.") & Infobox
         Pict_Graph.Dock = DockStyle.Fill
         Pict_Esporta.Dock = DockStyle.Fill
@@ -737,7 +763,7 @@ ExitSave:
         Dim fullpathreport As String
         ' The path is the application folder, then Report\<Language>\Eurocodice-8_<Language>.doc.
         ' For example, "ITA" gives Report\ITA\Eurocodice-8_ITA.doc.
-        fullpathreport = My.Application.Info.DirectoryPath & "\" & "Report" & "\" & Trim(Language) & "\" & "Eurocodice-8_" & Language & ".doc"
+        fullpathreport = My.Application.Info.DirectoryPath & "\" & "Report" & "\" & Trim(Language) & "\" & FileTeoria() & Language & ".doc"
         ' This is reset on every report, so ReportEC8CPT prints its own title only when the theory
         ' file was not appended.
         TeoriaInclusa = False
@@ -790,7 +816,7 @@ ExitSave:
         Dim Tb As Short
         ' The title line is printed only when no theory document heads the report.
         If Not TeoriaInclusa Then
-            StampaF(TXTextControl1, "EC8 (CPT) (1998)" & vbCrLf, True, False, 0, 0)
+            StampaF(TXTextControl1, Titolo() & vbCrLf, True, False, 0, 0)
         End If
         StampaF(TXTextControl1, vbCrLf, False, False, 0, 0)
         Tb = Flex_Table_TextControl(gr14, TXTextControl1, ColoreIntestazione1, ReportOpzioniStampaTabelleBordi)
