@@ -339,6 +339,7 @@ Partial Public Class MDI
 
             Frm.C1TextBoxCorpo.Focus()
             Frm.ShowDialog()
+            Frm.Dispose()
         End If
 
     End Sub

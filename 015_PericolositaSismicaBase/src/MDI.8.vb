@@ -690,32 +690,34 @@ Partial Public Class MDI
         Dim d As ClassDatiGenerali = _prj.DatiGenerali
         Dim voci() As String = {"Descrizione", "Committente", "Cantiere", "Località", "Operatore", "Zona"}
         Dim valori() As String = {d.Descrizione, d.Committente, d.Cantiere, d.Localita, d.Operatore, d.Zona}
-        Dim frm As New Form With {.Text = "Dati generali", .FormBorderStyle = FormBorderStyle.FixedDialog, .StartPosition = FormStartPosition.CenterParent, _
-                                  .ClientSize = New Size(420, 40 + 28 * voci.Length), .MinimizeBox = False, .MaximizeBox = False}
-        Dim caselle(voci.Length - 1) As TextBox
-        For i As Integer = 0 To voci.Length - 1
-            frm.Controls.Add(New Label With {.Text = voci(i), .Location = New Point(8, 11 + 28 * i), .AutoSize = True})
-            caselle(i) = New TextBox With {.Text = valori(i), .Location = New Point(100, 8 + 28 * i), .Width = 310, .Name = voci(i)}
-            frm.Controls.Add(caselle(i))
-        Next
-        Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(254, 12 + 28 * voci.Length)}
-        Dim annulla As New Button With {.Text = "Annulla", .DialogResult = DialogResult.Cancel, .Location = New Point(335, 12 + 28 * voci.Length)}
-        frm.Controls.AddRange({ok, annulla})
-        frm.AcceptButton = ok
-        frm.CancelButton = annulla
-        If frm.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
-        d.Descrizione = caselle(0).Text
-        d.Committente = caselle(1).Text
-        d.Cantiere = caselle(2).Text
-        d.Localita = caselle(3).Text
-        d.Operatore = caselle(4).Text
-        d.Zona = caselle(5).Text
-        _fileModificato = True
+        Using frm As New Form With {.Text = "Dati generali", .FormBorderStyle = FormBorderStyle.FixedDialog, .StartPosition = FormStartPosition.CenterParent, _
+                                      .ClientSize = New Size(420, 40 + 28 * voci.Length), .MinimizeBox = False, .MaximizeBox = False}
+            Dim caselle(voci.Length - 1) As TextBox
+            For i As Integer = 0 To voci.Length - 1
+                frm.Controls.Add(New Label With {.Text = voci(i), .Location = New Point(8, 11 + 28 * i), .AutoSize = True})
+                caselle(i) = New TextBox With {.Text = valori(i), .Location = New Point(100, 8 + 28 * i), .Width = 310, .Name = voci(i)}
+                frm.Controls.Add(caselle(i))
+            Next
+            Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(254, 12 + 28 * voci.Length)}
+            Dim annulla As New Button With {.Text = "Annulla", .DialogResult = DialogResult.Cancel, .Location = New Point(335, 12 + 28 * voci.Length)}
+            frm.Controls.AddRange({ok, annulla})
+            frm.AcceptButton = ok
+            frm.CancelButton = annulla
+            If frm.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            d.Descrizione = caselle(0).Text
+            d.Committente = caselle(1).Text
+            d.Cantiere = caselle(2).Text
+            d.Localita = caselle(3).Text
+            d.Operatore = caselle(4).Text
+            d.Zona = caselle(5).Text
+            _fileModificato = True
+        End Using
     End Sub
 
     Private Sub RibbonButtonDatiStudioTecnico_Click(sender As Object, e As EventArgs) Handles RibbonButtonDatiStudioTecnico.Click
-        Dim frm As New DialogDatiStudioTecnico
-        frm.ShowDialog(Me)
+        Using frm As New DialogDatiStudioTecnico
+            frm.ShowDialog(Me)
+        End Using
     End Sub
 
     ''' <summary>
@@ -756,11 +758,12 @@ Partial Public Class MDI
     End Sub
 
     Private Sub RibbonButtonEsportaSpettro_Click(sender As Object, e As EventArgs) Handles RibbonButtonEsportaSpettro.Click
-        Dim frm As New DialogEsportaSpettro
-        If frm.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
-        Dim dlg As New SaveFileDialog With {.Filter = "Spettro (*.txt)|*.txt", .DefaultExt = "txt"}
-        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
-        EsportaSpettro(dlg.FileName, frm.EsportazioneSpettro, frm.EsportazioneStatoLimite)
+        Using frm As New DialogEsportaSpettro
+            If frm.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            Dim dlg As New SaveFileDialog With {.Filter = "Spettro (*.txt)|*.txt", .DefaultExt = "txt"}
+            If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
+            EsportaSpettro(dlg.FileName, frm.EsportazioneSpettro, frm.EsportazioneStatoLimite)
+        End Using
     End Sub
 
     Private Sub RibbonButtonHelp_Click(sender As Object, e As EventArgs) Handles RibbonButtonHelp.Click
@@ -777,11 +780,12 @@ Partial Public Class MDI
     End Sub
 
     Private Sub RibbonButtonProxy_Click(sender As Object, e As EventArgs) Handles RibbonButtonProxy.Click
-        Dim frm As New FormProxy
-        frm.ShowDialog(Me)
-        _useProxy = frm.UsaProxy
-        _usernameProxy = frm.Username
-        _passwordProxy = frm.Password
+        Using frm As New FormProxy
+            frm.ShowDialog(Me)
+            _useProxy = frm.UsaProxy
+            _usernameProxy = frm.Username
+            _passwordProxy = frm.Password
+        End Using
         ImpostaProxy()
     End Sub
 
@@ -794,8 +798,9 @@ Partial Public Class MDI
     End Sub
 
     Private Sub RibbonButtonSuggerimento_Click(sender As Object, e As EventArgs) Handles RibbonButtonSuggerimento.Click
-        Dim frm As New FormSuggerimento
-        frm.ShowDialog(Me)
+        Using frm As New FormSuggerimento
+            frm.ShowDialog(Me)
+        End Using
     End Sub
 
 #End Region

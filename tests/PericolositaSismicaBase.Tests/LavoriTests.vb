@@ -271,4 +271,20 @@ Public Class LavoriTests
         Chiudi(f)
     End Sub
 
+    <Fact>
+    Public Sub WindowsShownFromTheRibbon_AreDisposedWhenTheyClose()
+        Dim f = NuovaFinestra()
+        Calcola(f, "41.9", "12.5")
+        For Each b In {f.RibbonButtonSuggerimento, f.RibbonButtonDatiGenerali, f.RibbonButtonDatiStudioTecnico, f.RibbonButtonProxy, f.RibbonButtonEsportaSpettro}
+            Dim finestra As Form = Nothing
+            Rispondi(Sub(d)
+                         finestra = d
+                         d.Close()
+                     End Sub)
+            b.PerformClick()
+            Assert.True(finestra.IsDisposed, b.Text)
+        Next
+        Chiudi(f)
+    End Sub
+
 End Class
