@@ -359,6 +359,11 @@ Partial Public Class MDI
             AggiornaCategoriaSuolo()
             ElaboraParametriSismiciSito()
 
+        Else
+            ' Refused: the combo goes back to the project's category.
+            RemoveHandler ComboBoxCategoriaSottosuolo.SelectedIndexChanged, AddressOf ComboBoxCategoriaSottosuolo_SelectedIndexChanged
+            ComboBoxCategoriaSottosuolo.SelectedIndex = _prj.CoefficientiSismici.CategoriaSottosuolo
+            AddHandler ComboBoxCategoriaSottosuolo.SelectedIndexChanged, AddressOf ComboBoxCategoriaSottosuolo_SelectedIndexChanged
         End If
     End Sub
 

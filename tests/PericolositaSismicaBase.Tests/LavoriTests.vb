@@ -106,9 +106,9 @@ Public Class LavoriTests
         Assert.Equal(1.2F, c.SLV_St)
         Assert.Equal("1.200", f.C1FlexGridSsCcSt(3, 4))
 
-        f.ComboBoxCategoriaSottosuolo.SelectedIndex = 2       ' refused in TRIAL: Ss stays
-        Assert.Equal(1.0F, c.SLV_Ss)
-        f.AggiornaCategoriaSuolo()                            ' soil C
+        c.CategoriaSottosuolo = 2                             ' a project of soil C, as opened
+        f.ComboBoxCategoriaSottosuolo.SelectedIndex = 2
+        f.AggiornaCategoriaSuolo()
         Dim ag = c.SLV_ag, F0 = c.SLV_F0
         Assert.Equal(Math.Min(Math.Max(1.7 - 0.6 * F0 * ag * 9.80665 / 9.806, 1), 1.5), c.SLV_Ss, 4)
         Assert.Equal(1.05 * c.SLV_Tc ^ -0.33, c.SLV_Cc, 4)
@@ -268,6 +268,21 @@ Public Class LavoriTests
         f.C1ButtonVisualizzaSpettri.PerformClick()
         Assert.Equal("", errori.GetError(f.C1TextBoxUs))
         Assert.Equal(0.5F, Progetto(f).CoefficientiSismici.SLV_beta(EOpera.PAratie))
+        Chiudi(f)
+    End Sub
+
+    <Fact>
+    Public Sub RefusedSoilChange_CalcolaKeepsTheProjectsCategory()
+        Dim f = NuovaFinestra()
+        Calcola(f, "41.9", "12.5")
+        Dim c = Progetto(f).CoefficientiSismici
+        Dim Ss = c.SLV_Ss, Cc = c.SLV_Cc
+        f.ComboBoxCategoriaSottosuolo.SelectedIndex = 2       ' soil C: refused in TRIAL
+        Assert.Equal(0, f.ComboBoxCategoriaSottosuolo.SelectedIndex)
+        f.C1ButtonCalcola.PerformClick()
+        Assert.Equal(0, c.CategoriaSottosuolo)
+        Assert.Equal(Ss, c.SLV_Ss)
+        Assert.Equal(Cc, c.SLV_Cc)
         Chiudi(f)
     End Sub
 
