@@ -270,7 +270,7 @@ Partial Public Class MDI
     ''' <summary>
     ''' Ordinate of the spectrum at the period T: F is F0 for the horizontal component and Fv for
     ''' the vertical one; eta is the damping factor for the elastic spectrum and 1/q for the design
-    ''' spectrum.
+    ''' spectrum of SLV and SLC.
     ''' </summary>
     Private Shared Function Ordinata(ag As Double, S As Double, eta As Double, F As Double, TB As Double, TC As Double, TD As Double, T As Double) As Double
         If T < TB Then Return ag * S * eta * F * (T / TB + 1 / (eta * F) * (1 - T / TB))
@@ -316,12 +316,12 @@ Partial Public Class MDI
         Return Se
     End Function
 
-    Private Sub DisegnaSpettri(ByVal chart As C1.Win.C1Chart.C1Chart, ByVal verticale As Boolean, ByVal eta As Double)
+    Private Sub DisegnaSpettri(ByVal chart As C1.Win.C1Chart.C1Chart, ByVal verticale As Boolean, ByVal eta As Func(Of Integer, Double))
         Dim colori() As Color = {Color.Green, Color.Blue, Color.Orange, Color.Red}
         ClearChart(chart)
         For i As Integer = 0 To 3
             Dim T() As Double = Nothing
-            Dim Se() As Double = Spettro(i, verticale, eta, T)
+            Dim Se() As Double = Spettro(i, verticale, eta(i), T)
             Dim s = chart.ChartGroups.Group0.ChartData.SeriesList.AddNewSeries()
             s.Label = _statiLimite(i)
             s.LineStyle.Color = colori(i)
@@ -362,8 +362,8 @@ Partial Public Class MDI
         Next
         _prj.OutSpettroElastico = CType(o, ModuleDefinizioni.TipoOutSpettroElastico)
 
-        DisegnaSpettri(C1WebChartHOR, False, eta)
-        DisegnaSpettri(C1WebChartVER, True, eta)
+        DisegnaSpettri(C1WebChartHOR, False, Function(i) eta)
+        DisegnaSpettri(C1WebChartVER, True, Function(i) eta)
 
         Dim matrice(0, 0) As String
         Dim allineamenti(0, 0) As ClassPrintReport.EnumAlign
@@ -380,19 +380,19 @@ Partial Public Class MDI
     End Sub
 
     ''' <summary>
-    ''' Design spectrum of one component: the elastic one with eta = 1/q. Sd(T) at the structure's
-    ''' period gives khi (horizontal) or kv (vertical) for each limit state.
+    ''' Design spectrum of one component: for SLO and SLD the elastic one (NTC par. 3.2.3.4), for SLV
+    ''' and SLC the elastic one with eta = 1/q (par. 3.2.3.5). Sd(T) at the structure's period gives
+    ''' khi (horizontal) or kv (vertical) for each limit state.
     ''' </summary>
     Private Sub CalcolaSpettriProgetto(ByVal tipo As ETipoSpettroProgetto)
         Dim verticale As Boolean = (tipo = ETipoSpettroProgetto.Verticale)
         Dim c = _prj.CoefficientiSismici
-        Dim q As Double = If(verticale, c.FattoreStrutturaQ_ver, c.FattoreStrutturaQ_hor)
-        Dim eta As Double = If(verticale, c.EtaVProgetto, c.EtaHProgetto)
-        q = 1 / eta
         Dim T As Double = c.PeriodoRiferimento
         Dim o As ValueType = _prj.OutSpettroProgetto
         Dim comp As String = If(verticale, "Ver", "Hor")
         For i As Integer = 0 To 3
+            Dim eta As Double = EtaProgetto(i, verticale)
+            Dim q As Double = If(i < 2, 1, 1 / eta)
             Dim p() As Double = ParametriSpettro(i, verticale)
             Dim ag As Double = DatiStato(i)(0)
             Dim suffisso As String = If(i = 0, "", "_" & _statiLimite(i))
@@ -407,8 +407,18 @@ Partial Public Class MDI
             CallByName(c, If(verticale, "Kv", "Khi") & suffisso, CallType.Let, CSng(Ordinata(ag, p(0), eta, p(1), p(2), p(3), p(4), T)))
         Next
         _prj.OutSpettroProgetto = CType(o, ModuleDefinizioni.TipoOutSpettroProgetto)
-        DisegnaSpettri(If(verticale, C1WebChartProgettoV, C1WebChartProgettoH), verticale, eta)
+        DisegnaSpettri(If(verticale, C1WebChartProgettoV, C1WebChartProgettoH), verticale, Function(i) EtaProgetto(i, verticale))
     End Sub
+
+    ''' <summary>
+    ''' eta of the design spectrum of the limit state: the elastic one's for SLO and SLD, 1/q for SLV
+    ''' and SLC.
+    ''' </summary>
+    Private Function EtaProgetto(ByVal i As Integer, ByVal verticale As Boolean) As Double
+        Dim c = _prj.CoefficientiSismici
+        If i < 2 Then Return c.Eta
+        Return If(verticale, c.EtaVProgetto, c.EtaHProgetto)
+    End Function
 
     Private Function CampoProgetto(ByVal nome As String, ByVal i As Integer) As Double
         Dim o As ValueType = _prj.OutSpettroProgetto
@@ -484,8 +494,8 @@ Partial Public Class MDI
     Private Sub EsportaSpettro(ByVal fileName As String, ByVal tipo As DialogEsportaSpettro.ETipoEsportazioneSpettro, ByVal stato As DialogEsportaSpettro.ETipoEsportazioneStatoLimite)
         Dim verticale As Boolean = (tipo = DialogEsportaSpettro.ETipoEsportazioneSpettro.ElasticoVer OrElse tipo = DialogEsportaSpettro.ETipoEsportazioneSpettro.ProgettoVer)
         Dim eta As Double = _prj.CoefficientiSismici.Eta
-        If tipo = DialogEsportaSpettro.ETipoEsportazioneSpettro.ProgettoHor Then eta = _prj.CoefficientiSismici.EtaHProgetto
-        If tipo = DialogEsportaSpettro.ETipoEsportazioneSpettro.ProgettoVer Then eta = _prj.CoefficientiSismici.EtaVProgetto
+        If tipo = DialogEsportaSpettro.ETipoEsportazioneSpettro.ProgettoHor Then eta = EtaProgetto(stato, False)
+        If tipo = DialogEsportaSpettro.ETipoEsportazioneSpettro.ProgettoVer Then eta = EtaProgetto(stato, True)
         Dim T() As Double = Nothing
         Dim Se() As Double = Spettro(stato, verticale, eta, T)
         Using w As New StreamWriter(fileName)

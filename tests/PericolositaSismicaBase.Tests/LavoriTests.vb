@@ -287,6 +287,20 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
+    Public Sub DesignSpectra_SLO_SLD_AreTheElasticOnes()
+        Dim f = NuovaFinestra()
+        Calcola(f, "41.9", "12.5")
+        Dim p = Progetto(f)
+        Dim c = p.CoefficientiSismici
+        Assert.Equal(p.OutSpettroElastico.SLO_se_TB_hor, p.OutSpettroProgetto.sd_TB_hor, 6)
+        Assert.Equal(p.OutSpettroElastico.SLD_se_TB_ver, p.OutSpettroProgetto.sd_TB_ver_SLD, 6)
+        Assert.Equal(1.0, p.OutSpettroProgetto.q_HOR_SLD)
+        Assert.Equal(c.SLO_ag * c.SLO_F0 * c.SLO_Cc * c.SLO_Tc, c.Khi, 4)   ' Se(T = 1 s), q not applied
+        Assert.Equal(c.SLV_ag * c.SLV_F0 / 1.5, p.OutSpettroProgetto.sd_TB_hor_SLV, 4)
+        Chiudi(f)
+    End Sub
+
+    <Fact>
     Public Sub WindowsShownFromTheRibbon_AreDisposedWhenTheyClose()
         Dim f = NuovaFinestra()
         Calcola(f, "41.9", "12.5")
