@@ -813,6 +813,14 @@ Partial Public Class MDI
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The File group's GeoDropBox button: the login, then the explorer of the cloud projects, which
+    ''' opens a project (GeoDropBoxOpenEvent) or uploads the open project's file.
+    ''' </summary>
+    Private Sub Rbt_Geodropbox_Click(sender As Object, e As EventArgs) Handles Rbt_Geodropbox.Click
+        cm.ShowExplorer(_fileAperto, {"psb"}, CStr(_prj.LatitudineWGS84), CStr(_prj.LongitudineWGS84), _prj.DatiGenerali.Descrizione)
+    End Sub
+
 #End Region
 
 End Class
