@@ -206,8 +206,9 @@ Public Class LavoriTests
         ' A suggestion goes to the mail server of the settings.
         Dim posta As String = Path.Combine(Path.GetTempPath(), "psb-job6")
         If Directory.Exists(posta) Then Directory.Delete(posta, True)
-        Dim server = SmtpServer.Program.Start(2515, posta)
-        PericolositaSismicaBase.My.MySettings.Default("SmtpPort") = 2515
+        Dim porta As Integer = PortaLibera()
+        Dim server = SmtpServer.Program.Start(porta, posta)
+        PericolositaSismicaBase.My.MySettings.Default("SmtpPort") = porta
         Dim oggetto As String = "", messaggio As String = ""
         Rispondi(Sub(d)
                      Dim s = CType(d, FormSuggerimento)

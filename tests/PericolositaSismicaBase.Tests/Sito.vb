@@ -18,10 +18,7 @@ Friend Module Sito
 
     Friend Function NuovaFinestra() As MDI
         If _servizio Is Nothing Then
-            Dim probe As New TcpListener(IPAddress.Loopback, 0)
-            probe.Start()
-            Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
-            probe.Stop()
+            Dim port As Integer = PortaLibera()
             _servizio = SeismicService.Server.Start(port)
             PericolositaSismicaBase.My.MySettings.Default.Item("ParametriSismici_com_dormeto_www_Service") = "http://127.0.0.1:" & port & "/Service.asmx"
         End If
@@ -29,6 +26,15 @@ Friend Module Sito
         f.Show()
         Application.DoEvents()
         Return f
+    End Function
+
+    ''' <summary>A free port of 127.0.0.1 for a stand-in server.</summary>
+    Friend Function PortaLibera() As Integer
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+        Return port
     End Function
 
     ''' <summary>Closes the window without the save prompt.</summary>
