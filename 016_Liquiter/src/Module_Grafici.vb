@@ -173,8 +173,9 @@ Module Module_Grafici
     ''' </summary>
     Public Y_Titoli_Grafici As Single
 
-    Public Printer_ScaleWidth As Single
-    Public Printer_ScaleHeight As Single
+    ' The drawing page Draw_mod lays the charts on: A4 portrait in centimetres (21 x 29.7).
+    Public Printer_ScaleWidth As Single = 21
+    Public Printer_ScaleHeight As Single = 29.7
 
     Public Sub RiempiRettangolo(ByRef canvas As Object, ByRef x1 As Object, ByRef y1 As Object, ByRef x2 As Object, ByRef y2 As Object, ByRef scala As Object, ByRef Picture As Image, Optional ByRef bordato As Boolean = False)
 
