@@ -428,7 +428,7 @@ errori:
 
             GraficoStampa()
         Else
-            Flex_PrintSelectionE(gr3, 1, 1, gr3.Rows.Count, gr3.Cols.Count)
+            Flex_PrintSelectionE(gr3, 1, 1, gr3.Rows.Count - 1, gr3.Cols.Count - 1)
         End If
     End Sub
     Public Sub Chiudi()

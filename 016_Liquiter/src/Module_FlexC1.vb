@@ -111,8 +111,19 @@ Module Module_FlexC1
         Grid.Cols.Fixed = Cols
     End Sub
 
+    ''' <summary>
+    ''' Writes the grid to a tab-separated text file, one line a row with the header row first,
+    ''' each cell as shown (line breaks as spaces), down to the end of the table: as in
+    ''' Flex_Table_TextControl, the first row from 1 on whose columns 1 and 2 are both empty. An
+    ''' empty name (a cancelled dialog) raises the error the callers drop.
+    ''' </summary>
     Public Sub Flex_salvaE(ByRef FgE As C1.Win.C1FlexGrid.C1FlexGrid, ByRef NomefileGrid As String)
-
+        Dim righe As New List(Of String)
+        For nriga As Integer = 0 To FgE.Rows.Count - 1
+            If nriga > 0 And Len(FgE(nriga, 1)) = 0 And Len(FgE(nriga, 2)) = 0 Then Exit For
+            righe.Add(FgE.GetCellRange(nriga, 0, nriga, FgE.Cols.Count - 1).Clip.Replace(Chr(13) & Chr(10), " "))
+        Next
+        File.WriteAllLines(NomefileGrid, righe)
     End Sub
 
     Public Sub Flex_SaveGrid(ByRef Grid As C1FlexGrid)
@@ -130,7 +141,50 @@ Module Module_FlexC1
     End Sub
 
 
+    ''' <summary>
+    ''' Prints the cells from Row1, col1 to Row2, col2, under the header row, to the printer chosen
+    ''' in the print dialog: a table of the cells as shown, the header row on each page, down to
+    ''' the end of the table (as in Flex_salvaE).
+    ''' </summary>
     Public Sub Flex_PrintSelection(ByRef Fg As C1.Win.C1FlexGrid.C1FlexGrid, ByRef Row1 As Integer, ByRef col1 As Integer, ByRef Row2 As Integer, ByRef col2 As Integer)
+        Dim sel As CellRange = Fg.GetCellRange(Row1, col1, Row2, col2)
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Fg
+        Dim nriga As Integer = sel.TopRow
+        Dim fine As Integer = sel.TopRow
+        Do While fine <= sel.BottomRow AndAlso Not (Len(Fg(fine, 1)) = 0 And Len(Fg(fine, 2)) = 0)
+            fine += 1
+        Loop
+        Dim doc As New System.Drawing.Printing.PrintDocument
+        doc.DocumentName = Fg.Name
+        AddHandler doc.PrintPage,
+            Sub(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
+                Dim w As Single = e.MarginBounds.Width / (sel.RightCol - sel.LeftCol + 1)
+                Dim h As Single = grid.Font.GetHeight(e.Graphics) + 4
+                Dim y As Single = e.MarginBounds.Top
+                Dim riga = Sub(r As Integer, hr As Single)
+                               For c As Integer = sel.LeftCol To sel.RightCol
+                                   Dim cella As New RectangleF(e.MarginBounds.Left + (c - sel.LeftCol) * w, y, w, hr)
+                                   e.Graphics.DrawRectangle(Pens.Black, cella.X, cella.Y, cella.Width, cella.Height)
+                                   e.Graphics.DrawString(grid.GetCellRange(r, c).DataDisplay, grid.Font, Brushes.Black, cella)
+                               Next
+                               y += hr
+                           End Sub
+                Dim hTesta As Single = h
+                For c As Integer = sel.LeftCol To sel.RightCol
+                    hTesta = Math.Max(hTesta, e.Graphics.MeasureString(grid.GetCellRange(0, c).DataDisplay, grid.Font, CInt(w)).Height + 4)
+                Next
+                riga(0, hTesta)
+                Do While nriga < fine AndAlso y + h <= e.MarginBounds.Bottom
+                    riga(nriga, h)
+                    nriga += 1
+                Loop
+                e.HasMorePages = nriga < fine
+            End Sub
+        Using dlg As New PrintDialog
+            dlg.Document = doc
+            dlg.UseEXDialog = True
+            If dlg.ShowDialog() = DialogResult.OK Then doc.Print()
+        End Using
     End Sub
 
     ''' <summary>
