@@ -141,6 +141,9 @@ Dim list As New System.Collections.Specialized.ListDictionary
 
         Next
         Label2_panel.Height = Label2_panel.Font.Height + 10
+        ' The total box takes the height of its font too, or a font taller than the scaled box
+        ' leaves it blank.
+        LabelCedTot.Height = LabelCedTot.Font.Height + 6
 
         TableLayoutPanel1.RowStyles(0).Height = Label2_panel.Font.Height + 10
         TableLayoutPanel1.RowStyles(1).Height = ComboBoxAutoreFS.Height + 10
@@ -449,7 +452,8 @@ errore:
         LabelCedTot.Visible = intA > 0
         Label1.Visible = intA > 0
         Label12.Visible = intA > 0
-        LabelCedTot.Text = Round(intA, 3)
+        ' The steps are in mm, the total in cm.
+        LabelCedTot.Text = Round(intA / 10, 3)
 errore:
 
     End Sub

@@ -32,7 +32,8 @@ Namespace Global.LiquiterCore
             End If
             Deformazione = CSng(ev)
             DeformazioneTotale = ev
-            Cedimento = ev * Spessore
+            ' Settlement of the step in mm (the step thickness is in m).
+            Cedimento = ev * Spessore * 1000
         End Sub
     End Class
 End Namespace
