@@ -423,7 +423,7 @@ Friend Class FRM_DATIGENERALI
             oResult = x.CalcolaParametriSismiciExtendedD(latitude_converted, longitude_converted, "ED50", 1 + 1, 50, 0, latitude_converted, longitude_converted, latitude, longitude)
             Combo_AccelerazioneBedRock.Font = New Font(Combo_AccelerazioneBedRock.Font, CType(CInt(Me.Font.Bold), FontStyle))
             Combo_AccelerazioneBedRock.Text = oResult.SLV.Ag.ToString("0.00")
-            TextBox_AmplificazioneSpettraleF0.Text = oResult.SLV.Ag.ToString("0.00")
+            TextBox_AmplificazioneSpettraleF0.Text = oResult.SLV.F0.ToString("0.00")
             TextBox_AmplificazioneSpettraleF0.Font = New Font(TextBox_AmplificazioneSpettraleF0.Font, CType(CInt(Me.Font.Bold), FontStyle))
             Combo_AccelerazioneBedRock.Font = New Font(Combo_AccelerazioneBedRock.Font, CType(CInt(Me.Font.Bold), FontStyle))
             ' Lets the new bold fonts and values repaint before the handler returns.

@@ -1,5 +1,6 @@
 ' Message contracts of the seismic hazard service client (ServiceSoapClient): the request and
 ' response wrappers and their bodies, the island list and the islands the service knows.
+' The requests send every number, zero too (the service reads each of its parameters).
 Namespace com.dormeto.www
 
     <System.Runtime.Serialization.CollectionDataContractAttribute(Name:="ArrayOfString", [Namespace]:="http://tempuri.org/", ItemName:="string")>
@@ -33,13 +34,13 @@ Namespace com.dormeto.www
 
     <System.Runtime.Serialization.DataContractAttribute(Name:="CalcolaParametriSismiciRequestBody", [Namespace]:="http://tempuri.org/")>
     Public Class CalcolaParametriSismiciRequestBody
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=0)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=0)>
         Public latitudine As Double
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=1)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=1)>
         Public longitudine As Double
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=2)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=2)>
         Public IdClasse As Integer
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=3)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=3)>
         Public VitaNominale As Integer
     End Class
 
@@ -73,13 +74,13 @@ Namespace com.dormeto.www
 
     <System.Runtime.Serialization.DataContractAttribute(Name:="CalcolaParametriSismiciIsolaRequestBody", [Namespace]:="http://tempuri.org/")>
     Public Class CalcolaParametriSismiciIsolaRequestBody
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=0)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=0)>
         Public indexIsola As Liquiter.com.dormeto.www.EIsola
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=1)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=1)>
         Public IdClasse As Integer
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=2)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=2)>
         Public VitaNominale As Integer
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=3)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=3)>
         Public interpolazione As Integer
     End Class
 
@@ -145,17 +146,17 @@ Namespace com.dormeto.www
 
     <System.Runtime.Serialization.DataContractAttribute(Name:="CovertiCoordinateRequestBody", [Namespace]:="http://tempuri.org/")>
     Public Class CovertiCoordinateRequestBody
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=0)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=0)>
         Public lat As Single
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=1)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=1)>
         Public lng As Single
         <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=2)>
         Public from As String
         <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=3)>
         Public [to] As String
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=4)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=4)>
         Public latConv As Single
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=5)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=5)>
         Public lngConv As Single
     End Class
 
@@ -191,17 +192,17 @@ Namespace com.dormeto.www
 
     <System.Runtime.Serialization.DataContractAttribute(Name:="CovertiCoordinateDRequestBody", [Namespace]:="http://tempuri.org/")>
     Public Class CovertiCoordinateDRequestBody
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=0)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=0)>
         Public lat As Double
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=1)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=1)>
         Public lng As Double
         <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=2)>
         Public from As String
         <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=3)>
         Public [to] As String
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=4)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=4)>
         Public latConv As Double
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=5)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=5)>
         Public lngConv As Double
     End Class
 
@@ -237,25 +238,25 @@ Namespace com.dormeto.www
 
     <System.Runtime.Serialization.DataContractAttribute(Name:="CalcolaParametriSismiciExtendedRequestBody", [Namespace]:="http://tempuri.org/")>
     Public Class CalcolaParametriSismiciExtendedRequestBody
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=0)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=0)>
         Public latitudine As Single
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=1)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=1)>
         Public longitudine As Single
         <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=2)>
         Public Datum As String
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=3)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=3)>
         Public IdClasse As Integer
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=4)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=4)>
         Public VitaNominale As Integer
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=5)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=5)>
         Public interpolazione As Integer
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=6)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=6)>
         Public latED50 As Single
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=7)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=7)>
         Public lngED50 As Single
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=8)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=8)>
         Public latWgs84 As Single
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=9)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=9)>
         Public lngWgs84 As Single
     End Class
 
@@ -297,25 +298,25 @@ Namespace com.dormeto.www
 
     <System.Runtime.Serialization.DataContractAttribute(Name:="CalcolaParametriSismiciExtendedDRequestBody", [Namespace]:="http://tempuri.org/")>
     Public Class CalcolaParametriSismiciExtendedDRequestBody
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=0)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=0)>
         Public latitudine As Double
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=1)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=1)>
         Public longitudine As Double
         <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=2)>
         Public Datum As String
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=3)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=3)>
         Public IdClasse As Integer
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=4)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=4)>
         Public VitaNominale As Integer
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=5)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=5)>
         Public interpolazione As Integer
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=6)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=6)>
         Public latED50 As Double
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=7)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=7)>
         Public lngED50 As Double
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=8)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=8)>
         Public latWgs84 As Double
-        <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=False, Order:=9)>
+        <System.Runtime.Serialization.DataMemberAttribute(Order:=9)>
         Public lngWgs84 As Double
     End Class
 
