@@ -141,7 +141,13 @@ Public Class LiquiterTests
         CType(Membro(c, "PushButtonCalcola"), Button).PerformClick()
         Dim fg3 = CType(Membro(c, "Fg3"), C1FlexGrid)
         Assert.Equal("1.48", CStr(fg3(1, 4)))
+        ' A step's settlement in mm (strain over 0.2 m), the total in cm in its box, which is tall
+        ' enough for its font to show.
         Assert.True(ValR(CStr(fg3(1, 6))) > 0)
+        Assert.Equal(ValR(CStr(fg3(1, 5))) * 200, ValR(CStr(fg3(1, 6))), 2)
+        Dim totale = CType(Membro(c, "LabelCedTot"), Label)
+        Assert.Equal(Enumerable.Range(1, Rtot).Sum(Function(i) ValR(CStr(fg3(i, 6)))) / 10, ValR(totale.Text), 2)
+        Assert.True(totale.Visible And totale.ClientSize.Height >= totale.Font.Height)
     End Sub
 
     <Fact>
@@ -249,6 +255,97 @@ Public Class LiquiterTests
             End Using
         Finally
             t.CurrentLanguage = prima
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Grafico_SeedIdriss_LaProfonditaCresceVersoIlBasso()
+        Dim mdi = Programma()
+        mdi.Comando("SEED")
+        Dim f = mdi.FRM_SEMPL_SEED
+        f.PushButtonVerifica.PerformClick()
+        f.PushButtonGrafico.PerformClick()
+        ' The drawing's y grows upward: each diagram's 10 m label lies far below its scale at the
+        ' top, and the diagrams (N SPT, then safety factor) follow each other left to right.
+        Dim testi = CType(Membro(f, "canvasVD"), Class_VD).ActivedocumentP.ActiveLayOut.Entities.OfType(Of VectorDraw.Professional.vdFigures.vdText)().ToList()
+        Dim fondi = testi.Where(Function(t) t.TextString = " (10.00)").Select(Function(t) t.InsertionPoint).ToList()
+        Dim scala = testi.First(Function(t) t.TextString = "0").InsertionPoint
+        Assert.Equal(2, fondi.Count)
+        Assert.True(fondi(0).y < scala.y - 10)
+        Assert.True(fondi(0).x < fondi(1).x)
+    End Sub
+
+    Private Shared Iterator Function Controlli(ByVal c As Control) As IEnumerable(Of Control)
+        For Each x As Control In c.Controls
+            Yield x
+            For Each y In Controlli(x)
+                Yield y
+            Next
+        Next
+    End Function
+
+    <Fact>
+    Public Sub GrigliaRisultati_EsportataInTestoEStampata()
+        Dim mdi = Programma()
+        mdi.Comando("SEED")
+        Dim f = mdi.FRM_SEMPL_SEED
+        f.PushButtonVerifica.PerformClick()
+        ' Esporta: the name typed in the save dialog receives the grid as tab-separated text.
+        Dim nome = Path.Combine(Path.GetTempPath(), "liquiter-seed.txt")
+        Using AlProssimoDialogo(Sub(d)
+                                    Controlli(d).OfType(Of ComboBox)().First(Function(x) x.Text = f.Label1.Text).Text = nome
+                                    CType(d.AcceptButton, Button).PerformClick()
+                                End Sub)
+            f.Esporta()
+        End Using
+        Dim righe = File.ReadAllLines(nome)
+        File.Delete(nome)
+        Assert.Equal(1 + Rtot, righe.Length)
+        Assert.Equal(CStr(f.gr3(Rtot, 9)), righe(Rtot).Split(CChar(vbTab))(9))
+
+        ' Stampa: the document of the print dialog (the owner of Mono's dialog window), drawn on
+        ' sheets with room for a few rows, runs over some pages and ends with the table.
+        Dim pagine As Integer = 0, segni As Boolean
+        Using AlProssimoDialogo(Sub(d)
+                                    Dim doc = CType(d.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), PrintDialog).Document
+                                    Dim e As Drawing.Printing.PrintPageEventArgs
+                                    Do
+                                        Using foglio As New Drawing.Bitmap(850, 400), g = Drawing.Graphics.FromImage(foglio)
+                                            g.Clear(Drawing.Color.White)
+                                            e = New Drawing.Printing.PrintPageEventArgs(g, New Drawing.Rectangle(50, 50, 750, 300), New Drawing.Rectangle(0, 0, 850, 400), New Drawing.Printing.PageSettings())
+                                            GetType(Drawing.Printing.PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(doc, {e})
+                                            If pagine = 0 Then segni = foglio.GetPixel(50, 60).ToArgb() = Drawing.Color.Black.ToArgb()
+                                        End Using
+                                        pagine += 1
+                                    Loop While e.HasMorePages And pagine < 50
+                                End Sub)
+            f.Stampa()
+        End Using
+        Assert.True(segni)
+        Assert.InRange(pagine, 2, 10)
+    End Sub
+
+    <Fact>
+    Public Sub ServizioSismico_IlClienteTrovaLEndpointNelConfigDelProgramma()
+        ' The test's .config is the program's App.config (the project's AppConfig), so the client,
+        ' made as the general data page makes it, finds the endpoint the program ships; it is then
+        ' pointed at the stand-in on a free port.
+        Dim x As New com.dormeto.www.ServiceSoapClient
+        Assert.Equal("http://127.0.0.1:8015/Service.asmx", x.Endpoint.Address.Uri.ToString())
+        Dim sonda As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        sonda.Start()
+        Dim porta = CType(sonda.LocalEndpoint, Net.IPEndPoint).Port
+        sonda.Stop()
+        Dim servizio = SeismicService.Server.Start(porta)
+        Try
+            x.Endpoint.Address = New ServiceModel.EndpointAddress(New UriBuilder(x.Endpoint.Address.Uri) With {.Port = porta}.Uri)
+            Dim latitude As Single = 42.190367, longitude As Single = 12.773768, lat, lon As Single
+            x.CovertiCoordinate(latitude, longitude, "WGS84", "ED50", lat, lon)
+            Dim r = x.CalcolaParametriSismiciExtendedD(lat, lon, "ED50", 1 + 1, 50, 0, lat, lon, latitude, longitude)
+            Assert.InRange(r.SLV.Ag, 0.01, 1)
+            Assert.InRange(r.SLV.F0, 1.5, 4)
+        Finally
+            servizio.Stop()
         End Try
     End Sub
 End Class
