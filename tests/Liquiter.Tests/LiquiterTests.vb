@@ -310,10 +310,13 @@ Public Class LiquiterTests
                                     Dim doc = CType(d.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(d), PrintDialog).Document
                                     Dim e As Drawing.Printing.PrintPageEventArgs
                                     Do
-                                        Using foglio As New Drawing.Bitmap(850, 400), g = Drawing.Graphics.FromImage(foglio)
-                                            g.Clear(Drawing.Color.White)
-                                            e = New Drawing.Printing.PrintPageEventArgs(g, New Drawing.Rectangle(50, 50, 750, 300), New Drawing.Rectangle(0, 0, 850, 400), New Drawing.Printing.PageSettings())
-                                            GetType(Drawing.Printing.PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(doc, {e})
+                                        Using foglio As New Drawing.Bitmap(850, 400)
+                                            Using g = Drawing.Graphics.FromImage(foglio)
+                                                g.Clear(Drawing.Color.White)
+                                                e = New Drawing.Printing.PrintPageEventArgs(g, New Drawing.Rectangle(50, 50, 750, 300), New Drawing.Rectangle(0, 0, 850, 400), New Drawing.Printing.PageSettings())
+                                                GetType(Drawing.Printing.PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(doc, {e})
+                                            End Using
+                                            ' The table's left border on the first sheet.
                                             If pagine = 0 Then segni = foglio.GetPixel(50, 60).ToArgb() = Drawing.Color.Black.ToArgb()
                                         End Using
                                         pagine += 1
