@@ -213,12 +213,11 @@ Partial Public Class MDI
             _currentProject.FileName = Application.StartupPath & "\ProgettoSLOPE\untitled.esd"
         End If
 
-        Dim filename__1 As String = _currentProject.FileName
-
         ' Form data is copied into the project before saving, so the saved file holds the current
         ' inputs.
         SalvaDati()
         Me.Text = _currentProject.Save(True)
+        Dim filename__1 As String = _currentProject.FileName
 
         ' CStr formats the coordinates with the current culture's decimal separator.
         _dropBoxControls.ShowExplorer(filename__1, New String() {"*.esd"}, CStr(_currentProject.Localizzazione.Latitudine), CStr(_currentProject.Localizzazione.Longitudine), _currentProject.Localizzazione.DescrizioneZona)
