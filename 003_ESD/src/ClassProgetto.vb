@@ -448,8 +448,8 @@ Public Class ClassProgetto
 
         M(16) = "Infiltration"
 
-        M(17) = MLString.ml_string(161, "Ko (parallel)") & vbTab & Permeabilita.HorizontalPermeability.ToString("0.00") & "m/s"
-        M(18) = MLString.ml_string(162, "Kv (Vertical)") & vbTab & Permeabilita.VerticalPermeability.ToString("0.00") & "m/s"
+        M(17) = MLString.ml_string(161, "Ko (parallel)") & vbTab & Permeabilita.HorizontalPermeability.ToString("0.00E+00") & "m/s"
+        M(18) = MLString.ml_string(162, "Kv (Vertical)") & vbTab & Permeabilita.VerticalPermeability.ToString("0.00E+00") & "m/s"
         M(19) = MLString.ml_string(93, "KFiltration") & vbTab & Permeabilita.PermeabilityCoefficient.ToString("0.00") & "m3/s"
 
         M(20) = MLString.ml_string(163, "Results")
