@@ -125,7 +125,7 @@ Partial Class UserControlLocalizzazione
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.Transparent
-        Me.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.Controls.Add(Me.Label8)
         Me.Controls.Add(Me.TbDescrizioneZona)
         Me.Controls.Add(Me.Label7)
