@@ -35,6 +35,10 @@ Public Class Programma
     ''' <summary>The language the user picks in the language dialog (Nothing: the dialog is closed).</summary>
     Public Lingua As String
 
+    ''' <summary>The user's steps in the cloud explorer while it is open: the first runs on each
+    ''' tick until it returns True; with none left the explorer is closed as other windows.</summary>
+    Public ReadOnly PassiEsploratore As New Queue(Of Func(Of Form, Boolean))
+
     ''' <summary>Answers the dialogs open now: message boxes are closed keeping their text, a file
     ''' dialog gets NomeFile, other windows but the MDI are closed.</summary>
     Private Sub ChiudiMessaggi(sender As Object, e As EventArgs)
@@ -61,6 +65,13 @@ Public Class Programma
                 Dim d = CType(f, SelectLanguage)
                 d.ListLingue.SelectedIndex = d.ListLingue.Items.IndexOf(New Globalization.CultureInfo(Lingua).NativeName)
                 d.BtnOK.PerformClick()
+            ElseIf f.GetType().Name = "GDBExplorer" AndAlso PassiEsploratore.Count > 0 Then
+                Try
+                    If PassiEsploratore.Peek()(f) Then PassiEsploratore.Dequeue()
+                Catch ex As Exception
+                    Errori.Add(ex)
+                    PassiEsploratore.Clear()
+                End Try
             ElseIf f IsNot Mdi AndAlso f.Visible AndAlso f.Modal Then
                 Finestre.Add(f.GetType().Name)
                 f.Close()

@@ -20,6 +20,8 @@ Public Class StampaTests
                 Dim testo As String = Testi(output).OfType(Of TXTextControl.TextControl).First().Text
                 output.Close()
                 Assert.Contains("6.00m", testo)
+                ' The permeabilities (1e-4 m/s) in exponent form.
+                Assert.Contains("1.00E-04m/s", testo)
                 Assert.Contains(p.Progetto.FullReservoirResult.FattoreSicurezzaScorrimentoEta.ToString("0.00"), testo)
 
                 ' The drawing preview is offered on the cross-section tab.
