@@ -70,8 +70,7 @@ Public Class CloudTests
                 p.NomeFile = Path.Combine(locale, "diga1.esd")
                 p.Clic(p.Mdi.RibbonButtonSaveAs)
                 p.NomeFile = file
-                p.PassiEsploratore.Enqueue(AddressOf ApreDiga)
-                p.PassiEsploratore.Enqueue(Function(f) Clicca(f, "saveButton"))
+                p.Esploratore(AddressOf ApreDiga, Function(f) Clicca(f, "saveButton"))
                 p.Clic(p.Mdi.RibbonButton5)
                 Attendi(Function() IO.File.Exists(caricato) AndAlso IO.File.ReadAllBytes(caricato).SequenceEqual(IO.File.ReadAllBytes(file)))
                 Assert.Equal(IO.File.ReadAllBytes(file), IO.File.ReadAllBytes(caricato))
@@ -79,15 +78,14 @@ Public Class CloudTests
                 ' A new project (its save cancelled) opens the .esd of the cloud.
                 p.Mdi.RibbonButtonNewFile.PerformClick()
                 p.NomeFile = Nothing
-                Dim limite = Now.AddSeconds(20)
-                p.PassiEsploratore.Enqueue(AddressOf ApreDiga)
-                p.PassiEsploratore.Enqueue(Function(f)
-                                               Dim lista = CType(Campo(f, "list"), ListBox)
-                                               lista.SelectedItem = lista.Items.OfType(Of CyveVel.Model.ContenutoDirectory)().FirstOrDefault(Function(x) x.Name = "diga-cloud.esd")
-                                               Return Clicca(f, "openButton")
-                                           End Function)
                 ' The explorer closes itself once the file is downloaded and handed to ESD.
-                p.PassiEsploratore.Enqueue(Function(f) Now > limite)
+                p.Esploratore(AddressOf ApreDiga,
+                              Function(f)
+                                  Dim lista = CType(Campo(f, "list"), ListBox)
+                                  lista.SelectedItem = lista.Items.OfType(Of CyveVel.Model.ContenutoDirectory)().FirstOrDefault(Function(x) x.Name = "diga-cloud.esd")
+                                  Return Clicca(f, "openButton")
+                              End Function,
+                              Function(f) False)
                 p.Clic(p.Mdi.RibbonButton5)
                 Assert.Equal(Path.Combine(scaricati, "diga-cloud.esd"), p.Mdi.Text)
                 Assert.Equal("10", p.Mdi.UserControlGeometria2.TBH.Text)

@@ -35,9 +35,16 @@ Public Class Programma
     ''' <summary>The language the user picks in the language dialog (Nothing: the dialog is closed).</summary>
     Public Lingua As String
 
-    ''' <summary>The user's steps in the cloud explorer while it is open: the first runs on each
-    ''' tick until it returns True; with none left the explorer is closed as other windows.</summary>
-    Public ReadOnly PassiEsploratore As New Queue(Of Func(Of Form, Boolean))
+    Private ReadOnly _passiEsploratore As New Queue(Of Func(Of Form, Boolean))
+    Private _limitePassi As Date
+
+    ''' <summary>The user's steps in the cloud explorer when it opens: the first runs on each tick
+    ''' until it returns True; once none are left, or after 30 s, the explorer is closed as other
+    ''' windows.</summary>
+    Public Sub Esploratore(ParamArray passi() As Func(Of Form, Boolean))
+        Array.ForEach(passi, AddressOf _passiEsploratore.Enqueue)
+        _limitePassi = Now.AddSeconds(30)
+    End Sub
 
     ''' <summary>Answers the dialogs open now: message boxes are closed keeping their text, a file
     ''' dialog gets NomeFile, other windows but the MDI are closed.</summary>
@@ -65,12 +72,16 @@ Public Class Programma
                 Dim d = CType(f, SelectLanguage)
                 d.ListLingue.SelectedIndex = d.ListLingue.Items.IndexOf(New Globalization.CultureInfo(Lingua).NativeName)
                 d.BtnOK.PerformClick()
-            ElseIf f.GetType().Name = "GDBExplorer" AndAlso PassiEsploratore.Count > 0 Then
+            ElseIf f.GetType().Name = "GDBExplorer" AndAlso _passiEsploratore.Count > 0 Then
                 Try
-                    If PassiEsploratore.Peek()(f) Then PassiEsploratore.Dequeue()
+                    If Now > _limitePassi Then
+                        _passiEsploratore.Clear()
+                    ElseIf _passiEsploratore.Peek()(f) Then
+                        _passiEsploratore.Dequeue()
+                    End If
                 Catch ex As Exception
                     Errori.Add(ex)
-                    PassiEsploratore.Clear()
+                    _passiEsploratore.Clear()
                 End Try
             ElseIf f IsNot Mdi AndAlso f.Visible AndAlso f.Modal Then
                 Finestre.Add(f.GetType().Name)
