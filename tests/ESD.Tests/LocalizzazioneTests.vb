@@ -38,4 +38,18 @@ Public Class LocalizzazioneTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PaginaLocalizzazione_KeepsTheWindowItWasMadeWith()
+        ' A window made anew while the page loads left, under Mono, the site boxes deaf to clicks
+        ' and the page blank when selected again.
+        Using f As New Form(), pagina As New UserControlLocalizzazione()
+            Dim fatte As Integer
+            AddHandler pagina.HandleCreated, Sub() fatte += 1
+            f.Controls.Add(pagina)
+            f.Show()
+            Application.DoEvents()
+            Assert.Equal(1, fatte)
+        End Using
+    End Sub
+
 End Class
