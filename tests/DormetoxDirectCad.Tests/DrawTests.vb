@@ -93,4 +93,25 @@ Public Class DrawTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ShapesAddedToTheFirstOfTwoCanvases_AreDrawnWithItsScale()
+        Using h As New CadHost, h2 As New CadHost
+            ' The second canvas shows a drawing a hundred times larger.
+            h2.Doc.AddLine(0, 0, 10000, 5000, Color.Black)
+            h2.Run(Sub() h2.Canvas.ZoomAll())
+            Dim d = h.Doc
+            h.Canvas.ToolLine() : h.Click(50, 50) : h.Click(150, 100)
+            Dim l As GCadLine = d.Entities(0)
+            ' The clicked line is drawn between the pixels clicked.
+            Assert.Equal({50, 50, 150, 100}, {l.P0.xPix, l.P0.yPix, l.P1.xPix, l.P1.yPix}.Select(Function(v) CInt(Math.Round(v))))
+            Dim b As New GCadPoint(1, 2)
+            For Each p In {d.AddArc(0, 0, 3, 30, 120, Color.Black).Center, d.AddArc3P(0, 0, 1, 1, 2, 0, Color.Black).P2,
+                           d.AddPolyGon({0.0, 10, 10}, {0.0, 0, 10}, Color.Black).Vertex(1), d.AddBezier(0, 0, 1, 1, 2, 1, 3, 0, Color.Black).P3,
+                           d.AddBezier({b, b}, Color.Black, EnumBezierType.C_Spline).Vertex(0), d.AddDim(0, 0, 10, 0, EnumQuoteType.ELinear, 2, 1, Color.Black).P1}
+                Assert.Equal(d.xToPix(p.x), p.xPix, 2)
+                Assert.Equal(d.yToPix(p.y), p.yPix, 2)
+            Next
+        End Using
+    End Sub
+
 End Class

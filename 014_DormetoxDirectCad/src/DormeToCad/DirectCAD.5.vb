@@ -343,6 +343,7 @@ Partial Public Class DirectCAD
     End Sub
 
     Public Function AddLine(x1 As Double, y1 As Double, x2 As Double, y2 As Double, Color As Color) As GCadLine
+        SetAsDefaultCad()
         Dim line As New GCadLine()
         ' Coordinates are narrowed to Single, which keeps about seven significant digits:
         ' 1234567.89 is stored as 1234567.875.
@@ -387,6 +388,7 @@ Partial Public Class DirectCAD
     Public Function AddBezier(x1 As Double, y1 As Double, x2 As Double, y2 As Double,
                               x3 As Double, y3 As Double, x4 As Double, y4 As Double,
                               BorderColor As Color) As GCadBezier
+        SetAsDefaultCad()
         Dim bezier As New GCadBezier()
         bezier.P0.x = CSng(x1)
         bezier.P0.y = CSng(y1)
@@ -410,6 +412,7 @@ Partial Public Class DirectCAD
     ''' treated as a Bézier of the given type.
     ''' </summary>
     Public Function AddBezier(pt As GCadPoint(), BorderColor As Color, BezierType As ClassEnum.EnumBezierType) As GCadPoligon
+        SetAsDefaultCad()
         Dim polygon As New GCadPoligon()
         For Each p As GCadPoint In pt
             polygon.AddVertex(p)
@@ -430,6 +433,7 @@ Partial Public Class DirectCAD
     ''' extra y values are ignored. Every vertex gets z = 0.
     ''' </summary>
     Public Function AddPolyGon(x As Double(), y As Double(), BorderColor As Color) As GCadPoligon
+        SetAsDefaultCad()
         Dim polygon As New GCadPoligon()
         For i As Integer = 0 To x.Length - 1
             polygon.AddVertex(x(i), y(i), 0.0)
@@ -446,6 +450,7 @@ Partial Public Class DirectCAD
     End Function
 
     Public Function AddPolyGon(x As Double(), y As Double(), borderColor As Color, ByRef Bitmap As String) As GCadPoligon
+        SetAsDefaultCad()
         Dim polygon As New GCadPoligon()
         For i As Integer = 0 To x.Length - 1
             polygon.AddVertex(x(i), y(i), 0.0)
@@ -467,6 +472,7 @@ Partial Public Class DirectCAD
     End Function
 
     Public Function AddPolyGon(x As Double(), y As Double(), borderColor As Color, FillColor As Color) As GCadPoligon
+        SetAsDefaultCad()
         Dim polygon As New GCadPoligon()
         For i As Integer = 0 To x.Length - 1
             polygon.AddVertex(x(i), y(i), 0.0)
@@ -485,6 +491,7 @@ Partial Public Class DirectCAD
     Public Function AddPolyGon(x As Double(), y As Double(), BorderColor As Color,
                                GradientColor1 As Color, GradientColor2 As Color,
                                GradientMode As LinearGradientMode) As GCadPoligon
+        SetAsDefaultCad()
         Dim polygon As New GCadPoligon()
         For i As Integer = 0 To x.Length - 1
             polygon.AddVertex(x(i), y(i), 0.0)
@@ -524,6 +531,7 @@ Partial Public Class DirectCAD
     Public Function AddDim(x1 As Single, y1 As Single, x2 As Single, y2 As Single,
                            QuoteType As EnumQuoteType, d As Single, TextH As Single,
                            color As Color) As GCadDim
+        SetAsDefaultCad()
         Dim quota As New GCadDim()
         quota.P0.x = x1
         quota.P0.y = y1
@@ -651,6 +659,7 @@ Partial Public Class DirectCAD
     End Sub
 
     Public Function AddArc(x1 As Double, y1 As Double, Radius As Double, sAn As Single, eAn As Single, Color As Color) As GCadArc
+        SetAsDefaultCad()
         Dim arc As New GCadArc()
         arc.Center.x = CSng(x1)
         arc.Center.y = CSng(y1)
@@ -670,6 +679,7 @@ Partial Public Class DirectCAD
     End Function
 
     Public Function AddArc3P(x1 As Double, y1 As Double, x2 As Double, y2 As Double, x3 As Double, y3 As Double, Color As Color) As GCadArc
+        SetAsDefaultCad()
         Dim arc As New GCadArc()
         arc.P1.x = CSng(x1)
         arc.P1.y = CSng(y1)
