@@ -877,9 +877,9 @@ Public Class ClassPrintReport
 
             End If
 
-            ' The image goes through a PNG file in the temp folder, because the file overload does
-            ' the insertion. The file is deleted afterwards.
-            Dim fileTempName As String = System.IO.Path.GetTempPath & "temp.png"
+            ' The image goes through a PNG file of its own in the temp folder, because the file
+            ' overload does the insertion. The file is deleted afterwards.
+            Dim fileTempName As String = System.IO.Path.GetTempPath & System.IO.Path.GetRandomFileName() & ".png"
             Image_.Save(fileTempName, System.Drawing.Imaging.ImageFormat.Png)
 
             AddImage(fileTempName, Scala, Align, pos)

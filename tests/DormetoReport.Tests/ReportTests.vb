@@ -91,6 +91,47 @@ Public Class ReportTests
         r.closeForm()
     End Sub
 
+    ''' <summary>True when the parts stand in s one after the other, in this order.</summary>
+    Private Shared Function InOrdine(ByVal s As String, ParamArray parti As String()) As Boolean
+        Dim p As Integer = 0
+        For Each x In parti
+            p = s.IndexOf(x, p, StringComparison.Ordinal)
+            If p < 0 Then Return False
+            p += x.Length
+        Next
+        Return True
+    End Function
+
+    <Fact>
+    Public Sub Job1_ReportKeepsOrderAndEveryCell_InEditorAndSavedRtf()
+        Dim r As New ClassPrintReport()
+        r.showForm(FormWindowState.Normal)
+        r.Write("Relazione" & vbNewLine, ClassPrintReport.EnumAlign.AlignCenter, True)
+        r.PrintMatrix({{"Strato", "Vs"}, {"1", "180"}, {"2", "420"}}, Allinea(3, 2), Color.LightGray, Color.Black, Color.White, Color.Black, True)
+        r.Write(vbNewLine, ClassPrintReport.EnumAlign.Left)
+        Using b As New Bitmap(300, 200)
+            r.AddImage(b)
+        End Using
+        r.Write("Fine" & vbNewLine, ClassPrintReport.EnumAlign.Left)
+
+        Dim tx = r.getTxTextControl(), vista = DirectCast(tx, RichTextBox)
+        Dim celle = {"Strato", vbTab & "Vs", "1", vbTab & "180", "2", vbTab & "420"}
+        Assert.True(InOrdine(tx.Text, {"Relazione"}.Concat(celle).Concat({ChrW(&HFFFC), "Fine"}).ToArray()))
+        ' The editor shows the document once it is still; a picture stands there as a box.
+        Dim fine = Date.Now.AddSeconds(10)
+        While Not vista.Text.Contains("Fine") AndAlso Date.Now < fine
+            Application.DoEvents()
+        End While
+        Assert.True(InOrdine(vista.Text, {"Relazione"}.Concat(celle).Concat({ChrW(&H25A1), "Fine"}).ToArray()))
+        Dim nome As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".rtf")
+        tx.Save(nome, TXTextControl.StreamType.RichTextFormat)
+        Dim rtf As String = File.ReadAllText(nome)
+        Assert.True(InOrdine(rtf, "Relazione", "\trowd", " Strato}\cell", " Vs}\cell", " 1}\cell", " 180}\cell", " 2}\cell", " 420}\cell", "\row",
+                             "{\pict\pngblip\picw300\pich200", "Fine"))
+        File.Delete(nome)
+        r.closeForm()
+    End Sub
+
     <Fact>
     Public Sub Job2_TemplateFilledByFindAndReplace()
         Dim modello As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".doc")
