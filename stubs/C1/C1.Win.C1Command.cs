@@ -165,7 +165,7 @@ namespace C1.Win.C1Command
                 ToolStripItem item;
                 if (cmd is C1CommandMenu sub)
                 {
-                    var dd = menu ? new ToolStripMenuItem() : sub.DropDown ? new ToolStripSplitButton() : (ToolStripDropDownItem)new ToolStripDropDownButton();
+                    var dd = menu ? new ToolStripMenuItem() : sub.DropDown ? new SplitButton() : (ToolStripDropDownItem)new ToolStripDropDownButton();
                     dd.DropDownItems.AddRange(sub.BuildItems());
                     if (dd is ToolStripSplitButton sb) sb.ButtonClick += (s, e) => sub.Invoke(new ClickEventArgs(sub, link));
                     item = dd;
@@ -189,6 +189,17 @@ namespace C1.Win.C1Command
                 items.Add(item);
             }
             return items.ToArray();
+        }
+    }
+
+    // Mono's split button takes its arrow to lie at the top of the strip, so the arrow of one lower
+    // down (in the overflow list) could not be clicked: a press in the arrow's column is moved up.
+    class SplitButton : ToolStripSplitButton
+    {
+        protected override void OnMouseDown(MouseEventArgs e)
+        {
+            if (e.X >= DropDownButtonBounds.X) e = new MouseEventArgs(e.Button, e.Clicks, e.X, e.Y - Bounds.Y, e.Delta);
+            base.OnMouseDown(e);
         }
     }
 

@@ -26,7 +26,7 @@ public class ElaborazioneTests
         {
             ImportaEPicca(p, 0);
             p.Campo<C1.Win.C1Command.C1DockingTab>("c1DockingTabtracceDromocrone").SelectedIndex = 1;
-            p.Clic("c1CommandCalcoloAutomatrico2Strati_Click");
+            p.Barra("5100", "5102");
             ClassPick pick = p.Progetto.pick[0];
             Assert.Equal(1, pick.getNumInterruzioni());
             double[] x, t;

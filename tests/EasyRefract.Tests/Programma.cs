@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Drawing;
 using System.IO;
 using System.Linq;
 using System.Reflection;
@@ -96,6 +97,31 @@ public class Programma : IDisposable
         Type tipo = m.GetParameters()[1].ParameterType;
         object e = tipo == typeof(C1.Win.C1Command.ClickEventArgs) ? new C1.Win.C1Command.ClickEventArgs(null, null) : EventArgs.Empty;
         Chiama(gestore, null, e);
+    }
+
+    /// <summary>
+    /// The user clicks the arrow of the toolbar's item whose text holds testo (in the overflow list,
+    /// opened if it is not, when the item does not fit), then the item of its drop-down whose text holds voce.
+    /// </summary>
+    public void Barra(string testo, string voce)
+    {
+        Application.DoEvents();
+        ToolStrip barra = Campo<C1.Win.C1Command.C1ToolBar>("c1ToolBar1");
+        ToolStripDropDownItem item = barra.Items.OfType<ToolStripDropDownItem>().First(i => i.Text.Contains(testo));
+        if (item.Placement == ToolStripItemPlacement.Overflow && !barra.OverflowButton.DropDown.Visible)
+            Clicca(barra, barra.OverflowButton.Bounds);
+        Rectangle r = item.Bounds;
+        Clicca(item.GetCurrentParent() ?? barra, new Rectangle(r.Right - 6, r.Y, 6, r.Height));
+        Clicca(item.DropDown, item.DropDown.Items.Cast<ToolStripItem>().First(i => i.Text.Contains(voce)).Bounds);
+    }
+
+    /// <summary>A click of the mouse in the middle of r on a toolbar, overflow list or drop-down.</summary>
+    private static void Clicca(ToolStrip strip, Rectangle r)
+    {
+        foreach (string evento in new[] { "OnMouseMove", "OnMouseDown", "OnMouseUp" })
+            typeof(Control).GetMethod(evento, BindingFlags.NonPublic | BindingFlags.Instance, null, new[] { typeof(MouseEventArgs) }, null)
+                .Invoke(strip, new object[] { new MouseEventArgs(evento == "OnMouseMove" ? MouseButtons.None : MouseButtons.Left, 1, r.X + r.Width / 2, r.Y + r.Height / 2, 0) });
+        Application.DoEvents();
     }
 
     public T Campo<T>(string nome)

@@ -5,12 +5,15 @@ using Xunit;
 
 public class TracceTests
 {
-    /// <summary>The user imports the shot written with its source at xSorgente into the selected shot.</summary>
+    /// <summary>
+    /// The user imports the shot written with its source at xSorgente into the selected shot, from
+    /// the toolbar's import drop-down.
+    /// </summary>
     internal static void Importa(Programma p, double xSorgente)
     {
         p.Campo<C1.Win.C1Command.C1DockingTab>("c1DockingTab1").SelectedIndex = 1;
         p.NomeFile = Programma.ScriviScoppio(xSorgente);
-        p.Clic("c1CommandImportaTracceVP_Click");
+        p.Barra("5026", "5026");
     }
 
     [Fact]
