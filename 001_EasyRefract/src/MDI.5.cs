@@ -436,7 +436,10 @@ private void button2_Click(object sender, EventArgs e)
 		/// </summary>
 		private void setupTabControl()
 		{	
+			// Clearing the tabs changes the selection too: the flag keeps the handlers out of it.
+			_saltaEventi = true;
 			c1DockingTabScoppi.TabPages.Clear();
+			_saltaEventi = false;
 			if (ClassPub.Progetto.fle == null)
 			{
 				return;

@@ -13,6 +13,8 @@ public class AvvioTests
         {
             // The licence check of the start throws (hidden strings) and the start's catch shows it.
             Assert.Single(p.Messaggi);
+            // The shot tabs built by the start run no save, so no TRIAL notice.
+            Assert.Equal("", p.Campo<System.Windows.Forms.NotifyIcon>("notifyIcon1").BalloonTipText);
             Assert.Single(p.Progetto.pick);
             p.Campo<System.Windows.Forms.TextBox>("TbDescrizione").Text = "Linea 1";
             string f = Path.Combine(Path.GetTempPath(), "er-" + Guid.NewGuid().ToString("N") + ".rft");
