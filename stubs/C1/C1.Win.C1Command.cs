@@ -297,6 +297,9 @@ namespace C1.Win.C1Command
             SuspendLayout();
             Items.Clear();
             Items.AddRange(C1CommandLinks.BuildItems(CommandLinks, Host));
+            // Mono closes only the drop-down an item is picked from: the overflow list goes with it.
+            foreach (ToolStripItem i in Items)
+                if (i is ToolStripDropDownItem d) d.DropDown.ItemClicked += (s, e) => OverflowButton.HideDropDown();
             ResumeLayout();
         }
     }

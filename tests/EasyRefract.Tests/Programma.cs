@@ -100,15 +100,15 @@ public class Programma : IDisposable
     }
 
     /// <summary>
-    /// The user clicks the arrow of the toolbar's item whose text holds testo (in the overflow list,
-    /// opened if it is not, when the item does not fit), then the item of its drop-down whose text holds voce.
+    /// The user clicks the arrow of the toolbar's item whose text holds testo (in the overflow list
+    /// when it does not fit), then the item of its drop-down whose text holds voce.
     /// </summary>
     public void Barra(string testo, string voce)
     {
         Application.DoEvents();
         ToolStrip barra = Campo<C1.Win.C1Command.C1ToolBar>("c1ToolBar1");
         ToolStripDropDownItem item = barra.Items.OfType<ToolStripDropDownItem>().First(i => i.Text.Contains(testo));
-        if (item.Placement == ToolStripItemPlacement.Overflow && !barra.OverflowButton.DropDown.Visible)
+        if (item.Placement == ToolStripItemPlacement.Overflow)
             Clicca(barra, barra.OverflowButton.Bounds);
         Rectangle r = item.Bounds;
         Clicca(item.GetCurrentParent() ?? barra, new Rectangle(r.Right - 6, r.Y, 6, r.Height));
