@@ -1,6 +1,7 @@
 // A small stand-in for the ComponentOne ribbon library (C1.Win.C1Ribbon), written for this project.
 // The ribbon is a docked panel: a top bar (application menu, quick-access links, configuration
-// items) over a tab strip whose pages hold one ToolStrip per group. The status bar is a StatusStrip.
+// items) over a tab strip whose pages show the groups, each laying its items out in columns as the
+// ribbon does (one ToolStrip row an item). The status bar is a StatusStrip.
 // Items raise Click, CheckedChanged, PressedChanged, SelectedIndexChanged, TextChanged and
 // ValueChanged as a user acts on them. Visual styles are accepted and ignored.
 using System;
@@ -146,7 +147,7 @@ namespace C1.Win.C1Ribbon
                 if (_visible == value) return;
                 _visible = value;
                 Refresh();
-                if (_view == null) RequestLayout();
+                RequestLayout();
             }
         }
 
@@ -241,9 +242,12 @@ namespace C1.Win.C1Ribbon
             if (img == null) v.DisplayStyle = ToolStripItemDisplayStyle.Text;
             else if (Text.Length == 0) v.DisplayStyle = ToolStripItemDisplayStyle.Image;
             else v.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText;
-            v.TextImageRelation = TextImageRelation.ImageBeforeText;
+            v.TextImageRelation = LargeLayout ? TextImageRelation.ImageAboveText : TextImageRelation.ImageBeforeText;
             v.ImageScaling = img != null && (img.Width > 32 || img.Height > 32) ? ToolStripItemImageScaling.SizeToFit : ToolStripItemImageScaling.None;
         }
+
+        /// <summary>Shown large in a group, alone in its column (a button with a large image).</summary>
+        internal virtual bool Large { get { return false; } }
 
         /// <summary>Adds the views of this item to a strip (a toolbar puts its own items inline).</summary>
         internal virtual void AddViews(ToolStripItemCollection target, bool large)
@@ -273,6 +277,8 @@ namespace C1.Win.C1Ribbon
     {
         public RibbonButton() { }
         public RibbonButton(string text) { Text = text; }
+
+        internal override bool Large { get { return LargeImage != null; } }
 
         internal override ToolStripItem CreateView()
         {
@@ -341,9 +347,11 @@ namespace C1.Win.C1Ribbon
             OnClick(EventArgs.Empty);
         }
 
+        internal override bool Large { get { return false; } }
+
         internal override ToolStripItem CreateView()
         {
-            CheckBox box = new CheckBox { AutoSize = true, BackColor = Color.Transparent };
+            CheckBox box = new CheckBox { AutoSize = true };
             box.Click += (s, e) => PerformClick();
             box.AutoCheck = false;
             return new ToolStripControlHost(box);
@@ -387,6 +395,8 @@ namespace C1.Win.C1Ribbon
     /// <summary>An item that drops down a list of items.</summary>
     public class RibbonDropDownBase : RibbonItemContainer
     {
+        internal override bool Large { get { return LargeImage != null; } }
+
         internal override ToolStripItem CreateView()
         {
             return new ToolStripDropDownButton();
@@ -455,11 +465,15 @@ namespace C1.Win.C1Ribbon
         }
     }
 
-    /// <summary>A group of a tab: a ToolStrip with the items and the group's caption below.</summary>
+    /// <summary>
+    /// A group of a tab: its items in columns as the ribbon lays them out (a large button alone, other
+    /// items up to three one under another, a separator closing a column), each item on a ToolStrip
+    /// row, and the group's caption below.
+    /// </summary>
     public class RibbonGroup : RibbonItem
     {
         private FlowLayoutPanel _panel;
-        private ToolStrip _strip;
+        private FlowLayoutPanel _columns;
         private Label _caption;
         private LinkLabel _launcher;
 
@@ -492,7 +506,44 @@ namespace C1.Win.C1Ribbon
                     BorderStyle = BorderStyle.FixedSingle,
                     Margin = new Padding(2),
                 };
-                _strip = new ToolStrip
+                _columns = new FlowLayoutPanel { AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, WrapContents = false, Margin = Padding.Empty };
+                FlowLayoutPanel bottom = new FlowLayoutPanel { AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, WrapContents = false, Margin = Padding.Empty };
+                _caption = new Label { AutoSize = true, ForeColor = SystemColors.GrayText, Margin = new Padding(3, 2, 3, 2) };
+                _launcher = new LinkLabel { Text = "...", AutoSize = true, Margin = new Padding(3, 2, 3, 2) };
+                _launcher.Click += (s, e) => PerformDialogLauncherClick();
+                bottom.Controls.Add(_caption);
+                bottom.Controls.Add(_launcher);
+                _panel.Controls.Add(_columns);
+                _panel.Controls.Add(bottom);
+            }
+            _caption.Text = Text;
+            _launcher.Visible = HasLauncherButton;
+            _panel.Enabled = Enabled;
+            _columns.SuspendLayout();
+            while (_columns.Controls.Count > 0)
+            {
+                Control old = _columns.Controls[0];
+                foreach (Control row in old.Controls)
+                    if (row is ToolStrip) ((ToolStrip)row).Items.Clear(); // the items' views are kept
+                old.Dispose();
+            }
+            FlowLayoutPanel column = null;
+            foreach (RibbonItem item in Items)
+            {
+                if (!item.Visible) continue;
+                if (item is RibbonSeparator)
+                {
+                    if (column != null) _columns.Controls.Add(new Panel { Width = 1, BackColor = SystemColors.ControlDark, Margin = new Padding(2, 3, 2, 3) });
+                    column = null;
+                    continue;
+                }
+                bool large = item.Large;
+                if (large || column == null || column.Controls.Count == 3)
+                {
+                    column = new FlowLayoutPanel { FlowDirection = FlowDirection.TopDown, WrapContents = false, AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, Margin = Padding.Empty };
+                    _columns.Controls.Add(column);
+                }
+                ToolStrip row = new ToolStrip
                 {
                     GripStyle = ToolStripGripStyle.Hidden,
                     CanOverflow = false,
@@ -500,24 +551,18 @@ namespace C1.Win.C1Ribbon
                     AutoSize = true,
                     ImageScalingSize = new Size(32, 32),
                     RenderMode = ToolStripRenderMode.System,
+                    Padding = Padding.Empty,
+                    Margin = Padding.Empty,
                 };
-                FlowLayoutPanel bottom = new FlowLayoutPanel { AutoSize = true, AutoSizeMode = AutoSizeMode.GrowAndShrink, WrapContents = false, Margin = Padding.Empty };
-                _caption = new Label { AutoSize = true, ForeColor = SystemColors.GrayText, Margin = new Padding(3, 2, 3, 2) };
-                _launcher = new LinkLabel { Text = "...", AutoSize = true, Margin = new Padding(3, 2, 3, 2) };
-                _launcher.Click += (s, e) => PerformDialogLauncherClick();
-                bottom.Controls.Add(_caption);
-                bottom.Controls.Add(_launcher);
-                _panel.Controls.Add(_strip);
-                _panel.Controls.Add(bottom);
+                item.AddViews(row.Items, large);
+                column.Controls.Add(row);
+                if (large) column = null;
             }
-            _caption.Text = Text;
-            _launcher.Visible = HasLauncherButton;
-            _panel.Enabled = Enabled;
-            _strip.SuspendLayout();
-            _strip.Items.Clear();
-            foreach (RibbonItem item in Items) item.AddViews(_strip.Items, true);
-            _strip.ResumeLayout();
-            _strip.Size = _strip.GetPreferredSize(Size.Empty);
+            int height = 0;
+            foreach (Control c in _columns.Controls) height = Math.Max(height, c.PreferredSize.Height);
+            foreach (Control c in _columns.Controls)
+                if (c is Panel && !(c is FlowLayoutPanel)) c.Height = height - c.Margin.Vertical;
+            _columns.ResumeLayout();
             return _panel;
         }
 
@@ -634,7 +679,7 @@ namespace C1.Win.C1Ribbon
 
         internal override ToolStripItem CreateView()
         {
-            _panel = new Panel { BackColor = Color.Transparent };
+            _panel = new Panel();
             _label = new Label { AutoSize = false, TextAlign = ContentAlignment.MiddleLeft };
             Editor = CreateEditor();
             Editor.TextChanged += (s, e) => { if (!_sync) Text = EditorText; };
@@ -660,9 +705,12 @@ namespace C1.Win.C1Ribbon
             finally { _sync = false; }
             int lw = _caption.Length == 0 ? 0 : (LabelWidth > 0 ? LabelWidth : TextRenderer.MeasureText(_caption, _label.Font).Width + 4);
             int h = Math.Max(Editor.PreferredSize.Height, 20);
+            // The text area holds the box's longest text whole; a spin or drop-down button comes beside it.
+            int area = TextAreaWidth > 0 ? TextAreaWidth : 80;
+            foreach (string t in Contents) area = Math.Max(area, TextRenderer.MeasureText(t, Editor.Font).Width + 8);
             _label.Text = _caption;
             _label.SetBounds(0, 0, lw, h);
-            Editor.SetBounds(lw, 0, TextAreaWidth > 0 ? TextAreaWidth : 80, h);
+            Editor.SetBounds(lw, 0, area + ButtonWidth, h);
             _panel.Size = new Size(Editor.Right, h);
             v.Size = _panel.Size;
             v.Enabled = Enabled;
@@ -671,6 +719,12 @@ namespace C1.Win.C1Ribbon
         }
 
         protected virtual void ApplyEditor() { }
+
+        /// <summary>The texts the box shows.</summary>
+        protected virtual string[] Contents { get { return new[] { Text }; } }
+
+        /// <summary>The width of the box's spin or drop-down button.</summary>
+        protected virtual int ButtonWidth { get { return 0; } }
 
         /// <summary>Keeps a new text without raising TextChanged (the caller raises its events).</summary>
         protected void StoreText(string text)
@@ -785,6 +839,8 @@ namespace C1.Win.C1Ribbon
 
         protected override string EditorText { get { return Editor.Text; } }
 
+        protected override int ButtonWidth { get { return SystemInformation.VerticalScrollBarWidth; } }
+
         protected override void SetEditorText(string text)
         {
             if (((ComboBox)Editor).DropDownStyle != ComboBoxStyle.DropDownList) Editor.Text = text;
@@ -872,6 +928,10 @@ namespace C1.Win.C1Ribbon
 
         protected override string EditorText { get { return FormatValue(_value); } }
 
+        protected override string[] Contents { get { return new[] { FormatValue(Minimum), FormatValue(Maximum), Text }; } }
+
+        protected override int ButtonWidth { get { return SystemInformation.VerticalScrollBarWidth; } }
+
         protected override void ApplyEditor()
         {
             NumericUpDown n = (NumericUpDown)Editor;
@@ -880,7 +940,8 @@ namespace C1.Win.C1Ribbon
             n.Maximum = Math.Max(Maximum, _value);
             n.Increment = Increment;
             n.DecimalPlaces = DecimalPlaces;
-            n.TextAlign = TextAlign;
+            // Mono's up-down box puts its spin buttons over the right end of its text.
+            n.TextAlign = TextAlign == HorizontalAlignment.Right ? HorizontalAlignment.Left : TextAlign;
             n.Value = _value;
             _applying = false;
         }
@@ -1190,6 +1251,12 @@ namespace C1.Win.C1Ribbon
                 if (t.Visible) _tabs.TabPages.Add(t.GetPage());
             if (selected != null && selected.Visible) _tabs.SelectedTab = selected.GetPage();
             _tabs.ResumeLayout();
+            // As high as the top bar, the tab strip and the highest group, with room for the scroll bar
+            // of a tab wider than the window.
+            int groups = 0;
+            foreach (TabPage p in _tabs.TabPages)
+                foreach (Control g in p.Controls[0].Controls) groups = Math.Max(groups, g.PreferredSize.Height + g.Margin.Vertical);
+            Height = _bar.PreferredSize.Height + _tabs.Height - _tabs.DisplayRectangle.Height + groups + SystemInformation.HorizontalScrollBarHeight;
             ResumeLayout();
         }
     }
