@@ -581,6 +581,7 @@ Partial Class GCadPrint
         'PPCanvas
         '
         Me.PPCanvas.AllowMouseFunct = True
+        Me.PPCanvas.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.PPCanvas.AngleDistance = "D=0.00 ang=0.00"
         Me.PPCanvas.BackColor = System.Drawing.Color.White
         Me.PPCanvas.Cursor = System.Windows.Forms.Cursors.Cross

@@ -1,6 +1,11 @@
 using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.Drawing.Printing;
 using System.IO;
 using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
 using EasyRefract;
 using Xunit;
 
@@ -36,6 +41,86 @@ public class UscitaTests
             Assert.Empty(p.Errori);
             p.Clic("c1CommandPreviewCad_Click");
             Assert.Contains("GCadPrint", p.Finestre);
+        }
+    }
+
+    /// <summary>
+    /// A printer that CUPS lists as installed (none is, here), chosen for a document, for the time of
+    /// a test: the preview lays its page out from the printer's page settings.
+    /// </summary>
+    sealed class Stampante : IDisposable
+    {
+        static readonly Type Servizi = typeof(PrinterSettings).Assembly.GetType("System.Drawing.Printing.PrintingServicesUnix");
+        readonly object elenco = Campo("installed_printers").GetValue(null), cups = Campo("cups_installed").GetValue(null);
+
+        public Stampante(PrinterSettings documento)
+        {
+            Campo("installed_printers").SetValue(null, new Elenco());
+            Campo("cups_installed").SetValue(null, true);
+            typeof(PrinterSettings).GetField("printer_name", BindingFlags.NonPublic | BindingFlags.Instance).SetValue(documento, "Prova");
+        }
+
+        static FieldInfo Campo(string nome) { return Servizi.GetField(nome, BindingFlags.NonPublic | BindingFlags.Static); }
+
+        public void Dispose()
+        {
+            Campo("installed_printers").SetValue(null, elenco);
+            Campo("cups_installed").SetValue(null, cups);
+        }
+
+        /// <summary>The list of printers, which keeps the test's printer when it is read again.</summary>
+        class Elenco : Hashtable
+        {
+            public Elenco() { base.Add("Prova", "Prova"); }
+            public override void Clear() { }
+        }
+    }
+
+    /// <summary>The preview's page: its shape, and whether it and its shadow are centred in the panel.</summary>
+    static string Pagina(Form anteprima)
+    {
+        Control pagina = anteprima.Controls.Find("PPCanvas", true)[0], ombra = anteprima.Controls.Find("Shadow", true)[0];
+        bool centrata = Math.Abs(2 * pagina.Left + pagina.Width - pagina.Parent.Width) <= 1 && Math.Abs(2 * pagina.Top + pagina.Height - pagina.Parent.Height) <= 1;
+        return (pagina.Width > pagina.Height ? "orizzontale" : "verticale") + (centrata && ombra.Left == pagina.Left + 10 && ombra.Top == pagina.Top + 10 ? " centrata" : "");
+    }
+
+    [Fact]
+    public void Anteprima_ThePageIsCentredInTheSectionsPreviewAndAnA3LandscapePageIsLandscape()
+    {
+        using (Programma p = new Programma())
+        using (new Stampante(p.Campo<Dormeto.xDirectCad.GCadPrint.GCadPrintSettings>("printSettings").PrintDoc.PrinterSettings))
+        {
+            ElaborazioneTests.ImportaEPicca(p, 0);
+            p.Clic("c1CommandCalcoloAutomatrico2Strati_Click");
+            p.Campo<C1.Win.C1Command.C1DockingTab>("c1DockingTab1").SelectedIndex = 2;
+            // The window is looked at as it settles, until its page is as expected or 5 s pass.
+            string[] attese = { "verticale centrata", "orizzontale centrata" };
+            List<string> pagine = new List<string>();
+            DateTime fine = DateTime.Now.AddSeconds(5);
+            Action<Form> guarda = null;
+            guarda = f =>
+            {
+                p.Modale = guarda;
+                if (Pagina(f) != attese[pagine.Count] && DateTime.Now < fine)
+                    return;
+                pagine.Add(Pagina(f));
+                if (pagine.Count == 2)
+                {
+                    pagine.Add(f.Controls.Find("pageInfo", true)[0].Text);
+                    p.Modale = null;
+                    f.Close();
+                    return;
+                }
+                // The page set-up leaves A3 landscape in the settings; then the window is widened.
+                PageSettings impostazioni = p.Campo<Dormeto.xDirectCad.GCadPrint.GCadPrintSettings>("printSettings").PrintDoc.DefaultPageSettings;
+                impostazioni.PaperSize = new PaperSize("A3", 1169, 1654);
+                impostazioni.Landscape = true;
+                f.Width += 100;
+            };
+            p.Modale = guarda;
+            p.Clic("c1CommandPreviewCad_Click");
+            Assert.Equal(new[] { "verticale centrata", "orizzontale centrata", "Custom - Orizzontale" }, pagine);
+            Assert.Empty(p.Errori);
         }
     }
 
