@@ -24,7 +24,7 @@ namespace SeismicService
             int port = args.Length > 0 ? int.Parse(args[0]) : 8015;
             Server.Start(port);
             Console.WriteLine("Seismic-hazard stand-in listening on http://127.0.0.1:" + port + "/Service.asmx");
-            while (Console.ReadLine() != null) { }
+            Thread.Sleep(Timeout.Infinite);
         }
     }
 
