@@ -1174,7 +1174,8 @@ Partial Class MainForm
         '
         'Images
         '
-        Me.Images.ImageStream = CType(resources.GetObject("ImageList2.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        ' The list's four pictures (its ImageStream) are not in the project: blank placeholders.
+        Me.Images.Images.AddRange({New System.Drawing.Bitmap(16, 16), New System.Drawing.Bitmap(16, 16), New System.Drawing.Bitmap(16, 16), New System.Drawing.Bitmap(16, 16)})
         Me.Images.TransparentColor = System.Drawing.Color.Transparent
         Me.Images.Images.SetKeyName(0, "3068.bmp")
         Me.Images.Images.SetKeyName(1, "3844.bmp")
