@@ -131,8 +131,8 @@ public class UscitaTests
         {
             // The project is attached and the message goes to the mail server of the settings.
             string posta = Temp("");
-            System.Net.Sockets.TcpListener server = SmtpServer.Program.Start(2501, posta);
-            EasyRefract.Properties.Settings.Default["SmtpPort"] = 2501;
+            System.Net.Sockets.TcpListener server = SmtpServer.Program.Start(0, posta);
+            EasyRefract.Properties.Settings.Default["SmtpPort"] = ((System.Net.IPEndPoint)server.LocalEndpoint).Port;
             p.Risposta = System.Windows.Forms.DialogResult.Yes;
             p.NomeFile = Temp(".rft");
             p.Modale = f => f.BeginInvoke((Action)(() =>
