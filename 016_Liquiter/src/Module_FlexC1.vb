@@ -17,6 +17,18 @@ Module Module_FlexC1
 
 
     ''' <summary>
+    ''' The last row of the table: the table ends at the first row from 1 on whose columns 1 and 2
+    ''' are both empty. For example, with rows 0-9 and row 4 empty there, rows 0-3 are the table. If
+    ''' no row is empty, all rows are.
+    ''' </summary>
+    Private Function FineTabella(ByVal Fg As C1.Win.C1FlexGrid.C1FlexGrid) As Integer
+        For nriga As Integer = 1 To Fg.Rows.Count - 1
+            If Len(Fg(nriga, 1)) = 0 And Len(Fg(nriga, 2)) = 0 Then Return nriga - 1
+        Next
+        Return Fg.Rows.Count - 1
+    End Function
+
+    ''' <summary>
     ''' Copies the grid, header row included, into a string matrix and inserts it into tx as a
     ''' table. The function sets no return value, so it always returns 0.
     ''' </summary>
@@ -28,16 +40,8 @@ Module Module_FlexC1
         Dim iColFin As Short
 
         ' Ricerca della fine della tabella
-        Trov = Fg.Rows.Count - 1
-        ' The table ends at the first row from 1 on whose columns 1 and 2 are both empty. For
-        ' example, with rows 0-9 and row 4 empty there, rows 0-3 are exported. If no row is empty,
-        ' all rows are exported. Row indexes are Short, so the grid is limited to 32767 rows.
-        For nriga = 1 To Fg.Rows.Count - 1
-            If Len(Fg(nriga, 1)) = 0 And Len(Fg(nriga, 2)) = 0 Then
-                Trov = nriga - 1
-                Exit For
-            End If
-        Next
+        ' Row indexes are Short, so the grid is limited to 32767 rows.
+        Trov = FineTabella(Fg)
 
         iColFin = Fg.Cols.Count - 1
 
@@ -113,14 +117,12 @@ Module Module_FlexC1
 
     ''' <summary>
     ''' Writes the grid to a tab-separated text file, one line a row with the header row first,
-    ''' each cell as shown (line breaks as spaces), down to the end of the table: as in
-    ''' Flex_Table_TextControl, the first row from 1 on whose columns 1 and 2 are both empty. An
+    ''' each cell as shown (line breaks as spaces), down to the end of the table (FineTabella). An
     ''' empty name (a cancelled dialog) raises the error the callers drop.
     ''' </summary>
     Public Sub Flex_salvaE(ByRef FgE As C1.Win.C1FlexGrid.C1FlexGrid, ByRef NomefileGrid As String)
         Dim righe As New List(Of String)
-        For nriga As Integer = 0 To FgE.Rows.Count - 1
-            If nriga > 0 And Len(FgE(nriga, 1)) = 0 And Len(FgE(nriga, 2)) = 0 Then Exit For
+        For nriga As Integer = 0 To FineTabella(FgE)
             righe.Add(FgE.GetCellRange(nriga, 0, nriga, FgE.Cols.Count - 1).Clip.Replace(Chr(13) & Chr(10), " "))
         Next
         File.WriteAllLines(NomefileGrid, righe)
@@ -144,16 +146,13 @@ Module Module_FlexC1
     ''' <summary>
     ''' Prints the cells from Row1, col1 to Row2, col2, under the header row, to the printer chosen
     ''' in the print dialog: a table of the cells as shown, the header row on each page, down to
-    ''' the end of the table (as in Flex_salvaE).
+    ''' the end of the table (FineTabella).
     ''' </summary>
     Public Sub Flex_PrintSelection(ByRef Fg As C1.Win.C1FlexGrid.C1FlexGrid, ByRef Row1 As Integer, ByRef col1 As Integer, ByRef Row2 As Integer, ByRef col2 As Integer)
         Dim sel As CellRange = Fg.GetCellRange(Row1, col1, Row2, col2)
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Fg
         Dim nriga As Integer = sel.TopRow
-        Dim fine As Integer = sel.TopRow
-        Do While fine <= sel.BottomRow AndAlso Not (Len(Fg(fine, 1)) = 0 And Len(Fg(fine, 2)) = 0)
-            fine += 1
-        Loop
+        Dim fine As Integer = Math.Min(FineTabella(Fg), sel.BottomRow) + 1
         Dim doc As New System.Drawing.Printing.PrintDocument
         doc.DocumentName = Fg.Name
         AddHandler doc.PrintPage,
