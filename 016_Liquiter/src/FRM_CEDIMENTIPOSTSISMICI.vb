@@ -144,6 +144,9 @@ Dim list As New System.Collections.Specialized.ListDictionary
         ' The total box takes the height of its font too, or a font taller than the scaled box
         ' leaves it blank.
         LabelCedTot.Height = LabelCedTot.Font.Height + 6
+        ' So do the buttons, which Mono draws blank below their font.
+        PushButtonCalcola.Height = PushButtonCalcola.Font.Height + 10
+        PushButtonReport.Height = PushButtonReport.Font.Height + 10
 
         TableLayoutPanel1.RowStyles(0).Height = Label2_panel.Font.Height + 10
         TableLayoutPanel1.RowStyles(1).Height = ComboBoxAutoreFS.Height + 10
@@ -240,8 +243,8 @@ Dim list As New System.Collections.Specialized.ListDictionary
 
             CedimentoPostSismicoStratigrafia(I).TipoTerreno = ValR(Fg2(I, 1))
             CedimentoPostSismicoStratigrafia(I).IndiceDiPlasticità = ValR(Fg2(I, 2))
-            ' Stored as a fraction, so 45 in the grid becomes 0.45. LoadDatiIN multiplies by 100
-            ' again.
+            ' Stored as a fraction, so 45 in the grid becomes 0.45, as Calcolo hands it to the
+            ' engine. LoadDatiIN multiplies by 100 again.
             CedimentoPostSismicoStratigrafia(I).IndiceVuoti = ValR(Fg2(I, 3)) / 100
             CedimentoPostSismicoStratigrafia(I).IndiceCompressione = ValR(Fg2(I, 4))
             CedimentoPostSismicoStratigrafia(I).ModuloDiTaglio = ValR(Fg2(I, 5))
@@ -425,7 +428,7 @@ errore:
                 ' from that method's grid. Rows are matched by index only, so that grid must use
                 ' the same depth steps.
                 FS_liq = ValR(Fg3(i, 4))
-                RD_IND = .IndiceVuoti / 100
+                RD_IND = .IndiceVuoti
                 ' Incoherent and mixed soils both use code 0 and cohesive soil uses 1. Any other
                 ' value, including an unset cell, keeps the code of the previous step (0 on the
                 ' first step).

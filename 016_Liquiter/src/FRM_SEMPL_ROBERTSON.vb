@@ -1,9 +1,14 @@
 ''' <summary>
 ''' The Robertson and Wride (1998) CPT page: the EC8 CPT page with the site's peak acceleration,
-''' the method on qc and the sleeve friction fs, and its own theory file and report title.
+''' the method on qc and the sleeve friction fs, and its own theory file and title (report, chart
+''' header and exported file name, the last two from Label1).
 ''' </summary>
 Friend Class FRM_SEMPL_ROBERTSON
     Inherits FRM_SEMPL_EC8CPT
+
+    Public Sub New()
+        Label1.Text = Titolo()
+    End Sub
 
     Protected Overrides Function Accelerazione() As Single
         Return Accelerazionemax

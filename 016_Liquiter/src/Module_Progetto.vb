@@ -58,7 +58,8 @@ Module Module_Progetto
         Dim o As ValueType = CType(Activator.CreateInstance(t), ValueType)
         For Each f In t.GetFields(BindingFlags.Public Or BindingFlags.Instance)
             Dim c = n.SelectSingleNode(f.Name)
-            If c IsNot Nothing AndAlso (c.HasChildNodes OrElse c.Attributes.Count > 0) Then f.SetValue(o, Leggi(c, f.FieldType))
+            ' An empty element is an empty string; an array written as Nothing has no Dim and stays Nothing.
+            If c IsNot Nothing AndAlso (c.HasChildNodes OrElse c.Attributes.Count > 0 OrElse f.FieldType Is GetType(String)) Then f.SetValue(o, Leggi(c, f.FieldType))
         Next
         Return o
     End Function

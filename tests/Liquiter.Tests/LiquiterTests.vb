@@ -148,6 +148,12 @@ Public Class LiquiterTests
         Dim totale = CType(Membro(c, "LabelCedTot"), Label)
         Assert.Equal(Enumerable.Range(1, Rtot).Sum(Function(i) ValR(CStr(fg3(i, 6)))) / 10, ValR(totale.Text), 2)
         Assert.True(totale.Visible And totale.ClientSize.Height >= totale.Font.Height)
+        ' A denser soil (void index 30 %) settles less, and the total is again the sum of its steps.
+        Dim primo = ValR(totale.Text)
+        fg2(1, 3) = "30"
+        CType(Membro(c, "PushButtonCalcola"), Button).PerformClick()
+        Assert.InRange(ValR(totale.Text), 0.01, primo * 0.9)
+        Assert.Equal(Enumerable.Range(1, Rtot).Sum(Function(i) ValR(CStr(fg3(i, 6)))) / 10, ValR(totale.Text), 2)
     End Sub
 
     <Fact>
@@ -231,6 +237,12 @@ Public Class LiquiterTests
         Assert.Equal(0.25F, Accelerazionemax)
         Assert.Equal(1.0, CDbl(Profonditafaldagenerale))
         File.Delete(nome)
+        ' The layer's texture path, saved empty, reads back empty: the chart draws at once.
+        mdi.Comando("SEED")
+        mdi.FRM_SEMPL_SEED.PushButtonVerifica.PerformClick()
+        mdi.FRM_SEMPL_SEED.PushButtonGrafico.PerformClick()
+        Dim testi = CType(Membro(mdi.FRM_SEMPL_SEED, "canvasVD"), Class_VD).ActivedocumentP.ActiveLayOut.Entities.OfType(Of VectorDraw.Professional.vdFigures.vdText)()
+        Assert.Equal(2, testi.Count(Function(t) t.TextString = " (10.00)"))
     End Sub
 
     <Fact>
