@@ -161,6 +161,17 @@ public class UscitaTests
     }
 
     [Fact]
+    public void Servizi_TheProgramsConfigHoldsTheMailServerSettingsWithTheirDefaults()
+    {
+        // The section the program's settings read beside EasyRefract.exe, where the user points the mail elsewhere.
+        System.Configuration.Configuration config = System.Configuration.ConfigurationManager.OpenMappedExeConfiguration(new System.Configuration.ExeConfigurationFileMap
+            { ExeConfigFilename = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EasyRefract.exe.config") }, System.Configuration.ConfigurationUserLevel.None);
+        var sezione = (System.Configuration.ClientSettingsSection)config.GetSection("applicationSettings/" + typeof(EasyRefract.Properties.Settings).FullName);
+        foreach (string nome in new[] { "SmtpHost", "SmtpPort", "SmtpEnableSsl" })
+            Assert.Equal(EasyRefract.Properties.Settings.Default.Properties[nome].DefaultValue, sezione?.Settings.Get(nome)?.Value.ValueXml.InnerText);
+    }
+
+    [Fact]
     public void Errori_AnUnreadableTraceFileAndCurvesWithoutLayersGetTheProgramsMessages()
     {
         using (Programma p = new Programma())
