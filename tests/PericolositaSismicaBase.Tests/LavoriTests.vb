@@ -244,6 +244,17 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
+    Public Sub Job6_TheConfigHoldsTheCloudServiceAddressWithItsDefault()
+        ' The section the GeoDropBox login's settings read beside PericolositaSismicaBase.exe, where the user points it elsewhere.
+        Dim config = System.Configuration.ConfigurationManager.OpenMappedExeConfiguration(New System.Configuration.ExeConfigurationFileMap With {
+            .ExeConfigFilename = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PericolositaSismicaBase.exe.config")}, System.Configuration.ConfigurationUserLevel.None)
+        Dim impostazioni = GetType(GeoDropBoxLogin.ControlsManager).Assembly.GetType("GeoDropBoxLogin.Properties.Settings")
+        Dim sezione = CType(config.GetSection("applicationSettings/" & impostazioni.FullName), System.Configuration.ClientSettingsSection)
+        Dim predefinito = CType(impostazioni.GetProperty("Default", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), System.Configuration.ApplicationSettingsBase).Properties("Domain").DefaultValue
+        Assert.Equal(predefinito, sezione?.Settings.Get("Domain")?.Value.ValueXml.InnerText)
+    End Sub
+
+    <Fact>
     Public Sub Job7_OutsideGrid_AndOutOfRangeHAndUs()
         Dim f = NuovaFinestra()
         Rispondi(Sub(d) d.Close())
