@@ -611,7 +611,7 @@ Partial Class MDI
         Me.UserControlDatiGenerali2.BackColor = System.Drawing.Color.Transparent
         Me.UserControlDatiGenerali2.Location = New System.Drawing.Point(3, 12)
         Me.UserControlDatiGenerali2.Name = "UserControlDatiGenerali2"
-        Me.UserControlDatiGenerali2.Size = New System.Drawing.Size(420, 489)
+        Me.UserControlDatiGenerali2.Size = New System.Drawing.Size(420, 558)
         Me.UserControlDatiGenerali2.TabIndex = 0
         '
         'C1DockingTabPageGeometria

@@ -16,4 +16,20 @@ Public Class AvvioTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DatiGenerali_TheFourRequiredSafetyFactorBoxesLieWithinTheVisibleArea()
+        Using p As New Programma()
+            p.Scheda(1)
+            With p.Mdi.UserControlDatiGenerali2
+                For Each box In { .TB_FS_SP, .TB_FS_SV, .TB_FS_SRS, .TB_FS_SF}
+                    Dim c As Control = box.Parent
+                    Do Until c Is p.Mdi
+                        Assert.True(c.RectangleToScreen(c.ClientRectangle).Contains(box.RectangleToScreen(box.ClientRectangle)), box.Name & " outside " & c.Name)
+                        c = c.Parent
+                    Loop
+                Next
+            End With
+        End Using
+    End Sub
+
 End Class
