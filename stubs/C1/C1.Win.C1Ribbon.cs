@@ -1242,6 +1242,10 @@ namespace C1.Win.C1Ribbon
             ConfigToolBar.AddViews(_bar.Items, false);
             for (int i = n; i < _bar.Items.Count; i++) _bar.Items[i].Alignment = ToolStripItemAlignment.Right;
             _bar.ResumeLayout();
+            // That layout measures a scaled image only once its item is on the bar, and places a
+            // right-aligned item by its width before: lay the bar out again at the widths now known.
+            for (int i = n; i < _bar.Items.Count; i++) _bar.Items[i].Size = _bar.Items[i].GetPreferredSize(Size.Empty);
+            _bar.PerformLayout();
 
             RibbonTab selected = _toSelect ?? _tabs.SelectedTab?.Tag as RibbonTab;
             _toSelect = null;
