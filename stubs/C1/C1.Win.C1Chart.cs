@@ -929,5 +929,15 @@ namespace C1.Win.C1Chart
             lastTip = text;
             if (string.IsNullOrEmpty(text)) tip.Hide(this); else tip.Show(text, this, e.X + 12, e.Y + 12);
         }
+
+        // The tooltip goes when the mouse leaves the chart or the chart is hidden. Mono raises
+        // VisibleChanged only on the control hidden, not on those inside it: each one around is watched.
+        protected override void OnMouseEnter(EventArgs e)
+        {
+            base.OnMouseEnter(e);
+            for (Control c = this; c != null; c = c.Parent) { c.VisibleChanged -= HideTip; c.VisibleChanged += HideTip; }
+        }
+        protected override void OnMouseLeave(EventArgs e) { base.OnMouseLeave(e); lastTip = null; tip.Hide(this); }
+        void HideTip(object sender, EventArgs e) { if (!Visible) { lastTip = null; tip.Hide(this); } }
     }
 }
