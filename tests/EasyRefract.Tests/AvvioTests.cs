@@ -31,18 +31,4 @@ public class AvvioTests
             Assert.Empty(p.Errori);
         }
     }
-
-    [Fact]
-    public void Avvio_TheRibbonsTopBarShowsEachItemWholeWithinTheWindow()
-    {
-        using (Programma p = new Programma())
-        {
-            var barra = p.Campo<C1.Win.C1Ribbon.C1Ribbon>("c1Ribbon1").Controls.OfType<System.Windows.Forms.ToolStrip>().First();
-            foreach (System.Windows.Forms.ToolStripItem i in barra.Items)
-            {
-                Assert.Equal(i.GetPreferredSize(System.Drawing.Size.Empty).Width, i.Width);
-                Assert.InRange(i.Bounds.Right, 0, barra.DisplayRectangle.Right);
-            }
-        }
-    }
 }

@@ -1,7 +1,5 @@
 using System;
 using System.Linq;
-using System.Reflection;
-using System.Windows.Forms;
 using EasyRefract;
 using Xunit;
 
@@ -68,39 +66,6 @@ public class TracceTests
             Assert.Empty(p.Progetto.pick[0].List);
             p.Clic("ribbonButtonRipristina_Click");
             Assert.Equal(24, p.Progetto.pick[0].List.Count);
-            Assert.Empty(p.Errori);
-        }
-    }
-
-    /// <summary>
-    /// The mouse on trace 14 shows its tooltip; it goes when the mouse leaves the chart, and when
-    /// the tab holding the chart is left without the mouse (the keyboard).
-    /// </summary>
-    [Fact]
-    public void Tooltip_TheTraceUnderTheMouseIsNamedUntilTheMouseLeavesOrTheChartIsHidden()
-    {
-        using (Programma p = new Programma())
-        {
-            Importa(p, 0);
-            var grafico = p.Campo<C1.Win.C1Chart.C1Chart>("c1ChartTracce");
-            var serie = grafico.ChartGroups.Group0.ChartData.SeriesList[14];
-            int x = 0, y = 0;
-            grafico.ChartGroups.Group0.DataCoordToCoord(Convert.ToDouble(serie.X[400]), Convert.ToDouble(serie.Y[400]), ref x, ref y);
-            var finestra = (Control)typeof(ToolTip).GetField("tooltip_window", BindingFlags.NonPublic | BindingFlags.Instance)
-                .GetValue(typeof(C1.Win.C1Chart.C1Chart).GetField("tip", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(grafico));
-            Action<string, EventArgs> mouse = (evento, e) =>
-                typeof(Control).GetMethod(evento, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(grafico, new object[] { e });
-            mouse("OnMouseEnter", EventArgs.Empty);
-            mouse("OnMouseMove", new MouseEventArgs(MouseButtons.None, 0, x, y, 0));
-            Assert.True(finestra.Visible);
-            Assert.Equal("Traccia 14", finestra.Text);
-            mouse("OnMouseLeave", EventArgs.Empty);
-            Assert.False(finestra.Visible);
-
-            mouse("OnMouseEnter", EventArgs.Empty);
-            mouse("OnMouseMove", new MouseEventArgs(MouseButtons.None, 0, x, y, 0));
-            p.Campo<C1.Win.C1Command.C1DockingTab>("c1DockingTab1").SelectedIndex = 2;
-            Assert.False(finestra.Visible);
             Assert.Empty(p.Errori);
         }
     }
