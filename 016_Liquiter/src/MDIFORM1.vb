@@ -106,7 +106,21 @@ Public Class MDIFORM1
         p.Visible = True
         p.BringToFront()
         DimensionaStrati()
+        ' The layer grid takes one row a layer before LoadDati fills it, and the layer names after.
+        Esegui(p, "SincronizzaFlexStrati")
         Esegui(p, "LoadDati")
+        Esegui(p, "SincronizzaFlexStrati")
+    End Sub
+
+    ''' <summary>Starts every page afresh for another project; the page shown is shown again, new.</summary>
+    Public Sub RinnovaPagine()
+        Dim tipo = Attiva?.GetType()
+        Attiva = Nothing
+        For Each c In Pagine.Values
+            c.Dispose()
+        Next
+        Pagine.Clear()
+        If tipo IsNot Nothing Then Mostra(CType(GetType(MDIFORM1).GetMethod("Pagina_").MakeGenericMethod(tipo).Invoke(Me, Nothing), Control))
     End Sub
 
     Public Sub SalvaPaginaAttiva()
@@ -235,8 +249,6 @@ Public Class MDIFORM1
 
     Private Sub MDIFORM1_Load(sender As Object, e As EventArgs) Handles Me.Load
         ShortCodeInit()
-        Pagina_(Of FRM_OPZIONI)().Init()
-        Pagina_(Of FRM_GRANULOMETRICA)().Init()
         NuovoProgetto()
     End Sub
 

@@ -67,25 +67,28 @@ Module Module_Progetto
     Public Sub SalvaProgetto(ByVal FileName As String)
         My.Forms.MDIFORM1.SalvaPaginaAttiva()
         Using w = XmlWriter.Create(FileName, New XmlWriterSettings With {.Indent = True})
-            w.WriteStartElement("Liquiter")
-            For Each f In Campi()
-                Dim v = f.GetValue(Nothing)
-                If v Is Nothing Then Continue For
-                w.WriteStartElement("Campo")
-                w.WriteAttributeString("Nome", f.DeclaringType.Name & "." & f.Name)
-                If f.FieldType Is GetType(Object) Then w.WriteAttributeString("Tipo", v.GetType().FullName)
-                Scrivi(w, v)
-                w.WriteEndElement()
-            Next
-            w.WriteEndElement()
+            ScriviCampi(w)
         End Using
         NomeProgetto = FileName
         RecentDocument.recentDocuments?.Update(FileName)
     End Sub
 
-    Public Sub ApriProgetto(ByVal FileName As String, ByVal mainfolder As Boolean)
-        Dim doc As New XmlDocument
-        doc.Load(FileName)
+    Private Sub ScriviCampi(ByVal w As XmlWriter)
+        w.WriteStartElement("Liquiter")
+        For Each f In Campi()
+            Dim v = f.GetValue(Nothing)
+            If v Is Nothing Then Continue For
+            w.WriteStartElement("Campo")
+            w.WriteAttributeString("Nome", f.DeclaringType.Name & "." & f.Name)
+            If f.FieldType Is GetType(Object) Then w.WriteAttributeString("Tipo", v.GetType().FullName)
+            Scrivi(w, v)
+            w.WriteEndElement()
+        Next
+        w.WriteEndElement()
+    End Sub
+
+    ''' <summary>Sets every field from doc; a field that doc doesn't hold (saved as Nothing) is emptied.</summary>
+    Private Sub LeggiCampi(ByVal doc As XmlDocument)
         Dim nodi As New Dictionary(Of String, XmlNode)
         For Each n As XmlNode In doc.DocumentElement.ChildNodes
             If n.Attributes IsNot Nothing Then nodi(n.Attributes("Nome").Value) = n
@@ -95,16 +98,41 @@ Module Module_Progetto
             If nodi.TryGetValue(f.DeclaringType.Name & "." & f.Name, n) Then
                 Dim tipo = If(f.FieldType Is GetType(Object) AndAlso n.Attributes("Tipo") IsNot Nothing, Type.GetType(n.Attributes("Tipo").Value), f.FieldType)
                 f.SetValue(Nothing, Leggi(n, tipo))
+            Else
+                f.SetValue(Nothing, If(f.FieldType.IsValueType, Activator.CreateInstance(f.FieldType), Nothing))
             End If
         Next
-        NomeProgetto = FileName
-        RecentDocument.recentDocuments?.Update(FileName)
-        My.Forms.MDIFORM1.CaricaPaginaAttiva()
     End Sub
 
-    ''' <summary>Empties the data pages through their own Nuovo and stores the empty data.</summary>
+    Public Sub ApriProgetto(ByVal FileName As String, ByVal mainfolder As Boolean)
+        Dim doc As New XmlDocument
+        doc.Load(FileName)
+        LeggiCampi(doc)
+        NomeProgetto = FileName
+        RecentDocument.recentDocuments?.Update(FileName)
+        My.Forms.MDIFORM1.RinnovaPagine()
+    End Sub
+
+    ''' <summary>The data as the program starts, kept by the first NuovoProgetto.</summary>
+    Private Iniziale As XmlDocument
+
+    ''' <summary>
+    ''' Brings back the data as the program starts and starts the pages afresh, as at the start;
+    ''' then empties the data pages through their own Nuovo and stores the empty data.
+    ''' </summary>
     Public Sub NuovoProgetto()
+        If Iniziale Is Nothing Then
+            Iniziale = New XmlDocument
+            Using w = Iniziale.CreateNavigator().AppendChild()
+                ScriviCampi(w)
+            End Using
+        Else
+            LeggiCampi(Iniziale)
+        End If
         With My.Forms.MDIFORM1
+            .Pagina_(Of FRM_OPZIONI)().Init()
+            .Pagina_(Of FRM_GRANULOMETRICA)().Init()
+            .RinnovaPagine()
             For Each p As Control In {.FRM_DATIGENERALI, .FRM_STRATIGRAFIA, .Pagina_(Of FRM_OPZIONI_ANALISI)(), .Pagina_(Of FRM_GRANULOMETRICA)()}
                 MDIFORM1.Esegui(p, "Nuovo")
                 MDIFORM1.Esegui(p, "SalvaDati")

@@ -246,6 +246,37 @@ Public Class LiquiterTests
     End Sub
 
     <Fact>
+    Public Sub Progetto_ApertoDopoUnoConCedimentiPostSismici_NonNeTieneNulla()
+        Dim y = Path.Combine(Path.GetTempPath(), "liquiter-y.liq"), x = Path.Combine(Path.GetTempPath(), "liquiter-x.liq")
+        NuovoProgetto()
+        Dim mdi = Programma()
+        mdi.Comando("SEED")
+        mdi.FRM_SEMPL_SEED.PushButtonVerifica.PerformClick()
+        SalvaProgetto(x)
+        mdi.Comando("CEDIMENTI")
+        Dim fg2 = CType(Membro(Pagina(mdi), "Fg2"), C1FlexGrid)
+        Assert.Equal(2, fg2.Rows.Count)
+        Assert.Equal("(1) - Sabbia", fg2(1, 0))
+        fg2.SetData(1, 1, 1) : fg2(1, 3) = "80"
+        CType(Membro(Pagina(mdi), "PushButtonCalcola"), Button).PerformClick()
+        SalvaProgetto(y)
+        Dim totale = CedimentiPostSismiciWtot
+        Assert.True(totale > 0)
+        ApriProgetto(y, False)
+        Assert.Equal(totale, ValR(CType(Membro(Pagina(mdi), "LabelCedTot"), Label).Text))
+
+        ApriProgetto(x, False)
+        Dim c = Pagina(mdi)
+        Assert.Null(CType(Membro(c, "Fg2"), C1FlexGrid)(1, 3))
+        Assert.Null(CType(Membro(c, "Fg3"), C1FlexGrid)(1, 6))
+        SalvaProgetto(x)
+        Assert.Equal(0, CedimentiPostSismiciWtot)
+        Assert.Equal(0, CedimentoPostSismicoCalcolo.GetUpperBound(0))
+        Assert.All(CedimentoPostSismicoStratigrafia, Sub(s) Assert.True(s.TipoTerreno = 0 And s.IndiceVuoti = 0))
+        File.Delete(x) : File.Delete(y)
+    End Sub
+
+    <Fact>
     Public Sub DatiGenerali_VersioneDiProva_NonSalvaIDati()
         Dim mdi = Programma()
         mdi.Comando("DATIGENERALI")
