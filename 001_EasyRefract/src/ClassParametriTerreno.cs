@@ -294,7 +294,7 @@ namespace EasyRefract
             {
                 ValoriStrati = new ClassValoriGeotecniciTerreno[z.Length]; 
             }
-            for (int i = 0; i < ValoriStrati.Length - 1; i++)
+            for (int i = 0; i < ValoriStrati.Length; i++)
             {
                 // Elements are created on demand; new ones start with the default LimiArgille,
                 // Olocenici and Alluvionale choices.
@@ -338,7 +338,7 @@ namespace EasyRefract
 
         public double ModuloCompressibilitaVolumetrica(double Densita, double vs, double vp)
         {
-            return (Densita * ((Math.Pow(vp, 2)) - (1 * Math.Pow(vs, 2)))) / 1000;
+            return (Densita * ((Math.Pow(vp, 2)) - ((4.0 / 3.0) * Math.Pow(vs, 2)))) / 1000;
         }
 
         public double ModuloEdometrico(double Densita, double vp)
