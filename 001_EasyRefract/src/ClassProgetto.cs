@@ -611,6 +611,10 @@ namespace EasyRefract
 
             ClassPub.Progetto.fle = (List<ClassSeg2>)ht["_fle"];
             ClassPub.Progetto.fleFiltrate = (List<ClassSeg2>)ht["_fleFiltrate"];
+            ClassPub.Progetto.fleVs2 = (List<ClassSeg2>)ht["_fleVs2"] ?? new List<ClassSeg2>();
+            while (ClassPub.Progetto.fleVs2.Count < ClassPub.Progetto.fle.Count)
+                ClassPub.Progetto.fleVs2.Add(new ClassSeg2());
+            ClassPub.Progetto.fleVs2Filtrate = (List<ClassSeg2>)ht["_fleVs2Filtrate"];
             ClassPub.Progetto.pick = (List<ClassPick>)ht["_pick"];
             ClassPub.Progetto.PosizioniXGeofoni = (double[])ht["PosizioniXGeofoni"];
             ClassPub.Progetto.PosizioniZGeofoni = (double[])ht["PosizioniZGeofoni"];
@@ -727,7 +731,14 @@ namespace EasyRefract
 
                 // use GZipStream to read compressed data,
                 // and write out the original byte values 
-                gzip.Read(decompressedBytes, 0, i);
+                int letti = 0;
+                while (letti < i)
+                {
+                    int n = gzip.Read(decompressedBytes, letti, i - letti);
+                    if (n == 0)
+                        break;
+                    letti += n;
+                }
                 gzip.Dispose();
                 fsin.Dispose();
 
@@ -747,6 +758,8 @@ namespace EasyRefract
             Hashtable ht = new Hashtable();
             ht.Add("_fle", ClassPub.Progetto.fle);
             ht.Add("_fleFiltrate", ClassPub.Progetto.fleFiltrate);
+            ht.Add("_fleVs2", ClassPub.Progetto.fleVs2);
+            ht.Add("_fleVs2Filtrate", ClassPub.Progetto.fleVs2Filtrate);
             ht.Add("_pick", ClassPub.Progetto.pick);
             ht.Add("PosizioniXGeofoni", ClassPub.Progetto.PosizioniXGeofoni);
             ht.Add("PosizioniZGeofoni", ClassPub.Progetto.PosizioniZGeofoni);
@@ -784,7 +797,8 @@ namespace EasyRefract
             MemoryStream mem = new MemoryStream();
             BinaryFormatter BF = new BinaryFormatter();
             BF.Serialize(mem, ht);
-            CompressFile(ref mem, ref fName);
+            if (!CompressFile(ref mem, ref fName))
+                throw new IOException("Impossibile salvare il file " + fName);
             mem.Close();
 
         }

@@ -717,7 +717,8 @@ private void button2_Click(object sender, EventArgs e)
 
 		/// <summary>
 		/// Saves to fName, or asks for a name when it is empty. Returns false on cancel or on a
-		/// write error. General data is collected from the controls before the dialog opens.
+		/// write error, whose message is shown. General data is collected from the controls before
+		/// the dialog opens.
 		/// </summary>
 		private bool save(string fName)
 		{
@@ -746,9 +747,10 @@ private void button2_Click(object sender, EventArgs e)
 				_fileModificato = false;
 				AggiornaRecenti(fName);
 			}
-			catch (Exception)
+			catch (Exception ex)
 			{
 				Application.UseWaitCursor = false;
+				MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error);
 				return false;
 			}
 			Application.UseWaitCursor = false;
