@@ -148,9 +148,10 @@ namespace EasyRefract
 			}
 			catch (Exception exception)
 			{
+				MessageBox.Show(exception.Message);
 			}
-			// Any exception stops the reorder where it happened. Sets already assigned stay
-			// reordered, and the dialog closes anyway.
+			// Any exception stops the reorder where it happened and its message is shown. Sets
+			// already assigned stay reordered, and the dialog closes anyway.
 			base.Close();
 		}
 
