@@ -387,7 +387,9 @@ namespace EasyRefract
             
             if (ClassOpzioniDisegno.Istanza().AmplificazioneTracceSingolo == null)
             {
-                ClassOpzioniDisegno.Istanza().AmplificazioneTracceSingolo = new double[1][];
+                ClassOpzioniDisegno.Istanza().AmplificazioneTracceSingolo = new double[Math.Max(1, _indexSel + 1)][];
+                for (int i = 0; i < ClassOpzioniDisegno.Istanza().AmplificazioneTracceSingolo.Length; i++)
+                    ClassOpzioniDisegno.Istanza().AmplificazioneTracceSingolo[i] = Enumerable.Repeat(1.0, xt.Length).ToArray();
             }
             // The jagged array grows by a single row, copying the existing rows. This covers
             // _indexSel only when it is at most one past the current end.
