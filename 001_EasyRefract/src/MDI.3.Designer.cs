@@ -562,7 +562,7 @@ namespace EasyRefract
 			this.ribbonNumericBoxAngoloSemicerchio.TextAreaWidth = 30;
 			this.ribbonNumericBoxAngoloSemicerchio.Value = new decimal(new int[] { 30, 0, 0, 0 });
 			this.ribbonNumericBoxAngoloSemicerchio.ValueChanged += new System.EventHandler(this.ribbonNumericBoxAngoloSemicerchio_ValueChanged);
-			this.ribbonNumericBoxAltezzaTesto.DecimalPlaces = 0;
+			this.ribbonNumericBoxAltezzaTesto.DecimalPlaces = 1;
 			this.ribbonNumericBoxAltezzaTesto.Increment = new decimal(new int[] { 1, 0, 0, 65536 });
 			this.ribbonNumericBoxAltezzaTesto.Label = "Altezza testo";
 			this.ribbonNumericBoxAltezzaTesto.LabelWidth = 155;
