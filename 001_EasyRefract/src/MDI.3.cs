@@ -77,8 +77,10 @@ namespace EasyRefract
                 // drawn. The catch below swallows the exception.
                 foreach (ClassPick p in ClassPub.Progetto.pick)
                 {
-                    // Shots with no picks are skipped and do not advance indexBattuta, so shot
-                    // numbers count only non-empty picks.
+                    // Shot numbers are 1-based and follow the pick list, as the shot combo and
+                    // tabs do. In the shot combo, index 0 means all shots and index k means shot
+                    // k only. Shots with no picks are skipped.
+                    indexBattuta++;
                     if (p.List.Count == 0)
                         continue;
                     // Each non-empty pick list must have at least as many nodes as there are
@@ -89,9 +91,6 @@ namespace EasyRefract
                         p.List[i].X = posizioniX[i];
                         p.List[i].Z = posizioniZ[i];
                     }
-                    // Shot numbers are 1-based. In the shot combo, index 0 means all shots and
-                    // index k means shot k only.
-                    indexBattuta++;
                     if (ribbonComboBoxBattute.SelectedIndex == 0 || indexBattuta == ribbonComboBoxBattute.SelectedIndex)
                     {
                         if (p.Enabled)
