@@ -415,8 +415,7 @@ namespace EasyRefract
 
         /// <summary>
         /// The series Tag holds the 1-based shot number, and this method returns it as a 0-based
-        /// index. A miss, a series without a Tag, or any chart error returns 0, which is the first
-        /// shot.
+        /// index. A miss, a series without a Tag, or any chart error returns -1.
         /// </summary>
         private int getIndexVettoreScoppi(int x, int y)
         {
@@ -425,15 +424,15 @@ namespace EasyRefract
                 int seriesIndex = -1;
                 int pointIndex = -1;
                 c1ChartDromocrone.ChartGroups.Group1.CoordToSeriesIndex(x, y, PlotElementEnum.Lines, ref seriesIndex, ref pointIndex);
-                if (seriesIndex == -1) return 0;
-                if (c1ChartDromocrone.ChartGroups.Group1.ChartData.SeriesList[seriesIndex].Tag == null) return 0;
+                if (seriesIndex == -1) return -1;
+                if (c1ChartDromocrone.ChartGroups.Group1.ChartData.SeriesList[seriesIndex].Tag == null) return -1;
                 int n = (int)c1ChartDromocrone.ChartGroups.Group1.ChartData.SeriesList[seriesIndex].Tag - 1;
                 return n;
 
             }
             catch (Exception)
             {
-                return 0;
+                return -1;
             }
         }
 
@@ -449,16 +448,19 @@ namespace EasyRefract
             FileStandard.SEG2.ClassTracciaSeg2[] vettCFiltrate = new FileStandard.SEG2.ClassTracciaSeg2[ClassPub.Progetto.fle[_indexSel].Tracce.Count];
             List<double> vettX = new List<double>();
             List<double> vettZ = new List<double>();
+            bool conFiltrate = _indexSel < ClassPub.Progetto.fleFiltrate.Count;
 
             // Raw and filtered traces are cloned before the lists are cleared, because the rebuild
             // reads from these copies.
             for (int i = 0; i < newOrder.Length; i++)
             {
                 vettC[i] = ClassClone.Clone(ClassPub.Progetto.fle[_indexSel].Tracce[i]);
-                vettCFiltrate[i] = ClassClone.Clone(ClassPub.Progetto.fleFiltrate[_indexSel].Tracce[i]);
+                if (conFiltrate)
+                    vettCFiltrate[i] = ClassClone.Clone(ClassPub.Progetto.fleFiltrate[_indexSel].Tracce[i]);
             }
             ClassPub.Progetto.fle[_indexSel].Tracce.Clear();
-            ClassPub.Progetto.fleFiltrate[_indexSel].Tracce.Clear();
+            if (conFiltrate)
+                ClassPub.Progetto.fleFiltrate[_indexSel].Tracce.Clear();
             int min = newOrder.Min();
             int max = newOrder.Max();
 
@@ -469,7 +471,8 @@ namespace EasyRefract
                     if (newOrder[j] == i)
                     {
                         ClassPub.Progetto.fle[_indexSel].Tracce.Add(ClassClone.Clone(vettC[j]));
-                        ClassPub.Progetto.fleFiltrate[_indexSel].Tracce.Add(ClassClone.Clone(vettCFiltrate[j]));
+                        if (conFiltrate)
+                            ClassPub.Progetto.fleFiltrate[_indexSel].Tracce.Add(ClassClone.Clone(vettCFiltrate[j]));
                         vettX.Add(ClassPub.Progetto.PosizioniXGeofoni[j]);
                         vettZ.Add(ClassPub.Progetto.PosizioniZGeofoni[j]);
                         break;
