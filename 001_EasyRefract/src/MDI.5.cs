@@ -47,9 +47,10 @@ namespace		EasyRefract
 			c1FlexGrid1.Rows[0].Height = 45;
 			c1FlexGrid1.Cols[1].Width = 150;
 			c1FlexGrid1.ExtendLastCol = true;
-			// The picks are sorted by track id first. Column 3 is filled by list position, so it
-			// only lines up with the geophone rows when the list is in track order.
-			if (_indexSel < ClassPub.Progetto.pick.Count)
+			// The picks are sorted by track id first. Column 3 is filled by matching track id,
+			// like the time column.
+			bool haPick = _indexSel >= 0 && _indexSel < ClassPub.Progetto.pick.Count;
+			if (haPick)
 			{
 				ClassPub.Progetto.pick[_indexSel].List.Sort(CompareByTrackId);
 			}
@@ -60,16 +61,17 @@ namespace		EasyRefract
 			for (int ig = 0; ig < dist.Length; ig++)
 			{
 				c1FlexGrid1[ig + 1, 1] = dist[ig];
-				if (ig < ClassPub.Progetto.pick[_indexSel].List.Count)
+				if (haPick && ig < ClassPub.Progetto.pick[_indexSel].List.Count && ClassPub.Progetto.pick[_indexSel].List[ig].trkId == (ig + 1))
 				{
 					c1FlexGrid1[ig + 1, 3] = ClassPub.Progetto.pick[_indexSel].List[ig].X.ToString("0.00");
 				}
 				// Times are matched by trkId rather than by list position, so a missing pick
 				// leaves its row's time cell empty.
-				for (int j = 0; j < ClassPub.Progetto.pick[_indexSel].List.Count; j++)
+				for (int j = 0; haPick && j < ClassPub.Progetto.pick[_indexSel].List.Count; j++)
 				{
 					if (ClassPub.Progetto.pick[_indexSel].List[j].trkId == (ig + 1))
 					{
+						c1FlexGrid1[ig + 1, 3] = ClassPub.Progetto.pick[_indexSel].List[j].X.ToString("0.00");
 						// Picks are stored in seconds and shown in milliseconds, e.g. 0.0123 s is
 						// shown as "12.3000".
 						c1FlexGrid1[ig + 1, 2] = (ClassPub.Progetto.pick[_indexSel].List[j].Time*1000).ToString("0.0000");
@@ -78,7 +80,7 @@ namespace		EasyRefract
 			}
 			
 			c1FlexGrid1.Cols[3].Visible = false;
-			if (_indexSel < ClassPub.Progetto.pick.Count)
+			if (haPick)
 			{
 				// Setting these controls raises their change events, and comboBoxStratoIniziale
 				// would then call SalvaDatiScoppio with the values half loaded. The flag makes
@@ -410,6 +412,7 @@ namespace		EasyRefract
 						ClassPub.Progetto.pick[_indexSel].Add(t_val, iRow, x_val);
 					}
 				}
+				_fileModificato = true;
 				this.ToGrid();
 				this.DisegnaPick();
 			}
@@ -512,7 +515,10 @@ private void button2_Click(object sender, EventArgs e)
 				DialogResult result = MessageBox.Show(Lr(5050, "Salvare il file prima di continuare?"), Application.ProductName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Asterisk);
 				if (result == DialogResult.Yes)
 				{
-					save("");
+					if (!save(_fileAperto))
+					{
+						return false;
+					}
 				}
 				else if (result == DialogResult.Cancel)
 				{

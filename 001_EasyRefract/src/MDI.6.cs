@@ -605,8 +605,9 @@ namespace EasyRefract
             ClassPub.Progetto.ArrivoSorgenteDestra[1] = 0.0456;
         }
         /// <summary>
-        /// Offers to save unsaved changes first: Yes saves through the file dialog, Cancel aborts,
-        /// No discards, and then the project is reset.
+        /// Offers to save unsaved changes first: Yes saves (through the file dialog when the project
+        /// has no file yet) and a save that fails or is cancelled aborts, Cancel aborts, No
+        /// discards, and then the project is reset.
         /// </summary>
         private void ù_Click(object sender, EventArgs e)
         {
@@ -617,7 +618,10 @@ namespace EasyRefract
                     System.Windows.Forms.Application.ProductName, MessageBoxButtons.YesNoCancel,
                     MessageBoxIcon.Asterisk);
                 if (dr == DialogResult.Yes)
-                    save("");
+                {
+                    if (!save(_fileAperto))
+                        return;
+                }
                 else if (dr == DialogResult.Cancel)
                     return;
             }

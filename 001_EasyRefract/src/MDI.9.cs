@@ -203,13 +203,13 @@ namespace EasyRefract
         
         private void MDI_FormClosing_1(object sender, FormClosingEventArgs e)
         {
-            // Choosing Cancel stops the form from closing. Temporary files are still deleted and
-            // the recent-files list is still saved.
+            // Choosing Cancel, or a save that fails or is cancelled, stops the form from closing.
+            // Temporary files are still deleted and the recent-files list is still saved.
             if (_fileModificato)
             {
                 DialogResult dr = MessageBox.Show(Lr(5081, "Salvare il file prima di uscire?"), Application.ProductName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information);
                 if (dr == DialogResult.Yes)
-                    save(_fileAperto);
+                    e.Cancel = !save(_fileAperto);
                 else if (dr == DialogResult.Cancel)
                     e.Cancel = true;
             }
