@@ -68,9 +68,10 @@ namespace EasyRefract
 				return;
 			}
 			int index = c1DockingTabScoppi.SelectedIndex;
-			// Removal works by tab index, assuming the tabs match the list order. fleVs2 is not
-			// shortened here.
+			// Removal works by tab index, assuming the tabs match the list order. fleVs2 is
+			// shortened with the other lists.
 			ClassPub.Progetto.fle.Remove(ClassPub.Progetto.fle[index]);
+			ClassPub.Progetto.fleVs2.RemoveAt(index);
 			ClassPub.Progetto.pick.Remove(ClassPub.Progetto.pick[index]);
 			setupTabControl();
 			ToGrid();
@@ -433,6 +434,7 @@ namespace EasyRefract
 						c1FlexGridModuli[2, n] = ClassPub.Progetto.stratiGRM[(int)iStr].Densita.ToString("0.00");
 						c1FlexGridModuli.SetCellStyle(2, n, styleNormale);
 					}
+					double dDensita = ClassPub.Progetto.StimaDensitaAutomatica ? ClassPub.Progetto.stratiGRM[(int)iStr].DensitaAutomatica(dVelocitaPrimoStrato) : ClassPub.Progetto.stratiGRM[(int)iStr].Densita;
 					double Vp, Vs;
 					// The layer velocity is treated as Vp for P waves. Otherwise it is
 					// treated as Vs, and the other wave speed is derived through the Poisson
@@ -450,13 +452,13 @@ namespace EasyRefract
 					c1FlexGridModuli[3, n] = Vp.ToString("0.00");
 					c1FlexGridModuli.SetCellStyle(3, n, styleColoritura);
 					ClassPub.Progetto.stratiGRM[(int)iStr].Vs = Vs;
-					ClassPub.Progetto.stratiGRM[(int)iStr].G0 = ClassPub.Progetto.ParametriTerreno.ModuloDeformazioneTaglio(ClassPub.Progetto.stratiGRM[(int)iStr].Densita, 
+					ClassPub.Progetto.stratiGRM[(int)iStr].G0 = ClassPub.Progetto.ParametriTerreno.ModuloDeformazioneTaglio(dDensita, 
 						ClassPub.Progetto.stratiGRM[(int)iStr].Vs);
-					ClassPub.Progetto.stratiGRM[(int)iStr].Ed = ClassPub.Progetto.ParametriTerreno.ModuloEdometrico(ClassPub.Progetto.stratiGRM[(int)iStr].Densita, 
+					ClassPub.Progetto.stratiGRM[(int)iStr].Ed = ClassPub.Progetto.ParametriTerreno.ModuloEdometrico(dDensita, 
 						Vp);
-					ClassPub.Progetto.stratiGRM[(int)iStr].M0 = ClassPub.Progetto.ParametriTerreno.ModuloCompressibilitaVolumetrica(ClassPub.Progetto.stratiGRM[(int)iStr].Densita, 
+					ClassPub.Progetto.stratiGRM[(int)iStr].M0 = ClassPub.Progetto.ParametriTerreno.ModuloCompressibilitaVolumetrica(dDensita, 
 						ClassPub.Progetto.stratiGRM[(int)iStr].Vs ,Vp);
-					ClassPub.Progetto.stratiGRM[(int)iStr].Ey = ClassPub.Progetto.ParametriTerreno.ModuloYoung(ClassPub.Progetto.stratiGRM[(int)iStr].Densita, 
+					ClassPub.Progetto.stratiGRM[(int)iStr].Ey = ClassPub.Progetto.ParametriTerreno.ModuloYoung(dDensita, 
 						ClassPub.Progetto.stratiGRM[(int)iStr].Vs, Vp);
 
 					c1FlexGridModuli[4, n] = ClassPub.Progetto.stratiGRM[(int)iStr].Vs.ToString("0.00");
