@@ -77,11 +77,11 @@ namespace EasyRefract
         }
 
         /// <summary>
-        /// Copies time, trace, X, layer and Inverso through the three-argument constructor.
+        /// Copies time, trace, X, Z, layer and Inverso through the three-argument constructor.
         /// </summary>
         public Node Clone()
         {
-            return new Node(_time, _trkId, _x) { _stratoID = _stratoID, _inverso = _inverso};
+            return new Node(_time, _trkId, _x) { _z = _z, _stratoID = _stratoID, _inverso = _inverso};
         }
     }
 }
