@@ -35,7 +35,7 @@ namespace EasyRefract
             {
                 String msiFile = cArgs[0].Split('=')[1];
                 Process.Start(new ProcessStartInfo(System.Environment.GetFolderPath(Environment.SpecialFolder.System) + "\\msiexec.exe",
-                    "/i " + msiFile));
+                    "/i \"" + msiFile + "\""));
                 Application.Exit();
                 bInstallol = true;
             }
