@@ -253,7 +253,14 @@ namespace GeoDropBoxLogin.classes
 		/// </summary>
 		internal async void UploadFile(Func<Stream> getStream, int projectID, string fileName, string path)
 		{
-			await apiClient.CaricaFile(getStream, fileName, path, projectID);
+			try
+			{
+				await apiClient.CaricaFile(getStream, fileName, path, projectID);
+			}
+			catch (Exception ex)
+			{
+				Sys_diag.Debug.WriteLine(ex.Message);
+			}
 		}
 
 		internal List<ContenutoDirectory> GetProjectContent(Progetto p)
