@@ -75,7 +75,7 @@ namespace GeoDropBoxLogin.classes
 
 		internal static string CutStringAddDots(string s, Graphics gr, Font f, float w)
 		{
-			while (gr.MeasureString(s, f).Width > w)
+			while (gr.MeasureString(s, f).Width > w && s.Length > 3)
 			{
 				// Each pass drops 4 characters and adds 3 dots, net one shorter: "Progetto"
 				// becomes "Prog...".
