@@ -342,7 +342,7 @@ namespace GeoDropBoxLogin.controls
 
             if (this.Type == Types.PROJECT)
             {
-                foreach (var item in projects)
+                foreach (var item in projects ?? new List<Progetto>())
                 {
                     // The match ignores case and surrounding spaces in the name, and an empty
                     // filter matches every name.
