@@ -4,21 +4,34 @@ using System;
 using System.Collections.Generic;
 using System.Net.Http;
 using System.Net.Http.Headers;
+using System.Threading;
 using System.Threading.Tasks;
 
 namespace CyveVel
 {
     /// <summary>
     /// Client for the project archive; every call after Login depends on the token it stores, and
-    /// calls through RetryAsync share one static HttpClient, so instances sharing it also share its
-    /// Authorization header.
+    /// calls through RetryAsync share one static HttpClient, whose handler sets the Authorization
+    /// header on each request from the token of the call that sent it.
     /// </summary>
     public class LannoRixAPI
     {
         public string Domain;
         private string token;
         public string EndpointLogin = "api/account/Authenticate";
-        private static readonly HttpClient httpClient = new HttpClient();
+        private static readonly AsyncLocal<string> requestToken = new AsyncLocal<string>();
+        private static readonly HttpClient httpClient = new HttpClient(new BearerHandler());
+
+        private class BearerHandler : DelegatingHandler
+        {
+            public BearerHandler() : base(new HttpClientHandler()) { }
+
+            protected override Task<HttpResponseMessage> SendAsync(HttpRequestMessage request, CancellationToken cancellationToken)
+            {
+                request.Headers.Authorization = new AuthenticationHeaderValue("Bearer", requestToken.Value);
+                return base.SendAsync(request, cancellationToken);
+            }
+        }
 
         /// <summary>
         /// Domain is concatenated directly with relative endpoint paths, so it must end with a
@@ -142,17 +155,17 @@ namespace CyveVel
         {
             HttpResponseMessage response = null;
 
-            // Sets the header on the shared client's defaults, so it applies to every request that
-            // client sends, including concurrent ones.
-            httpClient.DefaultRequestHeaders.Authorization = new AuthenticationHeaderValue("Bearer", token);
+            // Sets the token for this call's flow only; the handler puts it on each request this
+            // call sends, so concurrent calls do not see each other's token.
+            requestToken.Value = token;
 
             response = await func();
             if (response.StatusCode == System.Net.HttpStatusCode.Unauthorized)
             {
                 await RefreshToken();
 
-                // The header is set again because RefreshToken has replaced the token.
-                httpClient.DefaultRequestHeaders.Authorization = new AuthenticationHeaderValue("Bearer", token);
+                // The token is set again because RefreshToken has replaced it.
+                requestToken.Value = token;
 
                 response = await func();
             }
