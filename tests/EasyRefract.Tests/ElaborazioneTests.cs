@@ -48,15 +48,23 @@ public class ElaborazioneTests
             ClicSullaCurva(p, 20);
             Assert.True(pick.findInterruzione(20));
             Assert.Equal(ENomeStrato.Str12, pick.List[9].StratoID);
+            // A click away from every curve adds no break.
+            ClicNelGrafico(p, 40, 0.005);
+            Assert.Equal(1, pick.getNumInterruzioni());
             Assert.Empty(p.Errori);
         }
     }
 
     static void ClicSullaCurva(Programma p, double x)
     {
+        ClicNelGrafico(p, x, Programma.PrimoArrivo(x));
+    }
+
+    static void ClicNelGrafico(Programma p, double x, double t)
+    {
         var chart = p.Campo<C1.Win.C1Chart.C1Chart>("c1ChartDromocrone");
         int px = 0, py = 0;
-        chart.ChartGroups.Group1.DataCoordToCoord(x, Programma.PrimoArrivo(x), ref px, ref py);
+        chart.ChartGroups.Group1.DataCoordToCoord(x, t, ref px, ref py);
         p.Chiama("c1Chart1_MouseDown", chart, new System.Windows.Forms.MouseEventArgs(System.Windows.Forms.MouseButtons.Left, 1, px, py, 0));
     }
 
@@ -77,6 +85,10 @@ public class ElaborazioneTests
             var moduli = p.Campo<C1.Win.C1FlexGrid.C1FlexGrid>("c1FlexGridModuli");
             Assert.InRange(double.Parse((string)moduli[3, 1]), 480, 520);
             Assert.True(double.Parse((string)moduli[5, 1]) > 0);
+            // The bulk modulus is density * (Vp² - 4/3 Vs²), in MPa.
+            double[] m = Enumerable.Range(2, 6).Select(r => double.Parse((string)moduli[r, 1])).ToArray();
+            double m0 = m[0] * (m[1] * m[1] - 4.0 / 3 * m[2] * m[2]) / 1e6;
+            Assert.InRange(m[5], m0 - 0.1, m0 + 0.1);
             Assert.NotEmpty(p.Mdi.GetType().GetField("userControl11", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance)
                 .GetValue(p.Mdi) is UserControl1 u ? u.axVDPro1.ActiveDocument.Entities : null);
             Assert.Empty(p.Errori);

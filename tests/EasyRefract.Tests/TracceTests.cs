@@ -26,6 +26,14 @@ public class TracceTests
             Assert.Equal(Enumerable.Range(1, 24).Select(i => 2.0 * i), p.Progetto.PosizioniXGeofoni);
             Assert.Equal(0, p.Progetto.pick[0].PosizioneSorgente);
             Assert.Equal(24, p.Campo<C1.Win.C1Chart.C1Chart>("c1ChartTracce").ChartGroups.Group0.ChartData.SeriesList.Count - 2);
+            // New asks to save the imported shot first; a save whose file dialog is cancelled
+            // keeps the project.
+            var progetto = p.Progetto;
+            p.Risposta = System.Windows.Forms.DialogResult.Yes;
+            p.NomeFile = null;
+            p.Clic("ù_Click");
+            Assert.Same(progetto, p.Progetto);
+            p.Risposta = System.Windows.Forms.DialogResult.No;
 
             p.Clic("c1CommandAdd_Click");
             Assert.Equal(1, p.Campo<int>("_indexSel"));
