@@ -141,7 +141,7 @@ namespace EasyRefract
 
 
 
-            string productCopyrigt = VbNetSettings.GetSetting(aggiornamenti.KeyReg, aggiornamenti.KeySectionSettings, "User", "New user");
+            string productCopyrigt = Microsoft.VisualBasic.Interaction.GetSetting(aggiornamenti.KeyReg, aggiornamenti.KeySectionSettings, "User", "New user");
             String strMessage = "Produced By Contoso \n";
             strMessage += "CONTOSO-" + Application.ProductName + " " + Application.ProductVersion + "\n";
 
