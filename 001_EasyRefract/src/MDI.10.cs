@@ -338,7 +338,7 @@ namespace EasyRefract
         /// must have a first arrival in every shot, and the direct and reverse curves must have the
         /// same number of layers. If the second check fails, the toggle is released.
         /// </summary>
-        private void ribbonToggleButton1_Click(object sender, EventArgs e)
+        private void ribbonToggleButtonDromocrone_Click(object sender, EventArgs e)
         {
             if (this.ribbonToggleButtonDromocrone.Pressed == true)
             {
@@ -491,7 +491,7 @@ namespace EasyRefract
 
         }
 
-        private void ribbonToggleButton1_PressedChanged(object sender, EventArgs e)
+        private void ribbonToggleButtonZoomFilestraSeparata_PressedChanged(object sender, EventArgs e)
         {
             ClassOpzioniDisegno.Istanza().ZoomFinestraSeparata = ribbonToggleButtonZoomFilestraSeparata.Pressed;
         }
@@ -507,7 +507,7 @@ namespace EasyRefract
             this.DisegnaDromocrone();
         }
 
-        private void ribbonToggleButton2_PressedChanged(object sender, EventArgs e)
+        private void ribbonToggleButtonVelocita_PressedChanged(object sender, EventArgs e)
         {
             ClassOpzioniDisegno.Istanza().Velocita = this.ribbonToggleButtonVelocita.Pressed;
             this.DisegnaDromocrone();
@@ -590,7 +590,7 @@ namespace EasyRefract
             EsportaRayfract();
         }
 
-        private void ribbonTextBoxRaggio_TextChanged(object sender, EventArgs e)
+        private void ribbonTextBoxRaggio_ChangeCommitted(object sender, EventArgs e)
         {
             // The geophone marker radius is always stored as a positive value.
             double raggio = Math.Abs(ClassUtility.Valr(ribbonTextBoxRaggio.Text));
@@ -604,28 +604,28 @@ namespace EasyRefract
             this.disegnaSezione();
         }
 
-        private void ribbonTextBoxMinX_TextChanged(object sender, EventArgs e)
+        private void ribbonTextBoxMinX_ChangeCommitted(object sender, EventArgs e)
         {
             double minX = ClassUtility.Valr(ribbonTextBoxMinX.Text);
             ClassOpzioniDisegno.Istanza().MinX = minX;
             this.disegnaSezione();
         }
 
-        private void ribbonTextBoxMaxX_TextChanged(object sender, EventArgs e)
+        private void ribbonTextBoxMaxX_ChangeCommitted(object sender, EventArgs e)
         {
             double maxX = ClassUtility.Valr(ribbonTextBoxMaxX.Text);
             ClassOpzioniDisegno.Istanza().MaxX = maxX;
             this.disegnaSezione();
         }
 
-        private void ribbonTextBoxMinY_TextChanged(object sender, EventArgs e)
+        private void ribbonTextBoxMinY_ChangeCommitted(object sender, EventArgs e)
         {
             double minY = ClassUtility.Valr(ribbonTextBoxMinY.Text);
             ClassOpzioniDisegno.Istanza().Miny = minY;
             this.disegnaSezione();
         }
 
-        private void ribbonTextBoxMaxY_TextChanged(object sender, EventArgs e)
+        private void ribbonTextBoxMaxY_ChangeCommitted(object sender, EventArgs e)
         {
             double maxY = ClassUtility.Valr(ribbonTextBoxMaxY.Text);
             ClassOpzioniDisegno.Istanza().Maxy = maxY;
@@ -647,7 +647,7 @@ namespace EasyRefract
             if (_saltaEventi)
                 return;
             SalvaDatiScoppio(-1);
-            this.c1DockingTab3_SelectedIndexChanged(null, null);
+            this.c1DockingTabScoppi_SelectedIndexChanged(null, null);
             if (c1DockingTabtracceDromocrone.SelectedIndex == 0)
             {
                 DisegnaTracce();
@@ -659,7 +659,7 @@ namespace EasyRefract
             if (_saltaEventi)
                 return;
             SalvaDatiScoppio(-1);
-            this.c1DockingTab3_SelectedIndexChanged(null, null);
+            this.c1DockingTabScoppi_SelectedIndexChanged(null, null);
         }
 
         private void textBoxPosizioneSorgenteZ_KeyDown(object sender, KeyEventArgs e)

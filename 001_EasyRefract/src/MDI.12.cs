@@ -122,7 +122,7 @@ namespace EasyRefract
 			this.ribbonTextBoxMinX.Tag = "5139";
 			this.ribbonTextBoxMinX.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
 			this.ribbonTextBoxMinX.TextAreaWidth = 40;
-			this.ribbonTextBoxMinX.ChangeCommitted += new System.EventHandler(this.ribbonTextBoxMinX_TextChanged);
+			this.ribbonTextBoxMinX.ChangeCommitted += new System.EventHandler(this.ribbonTextBoxMinX_ChangeCommitted);
 			// 
 			// ribbonTextBoxMaxX
 			// 
@@ -132,7 +132,7 @@ namespace EasyRefract
 			this.ribbonTextBoxMaxX.Tag = "5140";
 			this.ribbonTextBoxMaxX.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
 			this.ribbonTextBoxMaxX.TextAreaWidth = 40;
-			this.ribbonTextBoxMaxX.ChangeCommitted += new System.EventHandler(this.ribbonTextBoxMaxX_TextChanged);
+			this.ribbonTextBoxMaxX.ChangeCommitted += new System.EventHandler(this.ribbonTextBoxMaxX_ChangeCommitted);
 			// 
 			// ribbonSeparator25
 			// 
@@ -146,7 +146,7 @@ namespace EasyRefract
 			this.ribbonTextBoxMinY.Tag = "5141";
 			this.ribbonTextBoxMinY.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
 			this.ribbonTextBoxMinY.TextAreaWidth = 40;
-			this.ribbonTextBoxMinY.ChangeCommitted += new System.EventHandler(this.ribbonTextBoxMinY_TextChanged);
+			this.ribbonTextBoxMinY.ChangeCommitted += new System.EventHandler(this.ribbonTextBoxMinY_ChangeCommitted);
 			// 
 			// ribbonTextBoxMaxY
 			// 
@@ -156,7 +156,7 @@ namespace EasyRefract
 			this.ribbonTextBoxMaxY.Tag = "5142";
 			this.ribbonTextBoxMaxY.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
 			this.ribbonTextBoxMaxY.TextAreaWidth = 40;
-			this.ribbonTextBoxMaxY.ChangeCommitted += new System.EventHandler(this.ribbonTextBoxMaxY_TextChanged);
+			this.ribbonTextBoxMaxY.ChangeCommitted += new System.EventHandler(this.ribbonTextBoxMaxY_ChangeCommitted);
 			// 
 			// ribbonGroup7
 			// 
@@ -179,7 +179,7 @@ namespace EasyRefract
 			this.ribbonTextBoxRaggio.Tag = "5143";
 			this.ribbonTextBoxRaggio.TextAlign = System.Windows.Forms.HorizontalAlignment.Right;
 			this.ribbonTextBoxRaggio.TextAreaWidth = 40;
-			this.ribbonTextBoxRaggio.ChangeCommitted += new System.EventHandler(this.ribbonTextBoxRaggio_TextChanged);
+			this.ribbonTextBoxRaggio.ChangeCommitted += new System.EventHandler(this.ribbonTextBoxRaggio_ChangeCommitted);
 			// 
 			// ribbonTab2
 			// 

@@ -25,7 +25,7 @@ namespace EasyRefract
 			this.New.SupportedGroupSizing = C1.Win.C1Ribbon.SupportedGroupSizing.TextAlwaysVisible;
 			this.New.Tag = "201";
 			this.New.Text = "Nuovo";
-			this.New.Click += new System.EventHandler(this.ù_Click);
+			this.New.Click += new System.EventHandler(this.New_Click);
 			this.ribbonSeparator1.Name = "ribbonSeparator1";
 			this.ribbonButtonApri.LargeImage = global::EasyRefract.Properties.Resources.GroupContentTypeWorkflowsEdit;
 			this.ribbonButtonApri.Name = "ribbonButtonApri";
@@ -143,7 +143,7 @@ namespace EasyRefract
 			this.ribbonToggleButtonDromocrone.Name = "ribbonToggleButtonDromocrone";
 			this.ribbonToggleButtonDromocrone.Tag = "5007";
 			this.ribbonToggleButtonDromocrone.Text = "Calcola dromocrone traslate";
-			this.ribbonToggleButtonDromocrone.Click += new System.EventHandler(this.ribbonToggleButton1_Click);
+			this.ribbonToggleButtonDromocrone.Click += new System.EventHandler(this.ribbonToggleButtonDromocrone_Click);
 			this.ribbonGroup4.Items.Add(this.ribbonButtonOpzioniScoppi);
 			this.ribbonGroup4.Name = "ribbonGroup4";
 			this.ribbonGroup4.Text = "Opzioni";
@@ -250,7 +250,7 @@ namespace EasyRefract
 			this.ribbonToggleButtonZoomFilestraSeparata.Name = "ribbonToggleButtonZoomFilestraSeparata";
 			this.ribbonToggleButtonZoomFilestraSeparata.Tag = "5012";
 			this.ribbonToggleButtonZoomFilestraSeparata.Text = "Visualizza zoom su finestra separata";
-			this.ribbonToggleButtonZoomFilestraSeparata.PressedChanged += new System.EventHandler(this.ribbonToggleButton1_PressedChanged);
+			this.ribbonToggleButtonZoomFilestraSeparata.PressedChanged += new System.EventHandler(this.ribbonToggleButtonZoomFilestraSeparata_PressedChanged);
 			this.ribbonSeparator19.Name = "ribbonSeparator19";
 			this.ribbonNumericDurataAcquisizione.Label = "Durata massima acquisizione [ms]";
 			this.ribbonNumericDurataAcquisizione.LabelWidth = 160;
@@ -416,7 +416,7 @@ namespace EasyRefract
 			this.ribbonToggleButtonVelocita.Pressed = true;
 			this.ribbonToggleButtonVelocita.Tag = "2562";
 			this.ribbonToggleButtonVelocita.Text = "velocità";
-			this.ribbonToggleButtonVelocita.PressedChanged += new System.EventHandler(this.ribbonToggleButton2_PressedChanged);
+			this.ribbonToggleButtonVelocita.PressedChanged += new System.EventHandler(this.ribbonToggleButtonVelocita_PressedChanged);
 			this.ribbonSeparator22.Name = "ribbonSeparator22";
 			this.ribbonComboBoxBattute.DropDownStyle = C1.Win.C1Ribbon.RibbonComboBoxStyle.DropDownList;
 			this.ribbonComboBoxBattute.Label = "Battuta";

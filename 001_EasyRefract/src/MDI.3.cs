@@ -597,7 +597,7 @@ namespace EasyRefract
         {
             return ClassTranslate.Translate().Lr(ID, stringa);
         }
-        private void Form1_Load(object sender, EventArgs e)
+        private void MDI_Load(object sender, EventArgs e)
         {
             try
             {
@@ -656,7 +656,7 @@ namespace EasyRefract
                 setRibbonButtoVerione();
                 Program.aggiornamenti.Start(RibbonLabelVersione, RibbonButtonAggiornamento, RibbonButtonVersioneEControllo, ClassTranslate.Translate().CurrentLanguage, this);
                 ribbonButtonExit2.Click += ribbonButtonEsci_Click_1;
-                ribbonButtonNuovo1.Click += ù_Click;
+                ribbonButtonNuovo1.Click += New_Click;
                 ribbonButtonApri1.Click += ribbonButtonApri_Click;
                 ribbonButtonApriMainFolder.Click += ribbonButtonApriMainFolder_Click;
                 ribbonButtonSalva1.Click += ribbonButtonSalva_Click;

@@ -609,7 +609,7 @@ namespace EasyRefract
         /// has no file yet) and a save that fails or is cancelled aborts, Cancel aborts, No
         /// discards, and then the project is reset.
         /// </summary>
-        private void ù_Click(object sender, EventArgs e)
+        private void New_Click(object sender, EventArgs e)
         {
             if (_fileModificato)
             {

@@ -518,8 +518,8 @@ namespace EasyRefract
             this.c1DockingTabScoppi.TabsSpacing = 2;
             this.c1DockingTabScoppi.TabStyle = C1.Win.C1Command.TabStyleEnum.Browsable;
             this.c1ThemeController1.SetTheme(this.c1DockingTabScoppi, "(default)");
-            this.c1DockingTabScoppi.SelectedIndexChanging += new C1.Win.C1Command.SelectedIndexChangingEventHandler(this.c1DockingTab3_SelectedIndexChanging);
-            this.c1DockingTabScoppi.SelectedIndexChanged += new System.EventHandler(this.c1DockingTab3_SelectedIndexChanged);
+            this.c1DockingTabScoppi.SelectedIndexChanging += new C1.Win.C1Command.SelectedIndexChangingEventHandler(this.c1DockingTabScoppi_SelectedIndexChanging);
+            this.c1DockingTabScoppi.SelectedIndexChanged += new System.EventHandler(this.c1DockingTabScoppi_SelectedIndexChanged);
             // 
             // c1DockingTabPage6
             // 
@@ -817,7 +817,7 @@ namespace EasyRefract
             this.c1CommandFiltro.Text = "5028Filtra";
             this.c1CommandFiltro.ToolTipText = "5028Filtra";
             this.c1CommandFiltro.Visible = false;
-            this.c1CommandFiltro.Click += new C1.Win.C1Command.ClickEventHandler(this.c1Command9_Click);
+            this.c1CommandFiltro.Click += new C1.Win.C1Command.ClickEventHandler(this.c1CommandFiltro_Click);
             // 
             // c1CommandControl1
             // 

@@ -21,7 +21,7 @@ public class AvvioTests
             p.NomeFile = f;
             p.Clic("ribbonButtonSalvaConNome_Click");
             Assert.True(File.Exists(f));
-            p.Clic("ù_Click");
+            p.Clic("New_Click");
             Assert.Equal("", p.Progetto.Descrizione);
             var recenti = p.Campo<System.Collections.Specialized.StringCollection>("_ListaRecenti");
             Assert.Equal(f, recenti[0]);

@@ -31,7 +31,7 @@ public class TracceTests
             var progetto = p.Progetto;
             p.Risposta = System.Windows.Forms.DialogResult.Yes;
             p.NomeFile = null;
-            p.Clic("ù_Click");
+            p.Clic("New_Click");
             Assert.Same(progetto, p.Progetto);
             p.Risposta = System.Windows.Forms.DialogResult.No;
 
@@ -51,7 +51,7 @@ public class TracceTests
             Assert.Equal(-campione, p.Progetto.fle[0].Tracce[2].Samples[200]);
 
             // Filter: the filtered traces differ from the acquired ones and are shown.
-            p.Clic("c1Command9_Click");
+            p.Clic("c1CommandFiltro_Click");
             Assert.NotEqual(p.Progetto.fle[0].Tracce[5].Samples, p.Progetto.fleFiltrate[0].Tracce[5].Samples);
             Assert.Equal(1, p.Campo<C1.Win.C1List.C1Combo>("c1ComboVisTracce").SelectedIndex);
             Assert.Empty(p.Errori);
