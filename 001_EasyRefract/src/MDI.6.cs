@@ -102,10 +102,9 @@ namespace EasyRefract
             {
                 // Working copies of all shots: only these get time shifts, while the originals in
                 // Progetto.pick stay untouched and are still used for the side and layer tests.
-                List<ClassPick> pippo = null;
-                pippo = new List<ClassPick>();
+                List<ClassPick> copiePick = new List<ClassPick>();
                 for (int i = 0; i < ClassPub.Progetto.pick.Count; i++)
-                    pippo.Add(ClassPub.Progetto.pick[i].Clone());
+                    copiePick.Add(ClassPub.Progetto.pick[i].Clone());
                 // Builds the two-digit codes of the boundary classes by string concatenation; for
                 // d = 3, id = 34 and im = 23. ENomeStrato must define those values for the
                 // comparisons to match anything.
@@ -118,7 +117,7 @@ namespace EasyRefract
                     // The reference shot for this direction and the shot nearest from the opposite
                     // side, whose source position is used to extrapolate the first arrival.
                     int index = getIndexScoppioVicino(diretti == 0);
-                    int imrovement = getIndexScoppioVicino(diretti != 0);
+                    int indexScoppioOpposto = getIndexScoppioVicino(diretti != 0);
                     PointF[] punti = new PointF[ClassPub.Progetto.pick[index].List.Count];
                     List<Node> nodi;
                     ENomeStrato s;
@@ -214,17 +213,17 @@ namespace EasyRefract
                             if (nn > 0)
                             {
                                 dt /= nn;
-                                for (int y = 0; y < pippo[sc].List.Count; y++)
+                                for (int y = 0; y < copiePick[sc].List.Count; y++)
                                 {
                                     // Side is tested on the original pick while layer is tested on
                                     // the copy; both are the same since only Time is changed.
                                     if (ClassPub.Progetto.pick[sc].List[y].Inverso == (diretti != 0))
                                     {
-                                        if ((int)pippo[sc].List[y].StratoID == d
-                                            || pippo[sc].List[y].StratoID == im ||
-                                            pippo[sc].List[y].StratoID == id)
+                                        if ((int)copiePick[sc].List[y].StratoID == d
+                                            || copiePick[sc].List[y].StratoID == im ||
+                                            copiePick[sc].List[y].StratoID == id)
                                         {
-                                            pippo[sc].List[y].Time -= dt;
+                                            copiePick[sc].List[y].Time -= dt;
                                         }
                                     }
 
@@ -233,15 +232,15 @@ namespace EasyRefract
                             else if (numeroScoppiAllineati > 0)
                             {
                                 ti /= numeroScoppiAllineati;
-                                for (int y = 0; y < pippo[sc].List.Count; y++)
+                                for (int y = 0; y < copiePick[sc].List.Count; y++)
                                 {
                                     if (ClassPub.Progetto.pick[sc].List[y].Inverso == (diretti != 0))
                                     {
-                                        if ((int)pippo[sc].List[y].StratoID == d
-                                            || pippo[sc].List[y].StratoID == im ||
-                                            pippo[sc].List[y].StratoID == id)
+                                        if ((int)copiePick[sc].List[y].StratoID == d
+                                            || copiePick[sc].List[y].StratoID == im ||
+                                            copiePick[sc].List[y].StratoID == id)
                                         {
-                                            pippo[sc].List[y].Time -= ti;
+                                            copiePick[sc].List[y].Time -= ti;
                                         }
                                     }
 
@@ -256,14 +255,14 @@ namespace EasyRefract
                     {
                         int nt = 0;
                         float tt = 0;
-                        for (int j = 0; j < pippo.Count; j++)
+                        for (int j = 0; j < copiePick.Count; j++)
                         {
-                            if (pippo[j].List[i].Inverso == (diretti != 0))
+                            if (copiePick[j].List[i].Inverso == (diretti != 0))
                             {
-                                if (((int)pippo[j].List[i].StratoID == (int)d) || pippo[j].List[i].StratoID == id ||
-                                    pippo[j].List[i].StratoID == im)
+                                if (((int)copiePick[j].List[i].StratoID == (int)d) || copiePick[j].List[i].StratoID == id ||
+                                    copiePick[j].List[i].StratoID == im)
                                 {
-                                    tt += (float)pippo[j].List[i].Time;
+                                    tt += (float)copiePick[j].List[i].Time;
                                     nt++;
                                 }
                             }
@@ -271,7 +270,7 @@ namespace EasyRefract
 
                         // X comes from shot 0's copy, so geophone positions are taken as identical
                         // across shots.
-                        punti[i].X = (float)pippo[0].List[i].X;
+                        punti[i].X = (float)copiePick[0].List[i].X;
                         if (nt > 0)
                             punti[i].Y = tt / nt;
                     }
@@ -290,7 +289,7 @@ namespace EasyRefract
                     double primoArrivoScoppioOpposto = 0;
                     // The averaged line evaluated at the opposite shot's source gives the first
                     // arrival stored in ArrivoSorgenteDestra or Sinistra.
-                    primoArrivoScoppioOpposto = ClassPub.Progetto.pick[imrovement].PosizioneSorgente * m2 + m1;
+                    primoArrivoScoppioOpposto = ClassPub.Progetto.pick[indexScoppioOpposto].PosizioneSorgente * m2 + m1;
                     // The line at the reference source is the left anchor for filling gaps that
                     // begin at the first geophone.
                     double t0Si = ClassPub.Progetto.pick[index].PosizioneSorgente * m2 + m1;
@@ -304,7 +303,7 @@ namespace EasyRefract
                     {
                         if (punti[i].Y == 0)
                         {
-                            double a1 = ClassPub.Progetto.pick[imrovement].PosizioneSorgente;
+                            double a1 = ClassPub.Progetto.pick[indexScoppioOpposto].PosizioneSorgente;
                             double t2 = primoArrivoScoppioOpposto;
                             for (int j = i + 1; j < punti.Length; j++)
                             {
