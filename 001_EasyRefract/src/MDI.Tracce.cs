@@ -181,13 +181,13 @@ namespace EasyRefract
                         for (int i = 0; i < su.Tracce.Count; i++)
                         {
                             SEG2.ClassTracciaSeg2 tr = new ClassTracciaSeg2();
-                            tr.Samples = new double[((FileStandard.SEGY.ClassTracciaSEGY)su.Tracce[i]).Samples.Length];
-                            Array.Copy(((FileStandard.SEGY.ClassTracciaSEGY)su.Tracce[i]).Samples, tr.Samples, ((FileStandard.SEGY.ClassTracciaSEGY)su.Tracce[i]).Samples.Length);
-                            tr.SAMPLE_INTERVAL = (ClassUtility.Valr(((FileStandard.SEGY.ClassTracciaSEGY)su.Tracce[i]).SampleInterval.ToString()) / 1000000f).ToString();
-                            if (((FileStandard.SEGY.ClassTracciaSEGY)su.Tracce[i]).SourceCoordinateX > 0)
-                                tr.SOURCE_LOCATION = ((FileStandard.SEGY.ClassTracciaSEGY)su.Tracce[i]).SourceCoordinateX.ToString();
-                            if (((FileStandard.SEGY.ClassTracciaSEGY)su.Tracce[i]).DistanceFromCenterOfTheSource > 0)
-                                tr.RECEIVER_LOCATION = ((FileStandard.SEGY.ClassTracciaSEGY)su.Tracce[i]).DistanceFromCenterOfTheSource.ToString();
+                            tr.Samples = new double[su.Tracce[i].Samples.Length];
+                            Array.Copy(su.Tracce[i].Samples, tr.Samples, su.Tracce[i].Samples.Length);
+                            tr.SAMPLE_INTERVAL = (ClassUtility.Valr(su.Tracce[i].SampleInterval.ToString()) / 1000000f).ToString();
+                            if (su.Tracce[i].SourceCoordinateX > 0)
+                                tr.SOURCE_LOCATION = su.Tracce[i].SourceCoordinateX.ToString();
+                            if (su.Tracce[i].DistanceFromCenterOfTheSource > 0)
+                                tr.RECEIVER_LOCATION = su.Tracce[i].DistanceFromCenterOfTheSource.ToString();
                             fle.Tracce.Add(tr);
                         }
                     }

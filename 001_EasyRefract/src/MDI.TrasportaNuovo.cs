@@ -108,8 +108,8 @@ namespace EasyRefract
                 // Builds the two-digit codes of the boundary classes by string concatenation; for
                 // d = 3, id = 34 and im = 23. ENomeStrato must define those values for the
                 // comparisons to match anything.
-                ENomeStrato id = (ENomeStrato)Int32.Parse(((int)d).ToString() + ((int)d + 1).ToString());
-                ENomeStrato im = (ENomeStrato)Int32.Parse(((int)d - 1).ToString() + ((int)d).ToString());
+                ENomeStrato id = (ENomeStrato)Int32.Parse(d.ToString() + (d + 1).ToString());
+                ENomeStrato im = (ENomeStrato)Int32.Parse((d - 1).ToString() + d.ToString());
                 // Pass 0 handles direct curves (Inverso false) and pass 1 reverse ones (Inverso
                 // true).
                 for (int diretti = 0; diretti < 2; diretti++)
