@@ -326,29 +326,29 @@ namespace EasyRefract
 				this.AggiungiHeaderFooter(classPrintReport);
 				ClassDatiStudioTecnico classDatiStudioTecnico = new ClassDatiStudioTecnico();
 				Image image = classDatiStudioTecnico.Logo;
-				float num = 0f;
+				float scala = 0f;
 				try
 				{
 					if (image != null)
 					{
-						float num2 = 0f;
-						float num3 = 0f;
+						float larghezzaMm = 0f;
+						float altezzaMm = 0f;
 						// Height-to-width ratio, so the loop below grows the width in pixels and
 						// keeps the logo's proportions.
-						float num4 = (float)image.Height / (float)image.Width;
-						num = 1f;
+						float rapporto = (float)image.Height / (float)image.Width;
+						scala = 1f;
 						// Width grows one pixel at a time until the logo reaches 160 mm across or
 						// 18 mm high, whichever comes first. At 96 dpi, 160 mm is about 605
 						// pixels.
-						while ((double)num2 < 160.0 && (double)num3 < 18.0)
+						while ((double)larghezzaMm < 160.0 && (double)altezzaMm < 18.0)
 						{
-							num2 = 25.4f * num / image.HorizontalResolution;
-							num3 = 25.4f * (num * num4) / image.VerticalResolution;
-							num += 1f;
+							larghezzaMm = 25.4f * scala / image.HorizontalResolution;
+							altezzaMm = 25.4f * (scala * rapporto) / image.VerticalResolution;
+							scala += 1f;
 						}
 						// The pixel width found above becomes a percent of the image's own width.
 						// A 1210-pixel logo at 96 dpi stops near 605 pixels, giving about 50.
-						num = num / (float)image.Width * 100f;
+						scala = scala / (float)image.Width * 100f;
 					}
 					else
 					{
@@ -357,7 +357,7 @@ namespace EasyRefract
 						image = new Bitmap(100, 100);
 						Graphics.FromImage(image).Clear(Color.White);
 					}
-					classPrintReport.FindAndReplaceImage("<Logo>", image, num);
+					classPrintReport.FindAndReplaceImage("<Logo>", image, scala);
 				}
 				catch (Exception)
 				{
@@ -386,20 +386,20 @@ namespace EasyRefract
 				{
 					if (image != null)
 					{
-						float num5 = 0f;
-						float num6 = 0f;
-						float num7 = (float)image.Height / (float)image.Width;
-						num = 1f;
+						float larghezzaMm = 0f;
+						float altezzaMm = 0f;
+						float rapporto = (float)image.Height / (float)image.Width;
+						scala = 1f;
 						// Same sizing as the logo, with the project photo limited to 60 mm wide or
 						// 100 mm high.
-						while ((double)num5 < 60.0 && (double)num6 < 100.0)
+						while ((double)larghezzaMm < 60.0 && (double)altezzaMm < 100.0)
 						{
-							num5 = 25.4f * num / image.HorizontalResolution;
-							num6 = 25.4f * (num * num7) / image.VerticalResolution;
-							num += 1f;
+							larghezzaMm = 25.4f * scala / image.HorizontalResolution;
+							altezzaMm = 25.4f * (scala * rapporto) / image.VerticalResolution;
+							scala += 1f;
 						}
-						num = num / (float)image.Width * 100f;
-						classPrintReport.FindAndReplaceImage("<PHOTO>", image, num);
+						scala = scala / (float)image.Width * 100f;
+						classPrintReport.FindAndReplaceImage("<PHOTO>", image, scala);
 					}
 					else
 					{
@@ -456,27 +456,26 @@ namespace EasyRefract
 				double[] positionsZ = ClassPub.Progetto.PosizioniZGeofoni;
 				// One header row plus one row per geophone, columns: index, X, Z. Z is read by the
 				// same index as X, so both arrays must be at least as long.
-				string[,] text2 = new string[positionsX.Length + 1, 3];
-				ClassPrintReport.EnumAlign[,] array = new ClassPrintReport.EnumAlign[positionsX.Length + 1, 3];
-				text2[0, 0] = "";
-				array[0, 0] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
-				text2[0, 1] = Lr(5042, "Posizione") + " X \r\n [m]";
-				array[0, 1] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
-				text2[0, 2] = Lr(5042, "Posizione") + " Z \r\n [m]";
-				array[0, 2] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
+				string[,] celle = new string[positionsX.Length + 1, 3];
+				ClassPrintReport.EnumAlign[,] allineamenti = new ClassPrintReport.EnumAlign[positionsX.Length + 1, 3];
+				celle[0, 0] = "";
+				allineamenti[0, 0] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
+				celle[0, 1] = Lr(5042, "Posizione") + " X \r\n [m]";
+				allineamenti[0, 1] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
+				celle[0, 2] = Lr(5042, "Posizione") + " Z \r\n [m]";
+				allineamenti[0, 2] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
 				// Upper bound is inclusive, so the loop runs over every geophone; with no
 				// geophones only the header row is printed.
-				int num8 = positionsX.Length - 1;
-				for (int i = 0; i <= num8; i++)
+				for (int i = 0; i < positionsX.Length; i++)
 				{
-					text2[i + 1, 0] = (i + 1).ToString();
-					array[i + 1, 0] = ClassPrintReport.EnumAlign.ALIGN_CENTER;
-					text2[i + 1, 1] = positionsX[i].ToString("0.0");
-					array[i + 1, 1] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
-					text2[i + 1, 2] = positionsZ[i].ToString("0.0");
-					array[i + 1, 2] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
+					celle[i + 1, 0] = (i + 1).ToString();
+					allineamenti[i + 1, 0] = ClassPrintReport.EnumAlign.ALIGN_CENTER;
+					celle[i + 1, 1] = positionsX[i].ToString("0.0");
+					allineamenti[i + 1, 1] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
+					celle[i + 1, 2] = positionsZ[i].ToString("0.0");
+					allineamenti[i + 1, 2] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
 				}
-				classPrintReport.PrintMatrix(text2, array, Color.AliceBlue, Color.Black, Color.White, Color.Black, true, ref idt);
+				classPrintReport.PrintMatrix(celle, allineamenti, Color.AliceBlue, Color.Black, Color.White, Color.Black, true, ref idt);
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				Application.DoEvents();
 				classPrintReport.setTabs(0.5, 6.0, 6.3, 6.0, TXTextControl.TabType.LeftTab, TXTextControl.TabType.RightTab, TXTextControl.TabType.LeftTab, TXTextControl.TabType.LeftTab);
@@ -490,8 +489,7 @@ namespace EasyRefract
 				// selected first; the user's tab and shot index are saved here and restored after
 				// the loop.
 				this.c1DockingTabtracceDromocrone.SelectedIndex = 0;
-				int num9 = ClassPub.Progetto.pick.Count - 1;
-				for (int i = 0; i <= num9; i++)
+				for (int i = 0; i < ClassPub.Progetto.pick.Count; i++)
 				{
 					text = Lr(5041, "Battuta") + " " + (i + 1).ToString() + "\r\n";
 					text += this.CombineString("\t " + Lr(5022, "Posizione sorgente") + " X", ClassPub.Progetto.pick[i].PosizioneSorgente.ToString("0") + "\t", "m", true);
@@ -507,26 +505,25 @@ namespace EasyRefract
 					classPrintReport.AddImage(bitmap, -1f, ClassPrintReport.EnumAlign.ALIGN_JUSTIFY, -1L);
 					classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 					classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
-					text2 = new string[positionsX.Length + 1, 2];
-					array = new ClassPrintReport.EnumAlign[positionsX.Length + 1, 2];
-					text2[0, 0] = Lr(5072, "Posizione geofono") + " \r\n [m]";
-					array[0, 0] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
-					text2[0, 1] = Lr(1731, "Tempo") + " \r\n [ms]";
-					array[0, 1] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
-					int num10 = ClassPub.Progetto.pick[i].List.Count - 1;
+					celle = new string[positionsX.Length + 1, 2];
+					allineamenti = new ClassPrintReport.EnumAlign[positionsX.Length + 1, 2];
+					celle[0, 0] = Lr(5072, "Posizione geofono") + " \r\n [m]";
+					allineamenti[0, 0] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
+					celle[0, 1] = Lr(1731, "Tempo") + " \r\n [ms]";
+					allineamenti[0, 1] = ClassPrintReport.EnumAlign.ALIGN_JUSTIFY;
 					// Rows follow the pick list of this shot but read geophone X by the same
 					// index, so a shot can have no more picks than there are geophones or
 					// positionsX[j] throws. Rows beyond the pick count stay null in the table.
-					for (int j = 0; j <= num10; j++)
+					for (int j = 0; j < ClassPub.Progetto.pick[i].List.Count; j++)
 					{
-						text2[j + 1, 0] = positionsX[j].ToString("0.0");
-						array[j + 1, 0] = ClassPrintReport.EnumAlign.ALIGN_LEFT;
+						celle[j + 1, 0] = positionsX[j].ToString("0.0");
+						allineamenti[j + 1, 0] = ClassPrintReport.EnumAlign.ALIGN_LEFT;
 						// Pick times are stored in seconds and printed in milliseconds; 0.0123 s
 						// is written as 12.3000.
-						text2[j + 1, 1] = (ClassPub.Progetto.pick[i].List[j].Time * 1000.0).ToString("0.0000");
-						array[j + 1, 1] = ClassPrintReport.EnumAlign.ALIGN_LEFT;
+						celle[j + 1, 1] = (ClassPub.Progetto.pick[i].List[j].Time * 1000.0).ToString("0.0000");
+						allineamenti[j + 1, 1] = ClassPrintReport.EnumAlign.ALIGN_LEFT;
 					}
-					classPrintReport.PrintMatrix(text2, array, Color.AliceBlue, Color.Black, Color.White, Color.Black, true, ref idt);
+					classPrintReport.PrintMatrix(celle, allineamenti, Color.AliceBlue, Color.Black, Color.White, Color.Black, true, ref idt);
 					classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				}
 				// Puts the user's shot and tab back as they were before the report loop.
@@ -621,15 +618,15 @@ namespace EasyRefract
 					classPrintReport.Write(text, ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 					classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				}
-				this.CreaMatriceRisultati(out text2, out array);
-				classPrintReport.PrintMatrix(text2, array, Color.AliceBlue, Color.Black, Color.White, Color.Black, true, ref idt);
+				this.CreaMatriceRisultati(out celle, out allineamenti);
+				classPrintReport.PrintMatrix(celle, allineamenti, Color.AliceBlue, Color.Black, Color.White, Color.Black, true, ref idt);
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				text = Lr(5076, "Altri parametri geotecnici");
 				classPrintReport.Write(text + " \n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, true, false, "");
 				classPrintReport.InsertBookMark(text, true);
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
-				this.CreaMatriceAltriParametri(out text2, out array);
-				classPrintReport.PrintMatrix(text2, array, Color.AliceBlue, Color.Black, Color.White, Color.Black, true, ref idt);
+				this.CreaMatriceAltriParametri(out celle, out allineamenti);
+				classPrintReport.PrintMatrix(celle, allineamenti, Color.AliceBlue, Color.Black, Color.White, Color.Black, true, ref idt);
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				classPrintReport.Write("\n\r", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
 				classPrintReport.Write("G0: " + Lr(5077, "Modulo di deformazione al taglio") + ";\n", ClassPrintReport.EnumAlign.ALIGN_CENTER, false, false, "");
