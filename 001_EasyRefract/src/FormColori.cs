@@ -37,63 +37,63 @@ namespace EasyRefract
 			// 41 rows are header row 0, eight fixed rows (1 to 8) and 32 shot rows (9 to 40).
 			// Adding an entry means raising this count and matching the save order in
 			// c1Button1_Click.
-			int num = 41;
-			((RowColCollection)this.c1FlexGrid1.Rows).Count = num;
-			CellStyle[] array = new CellStyle[num];
+			int righe = 41;
+			((RowColCollection)this.c1FlexGrid1.Rows).Count = righe;
+			CellStyle[] stili = new CellStyle[righe];
 			((RowColCollection)this.c1FlexGrid1.Cols).Count = 3;
-			int num2 = 1;
+			int riga = 1;
 			// Each row gets its own style, named after its row number, so changing one swatch
 			// leaves the other rows alone. Array slots match rows, and slot 0 stays unused.
-			array[num2] = this.c1FlexGrid1.Styles.Add(num2.ToString());
-			array[num2].BackColor = ClassOpzioniDisegno.Istanza().ColorePosSorgenti;
-			this.c1FlexGrid1[num2, 1] = ClassTranslate.Translate().Lr(5083, "Posizioni sorgenti");
-			this.c1FlexGrid1.SetCellStyle(num2, 2, array[num2]);
-			num2++;
-			array[num2] = this.c1FlexGrid1.Styles.Add(num2.ToString());
-			array[num2].BackColor = ClassOpzioniDisegno.Istanza().ColorePosGeofoni;
-			this.c1FlexGrid1[num2, 1] = ClassTranslate.Translate().Lr(5084, "Posizioni geofoni");
-			this.c1FlexGrid1.SetCellStyle(num2, 2, array[num2]);
-			num2++;
-			array[num2] = this.c1FlexGrid1.Styles.Add(num2.ToString());
+			stili[riga] = this.c1FlexGrid1.Styles.Add(riga.ToString());
+			stili[riga].BackColor = ClassOpzioniDisegno.Istanza().ColorePosSorgenti;
+			this.c1FlexGrid1[riga, 1] = ClassTranslate.Translate().Lr(5083, "Posizioni sorgenti");
+			this.c1FlexGrid1.SetCellStyle(riga, 2, stili[riga]);
+			riga++;
+			stili[riga] = this.c1FlexGrid1.Styles.Add(riga.ToString());
+			stili[riga].BackColor = ClassOpzioniDisegno.Istanza().ColorePosGeofoni;
+			this.c1FlexGrid1[riga, 1] = ClassTranslate.Translate().Lr(5084, "Posizioni geofoni");
+			this.c1FlexGrid1.SetCellStyle(riga, 2, stili[riga]);
+			riga++;
+			stili[riga] = this.c1FlexGrid1.Styles.Add(riga.ToString());
 			// ColoreStrato index 1 holds the direct arrivals and indices 2 to 5 hold the four
 			// refractors.
-			array[num2].BackColor = ClassOpzioniDisegno.Istanza().ColoreStrato[1];
-			this.c1FlexGrid1[num2, 1] = ClassTranslate.Translate().Lr(5087, "Arrivi diretti");
-			this.c1FlexGrid1.SetCellStyle(num2, 2, array[num2]);
-			num2++;
-			array[num2] = this.c1FlexGrid1.Styles.Add(num2.ToString());
-			array[num2].BackColor = ClassOpzioniDisegno.Istanza().ColoreStrato[2];
-			this.c1FlexGrid1[num2, 1] = ClassTranslate.Translate().Lr(5088, "Primo rifrattore");
-			this.c1FlexGrid1.SetCellStyle(num2, 2, array[num2]);
-			num2++;
-			array[num2] = this.c1FlexGrid1.Styles.Add(num2.ToString());
-			array[num2].BackColor = ClassOpzioniDisegno.Istanza().ColoreStrato[3];
-			this.c1FlexGrid1[num2, 1] = ClassTranslate.Translate().Lr(5089, "Secondo rifrattore");
-			this.c1FlexGrid1.SetCellStyle(num2, 2, array[num2]);
-			num2++;
-			array[num2] = this.c1FlexGrid1.Styles.Add(num2.ToString());
-			array[num2].BackColor = ClassOpzioniDisegno.Istanza().ColoreStrato[4];
-			this.c1FlexGrid1[num2, 1] = ClassTranslate.Translate().Lr(5090, "Terzio rifrattore");
-			this.c1FlexGrid1.SetCellStyle(num2, 2, array[num2]);
-			num2++;
-			array[num2] = this.c1FlexGrid1.Styles.Add(num2.ToString());
-			array[num2].BackColor = ClassOpzioniDisegno.Istanza().ColoreStrato[5];
-			this.c1FlexGrid1[num2, 1] = ClassTranslate.Translate().Lr(5091, "Quarto rifrattore");
-			this.c1FlexGrid1.SetCellStyle(num2, 2, array[num2]);
-			num2++;
-			array[num2] = this.c1FlexGrid1.Styles.Add(num2.ToString());
-			array[num2].BackColor = ClassOpzioniDisegno.Istanza().ColoreSemionda;
-			this.c1FlexGrid1[num2, 1] = ClassTranslate.Translate().Lr(5149, "Colore semionda");
-			this.c1FlexGrid1.SetCellStyle(num2, 2, array[num2]);
-			num2++;
+			stili[riga].BackColor = ClassOpzioniDisegno.Istanza().ColoreStrato[1];
+			this.c1FlexGrid1[riga, 1] = ClassTranslate.Translate().Lr(5087, "Arrivi diretti");
+			this.c1FlexGrid1.SetCellStyle(riga, 2, stili[riga]);
+			riga++;
+			stili[riga] = this.c1FlexGrid1.Styles.Add(riga.ToString());
+			stili[riga].BackColor = ClassOpzioniDisegno.Istanza().ColoreStrato[2];
+			this.c1FlexGrid1[riga, 1] = ClassTranslate.Translate().Lr(5088, "Primo rifrattore");
+			this.c1FlexGrid1.SetCellStyle(riga, 2, stili[riga]);
+			riga++;
+			stili[riga] = this.c1FlexGrid1.Styles.Add(riga.ToString());
+			stili[riga].BackColor = ClassOpzioniDisegno.Istanza().ColoreStrato[3];
+			this.c1FlexGrid1[riga, 1] = ClassTranslate.Translate().Lr(5089, "Secondo rifrattore");
+			this.c1FlexGrid1.SetCellStyle(riga, 2, stili[riga]);
+			riga++;
+			stili[riga] = this.c1FlexGrid1.Styles.Add(riga.ToString());
+			stili[riga].BackColor = ClassOpzioniDisegno.Istanza().ColoreStrato[4];
+			this.c1FlexGrid1[riga, 1] = ClassTranslate.Translate().Lr(5090, "Terzio rifrattore");
+			this.c1FlexGrid1.SetCellStyle(riga, 2, stili[riga]);
+			riga++;
+			stili[riga] = this.c1FlexGrid1.Styles.Add(riga.ToString());
+			stili[riga].BackColor = ClassOpzioniDisegno.Istanza().ColoreStrato[5];
+			this.c1FlexGrid1[riga, 1] = ClassTranslate.Translate().Lr(5091, "Quarto rifrattore");
+			this.c1FlexGrid1.SetCellStyle(riga, 2, stili[riga]);
+			riga++;
+			stili[riga] = this.c1FlexGrid1.Styles.Add(riga.ToString());
+			stili[riga].BackColor = ClassOpzioniDisegno.Istanza().ColoreSemionda;
+			this.c1FlexGrid1[riga, 1] = ClassTranslate.Translate().Lr(5149, "Colore semionda");
+			this.c1FlexGrid1.SetCellStyle(riga, 2, stili[riga]);
+			riga++;
 			// Shot i lands on row 8 + i, for example shot 1 on row 9 and shot 32 on row 40.
 			for (int i = 1; i <= 32; i++)
 			{
-				array[num2] = this.c1FlexGrid1.Styles.Add(num2.ToString());
-				array[num2].BackColor = ClassOpzioniDisegno.Istanza().ColoriBattute[i];
-				this.c1FlexGrid1[num2, 1] = ClassTranslate.Translate().Lr(5041, "Battuta") + " " + i.ToString();
-				this.c1FlexGrid1.SetCellStyle(num2, 2, array[num2]);
-				num2++;
+				stili[riga] = this.c1FlexGrid1.Styles.Add(riga.ToString());
+				stili[riga].BackColor = ClassOpzioniDisegno.Istanza().ColoriBattute[i];
+				this.c1FlexGrid1[riga, 1] = ClassTranslate.Translate().Lr(5041, "Battuta") + " " + i.ToString();
+				this.c1FlexGrid1.SetCellStyle(riga, 2, stili[riga]);
+				riga++;
 			}
 			((RowCol)this.c1FlexGrid1.Cols[2]).ComboList = "...";
 		}
