@@ -32,7 +32,7 @@ Partial Friend Class CacheSettingsPanel
 
     Private Sub ApplyButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ApplyButton.Click
         SaveSettings()
-        RibbonHelper.bta()
+        RibbonHelper.UpdateRibbon()
     End Sub
 
     Private Sub BrowseButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BrowseButton.Click

@@ -11,9 +11,9 @@ Friend Class ColorPickerForm
     End Sub
 
     Private Sub OkButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OkButton.Click
-        ' bma is set before RibbonHelper.bta runs, so the ribbon refresh sees the new value.
+        ' bma is set before RibbonHelper.UpdateRibbon runs, so the ribbon refresh sees the new value.
         ReportUtilities.Summary.bma = ReportUtilities.Summary.blz
-        RibbonHelper.bta()
+        RibbonHelper.UpdateRibbon()
         Close()
     End Sub
 

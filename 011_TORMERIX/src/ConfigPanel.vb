@@ -13,7 +13,7 @@ Partial Friend Class ConfigPanel
 
     Private Sub ApplyButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ApplyButton.Click
         Call ApplySettings()
-        Call RibbonHelper.bta()
+        Call RibbonHelper.UpdateRibbon()
         ReportUtilities.ShowGrid = True
     End Sub
 

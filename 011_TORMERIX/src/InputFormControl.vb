@@ -7,7 +7,7 @@ Partial Class InputFormControl
     Private Sub ExtraButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtraButton.Click
         chq()
         ReportUtilities.ShowGrid = True
-        RibbonHelper.bta()
+        RibbonHelper.UpdateRibbon()
     End Sub
 
     Private Sub ConfirmButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfirmButton.Click

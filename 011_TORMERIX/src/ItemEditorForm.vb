@@ -31,7 +31,7 @@ Partial Friend Class ItemEditorForm
         index = 1
         LoadItemValues(index)
         ReportUtilities.ShowGrid = True
-        RibbonHelper.bta()
+        RibbonHelper.UpdateRibbon()
         command = ResourceStrings.LookupString(26264)
         RibbonHelper.DrawingHost.ApplyZoomCommand(command, 0, 0, 0, 0)
     End Sub

@@ -34,7 +34,7 @@ Partial Friend Class ParametersPanel
         ' The follow-up drawing call runs only when the first data row of the main grid has
         ' content.
         nside = Len(MainGrid.Item(1, 1)) > 0
-        If nside Then RibbonHelper.bta()
+        If nside Then RibbonHelper.UpdateRibbon()
         RibbonHelper.DrawingHost.ApplyZoomCommand(ResourceStrings.LookupString(61101), 0, 0, 0, 0)
     End Sub
 

@@ -26,10 +26,6 @@ Partial Module RibbonHelper
         RefreshView()
     End Sub
 
-    Public Sub bta()
-        UpdateRibbon()
-    End Sub
-
     Public Sub RefreshTabs()
         UpdateAllTabs()
     End Sub
