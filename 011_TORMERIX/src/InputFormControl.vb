@@ -1,11 +1,11 @@
 Partial Class InputFormControl
 
     Public Sub Reset()
-        chr()
+        LoadDates()
     End Sub
 
     Private Sub ExtraButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtraButton.Click
-        chq()
+        StoreDates()
         ReportUtilities.ShowGrid = True
         RibbonHelper.UpdateRibbon()
     End Sub
@@ -24,7 +24,7 @@ Partial Class InputFormControl
     Private Sub InputFormControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ButtonPanel.BorderStyle = System.Windows.Forms.BorderStyle.None
         Dormeto.Translation.ClassTranslate.Translate().translateControls(Me.Controls)
-        chr()
+        LoadDates()
     End Sub
 
     ''' <summary>

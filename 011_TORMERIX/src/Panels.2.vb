@@ -14,13 +14,13 @@ End Class
 
 Partial Class InputFormControl
     ' The three dates of the client data, in the order ExportValues lists them.
-    Private Sub chr()
+    Private Sub LoadDates()
         FirstTextBox.Text = Format(ReportUtilities.ProjectInfo.bje, "dd/MM/yy")
         SecondTextBox.Text = Format(ReportUtilities.ProjectInfo.bjf, "dd/MM/yy")
         ThirdTextBox.Text = Format(ReportUtilities.ProjectInfo.bjg, "dd/MM/yy")
     End Sub
 
-    Private Sub chq()
+    Private Sub StoreDates()
         If IsDate(FirstTextBox.Text) Then ReportUtilities.ProjectInfo.bje = CDate(FirstTextBox.Text)
         If IsDate(SecondTextBox.Text) Then ReportUtilities.ProjectInfo.bjf = CDate(SecondTextBox.Text)
         If IsDate(ThirdTextBox.Text) Then ReportUtilities.ProjectInfo.bjg = CDate(ThirdTextBox.Text)
