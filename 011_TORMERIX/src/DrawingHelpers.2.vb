@@ -6,7 +6,7 @@ Partial Module DrawingHelpers
     ''' </summary>
     Public Sub GetFrameGeometry(ByRef xs(,) As Single, ByRef ys(,) As Single, ByRef errCode As Short, ByVal mode As Short)
         Dim profileX() As Double = Nothing, profileY() As Double = Nothing
-        FrameSolver.axm(ReportUtilities.ProjectInfo.bjd, profileX, profileY)
+        FrameSolver.GetGroundProfile(ReportUtilities.ProjectInfo.bjd, profileX, profileY)
         errCode = 1
         xs = Nothing : ys = Nothing
         If UBound(profileX) < 2 Then Exit Sub

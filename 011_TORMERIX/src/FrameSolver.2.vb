@@ -41,7 +41,7 @@ Partial Module FrameSolver
     ''' The ground profile of the section: one point a surface point, x its offset and y its
     ''' elevation, from index 1.
     ''' </summary>
-    Public Sub axm(ByVal mode As Short, ByRef profileX() As Double, ByRef profileY() As Double)
+    Public Sub GetGroundProfile(ByVal mode As Short, ByRef profileX() As Double, ByRef profileY() As Double)
         Dim points() As ReportUtilities.SurfacePoint = ReportUtilities.ProjectInfo.Surface.Points
         Dim count As Integer = If(points Is Nothing, 0, UBound(points))
         ReDim profileX(count)

@@ -67,7 +67,7 @@ Friend Module SectionReport
 
         ' Every point list written to the file has its x negated, so profile, outline and layer
         ' points all share one mirrored axis.
-        FrameSolver.axm(ReportUtilities.ProjectInfo.bjd, profileX, profileY)
+        FrameSolver.GetGroundProfile(ReportUtilities.ProjectInfo.bjd, profileX, profileY)
         For k = 1 To UBound(profileX)
             profileX(k) = -profileX(k)
         Next k
