@@ -11,6 +11,6 @@ Partial Public Class Class_Aggiornamenti
   Friend Const CKN_Note As String = " "
 
   ' The separator of the arguments the updater reads (Upd splits its command line at "|").
-  Friend Const nmvr As String = "|"
+  Friend Const SeparatoreArgomenti As String = "|"
 
 End Class

@@ -335,7 +335,7 @@ ActivationExit:
 
     Dim mypath__x = Application.StartupPath & "\TextConvert.exe"
     If IO.File.Exists(mypath__x) Then
-      Dim argomenti = Application.ExecutablePath & nmvr & myPath_downin & nmvr & TipoInstall.ToString()
+      Dim argomenti = Application.ExecutablePath & SeparatoreArgomenti & myPath_downin & SeparatoreArgomenti & TipoInstall.ToString()
       Process.Start(mypath__x, argomenti)
       Exit Sub
     End If
