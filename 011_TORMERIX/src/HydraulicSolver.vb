@@ -10,7 +10,7 @@ Module HydraulicSolver
         Dim d1 As Double
         Dim az As Double
         Dim azNew As Double
-        Dim bdz As Double
+        Dim dQdh As Double
         Dim deltaz As Double
 
         its = 0
@@ -45,12 +45,12 @@ Module HydraulicSolver
                 End If
                 d1 = 1
                 If d1 <> 0 Then
-                    bdz = ixd / d1
+                    dQdh = ixd / d1
                 End If
 
                 'NEWTON RAPHSON
-                deltaz = az / bdz
-                ' bdz is dQ/dh, so adding az / bdz is the Newton step for flow − Q(h) = 0.
+                deltaz = az / dQdh
+                ' dQdh is dQ/dh, so adding az / dQdh is the Newton step for flow − Q(h) = 0.
                 bd = bd + deltaz
                 If bd - sillLevel >= 0 Then
                     ixd = 0.385 * width * (bd - sillLevel) * (19.612 * (bd - sillLevel)) ^ 0.5
@@ -88,12 +88,12 @@ Module HydraulicSolver
                 ixd = ixd * width * 0.7
                 d1 = 1
                 If d1 <> 0 Then
-                    bdz = ixd / d1
+                    dQdh = ixd / d1
                 End If
 
                 'NEWTON RAPHSON
-                If bdz <> 0 Then
-                    deltaz = az / bdz
+                If dQdh <> 0 Then
+                    deltaz = az / dQdh
                 End If
                 bd = bd + deltaz
                 If bd - crestLevel >= 0 Then
@@ -127,7 +127,7 @@ Module HydraulicSolver
         Dim d1 As Double
         Dim az As Double
         Dim azNew As Double
-        Dim bdz As Double
+        Dim dQdh As Double
         Dim deltaz As Double
 
         its = 0
@@ -149,17 +149,17 @@ Module HydraulicSolver
                 'CALCOLO DELLA DERIVATA DELLA FUNZIONE
                 If topLevel - bd >= 0 Then
                     ' This derivative is taken with respect to bd. It is negative because raising
-                    ' bd shrinks the opening topLevel − bd, and adding az / bdz is still the
+                    ' bd shrinks the opening topLevel − bd, and adding az / dQdh is still the
                     ' Newton step.
                     ixd = 0.385 * width * (-((19.612 * (topLevel - bd)) ^ 0.5) + (topLevel - bd) * (0.5 * (19.612 * (topLevel - bd)) ^ -0.5 * -19.612))
                 End If
                 d1 = 1
                 If d1 <> 0 Then
-                    bdz = ixd / d1
+                    dQdh = ixd / d1
                 End If
 
                 'NEWTON RAPHSON
-                deltaz = az / bdz
+                deltaz = az / dQdh
                 bd = bd + deltaz
                 If topLevel - bd >= 0 Then
                     ixd = 0.385 * (topLevel - bd) * width * (19.612 * (topLevel - bd)) ^ 0.5
@@ -188,11 +188,11 @@ Module HydraulicSolver
                 ixd = -0.7 * width * (19.612 + (topLevel - crestLevel))
                 d1 = 1
                 If d1 <> 0 Then
-                    bdz = ixd / d1
+                    dQdh = ixd / d1
                 End If
 
                 'NEWTON RAPHSON
-                deltaz = az / bdz
+                deltaz = az / dQdh
                 bd = bd + deltaz
                 If topLevel - crestLevel >= 0 Then
                     ixd = 0.7 * (crestLevel - bd) * (19.612 * (topLevel - crestLevel)) ^ 0.5
@@ -223,7 +223,7 @@ Module HydraulicSolver
         Dim d1 As Double
         Dim az As Double
         Dim azNew As Double
-        Dim bdz As Double
+        Dim dQdh As Double
         Dim deltaz As Double
 
         its = 0
@@ -255,12 +255,12 @@ Module HydraulicSolver
                 ixd = ixd * 0.7 * width
                 d1 = 1
                 If d1 <> 0 Then
-                    bdz = ixd / d1
+                    dQdh = ixd / d1
                 End If
 
                 'NEWTON RAPHSON
-                If bdz <> 0 Then
-                    deltaz = az / bdz
+                If dQdh <> 0 Then
+                    deltaz = az / dQdh
                 End If
                 dz = dz + deltaz
                 If dz - gateLevel >= 0 Then
@@ -368,7 +368,7 @@ Module HydraulicSolver
         Dim d1 As Double
         Dim az As Double
         Dim azNew As Double
-        Dim bdz As Double
+        Dim dQdh As Double
         Dim deltaz As Double
 
         n = roughness
@@ -407,12 +407,12 @@ Module HydraulicSolver
             ' Quotient rule: squaring the denominator (b + 2·depth) ^ (2/3) gives this 4/3 power.
             d1 = (bottomWidth + 2 * depth) ^ (4 / 3)
             If d1 <> 0 Then
-                bdz = fx / d1
+                dQdh = fx / d1
             End If
 
             'NEWTON RAPHSON
-            If bdz <> 0 Then
-                deltaz = az / bdz
+            If dQdh <> 0 Then
+                deltaz = az / dQdh
             End If
             depth = depth + deltaz
             fx = 0
@@ -444,7 +444,7 @@ Module HydraulicSolver
         Dim d1 As Double
         Dim az As Double
         Dim azNew As Double
-        Dim bdz As Double
+        Dim dQdh As Double
         Dim deltaz As Double
 
         its = 0
@@ -486,11 +486,11 @@ Module HydraulicSolver
             fx = fx * 3.1314533367112465
             d1 = bottomWidth + 2 * ta * depth
             If d1 <> 0 Then
-                bdz = fx / d1
+                dQdh = fx / d1
             End If
 
             'NEWTON RAPHSON
-            deltaz = az / bdz
+            deltaz = az / dQdh
             depth = depth + deltaz
             If bottomWidth * depth + ta * depth * depth >= 0 Then
                 fx = 9.806 ^ 0.5 * (bottomWidth * depth + ta * depth * depth) ^ 1.5
