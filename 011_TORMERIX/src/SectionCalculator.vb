@@ -14,7 +14,7 @@ Module SectionCalculator
         Dim flag As Boolean
         Dim flagx As Boolean
 
-        Ac = 3.1415926535 * d * d / 4 - 3.1415926535 * e * e / 4
+        Ac = FrameSolver.Pi * d * d / 4 - FrameSolver.Pi * e * e / 4
 
         flag = d = 0
 
