@@ -303,7 +303,7 @@ Module HydraulicSolver
         Dim d1 As Double
         Dim az As Double
         Dim azNew As Double
-        Dim bdz As Double
+        Dim dEdh As Double
         Dim deltaz As Double
 
         its = 0
@@ -333,11 +333,11 @@ Module HydraulicSolver
             End If
             d1 = 1
             If d1 <> 0 Then
-                bdz = fx / d1
+                dEdh = fx / d1
             End If
 
             'NEWTON RAPHSON
-            deltaz = -az / bdz
+            deltaz = -az / dEdh
             depth = depth + deltaz
             If depth <> 0 Then
                 fx = depth - bedLevel + flow * flow / 2 / 9.806 / width / width / depth / depth
