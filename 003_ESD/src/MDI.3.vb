@@ -68,7 +68,7 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub MDI_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim checkResult As Short
         Dim checkFlag1 As Boolean
         Dim checkFlag2 As Boolean

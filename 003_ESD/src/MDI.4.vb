@@ -117,7 +117,7 @@ Partial Public Class MDI
 
     End Sub
 
-    Private Sub RibbonButton2_Click(sender As Object, e As EventArgs) Handles RibbonButtonOpen.Click
+    Private Sub RibbonButtonOpen_Click(sender As Object, e As EventArgs) Handles RibbonButtonOpen.Click
 
         _currentProject.Open("")
 
@@ -308,7 +308,7 @@ Partial Public Class MDI
         C1DockingTab1.SelectedIndex = 2
     End Sub
 
-    Private Sub RibbonButton6_Click(sender As System.Object, e As System.EventArgs) Handles RibbonButtonGeometria.Click
+    Private Sub RibbonButtonGeometria_Click(sender As System.Object, e As System.EventArgs) Handles RibbonButtonGeometria.Click
         C1DockingTab1.SelectedIndex = 2
     End Sub
 

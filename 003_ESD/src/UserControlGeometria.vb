@@ -53,14 +53,14 @@ Public Class UserControlGeometria
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this runs on GotFocus. The handler below hides the hint on LostFocus.
+    ''' Runs on GotFocus: shows the hint. The handler below hides it on LostFocus.
     ''' </summary>
-    Private Sub TBCostanteBling_LostFocus(sender As Object, e As EventArgs) Handles TBCostanteBling.GotFocus
+    Private Sub TBCostanteBling_GotFocus(sender As Object, e As EventArgs) Handles TBCostanteBling.GotFocus
         LblInfo.Text = ml_string(188, "Il valore dovrebbe essere compreso tra 0.7, 1.25 a seconda del tipo di terreno")
         PanelInfo.Visible = True
     End Sub
 
-    Private Sub TBCostanteBling_GotFocus(sender As Object, e As EventArgs) Handles TBCostanteBling.LostFocus
+    Private Sub TBCostanteBling_LostFocus(sender As Object, e As EventArgs) Handles TBCostanteBling.LostFocus
         PanelInfo.Visible = False
     End Sub
 
