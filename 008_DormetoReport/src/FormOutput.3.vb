@@ -68,12 +68,12 @@ Partial Friend Class FormOutput
         ClassPrintReport.IsClosed = True
     End Sub
 
-    Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles SplitContainer1.Paint
+    Private Sub SplitContainer1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles SplitContainer1.Paint
     End Sub
 
   
  
-    Private Sub Cludi_click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonClose.Click
+    Private Sub ButtonClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonClose.Click
         Me.Close()
     End Sub
 

@@ -291,7 +291,7 @@ Partial Friend Class FormOutput
         ToggleTextGiust.Pressed = TextControl1.Selection.ParagraphFormat.Alignment = HorizontalAlignment.Justify
     End Sub
 
-    Private Sub RibbonToggleButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToggleTextGiust.Click
+    Private Sub ToggleTextGiust_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToggleTextGiust.Click
         TextControl1.Selection.ParagraphFormat.Alignment = HorizontalAlignment.Justify
         UpdateToggleParagrafo()
     End Sub
@@ -338,15 +338,15 @@ Partial Friend Class FormOutput
     Private Sub trova()
         TextControl1.Find()
     End Sub
-    Private Sub RibbonButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTrova.Click
+    Private Sub ButtonTrova_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTrova.Click
         trova()
     End Sub
 
-    Private Sub RibbonButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSostituisci.Click
+    Private Sub ButtonSostituisci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSostituisci.Click
         TextControl1.Replace()
     End Sub
 
-    Private Sub RibbonButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonElimina.Click
+    Private Sub ButtonElimina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonElimina.Click
         TextControl1.Clear()
     End Sub
 
@@ -357,25 +357,25 @@ Partial Friend Class FormOutput
     Private Sub Copia()
         TextControl1.Copy()
     End Sub
-    Private Sub RibbonButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCopia.Click
+    Private Sub ButtonCopia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCopia.Click
         Copia()
     End Sub
 
     Private Sub incolla()
         TextControl1.Paste()
     End Sub
-    Private Sub RibbonButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonIncolla.Click
+    Private Sub ButtonIncolla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonIncolla.Click
         incolla()
     End Sub
 
     Private Sub taglia()
         TextControl1.Cut()
     End Sub
-    Private Sub RibbonButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTaglia.Click
+    Private Sub ButtonTaglia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTaglia.Click
         taglia()
     End Sub
 
-    Private Sub RibbonButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAnnulla.Click
+    Private Sub ButtonAnnulla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAnnulla.Click
         TextControl1.Undo()
     End Sub
 
@@ -487,7 +487,7 @@ Partial Friend Class FormOutput
         End If
     End Sub
 
-    Private Sub RibbonButton3_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSelTabella.Click
+    Private Sub ButtonSelTabella_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSelTabella.Click
         ' GetItem returns Nothing when the input position is outside a table, which is why every
         ' table button checks it first.
         Dim tab As Table = TextControl1.Tables.GetItem()
@@ -504,7 +504,7 @@ Partial Friend Class FormOutput
         If Not tab Is Nothing Then tab.Cells.GetItem().Select()
     End Sub
 
-    Private Sub RibbonButton5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEliminaColonna.Click
+    Private Sub ButtonEliminaColonna_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEliminaColonna.Click
         Dim tab As Table = TextControl1.Tables.GetItem()
         If Not tab Is Nothing Then tab.Columns.Remove()
     End Sub
@@ -615,7 +615,7 @@ Partial Friend Class FormOutput
 
     End Sub
 
-    Private Sub RibbonNumericBox2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonMarginInf.ValueChanged
+    Private Sub RibbonMarginInf_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RibbonMarginInf.ValueChanged
 
     End Sub
 
@@ -706,7 +706,7 @@ Partial Friend Class FormOutput
             Case "RibbonInserisciColonna"
                 ButtonInsColonnaDx_Click(sender, e)
             Case "RibbonSelezioneTabella"
-                RibbonButton3_Click_2(sender, e)
+                ButtonSelTabella_Click(sender, e)
             Case "RibbonCancellaTabella"
                 ButtonEliminaTabella_Click(sender, e)
             Case "RibbonPriprietaTabella"
