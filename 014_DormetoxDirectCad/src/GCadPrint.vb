@@ -817,7 +817,7 @@ Partial Public Class GCadPrint
     ''' Here lastPage is True while a further page exists. It is reused below with the opposite
     ''' meaning.
     ''' </summary>
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles NextButton.Click
+    Private Sub NextButton_Click(sender As System.Object, e As System.EventArgs) Handles NextButton.Click
         If Not RB_AllMultipage.Checked AndAlso (queueMulti.Count <= 0 Or TB_Multipage.BackColor = ERROR_BACKCOLOR) Then
             Return
         End If
