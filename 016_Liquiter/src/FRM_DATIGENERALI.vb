@@ -405,7 +405,7 @@ Friend Class FRM_DATIGENERALI
         Call SalvaDati()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles BtnService.Click
+    Private Sub BtnService_Click(sender As Object, e As EventArgs) Handles BtnService.Click
 
         If ClassRegistrazione.VersioneDiprovaGPA_WP(False, Dormeto.Translation.ClassTranslate.Translate().CurrentLanguage) Then Exit Sub
         Dim x As New ServiceSoapClient
