@@ -557,29 +557,29 @@ errore:
 
         ' Tag is read late-bound and must match the tags given to the items by CreateContextMenu.
         Select Case sender.tag
-            Case 108
+            Case Command.Stampa
                 Stampa()
-            Case 163
+            Case Command.AssegnaTutti
 
                 Call Flex_AssegnaTutti(Fg2)
 
-            Case 123
+            Case Command.taglia
                 Taglia()
-            Case 121
+            Case Command.Copia
                 Copia()
-            Case 122
+            Case Command.incolla
                 Incolla()
-            Case 129
+            Case Command.bold
                 TXTextControl1.Selection.Bold = Not TXTextControl1.Selection.Bold
-            Case 124
+            Case Command.Corsivo
                 TXTextControl1.Selection.Italic = Not TXTextControl1.Selection.Italic
-            Case 125
+            Case Command.AllineaSinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
-            Case 127
+            Case Command.AlliaenaCentro
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
-            Case 126
+            Case Command.AllineaDestra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
-            Case 110
+            Case Command.Chiudi
                 Chiudi()
 
         End Select

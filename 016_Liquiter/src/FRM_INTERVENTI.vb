@@ -145,40 +145,40 @@ Friend Class FRM_INTERVENTI
         Dim c As String
         ' Tags come from the context menu. 132 and 133 are accepted and do nothing.
         Select Case CInt(sender.tag)
-            Case 108
+            Case Command.Stampa
                 Call Stampa()
-            Case 123
+            Case Command.taglia
                 Call Taglia()
-            Case 121
+            Case Command.Copia
                 Call Copia()
-            Case 122
+            Case Command.incolla
                 Call Incolla()
             Case 132
             Case 133
-            Case 129
+            Case Command.bold
                 TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
-            Case 124
+            Case Command.Corsivo
                 TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
-            Case 125
+            Case Command.AllineaSinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
-            Case 127
+            Case Command.AlliaenaCentro
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
-            Case 126
+            Case Command.AllineaDestra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Centered
-            Case 110
+            Case Command.Chiudi
                 Chiudi()
-            Case 112
+            Case Command.Ingrandisci
                 c = "+"
                 Zoom(c)
-            Case 113
+            Case Command.Diminusci
                 c = "-"
                 Zoom(c)
-            Case 114
+            Case Command.Zoomesteso
                 c = "E"
                 Zoom(c)
-            Case 115
+            Case Command.Pan
                 Pan()
-            Case 116
+            Case Command.Tutto
                 c = "100"
                 Zoom(c)
         End Select

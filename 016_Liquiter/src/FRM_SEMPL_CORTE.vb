@@ -282,30 +282,30 @@ Friend Class FRM_SEMPL_CORTE
         ' The tag must be numeric, or CInt throws. The numbers come from the context menus built
         ' in Load. Tags with an empty case do nothing.
         Select Case CInt(sender.tag)
-            Case 163 : Flex_AssegnaTutti(gr10)
-            Case 108 : Stampa()
-            Case 123 : Taglia()
-            Case 121 : Copia()
-            Case 122 : Incolla()
+            Case Command.AssegnaTutti : Flex_AssegnaTutti(gr10)
+            Case Command.Stampa : Stampa()
+            Case Command.taglia : Taglia()
+            Case Command.Copia : Copia()
+            Case Command.incolla : Incolla()
             Case 132
             Case 133
-            Case 129 : TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
-            Case 124 : TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
-            Case 125 : TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
-            Case 127 : TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
-            Case 126 : TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
-            Case 110 : Chiudi()
-            Case 112
+            Case Command.bold : TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
+            Case Command.Corsivo : TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
+            Case Command.AllineaSinistra : TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
+            Case Command.AlliaenaCentro : TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
+            Case Command.AllineaDestra : TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
+            Case Command.Chiudi : Chiudi()
+            Case Command.Ingrandisci
                 TESTO = "+"
                 Zoom(TESTO)
-            Case 113
+            Case Command.Diminusci
                 TESTO = "-"
                 Zoom(TESTO)
-            Case 114
+            Case Command.Zoomesteso
                 TESTO = "E"
                 Zoom(TESTO)
-            Case 115 : Pan()
-            Case 116
+            Case Command.Pan : Pan()
+            Case Command.Tutto
                 TESTO = "100"
                 Zoom(TESTO)
             Case 109

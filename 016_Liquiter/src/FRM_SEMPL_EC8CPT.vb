@@ -346,39 +346,39 @@ L01:
     ''' </summary>
     Private Sub CommandBars2_Execute(sender As Object, e As EventArgs)
         Select Case sender.tag
-            Case 163
+            Case Command.AssegnaTutti
                 Flex_AssegnaTutti(gr14)
-            Case 108
+            Case Command.Stampa
                 Me.Stampa()
-            Case 123
+            Case Command.taglia
                 Me.Taglia()
-            Case 121
+            Case Command.Copia
                 Me.Copia()
-            Case 122
+            Case Command.incolla
                 Me.Incolla()
             Case 132
             Case 133
-            Case 129
+            Case Command.bold
                 Me.TXTextControl1.Selection.Bold = Not (Me.TXTextControl1.Font.Bold)
-            Case 124
+            Case Command.Corsivo
                 Me.TXTextControl1.Selection.Italic = Not (Me.TXTextControl1.Font.Italic)
-            Case 125
+            Case Command.AllineaSinistra
                 Me.TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
-            Case 127
+            Case Command.AlliaenaCentro
                 Me.TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
-            Case 126
+            Case Command.AllineaDestra
                 Me.TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
-            Case 110
+            Case Command.Chiudi
                 Me.Chiudi()
-            Case 112
+            Case Command.Ingrandisci
                 Me.Zoom("+")
-            Case 113
+            Case Command.Diminusci
                 Zoom("-")
-            Case 114
+            Case Command.Zoomesteso
                 Me.Zoom("E")
-            Case 115
+            Case Command.Pan
                 Me.Pan()
-            Case 116
+            Case Command.Tutto
                 Me.Zoom("100")
             Case 109
             Case 111

@@ -332,42 +332,42 @@ Friend Class FRM_SEMPL_EC8SPT
         ' Tags must match the items built by CreateContextMenu. Tags without a branch do nothing.
         Select Case CInt(sender.tag)
 
-            Case 163
+            Case Command.AssegnaTutti
                 Flex_AssegnaTutti(gr12)
-            Case 108 'Stampa
+            Case Command.Stampa 'Stampa
                 Stampa()
-            Case 123 'CUT
+            Case Command.taglia 'CUT
                 Taglia()
-            Case 121 'copia
+            Case Command.Copia 'copia
                 Copia()
-            Case 122 'incolla
+            Case Command.incolla 'incolla
                 Incolla()
             Case 132 'unione celle
             Case 133 'annulla unione 
-            Case 129 'bold
+            Case Command.bold 'bold
                 TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
-            Case 124 'corsivo
+            Case Command.Corsivo 'corsivo
                 TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
-            Case 125 'giustificato
+            Case Command.AllineaSinistra 'giustificato
                 TXTextControl1.Selection.ParagraphFormat.Alignment = CType(1, TXTextControl.HorizontalAlignment)
-            Case 127 'giust. sx
+            Case Command.AlliaenaCentro 'giust. sx
                 TXTextControl1.Selection.ParagraphFormat.Alignment = CType(3, TXTextControl.HorizontalAlignment)
-            Case 126 'giust. dx
+            Case Command.AllineaDestra 'giust. dx
                 TXTextControl1.Selection.ParagraphFormat.Alignment = CType(2, TXTextControl.HorizontalAlignment)
-            Case 110
+            Case Command.Chiudi
                 Chiudi()
-            Case 112
+            Case Command.Ingrandisci
                 c = "+"
                 Zoom(c)
-            Case 113
+            Case Command.Diminusci
                 c = "-"
                 Zoom(c)
-            Case 114
+            Case Command.Zoomesteso
                 c = "E"
                 Zoom(c)
-            Case 115
+            Case Command.Pan
                 Pan()
-            Case 116
+            Case Command.Tutto
                 c = "100"
                 Zoom(c)
             Case 109 'eS

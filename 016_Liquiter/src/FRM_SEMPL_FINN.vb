@@ -325,41 +325,41 @@ Friend Class FRM_SEMPL_FINN
     Private Sub CommandBars2_Execute(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Select Case CInt(sender.tag)
-            Case 163
+            Case Command.AssegnaTutti
                 Flex_AssegnaTutti(gr8)
-            Case 108
+            Case Command.Stampa
                 Stampa()
-            Case 123
+            Case Command.taglia
                 Taglia()
-            Case 121
+            Case Command.Copia
                 Copia()
-            Case 122
+            Case Command.incolla
                 Incolla()
             Case 132
                 'carattere
             Case 133
                 'carattere
-            Case 129
+            Case Command.bold
                 TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
-            Case 124
+            Case Command.Corsivo
                 TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
-            Case 125
+            Case Command.AllineaSinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
-            Case 127
+            Case Command.AlliaenaCentro
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
-            Case 126
+            Case Command.AllineaDestra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
-            Case 110
+            Case Command.Chiudi
                 Chiudi()
-            Case 112
+            Case Command.Ingrandisci
                 Zoom("+")
-            Case 113
+            Case Command.Diminusci
                 Zoom("-")
-            Case 114
+            Case Command.Zoomesteso
                 Zoom("E")
-            Case 115
+            Case Command.Pan
                 Pan()
-            Case 116
+            Case Command.Tutto
                 Zoom("100")
             Case 109
             Case 111

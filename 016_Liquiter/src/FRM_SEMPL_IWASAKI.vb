@@ -331,40 +331,40 @@ Partial Friend Class FRM_SEMPL_IWASAKI
 
         ' Dispatches on the sender's Tag; tags with an empty branch do nothing.
         Select Case sender.tag
-            Case 163 'assegna a tutto flexC1 anche input x nuovo cand
+            Case Command.AssegnaTutti 'assegna a tutto flexC1 anche input x nuovo cand
                 Flex_AssegnaTutti(gr4)
-            Case 108  'print1
+            Case Command.Stampa  'print1
                 Stampa()
-            Case 123 'cut
+            Case Command.taglia 'cut
                 Taglia()
-            Case 121 'copy
+            Case Command.Copia 'copy
                 Copia()
-            Case 122 'paste
+            Case Command.incolla 'paste
                 Incolla()
             Case 132
             Case 133
 
-            Case 129  'grassetto
+            Case Command.bold  'grassetto
                 TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
-            Case 124  'corsivo
+            Case Command.Corsivo  'corsivo
                 TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
-            Case 125  'allinea a sinistra
+            Case Command.AllineaSinistra  'allinea a sinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
-            Case 127  'allinea a destra
+            Case Command.AlliaenaCentro  'allinea a destra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
-            Case 126 ' allinea a centro
+            Case Command.AllineaDestra ' allinea a centro
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
-            Case 110
+            Case Command.Chiudi
                 Chiudi()
-            Case 112
+            Case Command.Ingrandisci
                 Call Zoom("+")
-            Case 113
+            Case Command.Diminusci
                 Call Zoom("-")
-            Case 114
+            Case Command.Zoomesteso
                 Call Zoom("E")
-            Case 115
+            Case Command.Pan
                 Call Pan()
-            Case 116
+            Case Command.Tutto
                 Call Zoom("100")
             Case 109
             Case 111

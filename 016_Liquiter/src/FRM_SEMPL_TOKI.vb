@@ -361,47 +361,47 @@ GoOut:
         buttonID = sender.tag
 
         Select Case buttonID
-            Case 163
+            Case Command.AssegnaTutti
                 Flex_AssegnaTutti(gr6)
-            Case 108
+            Case Command.Stampa
                 ' Apre la stampante
                 Stampa()
-            Case 123
+            Case Command.taglia
                 ' Taglia
                 Taglia()
-            Case 121
+            Case Command.Copia
                 ' Copia
                 Copia()
-            Case 122
+            Case Command.incolla
                 ' Incolla
                 Incolla()
             Case 132
             Case 133
-            Case 129
+            Case Command.bold
                 TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
-            Case 124
+            Case Command.Corsivo
                 TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
-            Case 125
+            Case Command.AllineaSinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
-            Case 127
+            Case Command.AlliaenaCentro
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
-            Case 126
+            Case Command.AllineaDestra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Centered
-            Case 110
+            Case Command.Chiudi
                 Chiudi()
-            Case 112
+            Case Command.Ingrandisci
                 Tx = "+"
                 Zoom(Tx)
-            Case 113
+            Case Command.Diminusci
                 Tx = "-"
                 Zoom(Tx)
-            Case 114
+            Case Command.Zoomesteso
                 Tx = "E"
                 Zoom(Tx)
-            Case 115
+            Case Command.Pan
                 Pan()
 
-            Case 116
+            Case Command.Tutto
                 Tx = "100" : Zoom(Tx)
             Case 109
             Case 111

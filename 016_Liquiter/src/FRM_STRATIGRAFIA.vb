@@ -618,32 +618,32 @@ ErrHand:
 	''' </summary>
 	Private Sub CommandBars2_Execute(ByVal sender As Object, ByVal e As System.EventArgs)
 		Select Case CInt(sender.tag)
-			Case 108 'Stampa
+			Case Command.Stampa 'Stampa
 				Stampa()
-            Case 123 'Taglia
+            Case Command.taglia 'Taglia
                 Taglia()
-            Case 121 'Copia
+            Case Command.Copia 'Copia
 				Copia()
-			Case 122 'Incolla
+			Case Command.incolla 'Incolla
 				Incolla()
-			Case 129  'sfuma
-			Case 124  'valori
-			Case 125  'ritaglia
-			Case 127  'etichette
-			Case 126  'Sposta
-			Case 110 ' chiudi
+			Case Command.bold  'sfuma
+			Case Command.Corsivo  'valori
+			Case Command.AllineaSinistra  'ritaglia
+			Case Command.AlliaenaCentro  'etichette
+			Case Command.AllineaDestra  'Sposta
+			Case Command.Chiudi ' chiudi
 				Chiudi()
 
-			Case 112 'Zomm +
+			Case Command.Ingrandisci 'Zomm +
                 Zoom("+")
-            Case 113 'Zomm -
+            Case Command.Diminusci 'Zomm -
                 Zoom("-")
-            Case 114
+            Case Command.Zoomesteso
                 Zoom("E")
-            Case 115
+            Case Command.Pan
                 Pan()
 
-            Case 116
+            Case Command.Tutto
                 Zoom("100")
         End Select
     End Sub
