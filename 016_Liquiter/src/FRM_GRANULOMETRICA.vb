@@ -372,29 +372,29 @@ EsportaErr:
 		' The menu item's Tag selects the command. This Select compares the untyped tag with
 		' integer cases.
 		Select Case sender.tag
-			Case 108 'Stampa
+			Case Command.Stampa 'Stampa
 				Me.Stampa()
-			Case 123 ' taglia
+			Case Command.taglia ' taglia
 				Me.Taglia()
-			Case 121 ' copia
+			Case Command.Copia ' copia
 				Me.Copia()
-			Case 122 'incolla
+			Case Command.incolla 'incolla
 				Me.Incolla()
 			Case 132 'rimuovibordo
 			Case 133 'selezionaarea
-			Case 129 'grassetto
+			Case Command.bold 'grassetto
                 TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
 
-            Case 124 'corsivo
+            Case Command.Corsivo 'corsivo
                 TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
-            Case 125 'allineasinistra
+            Case Command.AllineaSinistra 'allineasinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
-			Case 127 'allineacentro
+			Case Command.AlliaenaCentro 'allineacentro
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
 
-            Case 126 'allineadestra
+            Case Command.AllineaDestra 'allineadestra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
-            Case 110 'Chiudi
+            Case Command.Chiudi 'Chiudi
                 Me.Chiudi()
             Case 128 'giustifica
 			Case 130 'ortografia

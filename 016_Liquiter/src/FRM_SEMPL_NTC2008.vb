@@ -431,61 +431,61 @@ Friend Class FRM_SEMPL_NTC2008
         ' the matching action. Cases with empty bodies do nothing.
         Select Case sender.tag
 
-            Case 163 'Seleziona Tutto
+            Case Command.AssegnaTutti 'Seleziona Tutto
                 Flex_AssegnaTutti(gr18)
 
-            Case 108 'stampa
+            Case Command.Stampa 'stampa
                 Stampa()
 
-            Case 123 'taglia
+            Case Command.taglia 'taglia
                 Taglia()
 
-            Case 121 'copia
+            Case Command.Copia 'copia
                 Copia()
 
-            Case 122 'incolla
+            Case Command.incolla 'incolla
                 Incolla()
 
             Case 132 'tabella
 
             Case 133 'figura nel cursore
 
-            Case 129 'setgrassetto
+            Case Command.bold 'setgrassetto
                 TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
 
-            Case 124 'setcorsivo
+            Case Command.Corsivo 'setcorsivo
                 TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
 
-            Case 125 'Giustifica
+            Case Command.AllineaSinistra 'Giustifica
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Justify
 
 
-            Case 127 'AllineataADestra
+            Case Command.AlliaenaCentro 'AllineataADestra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
 
 
-            Case 126 'AllineataASinistra
+            Case Command.AllineaDestra 'AllineataASinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
 
-            Case 110 'chiudi
+            Case Command.Chiudi 'chiudi
                 Chiudi()
 
-            Case 112 'zoom+
+            Case Command.Ingrandisci 'zoom+
 
                 Zoom("+")
 
-            Case 113 'zoom-
+            Case Command.Diminusci 'zoom-
 
                 Zoom("-")
 
-            Case 114 'zoomext
+            Case Command.Zoomesteso 'zoomext
 
                 Zoom("E")
 
-            Case 115 'pan
+            Case Command.Pan 'pan
                 Pan()
 
-            Case 116 '100%
+            Case Command.Tutto '100%
                 Zoom("100")
 
             Case 109 'salva
