@@ -61,12 +61,8 @@ namespace		EasyRefract
 			for (int ig = 0; ig < dist.Length; ig++)
 			{
 				c1FlexGrid1[ig + 1, 1] = dist[ig];
-				if (haPick && ig < ClassPub.Progetto.pick[_indexSel].List.Count && ClassPub.Progetto.pick[_indexSel].List[ig].trkId == (ig + 1))
-				{
-					c1FlexGrid1[ig + 1, 3] = ClassPub.Progetto.pick[_indexSel].List[ig].X.ToString("0.00");
-				}
-				// Times are matched by trkId rather than by list position, so a missing pick
-				// leaves its row's time cell empty.
+				// X and time are matched by trkId rather than by list position, so a missing pick
+				// leaves its row's cells empty.
 				for (int j = 0; haPick && j < ClassPub.Progetto.pick[_indexSel].List.Count; j++)
 				{
 					if (ClassPub.Progetto.pick[_indexSel].List[j].trkId == (ig + 1))
