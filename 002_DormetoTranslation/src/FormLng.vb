@@ -4,7 +4,7 @@ Public Class FormLng
 	Public ReadOnly Selected As Integer
 
 	Private Sub C1Button1_Click(sender As Object, e As EventArgs) Handles C1Button1.Click
-		ClassTranslate.Translate().CurrentLanguage = C1Combo1.SelectedText
+		ClassTranslate.Translate().CurrentLanguage = C1Combo1.Text
 		Me.Close()
 	End Sub
 
