@@ -76,7 +76,7 @@ Public NotInheritable Class ClassPub
             If value Is DBNull.Value Then
                 Return 0
             Else
-                Return Val(Replace(CType(value, String), ".", ","))
+                Return Val(Replace(CType(value, String), ",", "."))
             End If
         Catch
             Return 0
@@ -126,6 +126,7 @@ Public NotInheritable Class ClassPub
 
         bmpSource.Dispose()
         bmpSource = CType(bmpDest.Clone, Bitmap)
+        bmpDest.Dispose()
     End Sub
 
 #End Region
@@ -140,7 +141,10 @@ Public NotInheritable Class ClassPub
         Dim bmpReturnValue As Bitmap = New Bitmap(CType(img, Image), W, H)
         Dim grContainer As Graphics = Graphics.FromImage(bmpReturnValue)
         grContainer.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-        Return CType(bmpReturnValue.Clone, Image)
+        Dim imgResult As Image = CType(bmpReturnValue.Clone, Image)
+        grContainer.Dispose()
+        bmpReturnValue.Dispose()
+        Return imgResult
 
     End Function
 
