@@ -422,7 +422,7 @@ Public Class Class_Aggiornamenti
 
         Try
             Dim _wr As WebRequest = WebRequest.Create(address)
-            _wr.GetResponse()
+            _wr.GetResponse().Close()
 
         Catch
             Return False
@@ -532,6 +532,7 @@ Public Class Class_Aggiornamenti
         If Not e.Error Is Nothing Then
 
             MessageBox.Show(Messaggio_update(10) + Environment.NewLine + Compila_Letter_Paragraph.Letter_ParagraphText_Sel_Menu_Click + e.Error.Message, My.Application.Info.AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me._inUpdate = False
             Exit Sub
 
         End If
@@ -542,6 +543,7 @@ Public Class Class_Aggiornamenti
             iphm.AssertApplicationRequirements(True)
         Catch ex As Exception
             MessageBox.Show(Messaggio_update(11) + Environment.NewLine + Compila_Letter_Paragraph.Letter_ParagraphText_Sel_Menu_Click + ex.Message, My.Application.Info.AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me._inUpdate = False
             Exit Sub
         End Try
 
