@@ -130,11 +130,11 @@ Partial Public Class MDI
         'DATI LOCALIZZAZIONE
         With UserControlLocalizzazione1
             _currentProject.Localizzazione.DescrizioneZona = .TbDescrizioneZona.Text
-            ' CDbl throws on empty or non-numeric text. In that case SalvaDati stops here, before
-            ' any later field is copied.
-            _currentProject.Localizzazione.Longitudine = CDbl(.TbLongitudine.Text)
-            _currentProject.Localizzazione.Latitudine = CDbl(.TbLatitudine.Text)
-            _currentProject.Localizzazione.Altitudine = CDbl(.TbAltitudine.Text)
+            ' Empty or non-numeric text gives 0, as ValR does for the other fields, so it does not
+            ' stop SalvaDati; CDbl keeps the coordinates in double precision.
+            _currentProject.Localizzazione.Longitudine = If(IsNumeric(.TbLongitudine.Text), CDbl(.TbLongitudine.Text), 0)
+            _currentProject.Localizzazione.Latitudine = If(IsNumeric(.TbLatitudine.Text), CDbl(.TbLatitudine.Text), 0)
+            _currentProject.Localizzazione.Altitudine = If(IsNumeric(.TbAltitudine.Text), CDbl(.TbAltitudine.Text), 0)
 
             If GsControlWebBrowser1.VistaCatturata = True Then
                 _currentProject.Localizzazione.ImageByte = CType(ConvertImageToByte(GsControlWebBrowser1.getImage()), Byte())

@@ -15,9 +15,10 @@ Public Class ErroriTests
             p.Mdi.UserControlGeometria2.TBb1.Text = "6"
             p.Mdi.UserControlGeometria2.TBH.Text = "0"
             Assert.False(p.Mdi.SalvaDati())
-            ' An empty latitude stops the copy of the data.
+            ' An empty latitude is read as 0 and doesn't stop the copy of the data.
             p.Mdi.UserControlLocalizzazione1.TbLatitudine.Text = ""
-            Assert.Throws(Of InvalidCastException)(Function() p.Mdi.SalvaDati())
+            Assert.False(p.Mdi.SalvaDati())
+            Assert.Equal(0.0, p.Progetto.Localizzazione.Latitudine)
             p.Mdi.UserControlLocalizzazione1.TbLatitudine.Text = "45"
 
             p.Progetto.FileName = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"), "p.esd")
