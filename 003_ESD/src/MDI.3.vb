@@ -35,18 +35,12 @@ Partial Public Class MDI
         Dim r As Single = 4
         Dim yt, xt As Double
 
-        Dim direc As Single = 1
-
         Canvas1.ActiveDocument.AddArc(x, y, r, ang1, ang2, Color.Black)
 
-        If ang1 > 90 Then
-            ' When the arc starts past 90 the label is mirrored to the left of the centre.
-            direc = -1
-        End If
-        xt = x + direc * r * Math.Cos(ToRadians((ang2 - ang1) / 2))
-        ' The label sits at half the angle span. For example, ang1 = 0 and ang2 = 60 give 30, so
+        xt = x + r * Math.Cos(ToRadians((ang1 + ang2) / 2))
+        ' The label sits at the mid angle of the arc. For example, ang1 = 0 and ang2 = 60 give 30, so
         ' xt = x + 4·cos30 ≈ x + 3.46 and yt = y + 2.
-        yt = y + r * Math.Sin(ToRadians((ang2 - ang1) / 2))
+        yt = y + r * Math.Sin(ToRadians((ang1 + ang2) / 2))
         Dim oTxt As Dormeto.xDirectCad.DormeToCad.Objects.GCadText = Canvas1.ActiveDocument.AddText(hq, xt, yt, _scaleFactor, 0, Color.Black)
         ' Moves the label down by half its height so it is centred vertically on the arc point.
         oTxt.InsertPoint.y = oTxt.InsertPoint.y - (Canvas1.ActiveDocument.TextHeight(oTxt.Text, oTxt.Height) * 0.5)
