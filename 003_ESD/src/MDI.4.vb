@@ -330,9 +330,8 @@ Partial Public Class MDI
         ElseIf Not _currentProject.Localizzazione.Latitudine = Nothing And Not _currentProject.Localizzazione.Longitudine = Nothing Then
 
             ' Decimal commas from the current culture are replaced with dots, so "41,123" becomes
-            ' "41.123". Latitude uses the default format, and longitude is rounded to three
-            ' decimals.
-            GsControlWebBrowser1.Navigate(_currentProject.Localizzazione.Latitudine.ToString.Replace(",", "."), _currentProject.Localizzazione.Longitudine.ToString("0.000").Replace(",", "."), True, Nothing, False)
+            ' "41.123". Latitude and longitude both use the default format.
+            GsControlWebBrowser1.Navigate(_currentProject.Localizzazione.Latitudine.ToString.Replace(",", "."), _currentProject.Localizzazione.Longitudine.ToString.Replace(",", "."), True, Nothing, False)
 
         End If
 
