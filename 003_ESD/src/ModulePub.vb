@@ -30,7 +30,7 @@ Module ModulePub
             If text Is Nothing Then Return 0.0F
             If text.Length = 0 Then Return 0.0F
 
-            Return CSng(Double.Parse(text.Replace(",", ".")))
+            Return CSng(Double.Parse(text.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture))
 
         Catch
 
