@@ -44,10 +44,11 @@ Module Module_Main
             'Richiesta connessione internet
             'guida colllegata alla web
             Dim request As HttpWebRequest = HttpWebRequest.Create(helpurl)
-            Dim response As HttpWebResponse = request.GetResponse()
-            If response.StatusCode = HttpStatusCode.OK Then
-                flag = True
-            End If
+            Using response As HttpWebResponse = request.GetResponse()
+                If response.StatusCode = HttpStatusCode.OK Then
+                    flag = True
+                End If
+            End Using
         Catch
         End Try
 
