@@ -43,6 +43,8 @@ Public Class GeoConverter
         ' pole maps to a large finite value.
         If It >= PI / 2 Then
             It = PI / 2 - 0.000001
+        ElseIf It <= 0.000001 Then
+            It = 0.000001
         End If
 
         It = Math.Log(Math.Tan(It))
@@ -57,6 +59,8 @@ Public Class GeoConverter
 
         If It >= PI / 2 Then
             It = PI / 2 - 0.000001
+        ElseIf It <= 0.000001 Then
+            It = 0.000001
         End If
 
         It = Math.Log(Math.Tan(It))
