@@ -121,6 +121,7 @@ Public Class ClassPrintReport
         mCellFormat.LeftBorderWidth = 1
         mCellFormat.RightBorderWidth = 1
         mCellFormat.TopBorderWidth = 1
+        mCellFormat.BottomBorderWidth = 1
         FieldID = 0
         _TableID = 10
         ClassIndice.getInstance.ClearAll()
@@ -396,7 +397,7 @@ Public Class ClassPrintReport
             Dim TextIni As String = FrmOutput.TextControl1.Text
             IDCaizvo = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
             ' Only the first match is replaced, and any exception is swallowed.
-            If IDCaizvo > 0 Then
+            If IDCaizvo >= 0 Then
                 FrmOutput.TextControl1.Selection.Start = IDCaizvo
                 FrmOutput.TextControl1.Selection.Length = SearchString.Length
                 FrmOutput.TextControl1.Selection.Text = ""
@@ -420,8 +421,8 @@ Public Class ClassPrintReport
         Dim TextIni As String = FrmOutput.TextControl1.Text
 
         IDCaizvo = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
-        ' Each search restarts at position 0. With FindAll True, ReplaceString must not contain
-        ' SearchString, or the same text is found again on every pass.
+        ' The first search starts at position 0. With FindAll True, each later search starts
+        ' after the text just inserted.
         While IDCaizvo > 0
             FrmOutput.TextControl1.Selection.Start = IDCaizvo
             FrmOutput.TextControl1.Selection.Length = SearchString.Length
@@ -430,7 +431,7 @@ Public Class ClassPrintReport
             If Not FindAll Then
                 IDCaizvo = -1
             Else
-                IDCaizvo = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
+                IDCaizvo = FrmOutput.TextControl1.Find(SearchString, IDCaizvo + ReplaceString.Length, TXTextControl.FindOptions.NoMessageBox)
             End If
         End While
     End Sub
@@ -559,12 +560,15 @@ Public Class ClassPrintReport
                 _nodo0 = FrmOutput.TreeView1.Nodes.Add(OBJ.GetTitolo(cont).Replace(vbNewLine, ""))
                 ' The Tag holds the bookmark field ID, the same ID the index links target.
                 _nodo0.Tag = OBJ.GetFieldID(cont)
+                _nodo1 = Nothing
+                _nodo2 = Nothing
 
             ElseIf indentammento = 1 Then   'nodo2 
 
                 If _nodo0 IsNot Nothing Then
                     _nodo1 = _nodo0.Nodes.Add(OBJ.GetTitolo(cont).Replace(vbNewLine, ""))
                     _nodo1.Tag = OBJ.GetFieldID(cont)
+                    _nodo2 = Nothing
                 End If
 
             ElseIf indentammento = 2 Then            'nodo 3
@@ -957,23 +961,22 @@ Public Class ClassPrintReport
         Dim NewTableCellFormat As New TXTextControl.TableCellFormat
         NewTableCellFormat.RightBorderWidth = 1
         NewTableCellFormat.RightTextDistance = RightDistance
-        ' Alignment and style go to whatever is selected before the cell is; Bold is applied after
-        ' selecting the cell.
-        Tx.Selection.ParagraphFormat.Alignment = Align
-        If Style.Length > 0 Then
-            Try
-                Tx.Selection.FormattingStyle = Style
-            Catch ex As Exception
-
-            End Try
-
-        End If
+        ' Alignment, style and Bold are applied after selecting the cell.
 
         With Tx.Tables.GetItem(TableID).Cells.GetItem(RowCount, 1)
             .Width = LunghezzaCella
             .CellFormat = NewTableCellFormat
             .Text = Ss
             .Select()
+            Tx.Selection.ParagraphFormat.Alignment = Align
+            If Style.Length > 0 Then
+                Try
+                    Tx.Selection.FormattingStyle = Style
+                Catch ex As Exception
+
+                End Try
+
+            End If
             Tx.Selection.Bold = Bold
         End With
     End Sub
