@@ -13,7 +13,7 @@ Public Class ClassTraduzione
 
     Private Shared Sub loadResources()
         ReDim M(100, 5)
-        Dim X(79) As String
+        Dim X(80) As String
         Dim Z, I As Integer
         Dim Y
         X(1) = "2   *   File    *   File * Archivo * Fisier"
@@ -96,7 +96,7 @@ Public Class ClassTraduzione
         X(77) = "77  *    Intestazione  *Heading     *Encabezado   *   Antet "
         X(78) = "78  *    Piè di pagina  *Page footer   *Pie de página   *Subsol paginã"
         X(79) = "79  *    Griglia  *Grid   *Cuadrícula   *Grid"
-        X(79) = "80  *    Indice  *Index   *Índice   *Index"
+        X(80) = "80  *    Indice  *Index   *Índice   *Index"
 
         Z = UBound(X)
         ' Row 0 stays unfilled, because the loop below starts at 1.
@@ -151,9 +151,9 @@ Public Class ClassTraduzione
 
     Public Shared Sub translateForm(ByRef frm As Form)
         translateControls(frm.Controls)
-        ' No default is passed, so a form whose Tag has no entry gets an empty caption. A
+        ' The current caption is the default, so a form whose Tag has no entry keeps its title. A
         ' non-numeric Tag throws here, because this call is outside translateCore's Try.
-        frm.Text = lr(frm.Tag)
+        frm.Text = lr(frm.Tag, frm.Text)
     End Sub
 
     Public Shared Sub translateControls(ByRef controls As Control.ControlCollection)
@@ -270,7 +270,7 @@ Public Class ClassTraduzione
                     c.ToolTip = lr(c.Tag, c.ToolTip)
 
                 Case GetType(C1.Win.C1Ribbon.RibbonNumericBox).ToString
-                    c.label = lr(c.Tag, c.ToolTip)
+                    c.label = lr(c.Tag, c.Label)
                     c.ToolTip = lr(c.Tag, c.ToolTip)
 
                 Case GetType(C1.Win.C1Ribbon.RibbonSplitButton).ToString
