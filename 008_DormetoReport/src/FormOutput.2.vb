@@ -1612,7 +1612,7 @@ Partial Friend Class FormOutput
         Me.RibbonZoomTracker.Maximum = 400
         Me.RibbonZoomTracker.Minimum = 10
         Me.RibbonZoomTracker.Name = "RibbonZoomTracker"
-        Me.RibbonZoomTracker.Value = 10
+        Me.RibbonZoomTracker.Value = 100
         '
         'RibbonSeparator13
         '
@@ -1658,6 +1658,7 @@ Partial Friend Class FormOutput
         Me.SplitContainer1.Panel2.ResumeLayout(False)
         CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.SplitContainer1.ResumeLayout(False)
+        CType(Me.C1ToolBar1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.C1ToolBar1.ResumeLayout(False)
         CType(Me.C1CommandHolder1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ContextMenuStrip2.ResumeLayout(False)
