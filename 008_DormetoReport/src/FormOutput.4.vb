@@ -68,8 +68,9 @@ Partial Friend Class FormOutput
     End Sub
     Private Sub TextControl1_DocumentLinkClicked(ByVal sender As Object, ByVal e As TXTextControl.DocumentLinkEventArgs) Handles TextControl1.DocumentLinkClicked
         ' Link targets are expected to be named with a field ID. A target name that is not numeric
-        ' makes CInt throw here.
-        Dim idx As Integer = CInt(e.DocumentLink.DocumentTarget.TargetName)
+        ' is ignored.
+        Dim idx As Integer
+        If Not Integer.TryParse(e.DocumentLink.DocumentTarget.TargetName, idx) Then Exit Sub
         SelectBookmark(TextControl1, idx)
     End Sub
 
@@ -107,7 +108,7 @@ Partial Friend Class FormOutput
         NumeroPagina.NumberFormat = NumberFormat.ArabicNumbers
         NumeroPagina.StartNumber = 1
         TextControl1.HeadersAndFooters.GetItem(HeaderFooterType.Header).Selection.ParagraphFormat.Frame = Frame.TopLine
-        TextControl1.HeadersAndFooters.GetItem(HeaderFooterType.Header).Selection.Text = ""
+        TextControl1.HeadersAndFooters.GetItem(HeaderFooterType.Header).Selection.Text = InP
         ' On the same twentieths-of-a-point scale, 160 is an 8 point footer.
         TextControl1.HeadersAndFooters.GetItem(HeaderFooterType.Footer).Selection.FontSize = 160
         TextControl1.HeadersAndFooters.GetItem(HeaderFooterType.Footer).Selection.ParagraphFormat.Frame = Frame.TopLine
@@ -134,7 +135,18 @@ Partial Friend Class FormOutput
     End Sub
 
     Public Sub Nuovo()
+        If _File.Modificato And ClassPrintReport.DEMO = False Then
+            Dim Risposta As MsgBoxResult = MsgBox("Salvare il file prima di continuare?", MsgBoxStyle.YesNoCancel, System.Windows.Forms.Application.ProductName)
+            If Risposta = MsgBoxResult.Cancel Then
+                Exit Sub
+            End If
+            If Risposta = MsgBoxResult.Yes Then
+                Save()
+                If _File.Modificato Then Exit Sub
+            End If
+        End If
         TextControl1.Text = ""
+        _fileAperto = ""
     End Sub
 
     Public Sub Apri()
@@ -145,10 +157,11 @@ Partial Friend Class FormOutput
                 Exit Sub
             End If
             ' Choosing No discards the changes. Choosing Yes saves through Save, which asks for a
-            ' name only when there is no current file. If that save dialog is cancelled, opening
-            ' goes ahead anyway.
+            ' name only when there is no current file. If that save dialog is cancelled or the save
+            ' fails, opening stops.
             If Risposta = MsgBoxResult.Yes Then
                 Save(False, "Rich Text Format (*.rtf)|*.rtf|Microsoft Word (*.docx)|*.docx|Microsoft Word 97-2003 (*.doc)|*.doc|Adobe PDF (*.pdf)|*.pdf")
+                If _File.Modificato Then Exit Sub
             End If
         End If
         Dim dlg As New OpenFileDialog()
@@ -171,6 +184,7 @@ Partial Friend Class FormOutput
                 Case 4
                     TextControl1.Load(NomeFile, StreamType.AdobePDF)
             End Select
+            _fileAperto = NomeFile
             _File.Modificato = False
         End If
     End Sub
@@ -206,11 +220,12 @@ Partial Friend Class FormOutput
                     TextControl1.Save(NomeFile, StreamType.AdobePDF, Impostazioni)
                 End If
                 _fileAperto = NomeFile
-                ' This runs only after the save call returns. A save that throws goes to the empty
-                ' Catch and leaves the document marked as modified.
+                ' This runs only after the save call returns. A save that throws goes to the Catch
+                ' and leaves the document marked as modified.
                 _File.Modificato = False
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, System.Windows.Forms.Application.ProductName)
         End Try
     End Sub
 
@@ -245,7 +260,8 @@ Partial Friend Class FormOutput
     Private Sub ComboFontSize_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboFontSize.SelectedIndexChanged
         ' The control stores font sizes in twentieths of a point, so choosing 12 in the combo sets
         ' 240.
-        TextControl1.Selection.FontSize = CInt(ComboFontSize.Text) * 20
+        Dim Dimensione As Double
+        If Double.TryParse(ComboFontSize.Text, Dimensione) Then TextControl1.Selection.FontSize = CInt(Dimensione * 20)
     End Sub
 
     Private Sub ToggleItalic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToggleItalic.Click
@@ -557,10 +573,10 @@ Partial Friend Class FormOutput
         Dim FM As New FormSegnalibri
 
         FM.StartPosition = FormStartPosition.Manual
-        ' With manual placement, Left and Top are screen coordinates. Only this form's size is
-        ' used here, not its position.
-        FM.Left = Me.Width - FM.Width - 30
-        FM.Top = Me.Height - FM.Height
+        ' With manual placement, Left and Top are screen coordinates, so this form's position is
+        ' added to its size.
+        FM.Left = Me.Left + Me.Width - FM.Width - 30
+        FM.Top = Me.Top + Me.Height - FM.Height
         FM.TopMost = True
 
         FM.Show()
