@@ -29,7 +29,7 @@ Public Class Form1
 
 
     Private Function Lr(ByVal Id As Integer, ByVal [Default] As String) As String
-        If (Language.Contains(Id.ToString) = True) Then
+        If (Language IsNot Nothing AndAlso Language.Contains(Id.ToString) = True) Then
             Lr = Language(Id.ToString)
         Else
             Lr = [Default]
@@ -99,6 +99,8 @@ Public Class Form1
             myfile.DownloadFileAsync(uri, fname)
         Catch ex As System.Net.WebException
             tmp = Lr(105, "Errore") + " " + ex.Message
+            AddInfoTB(tmp)
+            stato = EStato.PreAvvioRicercaAggiornamento
         End Try
 
         Do
@@ -113,6 +115,12 @@ Public Class Form1
     Private Sub downloadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
         If (e.Cancelled = True) Then
             stato = EStato.Concluso
+            Exit Sub
+        End If
+        If (e.Error IsNot Nothing) Then
+            WriteError(e.Error)
+            AddInfoTB(Lr(105, "Errore") + " " + e.Error.Message)
+            stato = EStato.PreAvvioRicercaAggiornamento
             Exit Sub
         End If
         AddInfoTB("Unzip file")
@@ -132,6 +140,7 @@ Public Class Form1
                 AddInfoTB("")
                 AddInfoTB(UCase(Lr(116, "")))
                 AddInfoTB("")
+                Return False
             End If
 
             Application.DoEvents()
@@ -469,7 +478,7 @@ Public Class Form1
     End Sub
 
     Private Sub WriteError(ByVal ex As Exception)
-        Dim strWrite As New IO.StreamWriter(System.Windows.Forms.Application.StartupPath + "\logupd.txt")  'creo un writer di testo
+        Dim strWrite As New IO.StreamWriter(System.Windows.Forms.Application.StartupPath + "\logupd.txt", True)  'creo un writer di testo
         strWrite.WriteLine(Now.ToString("dd/MM/yyyy HH:mm")) 'scrivo ciò che mi serve con .writeline
         strWrite.WriteLine(ex.Message)
         strWrite.Close() 'chiudo
