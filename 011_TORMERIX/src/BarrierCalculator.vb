@@ -83,7 +83,7 @@ Friend Class BarrierCalculator
         Dim coefficient As Single
         Dim area As Single
 
-        coefficient = ComputeCoefficient(pgradph, pgradpv)
+        coefficient = ComputeCoefficient(pgradpv, pgradph)
         ' Scales the coefficient by 1000 before multiplying it by the same half area as
         ' ComputeForce.
         coefficient = coefficient * 1000
