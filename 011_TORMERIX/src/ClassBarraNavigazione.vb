@@ -1,3 +1,4 @@
+Option Compare Text
 Imports System.IO
 
 ''' <summary>
@@ -44,7 +45,7 @@ Public Class ClassBarraNavigazione
         keySection(24) =  "35"
         keySection(25) =  "36"
         keySection(26) =  "37"
-        keySection(27) =  "385"
+        keySection(27) =  "38"
         keySection(28) =  "39"
         keySection(29) =  "40"
         keySection(30) =  "41"
