@@ -101,6 +101,7 @@ Public NotInheritable Class ClassPub
         bmpSource.Dispose()
 
         bmpSource = CType(ZoomImage.Clone, Bitmap)
+        ZoomImage.Dispose()
     End Sub
 
     Public Shared Function ZoomImage(ByVal img As Image, ByVal ZoomValue As Integer) As Image
@@ -117,6 +118,8 @@ Public NotInheritable Class ClassPub
         g = Graphics.FromImage(bmp)
         g.InterpolationMode = InterpolationMode.HighQualityBicubic
         ZoomImage = CType(bmp.Clone, Bitmap)
+        g.Dispose()
+        bmp.Dispose()
     End Function
 
 
@@ -212,7 +215,12 @@ Public NotInheritable Class ClassPub
 
             mstream.Position = 0
             ReDim buff(sizedecompressed - 1)
-            gstream.Read(buff, 0, sizedecompressed)
+            Dim letti As Integer = 0
+            Dim n As Integer
+            Do
+                n = gstream.Read(buff, letti, sizedecompressed - letti)
+                letti += n
+            Loop While n > 0 AndAlso letti < sizedecompressed
             gstream.Dispose()
             mstream.Dispose()
             System.IO.File.WriteAllBytes(destFileName, buff)
@@ -307,8 +315,8 @@ Public NotInheritable Class ClassPub
     End Function
 
     Public Shared Function SenEmail(ByVal mailFrom As String, ByVal mailTo As String, ByVal mailSubject As String, ByVal mailBody As String, ByVal FileName As String) As Boolean
-        Dim MySmtpClient As System.Net.Mail.SmtpClient
-        Dim MyMailMessage As System.Net.Mail.MailMessage
+        Dim MySmtpClient As System.Net.Mail.SmtpClient = Nothing
+        Dim MyMailMessage As System.Net.Mail.MailMessage = Nothing
         Dim hh As Boolean
 
         Try
@@ -347,6 +355,9 @@ Public NotInheritable Class ClassPub
         Catch ex As Exception
             ' Any failure in building or sending the message returns False.
             Return False
+        Finally
+            If MyMailMessage IsNot Nothing Then MyMailMessage.Dispose()
+            If MySmtpClient IsNot Nothing Then MySmtpClient.Dispose()
         End Try
 
     End Function
