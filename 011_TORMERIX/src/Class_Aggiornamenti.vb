@@ -223,15 +223,16 @@ Public Class Class_Aggiornamenti
 
       mt_txtlbl.Visible = True
       mt_txtlbl.Tooltip = msg.ToUpper
-      Using NotifyIcon As New NotifyIcon()
-        NotifyIcon.Icon = Drawing.Icon.ExtractAssociatedIcon(Application.ExecutablePath)
-        NotifyIcon.Visible = True
-        NotifyIcon.BalloonTipTitle = My.Application.Info.Title
-        NotifyIcon.BalloonTipText = Me._Traduzione.Item(1)
-        NotifyIcon.BalloonTipIcon = ToolTipIcon.Info
-        NotifyIcon.Text = Me._Traduzione.Item(1)
-        NotifyIcon.ShowBalloonTip(2000)
-      End Using
+      Dim NotifyIcon As New NotifyIcon()
+      AddHandler NotifyIcon.BalloonTipClosed, Sub(s, ev) DirectCast(s, IDisposable).Dispose()
+      AddHandler NotifyIcon.BalloonTipClicked, Sub(s, ev) DirectCast(s, IDisposable).Dispose()
+      NotifyIcon.Icon = Drawing.Icon.ExtractAssociatedIcon(Application.ExecutablePath)
+      NotifyIcon.Visible = True
+      NotifyIcon.BalloonTipTitle = My.Application.Info.Title
+      NotifyIcon.BalloonTipText = Me._Traduzione.Item(1)
+      NotifyIcon.BalloonTipIcon = ToolTipIcon.Info
+      NotifyIcon.Text = Me._Traduzione.Item(1)
+      NotifyIcon.ShowBalloonTip(2000)
 
 
       If _Aggiornabile Then
@@ -256,7 +257,7 @@ ActivationExit:
       mv_Aggsnotifica = Texto_contr
 
     Catch generatErr As Exception
-
+      mv_Aggsnotifica = generatErr.Message
     End Try
 
 
@@ -315,6 +316,7 @@ ActivationExit:
     Try
       Dim myWebRequest = WebRequest.Create(myPath_downin)
       Dim myWebResponse = myWebRequest.GetResponse
+      myWebResponse.Close()
     Catch generatErr As Exception
       Return False
     End Try
@@ -462,6 +464,7 @@ ActivationExit:
         Catch ex As Exception
 
 
+          mn_form.Show()
           MessageBox.Show(Me._Traduzione.Item(12) & Environment.NewLine & My.Resources.ActLetter_CheckEror & ex.Message, My.Application.Info.AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.Error)
           Exit Sub
 
