@@ -272,6 +272,7 @@ Friend Class DrawingController
         Dim imaDef As vdImageDef
         poly.SetUnRegisterDocument(Control.ActiveDocument)
         poly.setDocumentDefaults()
+        poly.PenColor.SystemColor = Color.FromArgb(ColorLineSystem)
         flipY = HasChanges
         If flipY Then
             ' Every array is indexed over afX's bounds, so afY, and afAltitude when given, must
@@ -504,6 +505,7 @@ Friend Class DrawingController
         figu.SetUnRegisterDocument(Control.ActiveDocument)
         figu.setDocumentDefaults()
         figu.TextString = s
+        figu.Height = textHeight
         '....set inseriment point
         figu.InsertionPoint = New gPoint(0, 0)
         ' The text is added only long enough to read its box, then removed so the drawing keeps no
@@ -638,9 +640,9 @@ Friend Class DrawingController
         Circle.Radius = Radius
         Circle.StartAngle = startAngle
         Circle.EndAngle = endAngle
-        Circle.PenColor.SystemColor = System.Drawing.Color.FromArgb(ColorSystem)
         Circle.SetUnRegisterDocument(Control.ActiveDocument)
         Circle.setDocumentDefaults()
+        Circle.PenColor.SystemColor = System.Drawing.Color.FromArgb(ColorSystem)
         _document.ActiveLayOut.Entities.AddItem(Circle)
         result = Circle
         Return result
@@ -659,13 +661,13 @@ Friend Class DrawingController
             Circle.Center = New gPoint(x1, y1)
         End If
         Circle.Radius = Radius
+        Circle.SetUnRegisterDocument(Control.ActiveDocument)
+        Circle.setDocumentDefaults()
         Circle.PenColor.SystemColor = Color.Black
         Circle.HatchProperties = New vdHatchProperties
         Circle.HatchProperties.FillMode = VdConstFill.vdFillModeSolid
         '......comunica colore circle
         Circle.HatchProperties.FillColor.SystemColor = System.Drawing.Color.FromArgb(ColorSystem)
-        Circle.SetUnRegisterDocument(Control.ActiveDocument)
-        Circle.setDocumentDefaults()
         _document.ActiveLayOut.Entities.AddItem(Circle)
         result = Circle
         Return result
