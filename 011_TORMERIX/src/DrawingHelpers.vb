@@ -489,7 +489,7 @@ Partial Module DrawingHelpers
         maxX = -999
         maxY = -999
 
-        For n = 1 To lastPoint
+        For n = 0 To lastPoint
             minX = ReportUtilities.ChooseValue(minX, points(n)(0))
             minY = ReportUtilities.ChooseValue(minY, points(n)(1))
             maxX = ReportUtilities.ResolveBoundary(maxX, points(n)(0))
