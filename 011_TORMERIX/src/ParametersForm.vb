@@ -5,13 +5,13 @@ Partial Friend Class ParametersForm
     Private firstStoredValue As Integer
     Private secondStoredValue As Integer
 
-    Private Sub ParametersForm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ParametersForm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         AppHelper.TranslateForm(Me)
 
-        ' Replaces the designer default of 16 with the stored value in thousandths. The "#"
-        ' pattern rounds away any fractional part.
-        SecondValueBox.Text = Format(WeightMath.WeightBuffer.avq * 1000, "#")
+        ' Replaces the designer default of 16 with the stored value in thousandths, when one is
+        ' stored. The "#" pattern rounds away any fractional part.
+        If WeightMath.WeightBuffer.avq <> 0 Then SecondValueBox.Text = Format(WeightMath.WeightBuffer.avq * 1000, "#")
 
     End Sub
 
