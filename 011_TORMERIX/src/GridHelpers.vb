@@ -101,7 +101,8 @@ Module GridHelpers
       Dim style As CellStyle
       Dim missing As Boolean
 
-      style = grid.Styles.Add(row.ToString)
+      style = grid.Styles(row.ToString & "," & col.ToString)
+      If style Is Nothing Then style = grid.Styles.Add(row.ToString & "," & col.ToString)
 
       missing = Not System.IO.File.Exists(imagePath)
 
