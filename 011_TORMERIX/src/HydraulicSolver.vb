@@ -185,7 +185,7 @@ Module HydraulicSolver
                 End If
 
                 'CALCOLO DELLA DERIVATA DELLA FUNZIONE
-                ixd = -0.7 * width * (19.612 + (topLevel - crestLevel))
+                ixd = -0.7 * width * (19.612 * (topLevel - crestLevel)) ^ 0.5
                 d1 = 1
                 If d1 <> 0 Then
                     dQdh = ixd / d1
@@ -279,8 +279,8 @@ Module HydraulicSolver
             ' These are the area b·h + h²·tan and the top width b + 2h·tan of the section, with h
             ' = waterLevel − sillLevel. The result is the water level plus half of A / T. Example:
             ' width 2, h 1 and angle 0 give A 2, T 2 and a result of sillLevel + 1.5.
-            ixd = (waterLevel - sillLevel) * width + 2 * (waterLevel - sillLevel) * Math.Tan(0.01749777777777778 * sideAngle) * (waterLevel - sillLevel) / 2
-            d1 = width + 2 * Math.Tan(0.01749777777777778 * sideAngle) * (waterLevel - sillLevel)
+            ixd = (waterLevel - sillLevel) * width + 2 * (waterLevel - sillLevel) * Math.Tan(0.017453292519943295 * sideAngle) * (waterLevel - sillLevel) / 2
+            d1 = width + 2 * Math.Tan(0.017453292519943295 * sideAngle) * (waterLevel - sillLevel)
             If d1 <> 0 Then
                 dz = sillLevel + (waterLevel - sillLevel) + ixd / (2 * d1)
             End If
@@ -320,7 +320,7 @@ Module HydraulicSolver
         depth = 0.01 + offset
         Do While Math.Abs(errore) > eps1 And its < kmax
             If depth <> 0 Then
-                fx = depth - bedLevel + flow * flow / 2 / 9.806 / width / width / depth / depth
+                fx = depth + flow * flow / 2 / 9.806 / width / width / depth / depth
             End If
             d1 = 1
             If d1 <> 0 Then
@@ -340,7 +340,7 @@ Module HydraulicSolver
             deltaz = -az / dEdh
             depth = depth + deltaz
             If depth <> 0 Then
-                fx = depth - bedLevel + flow * flow / 2 / 9.806 / width / width / depth / depth
+                fx = depth + flow * flow / 2 / 9.806 / width / width / depth / depth
             End If
             d1 = 1
             If d1 <> 0 Then
@@ -385,13 +385,13 @@ Module HydraulicSolver
         errore = 1000.0#
         eps1 = 0.000000000001
         kmax = 100
-        ' Starting above 0 keeps depth ^ (-1/3) finite in the derivative.
+        ' Starting above 0 keeps the derivative nonzero on the first pass.
         depth = 0.01
 
         Do While errore > eps1 And its < kmax
             fx = 0
             If depth >= 0 Then
-                fx = k * depth ^ (2 / 3)
+                fx = k * depth ^ (5 / 3)
             End If
             d1 = (bottomWidth + 2 * depth) ^ (2 / 3)
             If d1 <> 0 Then
@@ -400,8 +400,8 @@ Module HydraulicSolver
 
             'CALCOLO DELLA DERIVATA DELLA FUNZIONE
             If depth >= 0 Then
-                fx = 2 / 3 * depth ^ (-1 / 3) * (bottomWidth + 2 * depth) ^ (2 / 3)
-                fx = fx - depth ^ (2 / 3) * 2 / 3 * (bottomWidth + 2 * depth) ^ (-1 / 3) * 2
+                fx = 5 / 3 * depth ^ (2 / 3) * (bottomWidth + 2 * depth) ^ (2 / 3)
+                fx = fx - depth ^ (5 / 3) * 2 / 3 * (bottomWidth + 2 * depth) ^ (-1 / 3) * 2
                 fx = fx * k
             End If
             ' Quotient rule: squaring the denominator (b + 2·depth) ^ (2/3) gives this 4/3 power.
@@ -417,7 +417,7 @@ Module HydraulicSolver
             depth = depth + deltaz
             fx = 0
             If depth >= 0 Then
-                fx = k * depth ^ (2 / 3)
+                fx = k * depth ^ (5 / 3)
             End If
             d1 = (bottomWidth + 2 * depth) ^ (2 / 3)
             If d1 <> 0 Then

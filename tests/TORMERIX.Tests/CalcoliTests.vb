@@ -24,7 +24,7 @@ Public Class CalcoliTests
             Assert.Equal((100 / (9.806 * 16)) ^ (1 / 3), ReportUtilities.ProjectInfo.Result2, 4)
             ' Normal depth: the code's Strickler relation holds at the depth found.
             Dim y As Double = ReportUtilities.ProjectInfo.Result1
-            Assert.Equal(10.0, 1 / 0.02 * 0.001 ^ 0.5 * 4 ^ (5 / 3) * y ^ (2 / 3) / (4 + 2 * y) ^ (2 / 3), 6)
+            Assert.Equal(10.0, 1 / 0.02 * 0.001 ^ 0.5 * 4 ^ (5 / 3) * y ^ (5 / 3) / (4 + 2 * y) ^ (2 / 3), 6)
             Assert.Equal(100 + y, ReportUtilities.ProjectInfo.Result5, 9)
             Assert.True(ReportUtilities.ShowGrid)
         End Using
