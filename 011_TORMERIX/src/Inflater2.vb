@@ -122,6 +122,8 @@ Friend NotInheritable Class Inflater2
                 _storedRemaining = 0
                 _tables = Inflater.BuildTrees(literalCodes, distanceCodes)
                 _blockDone = False
+            Else
+                Throw New InvalidDataException()
             End If
 
             _blockEnd = _bits.BytePosition
@@ -383,8 +385,13 @@ Friend NotInheritable Class Inflater2
         End Sub
 
         Friend Sub ReadBytes(buffer As Byte(), offset As Integer, count As Integer)
-            Dim bytesRead As Integer = _stream.Read(buffer, offset, count)
-            BytePosition += bytesRead << 3
+            Do While count > 0
+                Dim bytesRead As Integer = _stream.Read(buffer, offset, count)
+                If bytesRead <= 0 Then Throw New EndOfStreamException()
+                BytePosition += bytesRead << 3
+                offset += bytesRead
+                count -= bytesRead
+            Loop
         End Sub
     End Class
 
