@@ -27,9 +27,11 @@ Partial Friend Class ItemEditorForm
         ' The list is rebuilt before entry 0 is selected, so the selection points at the reloaded
         ' items.
         PopulateItemList()
-        ItemComboBox.SelectedIndex = 0
-        index = 1
-        LoadItemValues(index)
+        If UBound(FrameSolver.Model.ayo) > 0 Then
+            ItemComboBox.SelectedIndex = 0
+            index = 1
+            LoadItemValues(index)
+        End If
         ReportUtilities.ShowGrid = True
         RibbonHelper.UpdateRibbon()
         command = ResourceStrings.LookupString(26264)
