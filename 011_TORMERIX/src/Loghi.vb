@@ -79,13 +79,14 @@ Public Class RecentDocument
         Loop
     End Sub
     ''' <summary>
-    ''' Writes keys File0 to File(Count-1) in list order.
+    ''' Writes keys File0 to File(Count-1) in list order, then an empty File(Count) to end the list.
     ''' </summary>
     Shared Sub WriteRecentFile()
         If RecentFile Is Nothing Then Exit Sub
         For i As Integer = 0 To RecentFile.Count - 1
             SaveSetting(ClassPub.Aggiornamenti.KeyReg, ClassPub.Aggiornamenti.KeySectionSettings, My.Resources.File & (i), RecentFile.Item(i))
         Next
+        SaveSetting(ClassPub.Aggiornamenti.KeyReg, ClassPub.Aggiornamenti.KeySectionSettings, My.Resources.File & (RecentFile.Count), "")
     End Sub
     Private Shared Sub LetturaFileAss()
 
