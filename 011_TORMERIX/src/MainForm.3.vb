@@ -251,6 +251,8 @@ Partial Friend Class MainForm
             If Val(ReportUtilities.Labels.Language) = 2 Then ReportUtilities.InitializeLayersAlternate() Else ReportUtilities.InitializeLayers()
         End If
         PopulateTree(FrameSolver.Model.Layers)
+        RefreshGrids()
+        UpdateNodeImages()
     End Sub
 
     Public Sub OnResetClick(ByVal e As Object, ByVal i As System.EventArgs) Handles RefreshButton.Click
