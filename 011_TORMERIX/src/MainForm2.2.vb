@@ -89,7 +89,7 @@ Partial Class MainForm2
             Case 206
                 OnExitClick(MenuItem07, New EventArgs())
             Case 255
-                Stop
+                If System.Diagnostics.Debugger.IsAttached Then Stop
             Case 213
                 OnMenuItem09Click(MenuItem09, New EventArgs())
             Case 216
@@ -224,7 +224,7 @@ Partial Class MainForm2
             Case 223
                 OpenTab(ResourceStrings.LookupString(10246), AppHelper.Translate(223, ResourceStrings.LookupString(10257)))
             Case 224
-                OpenTab(ResourceStrings.LookupString(10618), AppHelper.Translate(223, ResourceStrings.LookupString(10613)))
+                OpenTab(ResourceStrings.LookupString(10618), AppHelper.Translate(224, ResourceStrings.LookupString(10613)))
             Case 225
                 ' Uses the same section-type-to-tab mapping as the reset commands.
                 If ReportUtilities.ProjectInfo.SectionType = 1 Then
