@@ -108,7 +108,7 @@ Partial Friend Class MainForm2
         ExportFileDialog.Filter = ResourceStrings.LookupString(9672)
         ExportFileDialog.OverwritePrompt = True
         DialogHelper.CancelError = True
-        ExportFileDialog.ShowDialog()
+        If ExportFileDialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         fileName = ExportFileDialog.FileName
         hasName = Len(fileName) > 0
 
