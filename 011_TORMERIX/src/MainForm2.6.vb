@@ -81,7 +81,7 @@ Partial Friend Class MainForm2
 
     Public Sub ShowGridContextMenu(Optional ByRef flag1 As Boolean = False, Optional ByRef flag2 As Boolean = False, Optional ByRef flag3 As Boolean = False, Optional ByRef flag4 As Boolean = False)
         If Grid IsNot Nothing Then
-            Grid.ContextMenuStrip.Show(Grid, Control.MousePosition)
+            Grid.ContextMenuStrip.Show(Grid, Grid.PointToClient(Control.MousePosition))
         End If
     End Sub
 
