@@ -10,8 +10,9 @@ Partial Friend Class MainForm2
         Dim cancelled As Boolean = e.Cancel
         Dim reason As CloseReason = CType(CInt(e.Cancel), CloseReason)
         cancelled = CBool(ShowConfirmation())
-        Dim abort As Boolean = CInt(cancelled) = 1
+        Dim abort As Boolean = cancelled
         If (abort) Then
+            e.Cancel = True
             Return
         End If
         Dim frm As Form
