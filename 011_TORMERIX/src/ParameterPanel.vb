@@ -95,8 +95,10 @@ Partial Friend Class ParameterPanel
         ReportUtilities.ProjectInfo.Section.Coefficient15 = ReportUtilities.ParseNumber(inputText)
         ' Option A maps to view cube item 0, and anything else maps to item 1.
         If ModeRadioA.Checked Then
+            ReportUtilities.SlopeData.ConvergenceFlag = 0
             RibbonHelper.UpdateViewCubeItem(0)
         Else
+            ReportUtilities.SlopeData.ConvergenceFlag = 1
             RibbonHelper.UpdateViewCubeItem(1)
         End If
     End Sub
