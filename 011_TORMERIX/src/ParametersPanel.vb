@@ -208,7 +208,7 @@ Partial Friend Class ParametersPanel
             RefreshGrids()
             SaveData()
         ElseIf e.Col = 7 And ReportUtilities.ParseNumber(DetailGrid.Item(e.Row, 7)) = 0 Then
-            gs = ReportUtilities.ParseNumber(DetailGrid.Item(DetailGrid.Row, 5)) / 9.806
+            gs = ReportUtilities.ParseNumber(DetailGrid.Item(e.Row, 5)) / 9.806
             gtot = 25 * gs - 10
             isPositive = gtot > 0
             If isPositive Then DetailGrid.Item(e.Row, 7) = Format(gtot, ResourceStrings.LookupString(60967))
