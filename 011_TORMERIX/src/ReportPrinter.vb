@@ -632,9 +632,9 @@ Module ReportPrinter
                     table(row + 1, 6) = ResourceStrings.LookupString(49313)
                 End If
                 If FrameSolver.Model.Layers(row).Pressure > 0 Then
-                    table(row + 2, 7) = Format(FrameSolver.Model.Layers(row).Pressure, ResourceStrings.LookupString(49536))
+                    table(row + 1, 7) = Format(FrameSolver.Model.Layers(row).Pressure, ResourceStrings.LookupString(49536))
                 Else
-                    table(row + 2, 7) = ResourceStrings.LookupString(49313)
+                    table(row + 1, 7) = ResourceStrings.LookupString(49313)
                 End If
             Next
             TextPrinting.PrintMatrix(e, table, HeaderColor, HighlightHeader, 0, False)
