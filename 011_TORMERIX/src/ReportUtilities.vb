@@ -138,16 +138,15 @@ Module ReportUtilities
     Public Function GetTextAfterSeparator(ByRef text As String) As String
 
         Dim result As String
-        ' Positions are Bytes, so a separator found past position 255 makes CByte raise
-        ' OverflowException.
-        Dim lastPosition As Byte
-        Dim position As Byte = 0
+        ' Positions are Integers, the same type InStr returns.
+        Dim lastPosition As Integer
+        Dim position As Integer = 0
 
         ' Each hit becomes the start for the next search. When InStr returns 0, lastPosition holds
         ' the last hit.
         Do
             lastPosition = position
-            position = CByte(InStr(position + 1, text, ResourceStrings.LookupString(54213), CompareMethod.Binary))
+            position = InStr(position + 1, text, ResourceStrings.LookupString(54213), CompareMethod.Binary)
         Loop While position > 0
 
         If lastPosition > 0 Then
@@ -667,7 +666,7 @@ Module ReportUtilities
 
             If rank > 1 Then
 
-                For column = LBound(target, 2) To UBound(target, 2)
+                For column = LBound(target, target.Rank) To UBound(target, target.Rank)
                 Next
 
             Else
