@@ -32,7 +32,6 @@ Module SectionCalculator
         Do While Ys < d
             ComputeSegmentGeometry(d, e, Ys, Acg)
             Ag = Ac - Acg
-            Ys = Ys + yc
             p = p + 1
 
             dx = f * Acg
@@ -44,6 +43,7 @@ Module SectionCalculator
 
             b2(p) = dx - w
             h(p) = dx * (d / 2 - Ys / 2) + w * ((d - Ys) / 2 - (d / 2 - Ys))
+            Ys = Ys + yc
         Loop
         FindInterpolatedValue(b2, h, Le, Area, res)
 
