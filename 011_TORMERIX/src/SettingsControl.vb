@@ -93,9 +93,10 @@ Friend Class SettingsControl
     Private Sub FillProfileGrid()
         Dim row As Short
         Dim lastRow As Short
+        Dim col As Short
 
         ' Writes rows 1 to lastRow only, so the grid must already have that many rows. Rows after
-        ' lastRow are not cleared here.
+        ' lastRow are cleared.
         lastRow = CShort(UBound(FrameSolver.Model.ProfileItems, 1))
         For row = 1 To lastRow
             With ProfileGrid
@@ -109,6 +110,12 @@ Friend Class SettingsControl
                 ProfileGrid(row, 5) = Format(FrameSolver.Model.ProfileItems(row).Gamma, "0.00")
                 ProfileGrid(row, 6) = Format(FrameSolver.Model.ProfileItems(row).Delta, "0.00")
             End With
+        Next
+
+        For row = lastRow + 1 To ProfileGrid.Rows.Count - 1
+            For col = 0 To 6
+                ProfileGrid(row, col) = Nothing
+            Next
         Next
 
         For row = 0 To 6
@@ -205,6 +212,7 @@ Friend Class SettingsControl
     Private Sub FillColumnGrid()
         Dim row As Short
         Dim lastRow As Short
+        Dim col As Short
 
         lastRow = CShort(UBound(FrameSolver.Model.ColumnRecords, 1))
         For row = 1 To lastRow
@@ -214,6 +222,12 @@ Friend Class SettingsControl
                 ' Ratio keeps three decimals through the grid round trip.
                 ColumnGrid(row, 2) = Format(FrameSolver.Model.ColumnRecords(row).Ratio, "0.000")
             End With
+        Next
+
+        For row = lastRow + 1 To ColumnGrid.Rows.Count - 1
+            For col = 0 To 2
+                ColumnGrid(row, col) = Nothing
+            Next
         Next
 
         For row = 0 To 2
