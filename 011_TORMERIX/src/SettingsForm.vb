@@ -17,7 +17,7 @@ Friend Class SettingsForm
         Dim value As String
 
         value = PrimaryBox.Text
-        ReportUtilities.ProjectInfo.Factor15 = ReportUtilities.ParseNumber(value)
+        ReportUtilities.ProjectInfo.Factor15 = ReportUtilities.ParseNumber(value) / 100
         value = FactorBox.Text
         ReportUtilities.ProjectInfo.Factor05 = ReportUtilities.ParseNumber(value)
         value = PercentBox.Text
@@ -55,7 +55,7 @@ Friend Class SettingsForm
         ' string, not when it is blank.
         If TopValueBox.Text <> ResourceStrings.LookupString(6649) Then
             value = TopValueBox.Text
-            ReportUtilities.Spacing = CSng(ReportUtilities.ParseNumber(value))
+            ReportUtilities.Spacing = CSng(ReportUtilities.ParseNumber(value) / 100)
         Else
             ReportUtilities.Spacing = -999.0F
         End If
@@ -123,6 +123,7 @@ Friend Class SettingsForm
             RibbonHelper.UpdateRibbon()
             RibbonHelper.DrawingHost.ApplyZoomCommand(ResourceStrings.LookupString(6605), 0, 0, 0, 0)
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
