@@ -234,7 +234,7 @@ Partial Public Class Canvas
                     If vertex = 0 Then
                         .lbDex.Text = "Inserisci il primo punto di definizione della spline (minimo 3 punti richiesti)"
                     Else
-                        .lbDex.Text = vertex & "° punto di definizione della spline"
+                        .lbDex.Text = vertex + 1 & "° punto di definizione della spline"
                     End If
 
 
@@ -879,7 +879,9 @@ Partial Public Class Canvas
 
                             ' After a move, the selection extents are recomputed from the
                             ' document bitmap and the tool returns to selection.
-                            ActiveDocument.RecomputeSelectionExtents(Graphics.FromImage(ActiveDocument.BMP))
+                            Using bmpGr As Graphics = Graphics.FromImage(ActiveDocument.BMP)
+                                ActiveDocument.RecomputeSelectionExtents(bmpGr)
+                            End Using
 
                             ToolSelect()
 
@@ -1199,7 +1201,7 @@ Partial Public Class Canvas
         '***********************************************
         '***********GRIP SELECTION
 
-        Dim objidx As Integer
+        Dim objidx As Integer = -1
         Dim g As GripResult = ActiveDocument.MouseOnGrip(pw.X, pw.Y)
         If g.Valid Then
 
@@ -1303,6 +1305,7 @@ Partial Public Class Canvas
                         myG.Dispose()
                         bmp.Dispose()
                         P.Dispose()
+                        FillBrush.Dispose()
                     Catch ex As Exception
 
 
@@ -1334,6 +1337,7 @@ Partial Public Class Canvas
                         y = tmpSy
                         height = pw.Y - tmpSy
                     End If
+                    If Not myPen Is Nothing Then myPen.Dispose()
                     myPen = New Pen(Color.Black)
                     myPen.Width = 1.2F
                     myPen.DashStyle = Drawing2D.DashStyle.Dash
@@ -1861,8 +1865,8 @@ Partial Public Class Canvas
             Case GetType(GCadArc)
                 Dim a As GCadArc = o
 
-                Dim pixRadius = ActiveDocument.xPixToPt(a.Radius)
-                Dim Zero = ActiveDocument.xPixToPt(0)
+                Dim pixRadius = ActiveDocument.xToPix(a.Radius)
+                Dim Zero = ActiveDocument.xToPix(0)
                 Dim radius As Single = Math.Abs(pixRadius - Zero)
 
                 ' GDI+ measures arc angles clockwise from the x axis, so the stored angles are
