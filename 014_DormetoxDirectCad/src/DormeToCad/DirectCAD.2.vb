@@ -110,6 +110,7 @@ Partial Public Class DirectCAD
             gx = Graphics.FromImage(BMP)
         End If
         dimen = gx.MeasureString(text, newFont).Height
+        newFont.Dispose()
         If PrintPreview = False Then gx.Dispose()
         Return CSng(dimen)
     End Function
@@ -126,6 +127,7 @@ Partial Public Class DirectCAD
             gx = Graphics.FromImage(BMP)
         End If
         dimen = gx.MeasureString("A", newFont).Height
+        newFont.Dispose()
         If PrintPreview = False Then gx.Dispose()
         Return CSng(dimen)
     End Function
@@ -140,6 +142,7 @@ Partial Public Class DirectCAD
             gx = Graphics.FromImage(BMP)
         End If
         dimen = gx.MeasureString(text, newFont).Width
+        newFont.Dispose()
         If PrintPreview = False Then gx.Dispose()
         Return dimen
     End Function
@@ -199,6 +202,8 @@ Partial Public Class DirectCAD
 
         gx.DrawPolygon(MyPen, pp)
         MyBrush.Dispose()
+        MyPen.Dispose()
+        If PrintPreview = False Then gx.Dispose()
 
     End Sub
 
@@ -375,6 +380,7 @@ Partial Public Class DirectCAD
             HBitmap = ClientSize.Height
             DrawAll()
         Catch ex As Exception
+            System.Diagnostics.Trace.WriteLine(ex.ToString())
         End Try
     End Sub
 
