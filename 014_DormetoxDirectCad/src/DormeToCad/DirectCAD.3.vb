@@ -129,7 +129,11 @@ Partial Public Class DirectCAD
 
         End If
         AddHandler Me.PrintDocument.PrintPage, AddressOf Me.pd_PrintPage
-        Me.PrintDocument.Print()
+        Try
+            Me.PrintDocument.Print()
+        Finally
+            RemoveHandler Me.PrintDocument.PrintPage, AddressOf Me.pd_PrintPage
+        End Try
         ' PrintDocument.Print raises the PrintPage events before it returns, so fast mode stays on
         ' only for this job.
         fastPrintEnabled = False
@@ -142,7 +146,11 @@ Partial Public Class DirectCAD
         AddHandler Me.PrintDocument.PrintPage, AddressOf Me.pd_PrintMultiPage
         Me.pagesObj = l
         Me.pagesQueue = q
-        Me.PrintDocument.Print()
+        Try
+            Me.PrintDocument.Print()
+        Finally
+            RemoveHandler Me.PrintDocument.PrintPage, AddressOf Me.pd_PrintMultiPage
+        End Try
     End Sub
 
     Private Sub pd_PrintPage(ByVal sender As [Object], ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
@@ -392,8 +400,8 @@ Partial Public Class DirectCAD
                         ' The drawing is redrawn first and then zoomed to its full extent.
                         DrawAll()
                         Zoom(CmdViewing.VIEW_ZOOM_EXTENTS)
+                        r = True
                     End If
-                    r = True
                 End If
             End With
         End Using
@@ -503,6 +511,8 @@ Partial Public Class DirectCAD
         Dim mypen As New System.Drawing.Pen(Drawing.Brushes.Black)
         mypen.DashStyle = DashStyle.Dash
         g.DrawLine(mypen, x1, y1, x2, y2) 'Disegna la line che collegai due punti
+        g.Dispose()
+        mypen.Dispose()
         Me.invalidated(Me, System.EventArgs.Empty)
         Me.BMP = CType(tmp_BMP.Clone, Bitmap) 'ripristina contenuto bitmap
         'Calcola la distanza tra i due punti
