@@ -115,6 +115,20 @@ Namespace DormeToCad
                                 .Center.x = CSng(Coord.x)
                                 .Center.y = CSng(Coord.y)
                             End With
+                        Case EnumObjectType.EArrow
+                            With CType(sh, GCadArrow)
+                                Coord.x = .StartPoint.x
+                                Coord.y = .StartPoint.y
+                                Coord = MathModule.Ruota(Coord, Angle)
+                                .StartPoint.x = CSng(Coord.x)
+                                .StartPoint.y = CSng(Coord.y)
+
+                                Coord.x = .EndPoint.x
+                                Coord.y = .EndPoint.y
+                                Coord = MathModule.Ruota(Coord, Angle)
+                                .EndPoint.x = CSng(Coord.x)
+                                .EndPoint.y = CSng(Coord.y)
+                            End With
                         Case EnumObjectType.ECircle
                             With CType(sh, GCadCircle)
                                 Coord.x = .Center.x
@@ -234,8 +248,8 @@ Namespace DormeToCad
                             CType(sh, GCadRectangle).InsertPoint.x += DX
                             CType(sh, GCadRectangle).InsertPoint.y += DY
                         Case EnumObjectType.EText
-                            CType(sh, GCadText).InsertPoint.x = CSng(DX)
-                            CType(sh, GCadText).InsertPoint.y = CSng(DY)
+                            CType(sh, GCadText).InsertPoint.x += CSng(DX)
+                            CType(sh, GCadText).InsertPoint.y += CSng(DY)
                     End Select
                 End If
             Next
@@ -259,10 +273,13 @@ Namespace DormeToCad
                         End With
                     Case EnumObjectType.EArrow
                         With CType(Shel, GCadArrow)
-                            .StartPoint.x = CSng(DX)
-                            .StartPoint.y = CSng(DY)
-                            .EndPoint.x = CSng(DX)
-                            .EndPoint.y = CSng(DY)
+                            If iv = 0 Then
+                                .StartPoint.x = CSng(DX)
+                                .StartPoint.y = CSng(DY)
+                            Else
+                                .EndPoint.x = CSng(DX)
+                                .EndPoint.y = CSng(DY)
+                            End If
                         End With
                     Case EnumObjectType.ECircle
                         With CType(Shel, GCadCircle)
