@@ -267,7 +267,7 @@ Partial Public Class DirectCAD
         For Each lay As Elements.GCadLayer In Layers
             obj.Layers.Add(lay)
         Next
-        obj.NewDocument()
+        obj.NewDocument(False)
         ' Only points and lines are carried into the copy; objects of every other type are left
         ' out of the new instance.
         For Each cad_oggetto As GCadObjBase In Me._ListaOggetti
