@@ -405,7 +405,7 @@ Partial Public Class DirectCAD
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub New()
-        FontDefault = CreateFont("SegoeUI", 10, False, False, False)
+        FontDefault = CreateFont("Segoe UI", 10, False, False, False)
 
     End Sub
 
@@ -470,7 +470,7 @@ Partial Public Class DirectCAD
         _activeLayer = _Layers(0)
 
 
-        FontDefault = CreateFont("SegoeUI", 10, False, False, False)
+        FontDefault = CreateFont("Segoe UI", 10, False, False, False)
     End Sub
 
     Public Sub ChangeDefaultFont(ByVal Name As String, ByVal Size As Single, ByVal SizeF As Double, Optional ByVal Bold As Boolean = False, Optional ByVal Italic As Boolean = False)
@@ -492,11 +492,11 @@ Partial Public Class DirectCAD
             If Not File.Exists(filePath) Then Return Nothing
 
             Dim formatter As New BinaryFormatter()
-            Dim input As Stream = New FileStream(filePath, FileMode.Open)
-            Dim Buffer = DirectCast(formatter.Deserialize(input), ObjectsBuffer)
-            input.Dispose()
-            formatter = Nothing
-            Return Buffer
+            Using input As Stream = New FileStream(filePath, FileMode.Open)
+                Dim Buffer = DirectCast(formatter.Deserialize(input), ObjectsBuffer)
+                formatter = Nothing
+                Return Buffer
+            End Using
         Catch ex As Exception
             Throw New ApplicationException("File failed to load.", ex)
         End Try
@@ -515,10 +515,10 @@ Partial Public Class DirectCAD
             If File.Exists(filePath) Then
                 File.Delete(filePath)
             End If
-            Dim output As New FileStream(filePath, FileMode.Create)
+            Using output As New FileStream(filePath, FileMode.Create)
 
-            formatter.Serialize(output, Buffer)
-            output.Dispose()
+                formatter.Serialize(output, Buffer)
+            End Using
         Catch ex As Exception
             PubFun.Logger.Err("SaveToFile: " & ex.Message)
             Throw New ApplicationException("Save Failed.", ex)
