@@ -83,6 +83,8 @@ Namespace DormeToCad.Elements
                 DrawMarkers(Gr, extends)
             End If
 
+            Gr.Dispose()
+
         End Sub
 
         ''' <summary>
