@@ -64,7 +64,7 @@ Namespace DormeToCad.Elements
                         Dim halfLenght As Single
                         halfLenght = gx * 0.5
 
-                        If halfLenght > 0 Then gx = halfLenght
+                        If halfLenght > 0 Then gx = halfLenght Else Exit While
 
                     End While
 
@@ -84,7 +84,7 @@ Namespace DormeToCad.Elements
                         Dim halfLenght As Single
                         halfLenght = gy * 0.5
 
-                        If halfLenght > 0 Then gy = halfLenght
+                        If halfLenght > 0 Then gy = halfLenght Else Exit While
 
                     End While
 
@@ -221,7 +221,8 @@ Namespace DormeToCad.Elements
         End Property
 
         Public Function Clone() As Object Implements System.ICloneable.Clone
-            Clone = New GCadGrid With {._gridCellSize = _gridCellSize,
+            Clone = New GCadGrid With {._gridCellSize = CType(_gridCellSize.Clone(), Single()),
+                .DinamicHalvin = DinamicHalvin,
                 ._gridOrigin = _gridOrigin, ._dotSize = _dotSize,
                 ._gridCapValue = _gridCapValue, ._gridAspect = _gridAspect,
                 ._gridColor = _gridColor}
