@@ -126,28 +126,23 @@ Public Class HatchPattern
         Private Sub readFromFile()
             ' Blank rows and rows starting with * or ; are skipped. So are rows with fewer than
             ' five fields.
-            Dim file As StreamReader = New StreamReader(Data)
-            While file.Peek <> -1
-                Dim rowStr As String = file.ReadLine
-                If rowStr.Length > 0 AndAlso rowStr(0) <> "*" AndAlso rowStr(0) <> ";" Then
-                    Dim splitted() As String = Split(rowStr, ",")
-                    If splitted.Length >= 5 Then
-                        Dim asFloat() As Single = New Single(splitted.Length - 1) {}
-                        For i As Integer = 0 To splitted.Length - 1
-                            If i = 0 Then
-                                ' The angle uses the current culture and the other fields use
-                                ' en-US. A field that fails to parse throws out of the
-                                ' constructor, so the pattern is never cached.
-                                asFloat(i) = Convert.ToSingle(splitted(i))
-                            Else
+            Using file As StreamReader = New StreamReader(Data)
+                While file.Peek <> -1
+                    Dim rowStr As String = file.ReadLine
+                    If rowStr.Length > 0 AndAlso rowStr(0) <> "*" AndAlso rowStr(0) <> ";" Then
+                        Dim splitted() As String = Split(rowStr, ",")
+                        If splitted.Length >= 5 Then
+                            Dim asFloat() As Single = New Single(splitted.Length - 1) {}
+                            For i As Integer = 0 To splitted.Length - 1
+                                ' Every field uses en-US. A field that fails to parse throws out of
+                                ' the constructor, so the pattern is never cached.
                                 asFloat(i) = Single.Parse(splitted(i), New Globalization.CultureInfo("en-US"))
-                            End If
-                        Next
-                        fileRows.Add(asFloat)
+                            Next
+                            fileRows.Add(asFloat)
+                        End If
                     End If
-                End If
-            End While
-            file.Dispose()
+                End While
+            End Using
         End Sub
 
         Private Sub readContent()
@@ -356,6 +351,7 @@ Public Class HatchPattern
 
                     ' Mirrors the run toward negative x. It ends once |newH| passes unknownLength.
                     While Math.Abs(newH) <= unknownLength AndAlso j < maxIter
+                        j += 1
                         For k As Integer = listN.Length - 1 To 5 Step -1
                             If listN(k) > 0 Then
                                 gr.DrawLine(p, newH, 0, newH - listN(k) * k32, 0)
