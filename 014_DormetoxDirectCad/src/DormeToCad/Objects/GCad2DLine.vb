@@ -316,8 +316,8 @@ Public Class GCadLine
     Public Overrides Function Clone() As Object
         Dim l As New GCadLine
         l.LineWidth = Me.LineWidth
-        l.ColorByLayer = Me.ColorByLayer
         l.Colore = Me.Colore
+        l.ColorByLayer = Me.ColorByLayer
         l.DashStyle = Me.DashStyle
         l.EndCap = Me.EndCap
         l.Label = Me.Label
@@ -587,6 +587,7 @@ Public Class GCadPoint
         gr.DrawRectangle(gripPen, New System.Drawing.Rectangle(x - Width * 0.5, y - Width * 0.5, Width, Width))
         sb.Dispose()
         gripPen.Dispose()
+        If Not Me.CAD.PrintPreview Then gr.Dispose()
     End Sub
 
     ''' <summary>
@@ -610,6 +611,7 @@ Public Class GCadPoint
         ' Width is always used as a pixel radius here, whatever IsWidthPixel says.
         gr.FillEllipse(sb, x - Me._Width, y - Me._Width, 2 * Me._Width, 2 * Me._Width)
         sb.Dispose()
+        If Not Me.CAD.PrintPreview Then gr.Dispose()
 
 
     End Sub
