@@ -38,7 +38,7 @@ Namespace DormeToCad.Objects
         End Sub
 
         ''' <summary>
-        ''' The box is built from the two end points only. The swaps keep width and height
+        ''' The box is built from the two end points and any axis extremes the sweep passes. The swaps keep width and height
         ''' non-negative. For example, center (0,0), radius 10, start 0 and sweep 90 give end points
         ''' (10,0) and (0,10), so the box is (0,0,10,10).
         ''' </summary>
@@ -59,6 +59,14 @@ Namespace DormeToCad.Objects
             End If
             If y1 > y2 Then
                 tmp = y1 : y1 = y2 : y2 = tmp
+            End If
+            If ArcType = EnumArcType.EMeasure Then
+                For a As Integer = CInt(Math.Ceiling(Math.Min(_StartAngle, _StartAngle + _SweepAngle) / 90)) * 90 To CInt(Math.Floor(Math.Max(_StartAngle, _StartAngle + _SweepAngle) / 90)) * 90 Step 90
+                    Dim ax As Single = _Center.x + _Radius * Math.Cos(DegToRad(a))
+                    Dim ay As Single = _Center.y + _Radius * Math.Sin(DegToRad(a))
+                    x1 = Math.Min(x1, ax) : x2 = Math.Max(x2, ax)
+                    y1 = Math.Min(y1, ay) : y2 = Math.Max(y2, ay)
+                Next
             End If
             Rectangle = New RectangleF(x1, y1, x2 - x1, y2 - y1)
 
@@ -178,12 +186,11 @@ Namespace DormeToCad.Objects
 
             Dim mX As Integer = BaseXToPix(x)
             Dim mY As Integer = BaseYToPix(y)
-            ' Atan folds the angle into -90..90 degrees, and adding 180 maps it to 0..180. When x
-            ' equals Center.x the quotient is infinite and Atan gives ±90. A point on the center
-            ' gives NaN, which passes the angle test, so only the distance test decides.
-            Dim anAtan As Double = Math.Atan((y - Center.y) / (x - Center.x))
+            ' Atan2 gives the angle in -180..180 degrees, and adding 360 to a negative value maps
+            ' it to 0..360.
+            Dim anAtan As Double = Math.Atan2(y - Center.y, x - Center.x)
             anAtan = (anAtan * 180) / Math.PI
-            If anAtan < 0 Then anAtan += 180
+            If anAtan < 0 Then anAtan += 360
 
             If anAtan < StartAngle OrElse anAtan > StartAngle + SweepAngle Then Return False
 
@@ -210,12 +217,12 @@ Namespace DormeToCad.Objects
                 LColor = RGBToAcad(BorderColor)
             End If
 
-            ' When inverted, only the center y is negated. The angles are written unchanged.
+            ' When inverted, the center y is negated and the angles are mirrored.
             If Not IsInverted Then
                 ' The end angle is passed as StartAngle + SweepAngle in degrees.
                 DXFTarget.WriteArc(Me.Center.x, Me.Center.y, 0, Me.Radius, Me.StartAngle, Me.StartAngle + SweepAngle, Me.LayerName, LColor)
             Else
-                DXFTarget.WriteArc(Me.Center.x, -Me.Center.y, 0, Me.Radius, Me.StartAngle, Me.StartAngle + SweepAngle, Me.LayerName, LColor)
+                DXFTarget.WriteArc(Me.Center.x, -Me.Center.y, 0, Me.Radius, -(Me.StartAngle + SweepAngle), -Me.StartAngle, Me.LayerName, LColor)
             End If
 
         End Sub
@@ -223,7 +230,7 @@ Namespace DormeToCad.Objects
         Public Overrides Function Clone() As Object
 
             Dim Arc As New GCadArc
-            ' Center gets a new point. P1 to P3 are assigned as they stand.
+            ' Center and P1 to P3 get new points.
             Arc.Center = New GCadPoint With {.x = Center.x, .y = Center.y, .z = Center.z}
             Arc.Radius = Radius
             Arc.BorderColor = BorderColor
@@ -237,9 +244,9 @@ Namespace DormeToCad.Objects
             Arc.SweepAngle = SweepAngle
             Arc.LayerName = LayerName
             Arc.ArcType = ArcType
-            Arc.P1 = P1
-            Arc.P2 = P2
-            Arc.P3 = P3
+            Arc.P1 = New GCadPoint With {.x = P1.x, .y = P1.y, .z = P1.z}
+            Arc.P2 = New GCadPoint With {.x = P2.x, .y = P2.y, .z = P2.z}
+            Arc.P3 = New GCadPoint With {.x = P3.x, .y = P3.y, .z = P3.z}
             Arc.Visible = Visible
             Return Arc
 
