@@ -36,9 +36,9 @@ Namespace DormeToCad.Objects
             If EndPoint.x > x2 Then x2 = EndPoint.x
             If EndPoint.y < y1 Then y1 = EndPoint.y
             If EndPoint.y > y2 Then y2 = EndPoint.y
-            ' The box is built as an integer Rectangle, so the coordinates are rounded, for
-            ' example 1.6 becomes 2.
-            Return New System.Drawing.Rectangle(x1, y1, Math.Abs(x2 - x1), Math.Abs(y2 - y1))
+            ' The box is built as a RectangleF, so the coordinates keep their fractions, for
+            ' example 1.6 stays 1.6.
+            Return New System.Drawing.RectangleF(x1, y1, Math.Abs(x2 - x1), Math.Abs(y2 - y1))
         End Function
 
         Public Overrides Sub Draw()
