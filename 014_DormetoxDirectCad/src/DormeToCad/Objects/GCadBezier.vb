@@ -17,20 +17,43 @@ Namespace DormeToCad.Objects
         End Sub
 
         ''' <summary>
-        ''' Only P0 and P3 are used, so the control points P1 and P2 never widen the box. For
-        ''' example, P0 (5,2) and P3 (1,6) are swapped to give (1,2,4,4).
+        ''' The control points P1 and P2 also widen the box, since the curve lies within them. For
+        ''' example, P0 (5,2) and P3 (1,6) with P1 and P2 inside that span give (1,2,4,4).
         ''' </summary>
         Public Overrides Function Rectangle() As System.Drawing.RectangleF
-            Dim cls As New GCadPoint
-            Dim PStart As GCadPoint = _P0
-            Dim PEnd As GCadPoint = _P3
-            If PEnd.x < PStart.x Then : cls = PStart : PStart = PEnd : PEnd = cls : End If
-            Rectangle = New RectangleF(PStart.x, System.Math.Min(PStart.y, PEnd.y), System.Math.Abs(PEnd.x - PStart.x), System.Math.Abs(PEnd.y - PStart.y))
+            Dim minX As Single = System.Math.Min(System.Math.Min(_P0.x, _P3.x), System.Math.Min(_P1.x, _P2.x))
+            Dim maxX As Single = System.Math.Max(System.Math.Max(_P0.x, _P3.x), System.Math.Max(_P1.x, _P2.x))
+            Dim minY As Single = System.Math.Min(System.Math.Min(_P0.y, _P3.y), System.Math.Min(_P1.y, _P2.y))
+            Dim maxY As Single = System.Math.Max(System.Math.Max(_P0.y, _P3.y), System.Math.Max(_P1.y, _P2.y))
+            Rectangle = New RectangleF(minX, minY, maxX - minX, maxY - minY)
         End Function
 
         Public Overrides Function IsInside(x As Single, y As Single) As Boolean
-            ' The hit test uses the straight pixel segment P0-P3 with the full TollerancePixel.
-            Return Intersect(_P0.xPix, _P0.yPix, P3.xPix, P3.yPix, Me.BaseXToPix(x), Me.BaseYToPix(y), CAD.TollerancePixel)
+            ' The hit test follows the curve as short pixel segments with the full TollerancePixel.
+            Dim px As Single = Me.BaseXToPix(x)
+            Dim py As Single = Me.BaseYToPix(y)
+            Dim polyLen As Double = PixDist(_P0, _P1) + PixDist(_P1, _P2) + PixDist(_P2, _P3)
+            Dim steps As Integer = CInt(System.Math.Max(1, System.Math.Ceiling(polyLen)))
+            Dim xa As Single = _P0.xPix
+            Dim ya As Single = _P0.yPix
+            For i As Integer = 1 To steps
+                Dim t As Single = CSng(i / steps)
+                Dim xb As Single = BezierCoord(t, _P0.xPix, _P1.xPix, _P2.xPix, _P3.xPix)
+                Dim yb As Single = BezierCoord(t, _P0.yPix, _P1.yPix, _P2.yPix, _P3.yPix)
+                If Intersect(xa, ya, xb, yb, px, py, CAD.TollerancePixel) Then Return True
+                xa = xb
+                ya = yb
+            Next
+            Return False
+        End Function
+
+        Private Shared Function PixDist(a As GCadPoint, b As GCadPoint) As Double
+            Return System.Math.Sqrt((CDbl(b.xPix) - a.xPix) ^ 2 + (CDbl(b.yPix) - a.yPix) ^ 2)
+        End Function
+
+        Private Shared Function BezierCoord(t As Single, a As Single, b As Single, c As Single, d As Single) As Single
+            Dim u As Single = 1 - t
+            Return u * u * u * a + 3 * u * u * t * b + 3 * u * t * t * c + t * t * t * d
         End Function
 
         Public Overrides Sub Draw()
@@ -125,8 +148,9 @@ Namespace DormeToCad.Objects
             bezier.P1 = P1
             bezier.P2 = P2
             bezier.P3 = P3
-            ' The Colore setter clears ColorByLayer, so every clone has ColorByLayer set to False.
+            ' The Colore setter clears ColorByLayer, so ColorByLayer is copied after it.
             bezier.Colore = Colore
+            bezier.ColorByLayer = ColorByLayer
 
             bezier.BorderWidth = BorderWidth
             bezier.DashStyle = DashStyle
@@ -139,10 +163,10 @@ Namespace DormeToCad.Objects
 
         Public Overrides ReadOnly Property Vertex As GCadPoint()
             Get
-                ' A new two-element array of P0 and P1 is built on each call.
+                ' A new two-element array of P0 and P3 is built on each call.
                 Dim bezierVertex(1) As GCadPoint
                 bezierVertex(0) = _P0
-                bezierVertex(1) = _P1
+                bezierVertex(1) = _P3
                 Return bezierVertex
             End Get
         End Property
