@@ -53,7 +53,11 @@ Public Class GCadCircle
 
     End Function
     Public Overrides Function RectangleDrawn() As System.Drawing.RectangleF
-        RectangleDrawn = New RectangleF(BaseXToPix(Center.x - Radius), BaseYToPix(Center.y - Radius), BaseXToPix(2 * Radius), BaseYToPix(2 * Radius))
+        Dim x1 As Single = CSng(BaseXToPix(Center.x - Radius))
+        Dim x2 As Single = CSng(BaseXToPix(Center.x + Radius))
+        Dim y1 As Single = CSng(BaseYToPix(Center.y - Radius))
+        Dim y2 As Single = CSng(BaseYToPix(Center.y + Radius))
+        RectangleDrawn = RectangleF.FromLTRB(Math.Min(x1, x2), Math.Min(y1, y2), Math.Max(x1, x2), Math.Max(y1, y2))
     End Function
     Public Overrides Sub Draw()
         Dim xPix As Single
@@ -93,7 +97,9 @@ Public Class GCadCircle
 
             Case ClassEnum.EnumFill.Bitmap
                 'necessita di due elementi myTextureBmp TextureBrush
-                Dim myTextureBmp As Bitmap = New System.Drawing.Bitmap(New Bitmap(FillTexture))
+                Dim srcTextureBmp As Bitmap = New Bitmap(FillTexture)
+                Dim myTextureBmp As Bitmap = New System.Drawing.Bitmap(srcTextureBmp)
+                srcTextureBmp.Dispose()
                 Dim myTextureBrush As TextureBrush = New TextureBrush(myTextureBmp, WrapMode.Tile)
                 ' At Transparency 100 the texture is used as loaded.
                 If Me.Transparency <> 100 Then
@@ -112,10 +118,14 @@ Public Class GCadCircle
                     'redraw bitmap on it self using color matrix to reduce
                     'opacity
                     Gr.DrawImage(myTextureBmp, New System.Drawing.Rectangle(0, 0, myTextureBmp.Width, myTextureBmp.Height), 0, 0, myTextureBmp.Width, myTextureBmp.Height, GraphicsUnit.Pixel, imageAttributes)
+                    Gr.Dispose()
+                    imageAttributes.Dispose()
 
                     'recreate TextureBrush with duplicate bitmap with reduced
                     'opacity
+                    myTextureBrush.Dispose()
                     myTextureBrush = New TextureBrush(duplicateBmp)
+                    duplicateBmp.Dispose()
 
 
                 End If
@@ -136,6 +146,7 @@ Public Class GCadCircle
                 ScaleTransfY = 1
 
                 'Ridefinisco il pennello perchè se richiamato non prende le modifiche
+                myPen.Dispose()
                 myPen = New Pen(Me.BorderColor)
                 myPen.Width = Me.BorderWidth
 
@@ -165,6 +176,7 @@ Public Class GCadCircle
                 Dim ScaleTransfY As Single = 1
 
                 'Ridefinisco il pennello perchè se richiamato non prende le modifiche
+                myPen.Dispose()
                 myPen = New Pen(Me.BorderColor)
                 myPen.Width = Me.BorderWidth
                 If CAD.PrintPreview Then
@@ -187,6 +199,7 @@ Public Class GCadCircle
                 Dim ScaleTransfY As Single = 1
 
                 'Ridefinisco il pennello perchè se richiamato non prende le modifiche
+                myPen.Dispose()
                 myPen = New Pen(Me.BorderColor)
                 myPen.Width = Me.BorderWidth
                 If CAD.PrintPreview Then
