@@ -211,6 +211,9 @@ Public Class GCadDim : Inherits GCadObjBase
             _P0.y = y0
             _P1.x = x1
             _P1.y = y1
+            _P2 = New GCadPoint
+            _P2.x = x2
+            _P2.y = y2
 
             ' riordino delle quote sempre da sx vero dx e dal basso verso l'alto
             If x0 = x1 Then
@@ -273,9 +276,9 @@ Public Class GCadDim : Inherits GCadObjBase
             _Color = Color
             _Height = TextHeight
             _Width = mWidth
+            CAD = PubFun.dcTemp
             Font = CAD.FontDefault
             VectorFont = CAD.FontDefaultVectorial
-            CAD = PubFun.dcTemp
 
         End Sub
 
@@ -545,6 +548,7 @@ Public Class GCadDim : Inherits GCadObjBase
         Public Overrides Sub Draw()
             Dim ScreenH As Single = Height
             Dim ScreenD As Single = d
+            Dim ScreenW As Single = _Width
 
             ' Print preview draws on the printer graphics, which belong to CAD and are not
             ' disposed here. The screen path makes a graphics object per draw and disposes it at
@@ -558,20 +562,22 @@ Public Class GCadDim : Inherits GCadObjBase
                 gr.SmoothingMode = CAD.Cnvs.DrawSmoothingMode
             End If
 
+            Height = ScreenH
             If d = 0 Then
                 d = Height / 3
             End If
 
-            d = ScreenD
-            Height = ScreenH
             DisegnaQuota(d)
+            d = ScreenD
+            _Width = ScreenW
 
             ' disegna il punto di grip
             If (Me.ShowGrips) Then
-                For i As Integer = 0 To Me.Vertex.Length - 1
-                    Me.Vertex(i).Width = 4.0F
-                    Me.Vertex(i).Color = System.Drawing.Color.Black
-                    Me.Vertex(i).DrawGrip()
+                Dim grips() As GCadPoint = Me.Vertex
+                For i As Integer = 0 To grips.Length - 1
+                    grips(i).Width = 4.0F
+                    grips(i).Color = System.Drawing.Color.Black
+                    grips(i).DrawGrip()
                 Next
             End If
 
@@ -1293,6 +1299,7 @@ Public Class GCadDim : Inherits GCadObjBase
             Else
                 sz = New SizeF(0, 0)
             End If
+            Fnt.Dispose()
 
             Dim h As Double = Th
             Dim w As Double = sz.Width
