@@ -285,7 +285,7 @@ Public MustInherit Class GCadObjBase
         pubfun.Logger.Debug("Tipo di Oggetto  " & Type.ToString)
         pubfun.Logger.Debug(PerimeterPoits.Length & " Punti di perimetro")
 
-        For i = 0 To PerimeterPoits.Length - 2
+        For i = 0 To PerimeterPoits.Length - 1
             pubfun.Logger.Debug(PerimeterPoits(i).x & " " & PerimeterPoits(i).y)
         Next
 
