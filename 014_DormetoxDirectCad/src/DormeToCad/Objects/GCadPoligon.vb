@@ -258,6 +258,7 @@ Public Class GCadPoligon
 
         If IsBezier Then
             DrawBezier(gr)
+            If Not CAD.PrintPreview Then gr.Dispose()
             Exit Sub
         End If
 
@@ -277,7 +278,9 @@ Public Class GCadPoligon
                     gr.DrawPolygon(pen, xArr)
                     pen.Dispose()
                 Case ClassEnum.EnumFill.Bitmap
-                    Dim bm As Bitmap = New Bitmap(CType(New Bitmap(FillTexture), Image))
+                    Dim bmFile As New Bitmap(FillTexture)
+                    Dim bm As Bitmap = New Bitmap(CType(bmFile, Image))
+                    bmFile.Dispose()
                     Dim tb As TextureBrush = New TextureBrush(bm, WrapMode.Tile)
                     ' The texture's alpha is scaled by 1 - Transparency / 100, so 30 gives a
                     ' factor of 0.7. The copy is cleared to white first, so the faded texture
@@ -300,7 +303,11 @@ Public Class GCadPoligon
                         Dim g As Graphics = Graphics.FromImage(btmp)
                         g.Clear(Drawing.Color.White)
                         g.DrawImage(bm, New Drawing.Rectangle(0, 0, bm.Width, bm.Height), 0, 0, bm.Width, bm.Height, GraphicsUnit.Pixel, ImgAttr)
+                        g.Dispose()
+                        ImgAttr.Dispose()
+                        tb.Dispose()
                         tb = New TextureBrush(btmp)
+                        btmp.Dispose()
                     End If
 
                     Dim matrix As New Matrix
@@ -310,6 +317,7 @@ Public Class GCadPoligon
 
                     tb.MultiplyTransform(matrix)
                     Dim sx As Single = 1, sy As Single = 1
+                    pen.Dispose()
                     pen = New Pen(Me.BorderColor)
                     pen.Width = Me.BorderWidth
                     If CAD.PrintPreview Then
@@ -332,6 +340,7 @@ Public Class GCadPoligon
                     ' 2.55, so 50 gives CInt(127.5) = 128.
                     Dim SB As New SolidBrush(Color.FromArgb(CInt(_Transparency * 2.55), FillColor))
                     Dim sx As Single = 1, sy As Single = 1
+                    pen.Dispose()
                     pen = New Pen(Me.BorderColor)
                     pen.Width = Me.BorderWidth
                     If CAD.PrintPreview Then
@@ -345,6 +354,7 @@ Public Class GCadPoligon
                 Case ClassEnum.EnumFill.Gradient
                     ' LinearGradientBrush throws on a zero-width rectangle, for example when all
                     ' vertices share one x.
+                    pen.Dispose()
                     If RectangleDrawn.Width > 0 Then
                         Dim linGrBrush = New LinearGradientBrush(Me.RectangleDrawn, Color.FromArgb(CInt(_Transparency * 2.55), _GradientColor1), Color.FromArgb(CInt(_Transparency * 2.55), _GradientColor2), _GradientMode)
                         Dim sx As Single = 1, sy As Single = 1
@@ -358,10 +368,10 @@ Public Class GCadPoligon
                         pen.Dispose()
                         linGrBrush.Dispose()
                     End If
-                    If Not CAD.PrintPreview Then gr.Dispose()
             End Select
 
         End If
+        If Not CAD.PrintPreview Then gr.Dispose()
 
 
     End Sub
