@@ -255,6 +255,8 @@ Namespace DormeToCad.Objects
          Else
             If isImageHigher Then
                r1 = New RectangleF(0, 0, (DIB.Height * w / h), DIB.Height)
+            ElseIf w * DIB.Height > h * DIB.Width Then
+               r1 = New RectangleF(0, 0, (DIB.Height * w / h), DIB.Height)
             Else
                r1 = New RectangleF(0, 0, DIB.Width, (DIB.Width * h / w))
             End If
@@ -369,7 +371,6 @@ Namespace DormeToCad.Objects
 
          If AlphaPercent <> 100 Then
             bmp = SetImageOpacity(DIB, AlphaPercent) 'adjust image alpha channel before draw
-            gr.DrawImage(bmp, r2, r1, GraphicsUnit.Pixel)
             tb = New TextureBrush(bmp)
          Else 'alpha = 100, no changes
             tb = New TextureBrush(DIB)
@@ -402,11 +403,14 @@ Namespace DormeToCad.Objects
             tmp3 = h
          End If
 
+         Dim img As Image = DIB
+         If AlphaPercent <> 100 Then img = SetImageOpacity(DIB, AlphaPercent) 'adjust image alpha channel before draw
+
          If DIB.Width < w AndAlso DIB.Height < h Then
             If yCentered Then
-               gr.DrawImage(DIB, xp, (yp - tmp3 + (h) * 0.5F - DIB.Height * 0.5F), CSng(DIB.Width), CSng(DIB.Height))
+               gr.DrawImage(img, xp, (yp - tmp3 + (h) * 0.5F - DIB.Height * 0.5F), CSng(DIB.Width), CSng(DIB.Height))
             Else
-               gr.DrawImage(DIB, xp, (yp - tmp3), CSng(DIB.Width), CSng(DIB.Height))
+               gr.DrawImage(img, xp, (yp - tmp3), CSng(DIB.Width), CSng(DIB.Height))
             End If
 
          Else
@@ -418,9 +422,10 @@ Namespace DormeToCad.Objects
                r2 = New RectangleF(xp, (yp - tmp3), Math.Min(w, DIB.Width), Math.Min(h, DIB.Height))
             End If
 
-            gr.DrawImage(DIB, r2, r1, GraphicsUnit.Pixel)
+            gr.DrawImage(img, r2, r1, GraphicsUnit.Pixel)
          End If
 
+         If AlphaPercent <> 100 Then img.Dispose() 'clear image only if alpha channel has been altered
       End Sub
       ''' <summary>
       ''' Debug outline of Rectangle(), converted point by point to pixels and drawn as a
