@@ -111,7 +111,6 @@ Namespace DormeToCad.Objects
          ' 2.5 units at 8 px per unit gives 20 px.
          Dim newsize As Single = System.Math.Abs(BaseYToPix(Font.Size) - BaseYToPix(0))
          Dim printFont As System.Drawing.Font
-         Dim TextBrush As New SolidBrush(TextColor)
          Dim fontSize As Single
          If CAD.PrintPreview Then
             ' Print preview further scales the size by Eye / PrinterScaleUser.
@@ -125,6 +124,7 @@ Namespace DormeToCad.Objects
             If fontSize < 1 OrElse fontSize > 500 Then Exit Sub
             printFont = New System.Drawing.Font(Me.Font.Name, fontSize, Me.Font.Style, System.Drawing.GraphicsUnit.Pixel)
          End If
+         Dim TextBrush As New SolidBrush(TextColor)
 
          Dim gr As Graphics
 
@@ -175,6 +175,7 @@ Namespace DormeToCad.Objects
          If CAD.DebugOn Then DrawPerimeter(gr, True)
          printFont.Dispose()
          TextBrush.Dispose()
+         stringFormat.Dispose()
          If CAD.PrintPreview = False Then gr.Dispose()
 
 
@@ -248,6 +249,8 @@ Namespace DormeToCad.Objects
          p.TextColor = TextColor
          p.Justification = Justification
          p.VAlign = VAlign
+         p.showBorder = showBorder
+         p.BorderWidth = BorderWidth
          p.Visible = Visible
          Return p
 
