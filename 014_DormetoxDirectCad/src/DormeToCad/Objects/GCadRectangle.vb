@@ -176,17 +176,23 @@ Namespace DormeToCad.Objects
             Dim state As GraphicsState = g.Save()
             g.TranslateTransform(x, y, MatrixOrder.Append)
 
-            g.RotateTransform(-90 - Me.Angle)
-            g.DrawRectangle(pn, 0, 0, w, h)
+            If Not PubFun.IsInverted Then
+              g.RotateTransform(-Me.Angle)
+            Else
+              g.RotateTransform(Me.Angle)
+            End If
+            g.DrawRectangle(pn, -dx + 0, -dy + 0, w, h)
             g.Restore(state)
           End If
         Case EnumFill.Bitmap
-          Dim b As New System.Drawing.Bitmap(New System.Drawing.Bitmap(Me.FillTexture))
+          Dim bSrc As New System.Drawing.Bitmap(Me.FillTexture)
+          Dim b As New System.Drawing.Bitmap(bSrc)
+          bSrc.Dispose()
           Dim br As New TextureBrush(b, WrapMode.Tile)
+          Dim bmpClone As System.Drawing.Bitmap = Nothing
 
           'draws a transparency texture
           If Me.Transparency <> 100 Then
-            Dim bmpClone As System.Drawing.Bitmap
 
             bmpClone = DirectCast(b.Clone(), System.Drawing.Bitmap)
             ' Only the alpha row is scaled: a Transparency of 40 multiplies each pixel's alpha by
@@ -204,6 +210,9 @@ Namespace DormeToCad.Objects
             Dim gr As Graphics = Graphics.FromImage(bmpClone)
             gr.Clear(Color.White)
             gr.DrawImage(b, New System.Drawing.Rectangle(0, 0, b.Width, b.Height), 0, 0, b.Width, b.Height, GraphicsUnit.Pixel, attributes)
+            gr.Dispose()
+            attributes.Dispose()
+            br.Dispose()
             br = New TextureBrush(bmpClone)
           End If
           'Zoom Scale texture
@@ -240,6 +249,7 @@ Namespace DormeToCad.Objects
           End If
           br.Dispose()
           b.Dispose()
+          If bmpClone IsNot Nothing Then bmpClone.Dispose()
         Case EnumFill.Color
           ' Transparency runs 0 to 100 and maps to alpha by 2.55: 100 gives 255 (opaque), 50 gives
           ' CInt(127.5) = 128.
@@ -280,7 +290,7 @@ Namespace DormeToCad.Objects
             Dim ScaleY As Single = 1
             If Me.Angle = 0 Then
               g.DrawRectangle(pn, x - dx, y - dy, w, h)
-              g.FillRectangle(brush, x - dx, y - h, w, h)
+              g.FillRectangle(brush, x - dx, y - dy, w, h)
             Else
               Dim state As GraphicsState = g.Save()
               g.TranslateTransform(x, y, MatrixOrder.Append)
@@ -300,7 +310,7 @@ Namespace DormeToCad.Objects
         Case EnumFill.Hatch
           ' A pattern taken from a file is skipped when the file is gone; content-based patterns
           ' are not checked.
-          If Not _hIsContent AndAlso Not File.Exists(_hPName) Then Return
+          If _hIsContent <> 0 OrElse File.Exists(_hPName) Then
 
           ' _hIsContent nonzero means _hPName holds pattern content rather than a file path.
           Using brush As TextureBrush = If(_hIsContent <> 0, HatchPattern.PatternFromHatchContent(_hPName, _hPAngle, _hPLineColor, _hPBackColor, _hPFactor), HatchPattern.PatternFromFile(_hPName, _hPAngle, _hPLineColor, _hPBackColor, _hPFactor))
@@ -327,6 +337,7 @@ Namespace DormeToCad.Objects
               g.Restore(state)
             End If
           End Using
+          End If
       End Select
 
       ' Grips are drawn after the fill so they stay on top.
@@ -582,6 +593,7 @@ lineColor As Color, fillColor As Color, factor As Single)
       ret.FillMode = Me.FillMode
       ret.FillColor = Me.FillColor
       ret.BorderColor = Me.BorderColor
+      ret.BorderStyle = Me.BorderStyle
       ret.FillTexture = Me.FillTexture
       ret.GradientColor1 = Me.GradientColor1
       ret.GradientColor2 = Me.GradientColor2
