@@ -242,6 +242,9 @@ Namespace DormeToCad.Objects
 
                     Next
 
+                    Fnt.Dispose()
+                    If Not CAD.PrintPreview Then Gr.Dispose()
+
 
                 Else
 
