@@ -753,6 +753,7 @@ Partial Public Class GCadPrint
                 dPrint.Print(False, 0, 0)
             End If
             ' The caller keeps the settings object with the choices made here.
+            dSrc.SetAsDefaultCad()
             Dispose()
         Else
             MessageBox.Show("Printer is invalid!")
