@@ -377,13 +377,15 @@ Public Class ObjectsInfo
         col.Add("Riempimento Gradient Verticale")
         col.Add("Riempimento Gradient Orizzontale")
         Dim dir As New DirectoryInfo("C:\\0\\DormeTo\\Retini\\")
-        ' GetFiles throws DirectoryNotFoundException if this folder is absent. Each file becomes a
+        ' If this folder is absent, no "Retino: " entries are listed. Each file becomes a
         ' "Retino: " entry in the list.
-        Dim får() As FileInfo = dir.GetFiles()
+        If dir.Exists Then
+            Dim får() As FileInfo = dir.GetFiles()
 
-        For Each fileinfo In får
-            col.Add("Retino: " & fileinfo.Name)
-        Next
+            For Each fileinfo In får
+                col.Add("Retino: " & fileinfo.Name)
+            Next
+        End If
 
         fillmode = t.FillMode.ToString
 
@@ -420,15 +422,15 @@ Public Class ObjectsInfo
         End Select
 
         idx = SetDropDown(idx, "FillMode", col, fillmode, True) + 1
-        ' BorderColor, BorderWidth and FillColor all go into panel i0. The Left offsets below
-        ' place them side by side on that row.
+        ' BorderColor and BorderWidth go into panel i0. The Left offsets below
+        ' place them side by side on that row; FillColor takes its own row.
         Dim i0 = idx
         idx = SetButtonColor(i0, idx, "BorderColor", t.BorderColor) + 1
         buttons(idx - 1).Left = 120
         idx = SetText2(i0, idx, "BorderWidth", t.BorderWidth) + 1
         labels(idx - 1).Left = 150
         Texts(idx - 1).Left = 250
-        idx = SetButtonColor(i0, idx, "FillColor", t.FillColor) + 1
+        idx = SetButtonColor(idx, idx, "FillColor", t.FillColor) + 1
         idx = SetText(idx, "FillTexture", t.FillTexture, False) + 1
 
         ' Clearing is harmless to the FillMode list, because SetDropDown has already copied the
@@ -635,7 +637,7 @@ Public Class ObjectsInfo
     Private Sub TV1_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TV1.AfterSelect
         ' Category nodes have no Tag, so selecting one only empties the panel.
         If String.IsNullOrWhiteSpace(e.Node.Tag) Then
-            pnlProperties.Controls.Clear()
+            ClearProperties()
             Exit Sub
         End If
 
@@ -643,7 +645,15 @@ Public Class ObjectsInfo
         ' shortened while the form is open.
         Dim idx As Integer = Val(e.Node.Tag)
 
-        pnlProperties.Controls.Clear()
+        ClearProperties()
         LoadProperties(Objects(idx), idx)
+    End Sub
+
+    Private Sub ClearProperties()
+        Dim k As Integer
+        For k = pnlProperties.Controls.Count - 1 To 0 Step -1
+            pnlProperties.Controls(k).Dispose()
+        Next
+        pnlProperties.Controls.Clear()
     End Sub
 End Class
