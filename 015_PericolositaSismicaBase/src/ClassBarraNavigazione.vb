@@ -148,8 +148,9 @@ Public Class ClassBarraNavigazione
         Next
 
         If System.IO.File.Exists(FILE_APP) Then
+            Err.Clear()
             Process.Start(FILE_APP)
-            BarraStato_ExcuteProgramm = 1
+            If Err.Number = 0 Then BarraStato_ExcuteProgramm = 1
         End If
 
     End Function
