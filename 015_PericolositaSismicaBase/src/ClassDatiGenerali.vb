@@ -37,9 +37,11 @@ Imports System.IO
         If bte.Length = 0 Then
             Return Nothing
         End If
-        Dim myImage As Image = Image.FromStream(New MemoryStream(bte))
-        ' The copy detaches the result from the stream, which GDI+ otherwise needs kept open.
-        Dim myBitmap As New Drawing.Bitmap(myImage)
+        Dim myBitmap As Drawing.Bitmap
+        Using ms As New MemoryStream(bte), myImage As Image = Image.FromStream(ms)
+            ' The copy detaches the result from the stream, which GDI+ otherwise needs kept open.
+            myBitmap = New Drawing.Bitmap(myImage)
+        End Using
 
         Return myBitmap
 
