@@ -31,7 +31,7 @@ Imports System.IO
         ' end.
         If File.Exists(nomeFile) Then
             NuovoFile = True
-            Dim Textfile As New StreamReader(nomeFile)
+            Using Textfile As New StreamReader(nomeFile)
             Dim i As Integer = 0
             ' Reads exactly 13 lines, indexes 0 to 12, and ignores any later lines. A shorter file
             ' makes ReadLine return Nothing, and the Replace call then throws.
@@ -42,7 +42,7 @@ Imports System.IO
                 DatiStudioTecnico.Add(Textfile.ReadLine().Replace("\n\r", vbCrLf))
                 i += 1
             End While
-            Textfile.Close()
+            End Using
         Else
             DatiStudioTecnico.Add("Studio Tecnico")
             DatiStudioTecnico.Add("Via Esempio 1")
@@ -199,8 +199,11 @@ Imports System.IO
 
         ' GDI+ needs the source stream for the whole life of an Image built by FromStream. Copying
         ' into a new Bitmap removes that dependence.
-        Dim img As System.Drawing.Image = System.Drawing.Image.FromStream(New System.IO.MemoryStream(bte))
-        Return New System.Drawing.Bitmap(img)
+        Using ms As New System.IO.MemoryStream(bte)
+            Using img As System.Drawing.Image = System.Drawing.Image.FromStream(ms)
+                Return New System.Drawing.Bitmap(img)
+            End Using
+        End Using
 
     End Function
 
