@@ -150,7 +150,7 @@ ErrHand:
 
 
           Call startUpdate(UrlDownload)
-          MDI.Close()
+          If System.IO.File.Exists(Application.StartupPath & "\Upd.exe") Then MDI.Close()
         End If
 
       Else
@@ -173,6 +173,7 @@ ErrHand:
     Try
       Dim request As System.Net.WebRequest = System.Net.WebRequest.Create(URL)
       Dim res As System.Net.WebResponse = request.GetResponse()
+      res.Close()
     Catch ex As Exception
       Return False
     End Try
@@ -215,10 +216,12 @@ ErrHand:
   End Function
   Public Shared Function SenEmail(ByVal mailFrom As String, mailTo As String, mailSubject As String, _
                                   mailBody As String, FileName As String) As Boolean
+    Dim smtp As System.Net.Mail.SmtpClient = Nothing
+    Dim msg As System.Net.Mail.MailMessage = Nothing
     Try
 
-      Dim smtp As New System.Net.Mail.SmtpClient()
-      Dim msg As New System.Net.Mail.MailMessage()
+      smtp = New System.Net.Mail.SmtpClient()
+      msg = New System.Net.Mail.MailMessage()
       smtp.Credentials = New Net.NetworkCredential("sender@mail.example", "YOUR_SMTP_PASSWORD")
       smtp.Port = My.MySettings.Default.SmtpPort
       smtp.Timeout = 60000
@@ -242,6 +245,9 @@ ErrHand:
       Return True
     Catch ex As Exception
 
+    Finally
+      If msg IsNot Nothing Then msg.Dispose()
+      If smtp IsNot Nothing Then smtp.Dispose()
     End Try
     Return False
   End Function
