@@ -80,6 +80,7 @@ Public Class DialogDatiStudioTecnico
             End Select
             img = New System.Drawing.Bitmap(openFileDialog.FileName)
             PictureBox1.Image = img.Clone
+            img.Dispose()
         End If
     End Sub
 
