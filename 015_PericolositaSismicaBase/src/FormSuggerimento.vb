@@ -12,7 +12,7 @@ Public Class FormSuggerimento
         ' The "TIP" value holds the checkbox state saved by the OK button, so True hides the
         ' dialog. When the key is missing, the default "False" makes this return True and the
         ' dialog is shown.
-        Return Not GetSetting(ClassPub.KEY_REG, ClassPub.KEY_SECTION_SETTINGS, "TIP", CStr(False))
+        Return Not CBool(GetSetting(ClassPub.KEY_REG, ClassPub.KEY_SECTION_SETTINGS, "TIP", CStr(False)))
     End Function
 
     Public Property Language() As String
