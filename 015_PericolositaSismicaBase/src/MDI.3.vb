@@ -203,6 +203,7 @@ Partial Public Class MDI
                 Dim _graphics As Graphics = Graphics.FromImage(_img)
                 ' And fill it with a white background.
                 _graphics.Clear(Color.White)
+                _graphics.Dispose()
 
             End If
 
@@ -388,7 +389,7 @@ Partial Public Class MDI
             End With
 
             ' Move the cursor to the end of the text to position the page number there
-            evenPage.Selection.Start = evenPage.Selection.Text.Length
+            evenPage.Selection.Start = _studio.GetStringFooter.Length
 
             ' Center the current paragraph
             evenPage.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
@@ -417,6 +418,7 @@ Partial Public Class MDI
 
         Dim objTXTextControl As TXTextControl.TextControl = cStampa.getTxTextControl()
         Dim _current As Integer
+        Dim _pos As Integer = 0
 
 
         Dim enumPages As TXTextControl.PageCollection.PageEnumerator
@@ -433,15 +435,21 @@ Partial Public Class MDI
 
             ' A page of length 1 holds a single character. Page.Start counts from 1 while Select
             ' counts from 0, so Start - 1 selects that character and it is deleted. After a
-            ' deletion the enumerator is not advanced.
+            ' deletion the pages are read again and the enumerator returns to the same index.
             If page.Length = 1 Then
                 _current = page.Start - 1
                 objTXTextControl.Select(_current, 1)
 
                 objTXTextControl.Selection.Text = ""
 
+                enumPages = objTXTextControl.GetPages().GetEnumerator()
+                For k As Integer = 0 To _pos
+                    enumPages.MoveNext()
+                Next
+
             Else
                 enumPages.MoveNext()
+                _pos += 1
             End If
 
         Next
