@@ -389,9 +389,12 @@ Partial Public Class MDI
         ' ag is stored in g. It is multiplied to m/s² here because CalcoloSs divides by 9.806. The
         ' small gap between the two constants is negligible.
         Const ACC_GRAVITAZIONALE As Single = 9.80665
+        If (_prj.PuntoSismico Is Nothing) Then
+            _prj.CoefficientiSismici.CategoriaSottosuolo = ComboBoxCategoriaSottosuolo.SelectedIndex
+            Exit Sub
+        End If
         With _prj.CoefficientiSismici
-            ' This dereferences PuntoSismico without a check, so a seismic point must already be
-            ' loaded.
+            ' A seismic point is loaded at this stage, so PuntoSismico can be read.
             .SLO_ag = _prj.PuntoSismico.SLO.Ag
             .SLO_F0 = _prj.PuntoSismico.SLO.F0
             .SLO_Tc = _prj.PuntoSismico.SLO.Tc_star
