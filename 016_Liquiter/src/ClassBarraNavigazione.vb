@@ -204,7 +204,11 @@ End Function
         Next
 
         ' Checked again because the file may have been removed since the constructor ran.
-        If System.IO.File.Exists(PathProg) Then Process.Start(PathProg)
+        If System.IO.File.Exists(PathProg) Then
+            Err.Clear()
+            Process.Start(PathProg)
+            If Err.Number = 0 Then BarraStato_ExcuteProgramm = 1
+        End If
 
     End Function
 
