@@ -68,8 +68,8 @@ Public Class ClassCheckVersion
         Else
 
             checkv()
-            ' This path raises Complete without setting IsInizialized. Only CallbackMethod sets
-            ' it.
+            ' This path sets IsInizialized itself, as CallbackMethod does for the worker path.
+            _isInizialized = True
             RaiseEvent Complete(Me, New CheckVersionEventArgs(_aggiornabile, _versioneAggiornamento, _urlDownload, _AggiornamentoScadeIl))
         End If
 
