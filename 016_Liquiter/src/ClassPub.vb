@@ -155,6 +155,7 @@ Public NotInheritable Class ClassPub
             ' GetResponse throws on HTTP error statuses as well as on network failures, so any
             ' exception counts as an unreachable address.
             Dim iResp As WebResponse = iReq.GetResponse()
+            iResp.Close()
         Catch Tex As Exception
             Return False
         End Try
@@ -247,6 +248,7 @@ Public NotInheritable Class ClassPub
         bmpSource.Dispose()
 
         bmpSource = CType(bmpDestination.Clone, Bitmap)
+        bmpDestination.Dispose()
     End Sub
     Public Shared Function ZoomImage(ByVal img As Image, ByVal ZoomValue As Integer) As Image
         'Funzione che ridimensiona i contorni di un'immagine
@@ -276,7 +278,10 @@ Public NotInheritable Class ClassPub
         Disegna.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
 
         'Restituisci l'immagine ridimensionata
-        Return CType(ImmInput.Clone, Bitmap)
+        Dim ImmOutput As Bitmap = CType(ImmInput.Clone, Bitmap)
+        Disegna.Dispose()
+        ImmInput.Dispose()
+        Return ImmOutput
 
     End Function
     Public Shared Sub showSplash(Optional ProductSerial As String = "")
@@ -351,7 +356,12 @@ Public NotInheritable Class ClassPub
             Dim oLen As Integer = BitConverter.ToInt32(raLen, 0)
             mstm.Position = 0
             Dim outputBytes As Byte() = New Byte(oLen - 1) {}
-            astrm.Read(outputBytes, 0, oLen)
+            Dim totalRead As Integer = 0
+            Do While totalRead < oLen
+                Dim nRead As Integer = astrm.Read(outputBytes, totalRead, oLen - totalRead)
+                If nRead = 0 Then Exit Do
+                totalRead += nRead
+            Loop
             astrm.Dispose()
             mstm.Dispose()
             System.IO.File.WriteAllBytes(destFileName, outputBytes)
@@ -484,9 +494,11 @@ Public NotInheritable Class ClassPub
                                     ByVal mailSubject As String, ByVal mailBody As String,
                                     ByVal FileName As String) As Boolean
 
+        Dim client As SmtpClient = Nothing
+        Dim message As MailMessage = Nothing
         Try
-            Dim client As SmtpClient = New SmtpClient
-            Dim message As MailMessage = New MailMessage
+            client = New SmtpClient
+            message = New MailMessage
 
             client.Credentials = New System.Net.NetworkCredential("<SMTP_USERNAME>", "<SMTP_PASSWORD>")
             client.Port = 587
@@ -510,6 +522,9 @@ Public NotInheritable Class ClassPub
             Return True
         Catch ex As Exception
             Return False
+        Finally
+            If message IsNot Nothing Then message.Dispose()
+            If client IsNot Nothing Then client.Dispose()
         End Try
 
     End Function
