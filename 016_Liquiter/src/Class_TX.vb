@@ -63,6 +63,7 @@ Public Class Class_TX
         Dim c As Integer = UBound(M, 2)
         Dim TabID As Integer
         TabID = AddTable(Tx, r, c)
+        If TabID = -1 Then Exit Sub
         Dim table1 As TXTextControl.Table = Tx.Tables.GetItem(TabID)
         Dim row As Integer = 0
         Dim column As Integer = 0
@@ -138,7 +139,7 @@ Public Class Class_TX
         ' as long as Position.
         ReDim pos(13)
         ReDim al(13)
-        For i = 1 To Position.Length - 1
+        For i = 0 To Position.Length - 1
             ' 567 twips make one centimetre, so a tab at 2 cm is stored as 1134.
             pos(i) = Position(i) * 567
             al(i) = Align(i)
@@ -245,7 +246,7 @@ Public Class Class_TX
                 _fileAperto = st
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
