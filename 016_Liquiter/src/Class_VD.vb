@@ -33,6 +33,8 @@ Friend Class Class_VD
             fPdf.Filter = "File di testo (*.pdf)|*.pdf"
             If fPdf.ShowDialog = DialogResult.OK Then
                 PrinterName = fPdf.FileName
+            Else
+                Return
             End If
         End If
         With doc.ActiveLayOut
@@ -93,6 +95,8 @@ Friend Class Class_VD
         If printDlg.PrinterSetup() = DialogResult.OK Then
             Dim PrinterName As String = printDlg.PrinterName
             Dim I = printDlg.GetType()
+        Else
+            Return
         End If
         printDlg.SetUnRegisterDocument(doc)
         Dim document As System.Drawing.Printing.PrintDocument
@@ -131,7 +135,7 @@ Friend Class Class_VD
             file_name = oPict.FileName
             oPict.Dispose()
         End If
-        doc.SaveAs(file_name)
+        If file_name.Length > 0 Then doc.SaveAs(file_name)
 
     End Sub
 
@@ -533,6 +537,8 @@ Friend Class Class_VD
     Public Sub SetStyle(ByRef VDFontName As String, ByRef hFont As Single, ByRef fontcolor As Integer)
 
         m_height = TrasformaPuntiInUser(hFont)
+        m_fontname = VDFontName
+        m_fontcolor = fontcolor
         Dim a = fontcolor
 
     End Sub
@@ -661,6 +667,7 @@ Friend Class Class_VD
         vdText.setDocumentDefaults()
         vdText.TextString = Text
 
+        vdText.Height = Htext
         ' The text is added to LayoutC only long enough to read its box and is then removed, so no
         ' entity remains.
         vdText.InsertionPoint = New VectorDraw.Geometry.gPoint(0, 0)
@@ -759,6 +766,8 @@ Friend Class Class_VD
     ''' </summary>
     Public Function dwCircle(ByRef x As Single, ByRef y As Single, ByRef Radius As Single, ByRef ColC As Integer, ByRef ColI As Integer, Optional ByVal AlphaBlending As Byte = 0) As VectorDraw.Professional.vdFigures.vdCircle
         Dim vdCircle As New VectorDraw.Professional.vdFigures.vdCircle()
+        vdCircle.SetUnRegisterDocument(VD.ActiveDocument)
+        vdCircle.setDocumentDefaults()
         Dim Center As VectorDraw.Geometry.gPoint
         If IsInverted Then
             Center = New VectorDraw.Geometry.gPoint(x, -y)
@@ -778,8 +787,6 @@ Friend Class Class_VD
             vdCircle.HatchProperties.FillColor.SystemColor = Color.FromArgb(ColI)
         End If
 
-        vdCircle.SetUnRegisterDocument(VD.ActiveDocument)
-        vdCircle.setDocumentDefaults()
         LayoutC.Entities.AddItem(vdCircle)
         Center.Dispose()
         Return vdCircle
@@ -1097,7 +1104,7 @@ Friend Class Class_VD
         LayoutC.Entities.AddItem(vdText)
         w = vdText.TextBox.Width
         h = vdText.TextBox.Height
-        doc.ActiveLayOut.Entities.RemoveItem(vdText)
+        LayoutC.Entities.RemoveItem(vdText)
 
         vdText.Dispose()
     End Sub
