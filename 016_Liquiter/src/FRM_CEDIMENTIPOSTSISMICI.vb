@@ -402,7 +402,7 @@ errore:
             u0start(i) = Strato(i).Gammasaturo
         Next
 
-        Accmax = Accelerazionemax * 9.86
+        Accmax = Accelerazionemax * 9.81
 
         ' Step thickness passed to the settlement routine. It must stay equal to the 0.2 used for
         ' the step count and the step depth.
