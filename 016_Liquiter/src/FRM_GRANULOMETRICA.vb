@@ -35,9 +35,9 @@ Friend Class FRM_GRANULOMETRICA
 	End Sub
 	
 	Public Sub Stampa()
-        ' The report panel's position picks the target: a Top of 0 prints the text report, and any
-        ' other value prints the grid from row 1 and column 1.
-        If Pict_Esporta.Top = 0 Then
+        ' The report panel's visibility picks the target: a shown panel prints the text report, and
+        ' a hidden one prints the grid from row 1 and column 1.
+        If Pict_Esporta.Visible = True Then
             TextControlPrint()
         Else
             Flex_PrintSelection(VSFlexGrid1, 1, 1, VSFlexGrid1.Rows.Count - 1, VSFlexGrid1.Cols.Count - 1)
@@ -63,11 +63,11 @@ Friend Class FRM_GRANULOMETRICA
 		' the same 24 g gives 12% retained and 88% passing.
 		If GranulometriePesoTotaleCampione > 0 Then TotalePeso = GranulometriePesoTotaleCampione
 		For i = 0 To UBound(Aperture)
-			If i > 1 Then Peso1 = Pesi(i - 1)
+			If i > 0 Then Peso1 = Pesi(i - 1)
 			If TotalePeso > 0 Then TrattenutoParziale(i) = (Pesi(i) - Peso1) / TotalePeso * 100
 			PesoTrattenuto = PesoTrattenuto + Pesi(i)
 			If TotalePeso > 0 Then TrattenutoCumulativo(i) = 100 * Pesi(i) / TotalePeso
-			PassanteCumulativo(i) = (TotalePeso - Pesi(i)) / TotalePeso * 100
+			If TotalePeso > 0 Then PassanteCumulativo(i) = (TotalePeso - Pesi(i)) / TotalePeso * 100
 		Next i
 		
 		Dim u As Integer = UBound(Aperture)
@@ -92,8 +92,8 @@ Friend Class FRM_GRANULOMETRICA
         ' descending order as in Init. The loop stops at index 1 because each step also reads
         ' sieve i - 1. Only the first hit for each threshold is kept.
         For i = UBound(Aperture) To 1 Step -1
-            If PassanteCumulativo(i) >= 10.0# And D10 = -1 Then D10 = Interpolazione(Aperture(i), PassanteCumulativo(i), Aperture(i - 1), PassanteCumulativo(i - 1), 10.0#)
-            If PassanteCumulativo(i) >= 60.0# And D60 = -1 Then D60 = Interpolazione(Aperture(i), PassanteCumulativo(i), Aperture(i - 1), PassanteCumulativo(i - 1), 60.0#)
+            If PassanteCumulativo(i - 1) >= 10.0# And D10 = -1 Then D10 = Interpolazione(Aperture(i), PassanteCumulativo(i), Aperture(i - 1), PassanteCumulativo(i - 1), 10.0#)
+            If PassanteCumulativo(i - 1) >= 60.0# And D60 = -1 Then D60 = Interpolazione(Aperture(i), PassanteCumulativo(i), Aperture(i - 1), PassanteCumulativo(i - 1), 60.0#)
 		Next
 		
 		Uc = 0
@@ -167,9 +167,10 @@ Friend Class FRM_GRANULOMETRICA
     Public Sub SalvaDati()
         Dim r, c, n As Short
 
+        n = VSFlexGrid1.Rows.Count - 1
         For r = 1 To (VSFlexGrid1.Rows.Count - 1)
-            ' n is set only at the first row whose opening cell is empty; every row after it is
-            ' cleared.
+            ' n starts at the last row and is reset at the first row whose opening cell is empty;
+            ' every row after it is cleared.
             If Len(VSFlexGrid1.Item(r, 1)) = 0 Then
                 n = r - 1
                 Exit For
@@ -297,7 +298,7 @@ Friend Class FRM_GRANULOMETRICA
 		Dim o_Saveas As New SaveFileDialog
 		o_Saveas.FileName = Label1.Text
 		o_Saveas.Filter = My.Application.Info.Title & " (*.doc)|*.doc"
-		o_Saveas.ShowDialog()
+		If o_Saveas.ShowDialog() <> DialogResult.OK Then Exit Sub
 		If Len(o_Saveas.FileName) > 0 Then
 			Call TXTextControl1_Save((o_Saveas.FileName), TXTextControl1)
 		End If
@@ -341,20 +342,22 @@ Friend Class FRM_GRANULOMETRICA
 		
 		Dim lpBuffer As String
 		Dim o_Saveas As New SaveFileDialog
+		Dim formato As System.Drawing.Imaging.ImageFormat = System.Drawing.Imaging.ImageFormat.Bmp
 		
 		If dialog = True Then
 			lpBuffer = Label1.Text & ".bmp"
 			
 			o_Saveas.FileName = lpBuffer
             o_Saveas.Filter = "BMP (*.bmp)|*.bmp|PNG (*.png)|*.png"
-            o_Saveas.ShowDialog()
+            If o_Saveas.ShowDialog() <> DialogResult.OK Then Exit Sub
 			lpBuffer = o_Saveas.FileName
+			If LCase(System.IO.Path.GetExtension(lpBuffer)) = ".png" Then formato = System.Drawing.Imaging.ImageFormat.Png
 			
 		Else
 			lpBuffer = My.Application.Info.DirectoryPath & "\granulometric.bmp"
 		End If
 		If Len(lpBuffer) > 0 Then
-            C1Chart1.SaveImage(lpBuffer, System.Drawing.Imaging.ImageFormat.Bmp)
+            C1Chart1.SaveImage(lpBuffer, formato)
 		End If
 		Exit Sub
 		
@@ -383,10 +386,10 @@ EsportaErr:
 			Case 132 'rimuovibordo
 			Case 133 'selezionaarea
 			Case Command.bold 'grassetto
-                TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
+                TXTextControl1.Selection.Bold = Not TXTextControl1.Selection.Bold
 
             Case Command.Corsivo 'corsivo
-                TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
+                TXTextControl1.Selection.Italic = Not TXTextControl1.Selection.Italic
             Case Command.AllineaSinistra 'allineasinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
 			Case Command.AlliaenaCentro 'allineacentro
@@ -643,6 +646,7 @@ EsportaErr:
         frm.Text = title
         frm.Controls.Add(propertyGrid)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 	Public Sub CommandBars2_Execute()
