@@ -156,9 +156,9 @@ Friend Class FRM_INTERVENTI
             Case 132
             Case 133
             Case Command.bold
-                TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
+                TXTextControl1.Selection.Bold = Not TXTextControl1.Selection.Bold
             Case Command.Corsivo
-                TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
+                TXTextControl1.Selection.Italic = Not TXTextControl1.Selection.Italic
             Case Command.AllineaSinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
             Case Command.AlliaenaCentro
@@ -354,7 +354,7 @@ Friend Class FRM_INTERVENTI
     Private Sub Textindiceporifinale_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Textindiceporifinale.TextChanged
         CalcoloApprossimaInterasseDreni()
         ' Bold marks the spacing as computed, but only after a change to the final ratio.
-        Textinterasse.Font = New Font(Textinterasse.Font, Font.Bold)
+        Textinterasse.Font = New Font(Textinterasse.Font, FontStyle.Bold)
     End Sub
 
     Private Sub Textindiceporiiniziale_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Textindiceporiiniziale.TextChanged
