@@ -13,15 +13,14 @@ Partial Class FRM_LATERALSPREADING
         Tb_Spostamentolaterale.Text = LateralSpreading_Valore
     End Sub
     Public Sub SalvaDati()
-        ' Val reads only a leading number with a dot as the decimal separator, so "0,3" becomes 0
-        ' and an empty box becomes 0.
-        LateralSpreading_Spessore = Val(Tb_Spessore.Text)
-        LateralSpreading_ContenutoMedioFini = Val(Tb_ContenutoMedioFini.Text)
-        LateralSpreading_DimensioneGrani = Val(Tb_DimensioneGrani.Text)
-        LateralSpreading_PendenzaTerreno = Val(Tb_PendenzaTerreno.Text)
-        LateralSpreading_magnitudo = Val(Tb_magnitudo.Text)
-        LateralSpreading_DistanzaEpicentrale = Val(Tb_DistanzaEpicentrale.Text)
-        LateralSpreading_Tb_RapportoHL = Val(Tb_RapportoHL.Text)
+        ' The boxes are read back with ValR, the same way as the displacement box.
+        LateralSpreading_Spessore = ValR(Tb_Spessore.Text)
+        LateralSpreading_ContenutoMedioFini = ValR(Tb_ContenutoMedioFini.Text)
+        LateralSpreading_DimensioneGrani = ValR(Tb_DimensioneGrani.Text)
+        LateralSpreading_PendenzaTerreno = ValR(Tb_PendenzaTerreno.Text)
+        LateralSpreading_magnitudo = ValR(Tb_magnitudo.Text)
+        LateralSpreading_DistanzaEpicentrale = ValR(Tb_DistanzaEpicentrale.Text)
+        LateralSpreading_Tb_RapportoHL = ValR(Tb_RapportoHL.Text)
         LateralSpreading_Valore = ValR(Tb_Spostamentolaterale.Text)
     End Sub
 
@@ -114,9 +113,9 @@ Partial Class FRM_LATERALSPREADING
             Case 133
                 Exit Sub
             Case Command.bold
-                TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
+                TXTextControl1.Selection.Bold = Not TXTextControl1.Selection.Bold
             Case Command.Corsivo
-                TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
+                TXTextControl1.Selection.Italic = Not TXTextControl1.Selection.Italic
             Case Command.AllineaSinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
             Case Command.AlliaenaCentro
