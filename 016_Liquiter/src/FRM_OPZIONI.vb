@@ -43,6 +43,7 @@ Friend Class FRM_OPZIONI
         ComboBoxColonnaStraTigraficaFontSize.Text = OpzioniGrafici_ColonnaStratigraficaFontsize
         ComboBoxTestGraficiFontSize.Text = OpzioniGrafici_TestiFontSize
         CmbEtichetteProfondita.Text = OpzioniGrafici_EtichetteProfondita
+        ComboBoxEtichetteValori.SelectedIndex = OpzioniGrafici_EtichetteValori
 
         If ColoreIntestazione1 = 0 Then ColoreIntestazione1 = RGB(219, 229, 241)
         ' The check globals hold CheckState numbers: 0 for unchecked, 1 for checked and 2 for
@@ -315,7 +316,7 @@ L0:
                     WriteLine(iFree, OpzioniGraficiDatiSocieta(j))
                 Next
 
-                WriteLine(1, OpzioniGrafici_FieldFontSize, OpzioniGrafici_FieldFontColor)
+                WriteLine(iFree, OpzioniGrafici_FieldFontSize, OpzioniGrafici_FieldFontColor)
                 For j = 1 To 4
                     WriteLine(iFree, OpzioniGrafici_FieldText(j))
                 Next
@@ -344,8 +345,8 @@ L0:
                     Input(iFree, OpzioniGraficiDatiSocieta(j))
                 Next
 
-                Input(1, OpzioniGrafici_FieldFontSize)
-                Input(1, OpzioniGrafici_FieldFontColor)
+                Input(iFree, OpzioniGrafici_FieldFontSize)
+                Input(iFree, OpzioniGrafici_FieldFontColor)
                 For j = 1 To 4
                     Input(iFree, OpzioniGrafici_FieldText(j))
                 Next
