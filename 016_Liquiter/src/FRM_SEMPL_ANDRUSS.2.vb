@@ -571,7 +571,7 @@ ByVal e As EventArgs)
     Public Sub Esporta()
 
 
-        ' Any error jumps to the handler and is ignored.
+        ' Any error jumps to the handler, which shows its description.
         On Error GoTo CANCEL_Renamed
         If Pict_Esporta.Visible Then ' txcontrol
             TextControlSalva()
@@ -593,6 +593,7 @@ ByVal e As EventArgs)
 CANCEL_Renamed:
         If Err.Number = 2 Then
         Else
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         End If
     End Sub
 
