@@ -58,9 +58,9 @@ Partial Friend Class FRM_SEMPL_BOULANGER_N160
         On Error Resume Next
         Dim n As Short
 
-        ' Grows the grid only when it has fewer rows than layers. Row 0 is the header, so layer n
+        ' Grows the grid only when it lacks a row for every layer. Row 0 is the header, so layer n
         ' sits on row n.
-        If NstratiGenerale > gr2.Rows.Count Then gr2.Rows.Count = NstratiGenerale + 1
+        If NstratiGenerale >= gr2.Rows.Count Then gr2.Rows.Count = NstratiGenerale + 1
         For n = 1 To NstratiGenerale
             gr2(n, 0) = n & "-" & Trim(Strato(n).Descrizione) & " (" & Strato(n).Qi & "-" & Strato(n).Qf & ")"
             gr2(n, 1) = Strato12(n).Frazionefine
@@ -317,7 +317,7 @@ Partial Friend Class FRM_SEMPL_BOULANGER_N160
             CmDialog1Save.Title = "Save As"
             CmDialog1Save.OverwritePrompt = True
             CmDialog1Open.ShowReadOnly = False
-            CmDialog1Save.ShowDialog()
+            If CmDialog1Save.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             CmDialog1Open.FileName = CmDialog1Save.FileName
             Flex_salvaE(gr3, CmDialog1Open.FileName)
         End If
@@ -326,6 +326,7 @@ L0:
         If Err.Number = 2 Then ' User hit Cancel button
             Exit Sub
         Else
+            MsgBox(Err.Description)
             Exit Sub
         End If
     End Sub
@@ -374,7 +375,7 @@ L0:
     End Sub
     Public Sub GraficoSalva()
         On Error Resume Next
-        Dim dlg2 As New OpenFileDialog
+        Dim dlg2 As New SaveFileDialog
         With dlg2
             .Filter = "Bitmap (*.BMP)|*.bmp"
 
@@ -637,6 +638,7 @@ L0:
 
         Dim Magn4 As Object = ValR(LabelMSF.Text)
         S = Lr(146, "Correzione per la magnitudo") & "" & "(MSF)" & vbTab & Magn4 & vbCrLf
+        StampaF(TXTextControl1, S, False, False, 0, 0)
         StampaF(TXTextControl1, ControlChars.CrLf, False, False, 0, 0)
 
         k = Flex_Table_TextControl(gr3, TXTextControl1, ColoreIntestazione1, ReportOpzioniStampaTabelleBordi)
@@ -687,9 +689,9 @@ L0:
             Case Is = stampa_Anteprima
             Case Is = stampa_pagina_setup
             Case Is = stampa_grassetto
-                TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
+                TXTextControl1.Selection.Bold = Not TXTextControl1.Selection.Bold
             Case Is = stampa_corsivo
-                TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
+                TXTextControl1.Selection.Italic = Not TXTextControl1.Selection.Italic
 
             Case Is = stampa_allineasinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = 1
