@@ -108,10 +108,10 @@ Friend Class FRM_SEMPL_EC8SPT
     Function SISMICA_CARICADATI()
         Dim i As Short
         Dim w As Single
-        Dim NDati As Short = 0
+        Dim NDati As Short = gr13.Rows.Count - 1
         With gr13
             ' NDati counts the rows before the first row whose depth column is zero. If every row
-            ' has a depth, no zero row exists and NDati stays 0, so nothing is passed.
+            ' has a depth, no zero row exists and all rows are passed.
             For i = 1 To .Rows.Count - 1
                 If ValR(CStr(gr13(i, 1))) = 0 Then
                     NDati = i - 1
@@ -305,8 +305,8 @@ Friend Class FRM_SEMPL_EC8SPT
     End Sub
 
     Function Format1(ByRef v1, ByRef f1) As String
-        ' A zero value is shown as "--". Any other value gets three decimals.
-        Format1 = IIf(v1 <> 0, VB6_Format(v1, "0.000"), "--")
+        ' A zero value is shown as "--". Any other value uses the format f1.
+        Format1 = IIf(v1 <> 0, VB6_Format(v1, f1), "--")
     End Function
 #End Region
 #Region "GRAFICO"
@@ -382,7 +382,8 @@ Friend Class FRM_SEMPL_EC8SPT
         End Select
     End Sub
     Sub Esporta()
-        ' Any error, including one from the dialog or the save, ends the method without a message.
+        ' Any error, including one from the dialog or the save, ends the method with a message, unless
+        ' the user cancelled (error 2).
         On Error GoTo 1
         If Pict_Esporta.Visible = True Then
             TextControlSalva()
@@ -394,8 +395,7 @@ Friend Class FRM_SEMPL_EC8SPT
                 With FileToOpen
                     .FileName = Label1.Text
                     .Filter = "File txt (*.txt)|*.txt"
-                    .ShowDialog()
-                    If .FileName.Length > 0 Then
+                    If .ShowDialog() = DialogResult.OK AndAlso .FileName.Length > 0 Then
                         Flex_salvaE(gr13, (.FileName))
                     End If
                 End With
@@ -405,6 +405,7 @@ Friend Class FRM_SEMPL_EC8SPT
 1:
         If Err.Number = 2 Then
         Else
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         End If
 
     End Sub
@@ -787,7 +788,7 @@ Friend Class FRM_SEMPL_EC8SPT
         Dim i As Short
         Dim indice As Short
         For i = 1 To grx.Rows.Count - 1
-            ' Same rule as SISMICA_CARICADATI: if the grid has no zero-depth row, the result is 0.
+            ' Unlike SISMICA_CARICADATI, if the grid has no zero-depth row, the result is 0.
             If ValR(CStr(grx.Item(i, 1))) = 0 Then
                 indice = i - 1
                 Exit For
