@@ -375,7 +375,7 @@ Friend Class FRM_SEMPL_FINN
     End Sub
 
     Public Sub Esporta()
-        ' Any error jumps to L0 and the export ends without a message.
+        ' Any error jumps to L0 and the export ends with a message, unless the user cancelled.
         On Error GoTo L0
 
         If (Pict_Esporta.Visible = True) Then
@@ -399,6 +399,7 @@ Friend Class FRM_SEMPL_FINN
 L0:
 
         If Err.Number = 2 Then Return 'utente ha premuto annulla
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     Public Sub Stampa()
