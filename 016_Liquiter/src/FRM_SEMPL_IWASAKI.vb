@@ -345,9 +345,9 @@ Partial Friend Class FRM_SEMPL_IWASAKI
             Case 133
 
             Case Command.bold  'grassetto
-                TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
+                TXTextControl1.Selection.Bold = Not TXTextControl1.Selection.Bold
             Case Command.Corsivo  'corsivo
-                TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
+                TXTextControl1.Selection.Italic = Not TXTextControl1.Selection.Italic
             Case Command.AllineaSinistra  'allinea a sinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
             Case Command.AlliaenaCentro  'allinea a destra
@@ -408,7 +408,8 @@ err1:
         If Err.Number = 2 Then
             Exit Sub
         Else
-            'botton annullo
+            'errore di salvataggio
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         End If
     End Sub
 
@@ -717,7 +718,7 @@ err1:
         Manage_TabTx(TXTextControl1, T)
         MSFa = ValR(LabelMSFa.Text)
         L = Lr(146, "Correzione per la magnitudo") & " (MSF)" & vbTab & MSFa & vbCrLf
-        StampaF(TXTextControl1, vbCrLf, False, False, 0, 0)
+        StampaF(TXTextControl1, L, False, False, 0, 0)
 
 
         nc = Flex_Table_TextControl(gr5, TXTextControl1, Module_Report.ColoreIntestazione1, Module_Report.ReportOpzioniStampaTabelleBordi)
