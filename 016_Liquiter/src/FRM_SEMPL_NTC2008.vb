@@ -83,7 +83,7 @@ Friend Class FRM_SEMPL_NTC2008
         kk = NstratiGenerale + 1  ' aggiunge intestazione (linea)
         gr18.Rows.Count = kk
 
-        For j As Integer = 1 To UBound(Strato) ' ubound = massimo strati
+        For j As Integer = 1 To NstratiGenerale ' strati correnti
             as3 = "(" + CStr(j) + ") - " + Strato(j).Descrizione
             gr18.Item(j, 0) = as3
         Next
@@ -206,8 +206,8 @@ Friend Class FRM_SEMPL_NTC2008
 #End Region
 
     Public Sub Calcolo()
-        ' Errors do not stop the calculation: a failing statement is skipped and the following
-        ' ones run with whatever values are already set.
+        ' Errors do not stop the calculation: a failing statement is skipped, and a depth row
+        ' whose computation fails is left without results.
         On Error Resume Next
 
         Dim i As Short
@@ -228,7 +228,7 @@ Friend Class FRM_SEMPL_NTC2008
         Dim iStrato As Short
         Dim PressTot(), PressEff(), Gamma() As Single
 
-        gr19.Item(i, 0) = ""
+        gr19.Item(0, 0) = VERIFICA_RES
         LabelCe1.Text = ""
         LabelCb1.Text = ""
         LabelMSF4.Text = ""
@@ -303,6 +303,7 @@ Friend Class FRM_SEMPL_NTC2008
             LabelMSF4.Text = VB6_Format(Msf1, "0.00", "")
 
             For i = 1 To Rtot
+                Err.Clear()
 
                 ' Row i lies i × 0.2 m below the water table, so row 1 is already 0.2 m down. With
                 ' the water table at 1.5 m, row 3 is at 2.10 m.
@@ -319,6 +320,7 @@ Friend Class FRM_SEMPL_NTC2008
                 Profonditab = ValR(gr19.Item(i, 1)) ' Trovo limite inferiore
                 GSPressure.CalcPress(DatiGenerali_FondazionePoisson, Gamma, PressTot, PressEff, NstratiGenerale, Profonditab, 0, Profonditafaldagenerale, Pressionetotale, Pressioneeffettiva, 0)
 
+                If Err.Number <> 0 Then Continue For
                 gr19.Item(i, 2) = VB6_Format(Pressionetotale, "0.000", "")
                 gr19.Item(i, 3) = VB6_Format(Pressioneeffettiva, "0.000", "")
 
@@ -343,6 +345,7 @@ Friend Class FRM_SEMPL_NTC2008
                     End Select
 
                     GSMethodNSPT.NTC_N160(FattoreSicurezzaNormativa, Accelerazionemax, Campionatorenonstandard, Pressionetotale, Pressioneeffettiva, Strato9(kk).Frazionelimosa, Strato9(kk).Frazioneargillosa, Strato(kk).Numerocolpi, Profonditastrato, Accelerazionemax, er1, Strato9(kk).IP, Magnitudo1, tipo1, CShort(Diametroforo), Campionatorestandard, Coefficienteriduttivo, CoefficienteAste, CE, CB, coefficientespt, Ksigma, NameRoutine, Resistenza, SforzoTaglio, PR, tau2, N160, Msf1, PotenzialeLiquefazione)
+                    If Err.Number <> 0 Then Continue For
                     none1 = ""
                     Resource_Bind(NameRoutine, none1)
 
@@ -451,10 +454,10 @@ Friend Class FRM_SEMPL_NTC2008
             Case 133 'figura nel cursore
 
             Case Command.bold 'setgrassetto
-                TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
+                TXTextControl1.Selection.Bold = Not TXTextControl1.Selection.Bold
 
             Case Command.Corsivo 'setcorsivo
-                TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
+                TXTextControl1.Selection.Italic = Not TXTextControl1.Selection.Italic
 
             Case Command.AllineaSinistra 'Giustifica
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Justify
@@ -527,7 +530,7 @@ Friend Class FRM_SEMPL_NTC2008
             ' The default file name comes from Label1's text.
             CmDialog1.FileName = Label1.Text
             CmDialog1.Filter = "File txt (*.txt)|*.txt"
-            CmDialog1.ShowDialog()
+            If CmDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Flex_salvaE(gr19, (CmDialog1.FileName))
 
         End If
@@ -537,6 +540,7 @@ ERR_CMD1_Click:
         If Err().Number = 2 Then
             'rem -------  non fare niente   x  chiudere senza errori
         Else
+            MsgBox(Err().Description, MsgBoxStyle.Exclamation)
         End If
 
     End Sub
@@ -621,8 +625,9 @@ ERR_CMD1_Click:
 
             .Filter = "Bitmap (*.BMP)|*.bmp"
 
-            ' No dialog is shown here: the file name is whatever CmDialog1 last held, and an empty
-            ' name exits without exporting.
+            ' The save dialog asks for the file name; cancelling or an empty name exits without
+            ' exporting.
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
             Application.DoEvents()
 
             If Len(.FileName) = 0 Then
@@ -1130,6 +1135,8 @@ ERR_CMD1_Click:
         StampaF(TXTextControl1, vbCrLf, False, False, 0, 0)
 
         StampaF(TXTextControl1, (Label48.Text), False, False, 0, 0) 'Nome metodo in dettaglio
+
+        Me.Cursor = Cursors.Default
 
     End Sub
 
