@@ -75,9 +75,9 @@ Partial Friend Class FRM_SEMPL_SEED
         End If
         If Diametroforo <= 0 Then Diametroforo = 100
         TextDiametroforo.Text = CStr(Diametroforo)
-        ' The grid grows only when there are more layers than rows. The header row takes the extra
-        ' row.
-        If NstratiGenerale > gr2.Rows.Count Then gr2.Rows.Count = NstratiGenerale + 1
+        ' The grid grows only when there are at least as many layers as rows. The header row takes
+        ' the extra row.
+        If NstratiGenerale >= gr2.Rows.Count Then gr2.Rows.Count = NstratiGenerale + 1
         For I = 1 To NstratiGenerale
             gr2(I, 0) = I & "-" & Strato(I).Descrizione
             ' The displayed fine fraction is capped at 35, and SalvaDati and Calcolo read back the
@@ -411,13 +411,14 @@ etichettaseed:
             mySaveFileDialog.Filter = "File txt (*.txt)|*.txt"
             mySaveFileDialog.Title = "Save As"
             mySaveFileDialog.OverwritePrompt = True
-            mySaveFileDialog.ShowDialog()
+            If mySaveFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
             Flex_salvaE(gr3, mySaveFileDialog.FileName)
         End If
         Exit Sub
 errori:
         If Err.Number = 2 Then
         Else
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation)
         End If
     End Sub
 
