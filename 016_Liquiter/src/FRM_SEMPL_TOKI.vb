@@ -100,7 +100,7 @@ Partial Friend Class FRM_SEMPL_TOKI
     Public Sub LoadDati()
 
         If NstratiGenerale > 0 Then
-            If gr6.Rows.Count < NstratiGenerale Then gr6.Rows.Count = NstratiGenerale
+            If gr6.Rows.Count < NstratiGenerale + 1 Then gr6.Rows.Count = NstratiGenerale + 1
 
             For r1 As Short = 1 To NstratiGenerale
                 gr6(r1, 0) = CStr(r1) & "-" & Strato(r1).Descrizione
@@ -378,9 +378,9 @@ GoOut:
             Case 132
             Case 133
             Case Command.bold
-                TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
+                TXTextControl1.Selection.Bold = Not TXTextControl1.Selection.Bold
             Case Command.Corsivo
-                TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
+                TXTextControl1.Selection.Italic = Not TXTextControl1.Selection.Italic
             Case Command.AllineaSinistra
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
             Case Command.AlliaenaCentro
@@ -448,7 +448,7 @@ GoOut:
             CmDialog1Save.OverwritePrompt = True
             CmDialog1Open.ShowReadOnly = False
 
-            CmDialog1Save.ShowDialog()
+            If CmDialog1Save.ShowDialog() <> DialogResult.OK Then Exit Sub
             CmDialog1Open.FileName = CmDialog1Save.FileName
 
             Flex_salvaE(gr7, CmDialog1Open.FileName)
