@@ -51,8 +51,8 @@ Friend Class FRM_SISMICA
     Private Sub PusCreaFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PusCreaFile.Click
 
         Dim i As Integer
-        ' If a step fails, it is skipped and the next line still runs.
-        On Error Resume Next
+        ' If a step fails, the file is closed and the user is told.
+        On Error GoTo ErrCreaFile
 
 
         CommonDialog1Save.FileName = "LIQUEFAZIONE (F1_GEO_LIQ)"
@@ -87,6 +87,11 @@ Friend Class FRM_SISMICA
         Next
 
         FileClose(1)
+        Exit Sub
+
+ErrCreaFile:
+        MsgBox("Impossibile scrivere il file: " & Err.Description, MsgBoxStyle.Exclamation)
+        FileClose(1)
 
     End Sub
     Sub Validazione(ByRef r As Integer)
@@ -113,7 +118,7 @@ Friend Class FRM_SISMICA
         If rt3 < 0 Or rt3 > 10000 Then kk = kk & "Tensione verticale efficace totale campo (0-10000 kPa)" & vbCrLf
         If rt4 < 0 Or rt4 > 10000 Then kk = kk & "Tensione tangenziale media(0-10000 kPa)" & vbCrLf
 
-        If rt5 < 0 Or rt5 > 10 Then kk = kk & "Sollecitazione adimensionalizzata di liquefazione(0-1)" & vbCrLf
+        If rt5 < 0 Or rt5 > 1 Then kk = kk & "Sollecitazione adimensionalizzata di liquefazione(0-1)" & vbCrLf
         If rt6 < 0 Or rt6 > 10.1 Then kk = kk & "Resistenza adimensionalizzata alla liquefazione(0-10)" & vbCrLf
         If rt7 < 0 Or rt7 > 10 Then kk = kk & "Fattore di sicurezza alla liquefazione(0-10)" & vbCrLf
 
