@@ -250,7 +250,9 @@ Friend Class FRM_STRATIGRAFIA
             gr1(i, 11) = Strato(i).VelocitaVs
 
             If FileExists(Strato(i).PathTexture) <> 0 Then
-                gr1.SetCellImage(i, 13, Image.FromFile(Strato(i).PathTexture))
+                Using img As System.Drawing.Image = System.Drawing.Image.FromFile(Strato(i).PathTexture)
+                    gr1.SetCellImage(i, 13, New Bitmap(img))
+                End Using
                 gr1(i, 14) = Strato(i).PathTexture
             End If
 
@@ -342,6 +344,8 @@ ErrHand:
                         Case 2
                             Call Open_File_D_Qc_Fs_U2_FrE(percorso, gr1, descrizione)
                     End Select
+                Else
+                    Exit Sub
                 End If
             Else
                 Select Case dlg.FilterIndex
@@ -556,7 +560,7 @@ ErrHand:
 			dlgSalvaImmagine.FileName = Label1.Text
 
 			dlgSalvaImmagine.Filter = My.Application.Info.Title & " (*.doc)|*.doc"
-			dlgSalvaImmagine.ShowDialog()
+			If dlgSalvaImmagine.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 			dlgSalvaImmagine.FileName = dlgSalvaImmagine.FileName
 			If dlgSalvaImmagine.FileName.Length > 0 Then
                 TXTextControl1_Save(dlgSalvaImmagine.FileName, TXTextControl1)
@@ -773,7 +777,7 @@ ErrHand:
             If Qf > 0 Then
                 If Qf > Qi Then
                     gr1(riga, 0) = riga
-                    gr1(riga + 1, 3) = Qf
+                    If riga + 1 < gr1.Rows.Count Then gr1(riga + 1, 3) = Qf
                 Else
                     MsgBox(Lr(516, "Errore in assegnazione quote"), MsgBoxStyle.Information) 'errore in assegnazione quote
                 End If
