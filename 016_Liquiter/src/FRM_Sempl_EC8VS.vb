@@ -96,14 +96,14 @@ Friend Class FRM_SEMPL_EC8VS
     End Sub
     ''' <summary>
     ''' Passes the result rows to FRM_SISMICA. The row count is the row before the first zero depth,
-    ''' and it stays 0 if no such row exists. Column 4 is column 8 times column 3; for example, 0.25
+    ''' and it is the last grid row if no such row exists. Column 4 is column 8 times column 3; for example, 0.25
     ''' × 80.000 gives 20.00. The function always returns True.
     ''' </summary>
     Function SISMICA_CARICADATI()
         Dim K, a18 As Short
         Dim Sismica_TipoSuoloC As Single
         Dim m(,) As String
-        a18 = 0
+        a18 = gr17.Rows.Count - 1
         With gr17
             For K = 1 To .Rows.Count - 1
                 If ValR(gr17(K, 1)) = 0 Then
@@ -296,9 +296,9 @@ Friend Class FRM_SEMPL_EC8VS
             Case ControlType.IncollaClick : Incolla()
             Case ControlType.AnnullaNewClick
             Case ControlType.InserisciNewClick
-            ' The toggle follows the control's base font, not the current state of the selection.
-            Case ControlType.Grassetto : Me.TXTextControl1.Selection.Bold = Not Me.TXTextControl1.Font.Bold
-            Case ControlType.Corsivo : Me.TXTextControl1.Selection.Italic = Not Me.TXTextControl1.Font.Italic
+            ' The toggle follows the current state of the selection.
+            Case ControlType.Grassetto : Me.TXTextControl1.Selection.Bold = Not Me.TXTextControl1.Selection.Bold
+            Case ControlType.Corsivo : Me.TXTextControl1.Selection.Italic = Not Me.TXTextControl1.Selection.Italic
             Case ControlType.Allinea_Sinistra : Me.TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
             Case ControlType.Allinea_destra : Me.TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
             Case ControlType.Allinea_Centro : Me.TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
@@ -325,7 +325,7 @@ Friend Class FRM_SEMPL_EC8VS
 
     ''' <summary>
     ''' The visible panel picks the target: report to TX save, chart to image, otherwise the result
-    ''' grid to a text file. Any error ends the export without a message.
+    ''' grid to a text file. Any error ends the export; errors other than number 2 are shown.
     ''' </summary>
     Sub Esporta()
         On Error GoTo err_
@@ -352,6 +352,7 @@ err_:
         If Err.Number = 2 Then
             Exit Sub
         Else
+            MsgBox(Err.Description)
         End If
     End Sub
     Sub Stampa()
@@ -406,6 +407,7 @@ err_:
             If Len(.FileName) = 0 Then Exit Sub
             If Err.Number <> 0 Then Exit Sub
             canvasVD.ExportImage(.FileName)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
         End With
     End Sub
     Sub graficoCopia()
@@ -679,7 +681,7 @@ err_:
 
     End Sub
     ''' <summary>
-    ''' Uses the same end-of-data rule as SISMICA_CARICADATI: the count is the row before the first
+    ''' End-of-data rule: the count is the row before the first
     ''' zero in column 1, or 0 when no zero is found.
     ''' </summary>
     Function Numero_Righe_TotaliE(ByRef grx As C1.Win.C1FlexGrid.C1FlexGrid) As Short
