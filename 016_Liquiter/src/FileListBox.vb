@@ -20,25 +20,27 @@ Public Class FileListBox
     Private Sub UpdateList()
         ' Check if the directory exists
         If Not System.IO.Directory.Exists(m_path) Then
-            ' When the folder is missing the old items stay as they are, while Refresh empties the
-            ' list in that case.
+            ' When the folder is missing the list is emptied, as Refresh does in that case.
+            Me.Items.Clear()
             Exit Sub
         End If
 
         ' Clear the list
         Me.BeginUpdate()
-        Me.Items.Clear()
+        Try
+            Me.Items.Clear()
 
-        ' Get the files in the directory
-        Dim file As String
-        ' GetFiles looks only in the top folder and returns no subfolders.
-        For Each file In System.IO.Directory.GetFiles(m_path, m_filter)
-            ' Only add the filename, not the path, to the list
-            Me.Items.Add(System.IO.Path.GetFileName(file))
-        Next
-
-        ' Finished loading
-        Me.EndUpdate()
+            ' Get the files in the directory
+            Dim file As String
+            ' GetFiles looks only in the top folder and returns no subfolders.
+            For Each file In System.IO.Directory.GetFiles(m_path, m_filter)
+                ' Only add the filename, not the path, to the list
+                Me.Items.Add(System.IO.Path.GetFileName(file))
+            Next
+        Finally
+            ' Finished loading
+            Me.EndUpdate()
+        End Try
     End Sub
 
     ' Set the path
@@ -89,14 +91,16 @@ Public Class FileListBox
         End If
 
         ' Get the files in the directory
-        Dim file As String
-        For Each file In System.IO.Directory.GetFiles(m_path, m_filter)
-            ' Only add the filename, not the path to the list
-            Me.Items.Add(System.IO.Path.GetFileName(file))
-        Next
-
-        ' Finished loading
-        Me.EndUpdate()
+        Try
+            Dim file As String
+            For Each file In System.IO.Directory.GetFiles(m_path, m_filter)
+                ' Only add the filename, not the path to the list
+                Me.Items.Add(System.IO.Path.GetFileName(file))
+            Next
+        Finally
+            ' Finished loading
+            Me.EndUpdate()
+        End Try
     End Sub
 
 End Class
