@@ -88,7 +88,7 @@ Module Module_BarraStatoTexInfo
         ' trailing "?", or a single letter sent as Ctrl+letter, so "S" sends "^s".
         If FB = "" Then Exit Function
         If Left(FB, 3) = "WWW" Then
-            System.Diagnostics.Process.Start("")
+            System.Diagnostics.Process.Start("http://" & FB)
         ElseIf Right(FB, 1) = "?" Then
             Help.ShowHelp(Nothing, ClassPub.HelpFile, HelpNavigator.Index, "")
         ElseIf Len(FB) = 1 Then
@@ -121,6 +121,7 @@ Module Module_BarraStatoTexInfo
         ElseIf InStr(FB, "dormeto p") Then
             RETURN_STRING = "dormeto ps"
         ElseIf InStr(FB, "tri") Then
+            RETURN_STRING = "TRISPACE"
         ElseIf InStr(FB, "load") Then
             RETURN_STRING = "LOADCAP"
         ElseIf InStr(FB, "md") Then
