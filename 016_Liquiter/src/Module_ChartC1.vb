@@ -29,11 +29,10 @@ Module Module_ChartC1
         series1.Y.CopyDataIn(y)
 
         Dim min, max As Double
-        ' These are sentinels: a Y value only moves min if it is below 1000, and only moves max if
-        ' it is above -1000. If every Y is zero, both sentinels survive and the axis Min and Max
-        ' assignments below are skipped.
-        min = 1000
-        max = -1000
+        ' These are sentinels: any nonzero Y value moves min and max. If every Y is zero, both
+        ' sentinels survive and the axis Min and Max assignments below are skipped.
+        min = Double.MaxValue
+        max = Double.MinValue
         Dim val As Double = 0
         If extremeresearchy Then
             'definisce massimo e minimo escludendo i valori zero
@@ -67,8 +66,8 @@ Module Module_ChartC1
 
         If extremeresearchy Then
             P.ChartArea.AxisY.AutoMin = False
-            If min <> 1000 Then P.ChartArea.AxisY.Min = min
-            If max <> -1000 Then P.ChartArea.AxisY.Max = max
+            If min <> Double.MaxValue Then P.ChartArea.AxisY.Min = min
+            If max <> Double.MinValue Then P.ChartArea.AxisY.Max = max
         End If
 
         P.ToolTip.Enabled = True
@@ -143,6 +142,7 @@ Module Module_ChartC1
         If dlg.ShowDialog() = DialogResult.OK Then
             c1Chart1.SaveImage(dlg.FileName, getImageFormatFromDlg(dlg.FilterIndex))
         End If
+        dlg.Dispose()
     End Sub
     Public Function getRect() As Rectangle
         Dim printSize As New Rectangle
