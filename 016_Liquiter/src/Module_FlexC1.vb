@@ -56,13 +56,13 @@ Module Module_FlexC1
             For nc = 0 To iColFin
                 r = Fg.GetCellRange(nriga, nc, nriga, nc)
                 ' Checkbox cells are exported as yes/no. Other cells export their displayed text,
-                ' with CRLF turned into a space so each cell stays on one line.
+                ' with CRLF or a lone LF turned into a space so each cell stays on one line.
                 If r.Checkbox = CheckEnum.Checked Then
                     m(jrip, nc) = "yes"
                 ElseIf r.Checkbox = CheckEnum.Unchecked Then
                     m(jrip, nc) = "no"
                 Else
-                    m(jrip, nc) = r.DataDisplay.Replace(Chr(13) & Chr(10), " ").Replace(Chr(13) & Chr(10), " ")
+                    m(jrip, nc) = r.DataDisplay.Replace(Chr(13) & Chr(10), " ").Replace(Chr(10), " ")
                 End If
 
             Next
@@ -217,6 +217,8 @@ Module Module_FlexC1
         Gr.Styles.EmptyArea.BackColor = System.Drawing.Color.FromArgb(CType(156, Byte), CType(189, Byte), CType(232, Byte))
     End Sub
 
+    Private ReadOnly RetinoTag As New Object()
+
     Public Sub Flex_Set_RetinoColore(ByRef FG As C1.Win.C1FlexGrid.C1FlexGrid, ByVal r As Integer, ByVal c As Integer, ByVal Col As System.Drawing.Color, Optional texture As String = "")
         Dim Style As CellStyle
 
@@ -231,9 +233,16 @@ Module Module_FlexC1
             Style.BackColor = Col
             FG.SetCellStyle(r, c, Style)
         Else
+            Dim vecchia As System.Drawing.Image = FG.GetCellImage(r, c)
             FG.SetCellImage(r, c, Nothing)
-            ' A Bitmap built from a path keeps that file locked for as long as the image is alive.
-            FG.SetCellImage(r, c, New Bitmap(texture))
+            If vecchia IsNot Nothing AndAlso vecchia.Tag Is RetinoTag Then vecchia.Dispose()
+            ' The image is copied from the file, so the file is not kept locked.
+            Dim bmp As Bitmap
+            Using src As New Bitmap(texture)
+                bmp = New Bitmap(src)
+            End Using
+            bmp.Tag = RetinoTag
+            FG.SetCellImage(r, c, bmp)
             Style.BackColor = Col
             FG.SetCellStyle(r, c, Style)
         End If
@@ -278,7 +287,7 @@ Module Module_FlexC1
     End Sub
 
     Public Sub Flex_AssegnaColore(ByRef FG As C1.Win.C1FlexGrid.C1FlexGrid, ByVal r As Integer, ByVal c As Integer, ByVal col As System.Drawing.Color)
-        Dim Style As CellStyle = FG.Styles.Add(r.ToString)
+        Dim Style As CellStyle = FG.Styles.Add(r.ToString & " " & c.ToString)
         Style.BackColor = col
         FG.SetCellStyle(r, c, Style)
     End Sub
