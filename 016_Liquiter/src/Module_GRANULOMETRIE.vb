@@ -41,7 +41,7 @@ Module Module_GRANULOMETRIE
         fuso_2_inf(8, 0) = 9 : fuso_2_inf(8, 1) = 15 : fuso_2_inf(8, 2) = 57
         fuso_2_inf(9, 0) = 10 : fuso_2_inf(9, 1) = 21.09 : fuso_2_inf(9, 2) = 67
         fuso_2_inf(10, 0) = 11 : fuso_2_inf(10, 1) = 75 : fuso_2_inf(10, 2) = 95
-        fuso_2_inf(11, 0) = 11 : fuso_2_inf(11, 0) = 16
+        fuso_2_inf(11, 0) = 11 : fuso_2_inf(11, 1) = 16
 
         ' The lower and upper bands need not have the same number of rows, since each one is
         ' plotted as its own series.
@@ -56,7 +56,7 @@ Module Module_GRANULOMETRIE
         fuso_2_sup(7, 0) = 8 : fuso_2_sup(7, 1) = 30 : fuso_2_sup(7, 2) = 90
         fuso_2_sup(8, 0) = 9 : fuso_2_sup(8, 1) = 57 : fuso_2_sup(8, 2) = 94.5
         fuso_2_sup(9, 0) = 10 : fuso_2_sup(9, 1) = 75 : fuso_2_sup(9, 2) = 97
-        fuso_2_sup(10, 0) = 10 : fuso_2_sup(10, 0) = 16
+        fuso_2_sup(10, 0) = 10 : fuso_2_sup(10, 1) = 16
         '*Fuso_1
 
         'Definisce i fusi1
@@ -80,9 +80,9 @@ Module Module_GRANULOMETRIE
         fuso_1_sup(4, 0) = 5 : fuso_1_sup(4, 1) = 6.35 : fuso_1_sup(4, 2) = 88
         fuso_1_sup(5, 0) = 6 : fuso_1_sup(5, 1) = 19.1 : fuso_1_sup(5, 2) = 98
         fuso_1_sup(6, 0) = 7 : fuso_1_sup(6, 1) = 76.2 : fuso_1_sup(6, 2) = 100
-        fuso_1_sup(7, 0) = 9 : fuso_1_sup(7, 0) = 12.7
-        fuso_1_sup(8, 0) = 10 : fuso_1_sup(8, 0) = 25.4
-        fuso_1_sup(9, 0) = 7 : fuso_1_sup(9, 0) = 100.1
+        fuso_1_sup(7, 0) = 9 : fuso_1_sup(7, 1) = 12.7
+        fuso_1_sup(8, 0) = 10 : fuso_1_sup(8, 1) = 25.4
+        fuso_1_sup(9, 0) = 7 : fuso_1_sup(9, 1) = 100.1
         '*Fuso_1
     End Sub
 End Module
