@@ -60,7 +60,13 @@ Module Module_ImportaDati
         i = 0
         Colonna = 0
 
+        On Error Resume Next
         FileOpen(file, NameP, OpenMode.Input)
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        On Error GoTo MyError
 
         Do While Not EOF(file)
             Input(file, param)
@@ -89,6 +95,7 @@ Module Module_ImportaDati
                     ' until the next thickness. Keys met before the first thickness go to index 0,
                     ' which the grid loop skips.
                     ReDim Preserve strati(i)
+                    strati(i) = New Materiale()
                     strati(i).Pr = ValR(valore)
                 Case "PATH RETINI"
                     strati(i).PatRetini = Trim(valore)
@@ -256,7 +263,7 @@ Module Module_ImportaDati
                 If strati(n).Colore > 0 Then
                     gr1e(n, 12) = strati(n).Colore
                     r = gr1e.GetCellRange(n, 12, n, 12)
-                    r.StyleNew.BackColor = Color.FromArgb(strati(n).Colore Or (255 << 24))
+                    r.StyleNew.BackColor = ColorTranslator.FromOle(strati(n).Colore)
                 End If
             End If
         Next
@@ -295,8 +302,9 @@ MyError:
         On Error Resume Next
 
         FileOpen(file, NameP, OpenMode.Input)
+        Dim aperto As Boolean = (Err.Number = 0)
 
-        Do While Not EOF(file)
+        Do While aperto AndAlso Not EOF(file)
             ' Five fields are read per record so the next record starts aligned; only the first
             ' three are stored.
             Input(file, Col1)
