@@ -16,7 +16,7 @@ Module Module_Report
         Percorso = My.Application.Info.DirectoryPath & "\Report\" & "Semplificati_IT.rtf"
         ' TeoriaInclusa is set to True only here and is never cleared here.
         If FileExists(Percorso) And (ReportOpzioniStampaTeoriaIncludi = 1) Then
-            TXTextControl1.Append(Percorso, StreamType.InternalUnicodeFormat, CType(8, AppendSettings))
+            TXTextControl1.Append(Percorso, StreamType.RichTextFormat, CType(8, AppendSettings))
             TeoriaInclusa = True
         End If
 
