@@ -125,7 +125,7 @@ sss:
             End If
             ' Unlike the hatch load, only the top folder is searched.
             File1 = System.IO.Directory.GetFiles(dirTex & "\", "*.bmp")
-            NumImmagini = UBound(File1)
+            NumImmagini = UBound(File1) + 1
             If NumImmagini = 0 Then Return False
             For i = 0 To UBound(File1, 1)
                 ' Without a description file NumMassimo stays 0, so files numbered above zero are
@@ -135,7 +135,7 @@ sss:
             Next
         End With
 
-        Return UBound(File1) > 0
+        Return UBound(File1) >= 0
     End Function
     ''' <summary>
     ''' The leading number of the file name picks the description. "12_clay.bmp" gives Val 12, so
@@ -162,7 +162,9 @@ sss:
         Dim NomeFile As String
         Dim Item As ListViewItem
         If File Is Nothing Then Exit Sub
-        Image1.Image = Image.FromFile(File)
+        Using img As Image = Image.FromFile(File)
+            Image1.Image = New Bitmap(img)
+        End Using
         NomeFile = Path.GetFileName(File)
         IMG.Images.Add(NomeFile, Image1.Image)
         Lv.LargeImageList = IMG
@@ -177,7 +179,9 @@ sss:
         Dim NomeFile As String
         Dim Item As ListViewItem
         If File Is Nothing Then Exit Sub
-        Image1.Image = Image.FromFile(File)
+        Using img As Image = Image.FromFile(File)
+            Image1.Image = New Bitmap(img)
+        End Using
         NomeFile = Path.GetFileName(File)
         IMG.Images.Add(NomeFile, Image1.Image)
         Lv.LargeImageList = IMG
