@@ -239,7 +239,7 @@ err_AgeExe:
             End If
         End If
         ToolTip1.SetToolTip(c, str)
-        ToolTip1.Dispose()
+        AddHandler c.Disposed, Sub(s As Object, e As EventArgs) ToolTip1.Dispose()
     End Sub
     Function ColorIntegerToColor(ByVal colore As Integer) As Color
         ' The top byte is alpha, so a plain RGB value such as &HFF0000 yields alpha 0, a fully
