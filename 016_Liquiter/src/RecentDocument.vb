@@ -45,6 +45,8 @@ Public Class RecentDocument
                 ' Entry r goes under key RECENT_r, so the top document is stored as RECENT_0.
                 SaveSetting(ClassPub.KEY_REG, ClassPub.KEY_SECTION_SETTINGS, "RECENT_" & CStr(r), RecentFile(r))
             Next
+            ' A blank key after the last entry ends the list when it is read back.
+            SaveSetting(ClassPub.KEY_REG, ClassPub.KEY_SECTION_SETTINGS, "RECENT_" & CStr(RecentFile.Count), "")
         End If
     End Sub
 
