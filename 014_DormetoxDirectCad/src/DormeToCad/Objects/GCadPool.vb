@@ -247,7 +247,7 @@ Namespace DormeToCad.Objects
          Dim isImageHigher As Boolean = DIB.Height >= DIB.Width
 
          If isDwgAreaHigher Then
-            If isImageHigher Then
+            If isImageHigher AndAlso w * DIB.Height >= h * DIB.Width Then
                r1 = New RectangleF(0, 0, (DIB.Height * w / h), DIB.Height)
             Else
                r1 = New RectangleF(0, 0, DIB.Width, (DIB.Width * h / w))
