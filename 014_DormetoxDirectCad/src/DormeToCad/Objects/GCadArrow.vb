@@ -52,9 +52,8 @@ Namespace DormeToCad.Objects
         Public Overrides Function Clone() As Object
 
             Dim bezier As New GCadArrow
-            ' The points are assigned as they stand, not rebuilt.
-            bezier.StartPoint = StartPoint
-            bezier.EndPoint = EndPoint
+            bezier.StartPoint = CType(StartPoint.Clone(), GCadPoint)
+            bezier.EndPoint = CType(EndPoint.Clone(), GCadPoint)
             bezier.ArrowModel = ArrowModel
             bezier.ArrowSize = ArrowSize
             bezier.BorderColor = BorderColor

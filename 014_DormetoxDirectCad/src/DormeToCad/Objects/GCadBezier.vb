@@ -144,10 +144,10 @@ Namespace DormeToCad.Objects
 
         Public Overrides Function Clone() As Object
             Dim bezier As New GCadBezier
-            bezier.P0 = P0
-            bezier.P1 = P1
-            bezier.P2 = P2
-            bezier.P3 = P3
+            bezier.P0 = CType(P0.Clone(), GCadPoint)
+            bezier.P1 = CType(P1.Clone(), GCadPoint)
+            bezier.P2 = CType(P2.Clone(), GCadPoint)
+            bezier.P3 = CType(P3.Clone(), GCadPoint)
             ' The Colore setter clears ColorByLayer, so ColorByLayer is copied after it.
             bezier.Colore = Colore
             bezier.ColorByLayer = ColorByLayer
