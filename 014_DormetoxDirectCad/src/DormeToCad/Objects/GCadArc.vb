@@ -243,6 +243,7 @@ Namespace DormeToCad.Objects
             Arc.StartAngle = StartAngle
             Arc.SweepAngle = SweepAngle
             Arc.LayerName = LayerName
+            Arc.ColorByLayer = ColorByLayer
             Arc.ArcType = ArcType
             Arc.P1 = New GCadPoint With {.x = P1.x, .y = P1.y, .z = P1.z}
             Arc.P2 = New GCadPoint With {.x = P2.x, .y = P2.y, .z = P2.z}

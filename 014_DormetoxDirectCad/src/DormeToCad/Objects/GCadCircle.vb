@@ -342,6 +342,7 @@ Public Class GCadCircle
         rCircle.Tag = Tag
 
         rCircle.LayerName = LayerName
+        rCircle.ColorByLayer = ColorByLayer
         rCircle.Name = Name
         rCircle.Visible = Visible
 

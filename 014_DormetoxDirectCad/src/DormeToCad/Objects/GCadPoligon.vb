@@ -452,6 +452,7 @@ Public Class GCadPoligon
         Poligono.GradientMode = Me.GradientMode
         Poligono.BorderWidth = Me.BorderWidth
         Poligono.LayerName = Me.LayerName
+        Poligono.ColorByLayer = Me.ColorByLayer
         Poligono.IsBezier = Me.IsBezier
         Poligono.IsPolyLine = Me.IsPolyLine
         Poligono.BorderStyle = Me.BorderStyle

@@ -613,6 +613,7 @@ Namespace DormeToCad.Objects
             Nv.Tag = Me.Tag
             Nv.DXFRectangle = New System.Drawing.RectangleF(Me.DXFRectangle.Left, Me.DXFRectangle.Top, Me.DXFRectangle.Width, Me.DXFRectangle.Height)
             Nv.LayerName = Me.LayerName
+            Nv.ColorByLayer = Me.ColorByLayer
             Nv.Visible = Me.Visible
             Nv.Label = Me.Label
 
