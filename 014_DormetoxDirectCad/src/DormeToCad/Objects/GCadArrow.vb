@@ -51,16 +51,16 @@ Namespace DormeToCad.Objects
 
         Public Overrides Function Clone() As Object
 
-            Dim bezier As New GCadArrow
-            bezier.StartPoint = CType(StartPoint.Clone(), GCadPoint)
-            bezier.EndPoint = CType(EndPoint.Clone(), GCadPoint)
-            bezier.ArrowModel = ArrowModel
-            bezier.ArrowSize = ArrowSize
-            bezier.BorderColor = BorderColor
-            bezier.Width = Width
-            bezier.LayerName = LayerName
-            bezier.Visible = Visible
-            Return bezier
+            Dim arrow As New GCadArrow
+            arrow.StartPoint = CType(StartPoint.Clone(), GCadPoint)
+            arrow.EndPoint = CType(EndPoint.Clone(), GCadPoint)
+            arrow.ArrowModel = ArrowModel
+            arrow.ArrowSize = ArrowSize
+            arrow.BorderColor = BorderColor
+            arrow.Width = Width
+            arrow.LayerName = LayerName
+            arrow.Visible = Visible
+            Return arrow
         End Function
 
         Public Overrides Sub ToDXT(ByRef DXFTarget As DXF)
