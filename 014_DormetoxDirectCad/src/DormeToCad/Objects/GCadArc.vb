@@ -133,9 +133,7 @@ Namespace DormeToCad.Objects
 
             End If
             If CAD.DebugOn Then
-                Using ColorFill As SolidBrush = New SolidBrush(Color.FromArgb(50, Color.Red))
-                    Call DrawPerimeter(gr)
-                End Using
+                Call DrawPerimeter(gr)
             End If
             Pn.Dispose()
             If Not CAD.PrintPreview Then gr.Dispose()
