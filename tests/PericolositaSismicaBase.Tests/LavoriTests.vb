@@ -299,6 +299,14 @@ Public Class LavoriTests
     End Sub
 
     <Fact>
+    Public Sub SoilCategoryTakenBeforeAnySite()
+        Dim f = NuovaFinestra()
+        f.AggiornaCategoriaSuolo()                            ' no site computed yet
+        Assert.Null(Progetto(f).PuntoSismico)
+        Chiudi(f)
+    End Sub
+
+    <Fact>
     Public Sub DesignSpectra_SLO_SLD_AreTheElasticOnes()
         Dim f = NuovaFinestra()
         Calcola(f, "41.9", "12.5")
