@@ -141,8 +141,7 @@ Public Class ClassBarraNavigazione
         For n As Integer = 0 To Programmi.Count - 1
             Dim p As Prog = CType(Programmi.Item(n), Prog)
             If p.Nome.ToUpper = A.ToUpper Then
-                Dim t As Prog = CType(Programmi.Item(n), Prog)
-                FILE_APP = t.path
+                FILE_APP = p.path
                 Exit For
             End If
         Next
