@@ -228,8 +228,6 @@ ErrHand:
       smtp.Host = My.MySettings.Default.SmtpHost
       smtp.EnableSsl = My.MySettings.Default.SmtpEnableSsl
 
-      msg = New System.Net.Mail.MailMessage()
-
       msg.From = New System.Net.Mail.MailAddress(mailFrom)
 
       msg.To.Add(mailTo)
