@@ -526,9 +526,9 @@ ByVal e As EventArgs)
             Case Classnomecomando.CmdDocAnnulla
             Case Classnomecomando.CmdDocRipeti
             Case Classnomecomando.CmdDocGrassetto
-                TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
+                TXTextControl1.Selection.Bold = Not TXTextControl1.Selection.Bold
             Case Classnomecomando.CmdDocCorsivo
-                TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
+                TXTextControl1.Selection.Italic = Not TXTextControl1.Selection.Italic
             Case Classnomecomando.CmdDocAllineaCentrato
                 TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
             Case Classnomecomando.CmdDocAllineaGiustificato2
