@@ -139,8 +139,8 @@ Public NotInheritable Class ClassPub
                 If CheckAddress(UrlMinor) Then UrlUpdate = UrlMinor
 
             End If
-            ' The main form is closed before the updater process starts.
-            Dim frm As Form = MDIFORM1 : frm.Close()
+            ' The main form is closed before the updater process starts, and only when Upd.exe is there.
+            Dim frm As Form = MDIFORM1 : If System.IO.File.Exists(Application.StartupPath & "\Upd.exe") Then frm.Close()
             ClassPub.startUpdate(UrlUpdate)
 
         Else
