@@ -168,6 +168,10 @@ Public Class LiquiterTests
         CType(Membro(g, "TbPesoCampione"), TextBox).Text = "100"
         CType(Membro(g, "PushButton1"), Button).PerformClick()
         Assert.Equal({90.0F, 40.0F, 10.0F}, PassanteCumulativo)
+        ' The 0.5 mm sieve retains 60 - 10 g, and D60 lies between the 2 and 0.5 mm sieves, whose
+        ' passing falls from 90 to 40 %.
+        Assert.Equal(50.0, CDbl(TrattenutoParziale(1)), 3)
+        Assert.Equal(1.1, CDbl(Membro(g, "D60")), 3)
     End Sub
 
     <Fact>
