@@ -175,6 +175,22 @@ Public Class LiquiterTests
     End Sub
 
     <Fact>
+    Public Sub LateralSpreading_D50ScrittoConLaVirgola()
+        Dim mdi = Programma()
+        mdi.Comando("LATERAL")
+        Dim p = Pagina(mdi)
+        Dim valori = {"Tb_magnitudo", "7", "Tb_DistanzaEpicentrale", "15", "Tb_RapportoHL", "32", "Tb_Spessore", "1",
+                      "Tb_ContenutoMedioFini", "5", "Tb_DimensioneGrani", "0,3", "Tb_PendenzaTerreno", "0"}
+        For i = 0 To valori.Length - 1 Step 2
+            CType(Membro(p, valori(i)), TextBox).Text = valori(i + 1)
+        Next
+        CType(Membro(p, "PushButtonVerifica"), Button).PerformClick()
+        ' Free-face model: log DL = -8.1198 - 0.9275 log 15 - 0.0133*15 + 0.6572 log 32
+        ' + 4.527 log 95 - 0.9224*0.3 = 0.2555.
+        Assert.Equal(1.801, ValR(CType(Membro(p, "Tb_Spostamentolaterale"), TextBox).Text), 3)
+    End Sub
+
+    <Fact>
     Public Sub Grafico_SeedIdriss_EsportatoInDxfEImmagine()
         Dim mdi = Programma()
         mdi.Comando("SEED")
