@@ -88,6 +88,16 @@ Public Class LiquiterTests
     End Sub
 
     <Fact>
+    Public Sub Report_Boulanger_RiportaIlFattoreDiScalaDellaMagnitudo()
+        Dim mdi = Programma()
+        mdi.Comando("BOULANGER")
+        Dim f = mdi.FRM_SEMPL_BOULANGER_N160
+        f.PushButtonVerifica.PerformClick()
+        f.PushButtonReport.PerformClick()
+        Assert.Contains("(MSF)" & vbTab & ValR(f.LabelMSF.Text), f.TXTextControl1.Text)
+    End Sub
+
+    <Fact>
     Public Sub ControlloDati_SenzaStrati_MostraIlMessaggio()
         Dim mdi = Programma()
         mdi.FRM_STRATIGRAFIA.gr1(1, 4) = ""
