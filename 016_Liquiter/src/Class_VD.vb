@@ -90,14 +90,8 @@ Friend Class Class_VD
     ''' around the loop, so all pages belong to the same job.
     ''' </summary>
     Public Sub PdfAll(Optional ByVal Pdfname As String = "")
-        Dim printerSetting As New System.Drawing.Printing.PrinterSettings()
         Dim printDlg As New VectorDraw.Professional.vdObjects.vdPrint()
-        If printDlg.PrinterSetup() = DialogResult.OK Then
-            Dim PrinterName As String = printDlg.PrinterName
-            Dim I = printDlg.GetType()
-        Else
-            Return
-        End If
+        If printDlg.PrinterSetup() <> DialogResult.OK Then Return
         printDlg.SetUnRegisterDocument(doc)
         Dim document As System.Drawing.Printing.PrintDocument
         document = printDlg.UpdatePrinterFromProperties
@@ -539,7 +533,6 @@ Friend Class Class_VD
         m_height = TrasformaPuntiInUser(hFont)
         m_fontname = VDFontName
         m_fontcolor = fontcolor
-        Dim a = fontcolor
 
     End Sub
 
@@ -755,7 +748,6 @@ Friend Class Class_VD
             y2 = y1 + Htext
         End If
 
-        Dim BB = vdText.BoundingBox
         Return vdText
     End Function
 
