@@ -345,9 +345,9 @@ Friend Class FRM_SEMPL_EC8SPT
             Case 132 'unione celle
             Case 133 'annulla unione 
             Case Command.bold 'bold
-                TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
+                TXTextControl1.Selection.Bold = Not TXTextControl1.Selection.Bold
             Case Command.Corsivo 'corsivo
-                TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
+                TXTextControl1.Selection.Italic = Not TXTextControl1.Selection.Italic
             Case Command.AllineaSinistra 'giustificato
                 TXTextControl1.Selection.ParagraphFormat.Alignment = CType(1, TXTextControl.HorizontalAlignment)
             Case Command.AlliaenaCentro 'giust. sx
