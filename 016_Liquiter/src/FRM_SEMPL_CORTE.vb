@@ -289,8 +289,8 @@ Friend Class FRM_SEMPL_CORTE
             Case Command.incolla : Incolla()
             Case 132
             Case 133
-            Case Command.bold : TXTextControl1.Selection.Bold = Not TXTextControl1.Font.Bold
-            Case Command.Corsivo : TXTextControl1.Selection.Italic = Not TXTextControl1.Font.Italic
+            Case Command.bold : TXTextControl1.Selection.Bold = Not TXTextControl1.Selection.Bold
+            Case Command.Corsivo : TXTextControl1.Selection.Italic = Not TXTextControl1.Selection.Italic
             Case Command.AllineaSinistra : TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
             Case Command.AlliaenaCentro : TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
             Case Command.AllineaDestra : TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right

@@ -359,9 +359,9 @@ L01:
             Case 132
             Case 133
             Case Command.bold
-                Me.TXTextControl1.Selection.Bold = Not (Me.TXTextControl1.Font.Bold)
+                Me.TXTextControl1.Selection.Bold = Not (Me.TXTextControl1.Selection.Bold)
             Case Command.Corsivo
-                Me.TXTextControl1.Selection.Italic = Not (Me.TXTextControl1.Font.Italic)
+                Me.TXTextControl1.Selection.Italic = Not (Me.TXTextControl1.Selection.Italic)
             Case Command.AllineaSinistra
                 Me.TXTextControl1.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
             Case Command.AlliaenaCentro
