@@ -403,6 +403,7 @@ GestioneErrori:
             If Len(.FileName) = 0 Then Exit Sub
             If Err.Number Then Exit Sub
             canvasVD.ExportImage(.FileName)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
         End With
     End Sub
     Sub graficoCopia()

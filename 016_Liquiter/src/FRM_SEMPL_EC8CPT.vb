@@ -488,6 +488,7 @@ L0: If Err.Number = 2 Then Resume Next Else Resume Next
         If Err.Number <> 0 Then GoTo ExitSave
 
         canvasVD.ExportImage(savefile.FileName)
+        If Err.Number <> 0 Then MsgBox(Err.Description)
 
 ExitSave:
         savefile = Nothing

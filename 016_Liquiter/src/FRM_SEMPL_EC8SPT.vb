@@ -473,6 +473,7 @@ Friend Class FRM_SEMPL_EC8SPT
                 Exit Sub
             End If
             canvasVD.ExportImage(.FileName)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
         End With
     End Sub
     Sub graficoCopia()

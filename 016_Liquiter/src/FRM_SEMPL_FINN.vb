@@ -477,6 +477,7 @@ L0:
         If Err.Number Then Exit Sub
 
         canvasVD.ExportImage(dlg.FileName)
+        If Err.Number <> 0 Then MsgBox(Err.Description)
         dlg = Nothing
 
     End Sub

@@ -477,6 +477,7 @@ err1:
             Exit Sub
         End If
         canvasVD.ExportImage(SaveFileDialog1.FileName)
+        If Err.Number <> 0 Then MsgBox(Err.Description)
 
     End Sub
     Sub graficoCopia()

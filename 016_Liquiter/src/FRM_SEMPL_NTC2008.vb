@@ -640,6 +640,7 @@ ERR_CMD1_Click:
 
             End If
             canvasVD.ExportImage(.FileName)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
         End With
 

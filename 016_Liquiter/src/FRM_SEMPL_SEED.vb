@@ -483,6 +483,7 @@ errori:
             If Len(.FileName) = 0 Then Exit Sub
             If Err.Number <> 0 Then Exit Sub
             canvasVD.ExportImage(.FileName)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
         End With
     End Sub
 

@@ -535,6 +535,7 @@ GoOut:
         If Err.Number Then Exit Sub
 
         canvasVD.ExportImage(c.FileName)
+        If Err.Number <> 0 Then MsgBox(Err.Description)
 
     End Sub
 

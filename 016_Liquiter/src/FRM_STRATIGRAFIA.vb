@@ -530,6 +530,7 @@ ErrHand:
 
 			With dlgSalvaImmagine
 				canvasVD.ExportImage(.FileName)
+				If Err.Number <> 0 Then MsgBox(Err.Description)
 			End With
 	End Sub
 	Public Sub graficoCopia()
