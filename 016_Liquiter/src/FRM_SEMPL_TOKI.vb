@@ -454,6 +454,7 @@ GoOut:
             Flex_salvaE(gr7, CmDialog1Open.FileName)
 
         End If
+        If Err.Number <> 0 Then MsgBox(Err.Description, MsgBoxStyle.Exclamation)
 
     End Sub
     ''' <summary>

@@ -292,8 +292,8 @@ Friend Class FRM_STRATIGRAFIA
 	End Sub
 
 	''' <summary>
-	''' Every error, including one from an empty name after a cancelled dialog, goes to ErrHand and
-	''' is dropped there.
+	''' A cancelled dialog exports nothing; any error goes to ErrHand, which shows it unless its
+	''' number is 2.
 	''' </summary>
 	Public Sub Esporta()
 		On Error GoTo ErrHand
@@ -301,7 +301,7 @@ Friend Class FRM_STRATIGRAFIA
 		dlg.Filter = "File txt (*.txt)|*.txt"
 		dlg.Title = "Save As"
 
-        dlg.ShowDialog()
+        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
 		call Flex_salvaE(gr1, dlg.FileName)
 				Exit Sub
 ErrHand:
@@ -311,7 +311,7 @@ ErrHand:
 
 
 			Case Else
-
+				MsgBox(Err.Description, MsgBoxStyle.Exclamation)
 		End Select
 	End Sub
 	Public Sub Annulla()
