@@ -335,13 +335,14 @@ Friend Class FRM_SEMPL_CORTE
 		fl.FileName = Label1.Text
 		fl.Filter = "File txt (*.txt)|*.txt"
 		fl.OverwritePrompt = True
-        fl.ShowDialog()
+        If fl.ShowDialog() <> DialogResult.OK Then Exit Sub
 		If fl.FileName.Length > 0 Then Call Flex_salvaE(gr11, fl.FileName)
 		Exit Sub
-' Every error ends the export silently.
+' Every error other than number 2 ends the export with a message.
 GestioneErrori: 
 		If Err.Number = 2 Then
 		Else
+			MsgBox(Err.Description, MsgBoxStyle.Exclamation)
 		End If
 	End Sub
     Sub Stampa()

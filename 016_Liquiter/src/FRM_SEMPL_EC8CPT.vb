@@ -408,14 +408,14 @@ L01:
             savefile.FileName = Label1.Text
             savefile.Filter = "File txt (*.txt)|*.txt"
             savefile.OverwritePrompt = True
-            savefile.ShowDialog()
+            If savefile.ShowDialog() <> DialogResult.OK Then Exit Sub
             If (savefile.FileName.Length > 0) Then
                 Flex_salvaE(gr15, savefile.FileName)
             End If
         End If
         Exit Sub
-' Any error, whatever its number, resumes at the statement after the one that failed.
-L0: If Err.Number = 2 Then Resume Next Else Resume Next
+' Any error other than number 2 ends the export with a message.
+L0: If Err.Number <> 2 Then MsgBox(Err.Description, MsgBoxStyle.Exclamation)
 
     End Sub
 
