@@ -258,7 +258,9 @@ Module Module_ImportaDati
             ' and the colour is positive.
             If FileExists(strati(n).PatRetini) Then
                 gr1e(n, 14) = strati(n).PatRetini
-                gr1e.SetCellImage(n, 13, Image.FromFile(strati(n).PatRetini))
+                Using img As Image = Image.FromFile(strati(n).PatRetini)
+                    gr1e.SetCellImage(n, 13, New Bitmap(img))
+                End Using
             Else
                 If strati(n).Colore > 0 Then
                     gr1e(n, 12) = strati(n).Colore
