@@ -11,7 +11,7 @@ Imports Xunit
 Public Class LiquiterTests
 
     ''' <summary>One sand layer 0-10 m (18/20 kN/m3, NSPT 10) typed into the stratigraphy page; site data as a project gives them.</summary>
-    Private Shared Function Programma() As MDIFORM1
+    Friend Shared Function Programma() As MDIFORM1
         Dim mdi = Liquiter.My.MyProject.Forms.MDIFORM1
         mdi.Show()
         mdi.Comando("STRATIGRAFIA")
