@@ -395,7 +395,6 @@ Partial Friend Class FRM_SEMPL_IWASAKI
         Else
             Filetesto.Filter = "File txt (*.txt)|*.txt"
             Filetesto.ShowDialog()
-            Filetesto.FileName = Filetesto.FileName
             If Filetesto.FileName.Length > 0 Then
                 Flex_salvaE(gr5, (Filetesto.FileName))
             End If

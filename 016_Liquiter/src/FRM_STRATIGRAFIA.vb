@@ -562,7 +562,6 @@ ErrHand:
 
 			dlgSalvaImmagine.Filter = My.Application.Info.Title & " (*.doc)|*.doc"
 			If dlgSalvaImmagine.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-			dlgSalvaImmagine.FileName = dlgSalvaImmagine.FileName
 			If dlgSalvaImmagine.FileName.Length > 0 Then
                 TXTextControl1_Save(dlgSalvaImmagine.FileName, TXTextControl1)
             End If
