@@ -51,7 +51,6 @@ Partial Friend Class FRM_SEMPL_SEED
         If NstratiGenerale = 0 Then Exit Sub
         ' The grid needs one row per layer plus the header row.
         Jrow = NstratiGenerale + 1
-        Jrow = NstratiGenerale + 1
         gr2.Rows.Count = Jrow
         For I = 1 To UBound(Strato)
             stringa1 = "(" & I & ") - " & Strato(I).Descrizione

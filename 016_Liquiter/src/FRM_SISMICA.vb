@@ -123,11 +123,9 @@ ErrCreaFile:
         If rt7 < 0 Or rt7 > 10 Then kk = kk & "Fattore di sicurezza alla liquefazione(0-10)" & vbCrLf
 
         If Len(kk) = 0 Then
-            fg2.Item(r, 8) = ""
             fg2.Item(r, 8) = "Ok"
             Exit Sub
         Else
-            fg2.Item(r, 8) = ""
             fg2.Item(r, 8) = "Errore in: " & kk
             Exit Sub
         End If
