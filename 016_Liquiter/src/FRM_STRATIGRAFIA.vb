@@ -516,8 +516,7 @@ ErrHand:
 	Public Sub GraficoSalva()
 
 		On Error Resume Next
-		Dim dlg As New SaveFileDialog
-			Dim dlgSalvaImmagine As SaveFileDialog = dlg
+			Dim dlgSalvaImmagine As New SaveFileDialog
 
 			With dlgSalvaImmagine
 				.Filter = "Bitmap (*.BMP)|*.bmp"
@@ -556,14 +555,14 @@ ErrHand:
 	End Sub
 	Public Sub TextControlSalva()
 
-			Dim dlgSalvaImmagine As New SaveFileDialog
+			Dim dlgSalvaReport As New SaveFileDialog
 
-			dlgSalvaImmagine.FileName = Label1.Text
+			dlgSalvaReport.FileName = Label1.Text
 
-			dlgSalvaImmagine.Filter = My.Application.Info.Title & " (*.doc)|*.doc"
-			If dlgSalvaImmagine.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-			If dlgSalvaImmagine.FileName.Length > 0 Then
-                TXTextControl1_Save(dlgSalvaImmagine.FileName, TXTextControl1)
+			dlgSalvaReport.Filter = My.Application.Info.Title & " (*.doc)|*.doc"
+			If dlgSalvaReport.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+			If dlgSalvaReport.FileName.Length > 0 Then
+                TXTextControl1_Save(dlgSalvaReport.FileName, TXTextControl1)
             End If
 
 	End Sub
