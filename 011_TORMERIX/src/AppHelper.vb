@@ -38,9 +38,7 @@ Module AppHelper
     End Function
 
     Public Sub ShowContextMenu(ByVal control As System.Windows.Forms.Control, ByVal menu As System.Windows.Forms.ContextMenuStrip)
-        ' The screen cursor position is shifted by the control's and its parent's offsets.
-        ' control.Parent must be set.
-        menu.Show(control, New System.Drawing.Point(System.Windows.Forms.Cursor.Position.X - control.Left - control.Parent.Left, System.Windows.Forms.Cursor.Position.Y - control.Top - control.Parent.Top))
+        menu.Show(control, control.PointToClient(System.Windows.Forms.Cursor.Position))
     End Sub
 
     Public Function CreateContextMenu(ByVal items As String(), ByRef handler As System.EventHandler) As System.Windows.Forms.ContextMenuStrip
