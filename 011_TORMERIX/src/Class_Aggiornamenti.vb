@@ -446,15 +446,16 @@ ActivationExit:
         Exit Sub
       Else
 
-        Using NotifyIcon As New NotifyIcon()
-          NotifyIcon.Icon = Drawing.Icon.ExtractAssociatedIcon(Application.ExecutablePath)
-          NotifyIcon.Visible = True
-          NotifyIcon.BalloonTipTitle = My.Application.Info.Title & ""
-          NotifyIcon.BalloonTipText = Me._Traduzione.Item(16)
-          NotifyIcon.BalloonTipIcon = ToolTipIcon.Info
-          NotifyIcon.Text = My.Application.Info.Title & "" & Me._Traduzione.Item(16)
-          NotifyIcon.ShowBalloonTip(2000)
-        End Using
+        Dim NotifyIcon As New NotifyIcon()
+        AddHandler NotifyIcon.BalloonTipClosed, Sub(s, ev) DirectCast(s, IDisposable).Dispose()
+        AddHandler NotifyIcon.BalloonTipClicked, Sub(s, ev) DirectCast(s, IDisposable).Dispose()
+        NotifyIcon.Icon = Drawing.Icon.ExtractAssociatedIcon(Application.ExecutablePath)
+        NotifyIcon.Visible = True
+        NotifyIcon.BalloonTipTitle = My.Application.Info.Title & ""
+        NotifyIcon.BalloonTipText = Me._Traduzione.Item(16)
+        NotifyIcon.BalloonTipIcon = ToolTipIcon.Info
+        NotifyIcon.Text = My.Application.Info.Title & "" & Me._Traduzione.Item(16)
+        NotifyIcon.ShowBalloonTip(2000)
 
         mn_form.Hide()
         Try
