@@ -26,4 +26,20 @@ Public Class ProgettoTests
         IO.File.Delete(file)
     End Sub
 
+    <Fact>
+    Public Sub Chiudi_CancelAtTheSavePromptKeepsTheWindowOpen()
+        Using p As New Programma()
+            p.Finestra.NewDocument("", False)
+            ' A project with changes not saved; the user cancels the save prompt.
+            ReportUtilities.ShowGrid = True
+            p.Risposta = DialogResult.Cancel
+            p.Finestra.Close()
+            Assert.Single(p.Messaggi)
+            Assert.False(p.Finestra.IsDisposed)
+            Assert.True(p.Finestra.Visible)
+            p.Risposta = DialogResult.No
+            ReportUtilities.ShowGrid = False
+        End Using
+    End Sub
+
 End Class

@@ -14,6 +14,8 @@ Friend Class Programma
     Public ReadOnly Errori As New List(Of Exception)
     ''' <summary>The name the user gives the next file dialog (Nothing: it is cancelled).</summary>
     Public NomeFile As String
+    ''' <summary>The answer the user gives the next message box.</summary>
+    Public Risposta As DialogResult = DialogResult.No
     Private ReadOnly _timer As New Timer With {.Interval = 100}
 
     Public Sub New()
@@ -48,7 +50,7 @@ Friend Class Programma
             Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If campo IsNot Nothing Then
                 Messaggi.Add(CStr(campo.GetValue(f)))
-                f.DialogResult = DialogResult.No
+                f.DialogResult = Risposta
                 f.Close()
             ElseIf f IsNot Finestra AndAlso f.Visible AndAlso f.Modal Then
                 Finestre.Add(f.GetType().Name)
