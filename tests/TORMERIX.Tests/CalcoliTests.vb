@@ -30,4 +30,19 @@ Public Class CalcoliTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Idraulica_APercentageTypedInTheDialogIsStoredAsAFraction()
+        Using p As New Programma()
+            p.Finestra.NewDocument("", False)
+            Dim dialogo = TORMERIX.My.MyProject.Forms.SettingsForm
+            dialogo.Show()
+            Application.DoEvents()
+            ' The box shows the stored value times 100.
+            dialogo.PrimaryBox.Text = "25"
+            dialogo.SaveButton.PerformClick()
+            dialogo.Close()
+            Assert.Equal(0.25, ReportUtilities.ProjectInfo.Factor15, 9)
+        End Using
+    End Sub
+
 End Class
