@@ -279,8 +279,8 @@ Module HydraulicSolver
             ' These are the area b·h + h²·tan and the top width b + 2h·tan of the section, with h
             ' = waterLevel − sillLevel. The result is the water level plus half of A / T. Example:
             ' width 2, h 1 and angle 0 give A 2, T 2 and a result of sillLevel + 1.5.
-            ixd = (waterLevel - sillLevel) * width + 2 * (waterLevel - sillLevel) * Math.Tan(0.017453292519943295 * sideAngle) * (waterLevel - sillLevel) / 2
-            d1 = width + 2 * Math.Tan(0.017453292519943295 * sideAngle) * (waterLevel - sillLevel)
+            ixd = (waterLevel - sillLevel) * width + 2 * (waterLevel - sillLevel) * Math.Tan(ReportUtilities.ToRadians(sideAngle)) * (waterLevel - sillLevel) / 2
+            d1 = width + 2 * Math.Tan(ReportUtilities.ToRadians(sideAngle)) * (waterLevel - sillLevel)
             If d1 <> 0 Then
                 dz = sillLevel + (waterLevel - sillLevel) + ixd / (2 * d1)
             End If
