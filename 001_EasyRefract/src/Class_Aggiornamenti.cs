@@ -405,7 +405,7 @@ public class Class_Aggiornamenti
         try
         {
             WebRequest response=WebRequest.Create(URL);
-            response.GetResponse();
+            response.GetResponse().Close();
         }
         catch (Exception)
         {
