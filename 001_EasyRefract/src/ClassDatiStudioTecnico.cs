@@ -171,7 +171,11 @@ internal class ClassDatiStudioTecnico
         {
             return null;
         }
-        return new Bitmap(Image.FromStream(new MemoryStream(bte)));
+        using (MemoryStream stream = new MemoryStream(bte))
+        using (Image image = Image.FromStream(stream))
+        {
+            return new Bitmap(image);
+        }
     }
 
     /// <summary>
