@@ -549,7 +549,7 @@ namespace EasyRefract
             tableFirstPageFirstCell.CellFormat.TopBorderWidth = 1;
 
             // set the text on center
-            headerFirstPage.Selection.Start = headerFirstPage.Selection.Text.Length;
+            headerFirstPage.Selection.Start = ds.GetStringFooter().Length;
             headerFirstPage.Selection.Text = " -   - ";
             headerFirstPage.Selection.Start = headerFirstPage.Selection.Text.Length - 5;
             headerFirstPage.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center;

@@ -168,7 +168,7 @@ Module TextPrinting
         cell.CellFormat.TopBorderWidth = 1
 
         ' The caret goes to the end of the footer text before the page label is appended.
-        footer.Selection.Start = footer.Selection.Text.Length
+        footer.Selection.Start = footerText.Length
         footer.Selection.Text = ResourceStrings.LookupString(64549)
         ' The start goes 5 characters back from the end so the alignment applies to the paragraph
         ' just added.
