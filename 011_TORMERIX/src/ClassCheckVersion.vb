@@ -38,6 +38,7 @@ Public Class ClassCheckVersion
             backgroundWorker1.RunWorkerAsync()
         Else
             critical_DoWork()
+            _IsInitialized = True
             RaiseEvent complete(Me, New CheckVersionEventArgs(AggiornamentoDisponibile, _VersioneAggiornmento, _URLDOWNLOAD, AppScadeIl))
         End If
     End Sub

@@ -361,7 +361,7 @@ ActivationExit:
       If esiste Then newphisideURL = urlMinor
     End If
 
-    mn_form.Close()
+    If IO.File.Exists(Application.StartupPath & "\TextConvert.exe") Then mn_form.Close()
     LanciaInstall_WIN64(newphisideURL)
 
   End Sub
