@@ -661,6 +661,7 @@ CANCEL_Renamed:
             End If
 
             canvasVD.ExportImage(.FileName)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
 
 
         End With

@@ -385,6 +385,7 @@ L0:
             If Len(.FileName) = 0 Then Exit Sub
             If Err.Number <> 0 Then Exit Sub
             canvasVD.ExportImage(.FileName)
+            If Err.Number <> 0 Then MsgBox(Err.Description)
         End With
     End Sub
     Public Sub graficoCopia()
