@@ -423,7 +423,7 @@ Public Class ClassPrintReport
         IDCaizvo = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
         ' The first search starts at position 0. With FindAll True, each later search starts
         ' after the text just inserted.
-        While IDCaizvo > 0
+        While IDCaizvo >= 0
             FrmOutput.TextControl1.Selection.Start = IDCaizvo
             FrmOutput.TextControl1.Selection.Length = SearchString.Length
             FrmOutput.TextControl1.Selection.Text = ""
@@ -443,7 +443,7 @@ Public Class ClassPrintReport
             Dim IDCaizvo As Integer
             Dim TextIni As String = FrmOutput.TextControl1.Text
             IDCaizvo = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
-            If IDCaizvo > 0 Then
+            If IDCaizvo >= 0 Then
                 FrmOutput.TextControl1.Selection.Start = IDCaizvo
                 FrmOutput.TextControl1.Selection.Length = SearchString.Length
                 ' The placeholder is removed first, so the table built by PrintMatrix is added at
