@@ -154,6 +154,18 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub Job2_PlaceholderAtTheVeryStartIsReplaced()
+        Dim modello As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".doc")
+        File.WriteAllText(modello, "{\rtf1\ansi{\fonttbl{\f0 Times New Roman;}}\f0\fs24 [TITOLO]\par Relazione\par}")
+        Dim r As New ClassPrintReport()
+        r.LoadDoc(modello)
+        r.FindAndReplace("[TITOLO]", "Rilevato")
+        Assert.StartsWith("Rilevato" & vbLf & "Relazione", r.getTxTextControl().Text)
+        r.closeForm()
+        File.Delete(modello)
+    End Sub
+
+    <Fact>
     Public Sub Job3_Editor_SaveNewOpenAndCloseAskingToSave()
         ClassPrintReport.DEMO = False
         Dim nome As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".rtf")
