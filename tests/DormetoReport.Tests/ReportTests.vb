@@ -199,6 +199,32 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub Job3_Editor_SaveAfterOpenWritesTheOpenedFile()
+        ClassPrintReport.DEMO = False
+        Dim primo As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".rtf")
+        Dim secondo As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".rtf")
+        File.WriteAllText(secondo, "{\rtf1\ansi{\fonttbl{\f0 Times New Roman;}}\f0\fs24 Seconda relazione\par}")
+        Dim r As New ClassPrintReport()
+        r.Write("Prima relazione" & vbNewLine, ClassPrintReport.EnumAlign.Left)
+        r.showForm(FormWindowState.Normal)
+        Dim f = Editor(r)
+        Rispondi(Sub(d) NomeFile(d, primo))
+        f.RibbonButtonSalvaConNome.PerformClick()
+        Rispondi(Sub(d) NomeFile(d, secondo))
+        f.RibbonButtonApri.PerformClick()
+        f.TextControl1.Selection.Text = "Nota: "
+        f.RibbonButtonSalva.PerformClick()
+        Assert.Contains("Prima relazione", File.ReadAllText(primo))
+        Assert.DoesNotContain("Nota", File.ReadAllText(primo))
+        Assert.Contains("Nota", File.ReadAllText(secondo))
+        f.Close()
+        Assert.True(ClassPrintReport.IsClosed)
+        File.Delete(primo)
+        File.Delete(secondo)
+        ClassPrintReport.DEMO = True
+    End Sub
+
+    <Fact>
     Public Sub Job3_Editor_FormatFindInsertBookmarksZoomAndViews()
         Dim r As New ClassPrintReport()
         r.Write("Premessa" & vbNewLine, ClassPrintReport.EnumAlign.Left)
