@@ -36,4 +36,20 @@ Public Class ProgettoTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SalvaDati_ReadsTheDecimalCommaOfAnItalianSystem()
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            Using p As New Programma()
+                p.ScriviProgetto()
+                p.Mdi.UserControlGeometria2.TBb1.Text = "6,5"
+                Assert.True(p.Mdi.SalvaDati())
+                Assert.Equal(6.5, CDbl(p.Progetto.Geometria.LarghezzaCoronamentoB1))
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
 End Class
