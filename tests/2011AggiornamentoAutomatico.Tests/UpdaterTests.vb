@@ -83,4 +83,29 @@ Public Class UpdaterTests
             Assert.Contains("Extracting files", testo)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Update_ADownloadErrorStopsBeforeExtracting()
+        Dim app = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(app)
+        ' A port where no server listens: the download fails.
+        Dim l As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        l.Start() : Dim porta = CType(l.LocalEndpoint, IPEndPoint).Port : l.Stop()
+        Dim f As New _2011_AggiornamentoAutomatico.Form1
+        f.CreateControl()
+        Imposta(f, "path", app)
+        Imposta(f, "exename", "Prog.exe")
+        Imposta(f, "url", "http://127.0.0.1:" & porta & "/new.zip")
+        Imposta(f, "lingua", 2)
+        f.GetType().GetMethod("caricaLingua", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+        f.GetType().GetMethod("ButtonOk_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+        Dim fine = Date.Now.AddSeconds(20)
+        While Leggi(f, "stato").ToString() = "Download" And Date.Now < fine
+            Application.DoEvents()
+        End While
+        Dim testo As String = CType(f.GetType().GetProperty("TbInfo", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), TextBox).Text
+        Assert.Equal("PreAvvioRicercaAggiornamento", Leggi(f, "stato").ToString())
+        Assert.Contains("Error", testo)
+        Assert.DoesNotContain("Unzip file", testo)
+    End Sub
 End Class
