@@ -51,4 +51,11 @@ Public Class GeoConverterTests
         Assert.False(g.IsUTMZone("61 T"))
         Assert.False(g.IsUTMZone("33"))
     End Sub
+
+    <Fact>
+    Public Sub Mercator_SouthPoleMapsAsTheNorthPole()
+        Dim g As New GeoConverter
+        Assert.InRange(g.LatGrdToMm(-90), -g.LatGrdToMm(90) - 10, -g.LatGrdToMm(90) + 10)
+        Assert.InRange(g.LatGmsToMm("S0900000"), -g.LatGmsToMm("0900000") - 10, -g.LatGmsToMm("0900000") + 10)
+    End Sub
 End Class
