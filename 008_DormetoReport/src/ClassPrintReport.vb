@@ -394,7 +394,6 @@ Public Class ClassPrintReport
                 ReplaceString = ""
             End If
             Dim IDCaizvo As Integer
-            Dim TextIni As String = FrmOutput.TextControl1.Text
             IDCaizvo = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
             ' Only the first match is replaced, and any exception is swallowed.
             If IDCaizvo >= 0 Then
@@ -415,10 +414,7 @@ Public Class ClassPrintReport
         If ReplaceString Is Nothing Then
             ReplaceString = ""
         End If
-        Dim PosFinal As Integer
         Dim IDCaizvo As Integer
-        PosFinal = FrmOutput.TextControl1.Selection.Start
-        Dim TextIni As String = FrmOutput.TextControl1.Text
 
         IDCaizvo = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
         ' The first search starts at position 0. With FindAll True, each later search starts
@@ -441,7 +437,6 @@ Public Class ClassPrintReport
         Try
 
             Dim IDCaizvo As Integer
-            Dim TextIni As String = FrmOutput.TextControl1.Text
             IDCaizvo = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
             If IDCaizvo >= 0 Then
                 FrmOutput.TextControl1.Selection.Start = IDCaizvo
@@ -458,7 +453,6 @@ Public Class ClassPrintReport
     End Sub
 
     Public Sub FindAndReplaceImage(ByVal [String] As String, ByVal Img As System.Drawing.Image, Optional ByVal Scala As Single = -1)
-        Dim TextIni As String = FrmOutput.TextControl1.Text
         Dim IDCaizvo As Integer = FrmOutput.TextControl1.Find([String], 0, TXTextControl.FindOptions.NoMessageBox)
         If Not Img Is Nothing And IDCaizvo >= 0 Then
 
