@@ -393,11 +393,11 @@ Public Class ClassPrintReport
             If ReplaceString Is Nothing Then
                 ReplaceString = ""
             End If
-            Dim IDCaizvo As Integer
-            IDCaizvo = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
+            Dim Posizione As Integer
+            Posizione = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
             ' Only the first match is replaced, and any exception is swallowed.
-            If IDCaizvo >= 0 Then
-                FrmOutput.TextControl1.Selection.Start = IDCaizvo
+            If Posizione >= 0 Then
+                FrmOutput.TextControl1.Selection.Start = Posizione
                 FrmOutput.TextControl1.Selection.Length = SearchString.Length
                 FrmOutput.TextControl1.Selection.Text = ""
                 FrmOutput.TextControl1.Selection.Text = ReplaceString
@@ -414,20 +414,20 @@ Public Class ClassPrintReport
         If ReplaceString Is Nothing Then
             ReplaceString = ""
         End If
-        Dim IDCaizvo As Integer
+        Dim Posizione As Integer
 
-        IDCaizvo = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
+        Posizione = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
         ' The first search starts at position 0. With FindAll True, each later search starts
         ' after the text just inserted.
-        While IDCaizvo >= 0
-            FrmOutput.TextControl1.Selection.Start = IDCaizvo
+        While Posizione >= 0
+            FrmOutput.TextControl1.Selection.Start = Posizione
             FrmOutput.TextControl1.Selection.Length = SearchString.Length
             FrmOutput.TextControl1.Selection.Text = ""
             FrmOutput.TextControl1.Selection.Text = ReplaceString
             If Not FindAll Then
-                IDCaizvo = -1
+                Posizione = -1
             Else
-                IDCaizvo = FrmOutput.TextControl1.Find(SearchString, IDCaizvo + ReplaceString.Length, TXTextControl.FindOptions.NoMessageBox)
+                Posizione = FrmOutput.TextControl1.Find(SearchString, Posizione + ReplaceString.Length, TXTextControl.FindOptions.NoMessageBox)
             End If
         End While
     End Sub
@@ -436,10 +436,10 @@ Public Class ClassPrintReport
     Public Sub FindAndReplaceTale(ByVal SearchString As String, ByVal M(,) As String, Align(,) As EnumAlign, ByVal ColorePrimaRiga As Color, ByVal ColoreTestoPrimaRiga As Color, ByVal ColoreSfondo As Color, ByVal ColoreTesto As Color, ByVal Bordo As Boolean)
         Try
 
-            Dim IDCaizvo As Integer
-            IDCaizvo = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
-            If IDCaizvo >= 0 Then
-                FrmOutput.TextControl1.Selection.Start = IDCaizvo
+            Dim Posizione As Integer
+            Posizione = FrmOutput.TextControl1.Find(SearchString, 0, TXTextControl.FindOptions.NoMessageBox)
+            If Posizione >= 0 Then
+                FrmOutput.TextControl1.Selection.Start = Posizione
                 FrmOutput.TextControl1.Selection.Length = SearchString.Length
                 ' The placeholder is removed first, so the table built by PrintMatrix is added at
                 ' the emptied selection.
@@ -453,15 +453,15 @@ Public Class ClassPrintReport
     End Sub
 
     Public Sub FindAndReplaceImage(ByVal [String] As String, ByVal Img As System.Drawing.Image, Optional ByVal Scala As Single = -1)
-        Dim IDCaizvo As Integer = FrmOutput.TextControl1.Find([String], 0, TXTextControl.FindOptions.NoMessageBox)
-        If Not Img Is Nothing And IDCaizvo >= 0 Then
+        Dim Posizione As Integer = FrmOutput.TextControl1.Find([String], 0, TXTextControl.FindOptions.NoMessageBox)
+        If Not Img Is Nothing And Posizione >= 0 Then
 
-            FrmOutput.TextControl1.Selection.Start = IDCaizvo
+            FrmOutput.TextControl1.Selection.Start = Posizione
             FrmOutput.TextControl1.Selection.Length = [String].Length
             FrmOutput.TextControl1.Selection.Text = ""
             ' The placeholder's position is passed on as the image position. The default Scala of
             ' -1 makes AddImage fit the image itself.
-            AddImage(Img, Scala, EnumAlign.Center, IDCaizvo)
+            AddImage(Img, Scala, EnumAlign.Center, Posizione)
         End If
     End Sub
     Dim _fnt As Font = New Font("Times New Roman", 12)
