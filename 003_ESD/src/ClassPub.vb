@@ -50,9 +50,7 @@ Public NotInheritable Class ClassPub
 #Region "Help Link"
 
     Public Shared Sub ShowHelp(ByRef Frm As Form)
-        Dim sikHelpFile As String
-        sikHelpFile = HelpFile
-        Help.ShowHelp(CType(Frm, Control), sikHelpFile)
+        Help.ShowHelp(Frm, HelpFile)
     End Sub
 
 #End Region
@@ -138,7 +136,7 @@ Public NotInheritable Class ClassPub
 
         Dim W As Integer = CInt((img.Width * ZoomValue) / 100)
         Dim H As Integer = CInt((img.Height * ZoomValue) / 100)
-        Dim bmpReturnValue As Bitmap = New Bitmap(CType(img, Image), W, H)
+        Dim bmpReturnValue As Bitmap = New Bitmap(img, W, H)
         Dim grContainer As Graphics = Graphics.FromImage(bmpReturnValue)
         grContainer.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
         Dim imgResult As Image = CType(bmpReturnValue.Clone, Image)
