@@ -155,11 +155,7 @@ Public Class HatchPattern
                     If splitted.Length >= 5 Then
                         Dim asFloat() As Single = New Single(splitted.Length - 1) {}
                         For i As Integer = 0 To splitted.Length - 1
-                            If i = 0 Then
-                                asFloat(i) = Convert.ToSingle(splitted(i))
-                            Else
-                                asFloat(i) = Single.Parse(splitted(i), New Globalization.CultureInfo("en-US"))
-                            End If
+                            asFloat(i) = Single.Parse(splitted(i), New Globalization.CultureInfo("en-US"))
                         Next
                         fileRows.Add(asFloat)
                     End If
