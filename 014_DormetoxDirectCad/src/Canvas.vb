@@ -1709,6 +1709,7 @@ Partial Public Class Canvas
 
     Private Sub SetMousePos(ByVal x As Single, ByVal y As Single)
         GraphicOpen()
+        myPen.Dispose()
         myPen = New Pen(Color.Cyan)
 
         myBrush = New System.Drawing.SolidBrush(Color.FromArgb(127, Color.Cyan))
@@ -1779,6 +1780,7 @@ Partial Public Class Canvas
     Public Sub dwTempLines(ByVal l As List(Of GCadLine))
 
         GraphicOpen()
+        myPen.Dispose()
         myPen = New Pen(Color.Black) With {.Width = 1, .DashStyle = Drawing2D.DashStyle.Dash}
 
         For Each line In l
