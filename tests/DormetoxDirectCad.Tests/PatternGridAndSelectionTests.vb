@@ -4,7 +4,6 @@ Imports System.Threading
 Imports Dormeto.xDirectCad
 Imports Dormeto.xDirectCad.DormeToCad
 Imports Dormeto.xDirectCad.DormeToCad.Elements
-Imports Dormeto.xDirectCad.DormeToCad.Objects
 Imports Xunit
 
 Public Class PatternGridAndSelectionTests
