@@ -347,9 +347,6 @@ Public Class ObjectsInfo
         ' Taller than the default 20 so the buttons fit.
         panels(i).Height = 25
 
-        idx1 = 0 * 200
-        Dim j0 As Integer = 0 * 200
-
         ' Only visible panels are added, in slot order. The top-down FlowLayoutPanel therefore
         ' stacks rows by slot index, not by call order.
         For i = 0 To BufferSize
