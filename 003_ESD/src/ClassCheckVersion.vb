@@ -45,8 +45,9 @@ Public Class ClassCheckVersion
             worker.RunWorkerAsync()
         Else
             Me.checkv()
-            ' The inline path neither sets IsInizialized nor catches handler exceptions, which
+            ' The inline path sets IsInizialized too, but catches no handler exceptions, which
             ' reach the caller.
+            Me._isInizialized = True
             RaiseEvent complete(Me, New CheckVersionEventArgs(Me._aggiornabile, Me._versioneAggiornamento, Me._urlDownload, Me._expire))
         End If
     End Sub

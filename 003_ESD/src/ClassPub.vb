@@ -341,9 +341,10 @@ Public NotInheritable Class ClassPub
 
     Public Shared Function SenEmail(ByVal mailFrom As String, ByVal mailTo As String, ByVal mailSubject As String,
                                     ByVal mailBody As String, ByVal FileName As String) As Boolean
+        Dim client As Net.Mail.SmtpClient = Nothing
+        Dim msg As Net.Mail.MailMessage = Nothing
         Try
-            Dim client As New Net.Mail.SmtpClient
-            Dim msg As New Net.Mail.MailMessage
+            client = New Net.Mail.SmtpClient
 
             client.Credentials = New System.Net.NetworkCredential("info@vendor.example",
                                                                   "SMTP_PASSWORD_PLACEHOLDER")
@@ -370,6 +371,9 @@ Public NotInheritable Class ClassPub
 
         Catch
             Return False
+        Finally
+            If msg IsNot Nothing Then msg.Dispose()
+            If client IsNot Nothing Then client.Dispose()
         End Try
     End Function
 

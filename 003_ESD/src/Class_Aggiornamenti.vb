@@ -445,7 +445,6 @@ Public Class Class_Aggiornamenti
         End Select
 
         Dim fileSummary As String = Application.StartupPath & "\pgSummaryGPA.exe"
-        ' The form has already been closed by the caller when this message appears.
         If Not File.Exists(fileSummary) Then
             MessageBox.Show(Messaggio_update(7) + Traduzione.ClassTranslate.Gestionale_SetupBase.Gestionale_SetupBase_XRibbonPage1_Group72_btnEsci_Text, My.Application.Info.AssemblyName, MessageBoxButtons.OK, MessageBoxIcon.[Error])
             Exit Sub
@@ -476,9 +475,8 @@ Public Class Class_Aggiornamenti
 
             If CheckAddress(linkexe) Then Update = linkexe
         End If
-        ' The form closes before the updater is launched, including when the updater file is
-        ' missing.
-        _form.Close()
+        ' The form closes before the updater is launched, and only when the updater file is there.
+        If File.Exists(Application.StartupPath & "\pgSummaryGPA.exe") Then _form.Close()
         Me.StartUpdate(Update)
 
     End Sub
