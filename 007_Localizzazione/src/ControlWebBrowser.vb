@@ -495,6 +495,7 @@ Public Class GSControlWebBrowser
         ' references to the old bitmap must not be used afterwards.
         bmpSource.Dispose()
         bmpSource = CType(bmpClip.Clone(), Bitmap)
+        bmpClip.Dispose()
     End Sub
     Private Shared Function ZoomImage(ByVal img As Image, ByVal ZoomValue As Integer) As Image
         ' The division gives a Double, which is rounded to the nearest Integer when assigned.
@@ -506,7 +507,10 @@ Public Class GSControlWebBrowser
         Dim g As Graphics = Graphics.FromImage(newImg)
         g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
 
-        Return newImg.Clone()
+        Dim imgResult As Image = newImg.Clone()
+        g.Dispose()
+        newImg.Dispose()
+        Return imgResult
     End Function
     Enum TipoForma
         Nessuna = 0
