@@ -355,15 +355,15 @@ Partial Public Class MDI
             cStampa.getTxTextControl().HeadersAndFooters.Add(HeaderFooterType.Footer)
             cStampa.getTxTextControl().HeadersAndFooters.Add(HeaderFooterType.FirstPageFooter)
 
-            Dim DffPagina As HeaderFooter = cStampa.getTxTextControl().HeadersAndFooters.GetItem(HeaderFooterType.Header)
-            Dim DffPrimaPagina As HeaderFooter = cStampa.getTxTextControl().HeadersAndFooters.GetItem(HeaderFooterType.FirstPageHeader)
-            Dim evenPage As HeaderFooter = cStampa.getTxTextControl().HeadersAndFooters.GetItem(HeaderFooterType.Footer)
-            Dim FirstPage As HeaderFooter = cStampa.getTxTextControl().HeadersAndFooters.GetItem(HeaderFooterType.FirstPageFooter)
+            Dim header As HeaderFooter = cStampa.getTxTextControl().HeadersAndFooters.GetItem(HeaderFooterType.Header)
+            Dim headerFirstPage As HeaderFooter = cStampa.getTxTextControl().HeadersAndFooters.GetItem(HeaderFooterType.FirstPageHeader)
+            Dim footer As HeaderFooter = cStampa.getTxTextControl().HeadersAndFooters.GetItem(HeaderFooterType.Footer)
+            Dim footerFirstPage As HeaderFooter = cStampa.getTxTextControl().HeadersAndFooters.GetItem(HeaderFooterType.FirstPageFooter)
 
             Dim _studio As New ClassDatiStudioTecnico
 
 
-            With DffPagina.Tables
+            With header.Tables
                 .Add(1, 1)
                 .GridLines = False
 
@@ -374,7 +374,7 @@ Partial Public Class MDI
 
             End With
 
-            With evenPage.Tables
+            With footer.Tables
                 .Add(2, 1)
                 .GridLines = False
 
@@ -389,10 +389,10 @@ Partial Public Class MDI
             End With
 
             ' Move the cursor to the end of the text to position the page number there
-            evenPage.Selection.Start = _studio.GetStringFooter.Length
+            footer.Selection.Start = _studio.GetStringFooter.Length
 
             ' Center the current paragraph
-            evenPage.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
+            footer.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
 
             ' Create a new page number field and configure it
             Dim field As New TXTextControl.PageNumberField(1, TXTextControl.NumberFormat.ArabicNumbers)
@@ -400,11 +400,11 @@ Partial Public Class MDI
             field.DoubledInputPosition = True
 
             ' The field goes at the end of the footer text, in the paragraph centred above.
-            evenPage.PageNumberFields.Add(field)
+            footer.PageNumberFields.Add(field)
 
             ' Emptying the first-page header and footer leaves the first page without them.
-            DffPrimaPagina.Selection.Text = ""
-            FirstPage.Selection.Text = ""
+            headerFirstPage.Selection.Text = ""
+            footerFirstPage.Selection.Text = ""
 
         End If
     End Sub
