@@ -520,7 +520,7 @@ Partial Public Class MDI
                     n = 1
                     ' The row label comes from getDesc given the four limit states and the
                     ' standard period of this row.
-                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, CDbl(30))
+                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, 30)
                     Ali(n, 0) = ClassPrintReport.EnumAlign.AlignCenter
                     Str(n, 1) = "30"
                     Ali(n, 1) = ClassPrintReport.EnumAlign.AlignCenter
@@ -538,7 +538,7 @@ Partial Public Class MDI
                     ' the next pair of bounds.
                     AggiungiStatoLimiteStampa(Str, Ali, n, n_Deliminature_supp, sloSupp, sldSupp, slvSupp, slcSupp, 30, 50)
                     'CALCOLO BOUND 30-50
-                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, CDbl(50))
+                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, 50)
                     Ali(n, 0) = ClassPrintReport.EnumAlign.AlignCenter
 
                     Str(n, 1) = "50"
@@ -553,7 +553,7 @@ Partial Public Class MDI
                     n += 1
                     AggiungiStatoLimiteStampa(Str, Ali, n, n_Deliminature_supp, sloSupp, sldSupp, slvSupp, slcSupp, 50, 72)
                     'CALCOLO BOUND 50-72
-                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, CDbl(72))
+                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, 72)
                     Ali(n, 0) = ClassPrintReport.EnumAlign.AlignCenter
 
                     Str(n, 1) = "72"
@@ -568,7 +568,7 @@ Partial Public Class MDI
                     n += 1
                     AggiungiStatoLimiteStampa(Str, Ali, n, n_Deliminature_supp, sloSupp, sldSupp, slvSupp, slcSupp, 72, 101)
                     'CALCOLO BOUND 72-101
-                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, CDbl(101))
+                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, 101)
                     Ali(n, 0) = ClassPrintReport.EnumAlign.AlignCenter
 
                     Str(n, 1) = "101"
@@ -584,7 +584,7 @@ Partial Public Class MDI
                     n += 1
                     AggiungiStatoLimiteStampa(Str, Ali, n, n_Deliminature_supp, sloSupp, sldSupp, slvSupp, slcSupp, 101, 140)
                     'CALCOLO BOUND 101-140
-                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, CDbl(140))
+                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, 140)
                     Ali(n, 0) = ClassPrintReport.EnumAlign.AlignCenter
 
                     Str(n, 1) = "140"
@@ -600,7 +600,7 @@ Partial Public Class MDI
                     n += 1
                     AggiungiStatoLimiteStampa(Str, Ali, n, n_Deliminature_supp, sloSupp, sldSupp, slvSupp, slcSupp, 140, 201)
                     'CALCOLO BOUND 140-201
-                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, CDbl(201))
+                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, 201)
                     Ali(n, 0) = ClassPrintReport.EnumAlign.AlignCenter
 
                     Str(n, 1) = "201"
@@ -615,7 +615,7 @@ Partial Public Class MDI
                     n += 1
                     AggiungiStatoLimiteStampa(Str, Ali, n, n_Deliminature_supp, sloSupp, sldSupp, slvSupp, slcSupp, 201, 475)
                     'CALCOLO BOUND 201-475
-                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, CDbl(475))
+                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, 475)
                     Ali(n, 0) = ClassPrintReport.EnumAlign.AlignCenter
 
                     Str(n, 1) = "475"
@@ -631,7 +631,7 @@ Partial Public Class MDI
                     n += 1
                     AggiungiStatoLimiteStampa(Str, Ali, n, n_Deliminature_supp, sloSupp, sldSupp, slvSupp, slcSupp, 475, 975)
                     'CALCOLO BOUND 475-975
-                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, CDbl(975))
+                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, 975)
                     Ali(n, 0) = ClassPrintReport.EnumAlign.AlignCenter
 
                     Str(n, 1) = "975"
@@ -647,7 +647,7 @@ Partial Public Class MDI
                     n += 1
                     AggiungiStatoLimiteStampa(Str, Ali, n, n_Deliminature_supp, sloSupp, sldSupp, slvSupp, slcSupp, 975, 2475)
                     'CALCOLO BOUND 975-2475
-                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, CDbl(2475))
+                    Str(n, 0) = getDesc(sloSupp, sldSupp, slcSupp, slvSupp, 2475)
                     Ali(n, 0) = ClassPrintReport.EnumAlign.AlignCenter
 
                     Str(n, 1) = "2475"
