@@ -94,7 +94,6 @@ Partial Public Class MDI
     ''' </summary>
     Private Function getDesc(SLO As Nodo, SLD As Nodo, SLC As Nodo, SLV As Nodo, Tr As Double)
         'Stato Limite Progetto	
-        Dim descS(9) As String
         If Tr = SLO.Tr Then
             Return "SLO"
         ElseIf Tr = SLD.Tr Then
