@@ -191,21 +191,18 @@ Partial Public Class MDI
     ''' give kh = 0.0432.
     ''' </summary>
     Public Function CalcoloKh(ByVal beta_ As Double, ByVal amax_ As Double) As Double
-        Dim Kh As Double = (beta_ * amax_) / 9.806
-        Return Kh
+        Return (beta_ * amax_) / 9.806
     End Function
 
     ''' <summary>
     ''' kv is half of kh. Example: kh = 0.0432 gives kv = 0.0216.
     ''' </summary>
     Public Function CalcoloABSKv(ByVal Kh_ As Double) As Double
-        Dim kV_ As Double = 0.5 * Kh_
-        Return kV_
+        Return 0.5 * Kh_
     End Function
 
     Public Function CalcoloAmax(ByVal S_s As Double, ByVal S_t As Double, ByVal A_g As Double) As Double
-        Dim Amax As Double = S_s * S_t * A_g
-        Return Amax
+        Return S_s * S_t * A_g
     End Function
 
     ''' <summary>
