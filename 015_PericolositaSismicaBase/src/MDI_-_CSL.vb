@@ -271,7 +271,6 @@ Partial Public Class MDI
                 End If
             End If
         End If
-        BETA = BETA
 
         Return BETA
     End Function
