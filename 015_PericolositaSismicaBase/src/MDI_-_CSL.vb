@@ -392,13 +392,13 @@ Partial Public Class MDI
     ''' </summary>
     Private Function CalcoloBeta2018(ByVal us As Double) As Double
         ''ilog 10(x) = ln x /ln 10
-        Dim logomi
+        Dim logUs
         Dim BETA
         If us = 0 Then
             BETA = 1
         ElseIf us <= 0.3 Then
-            logomi = Math.Log10(us)
-            BETA = (-0.311) * logomi + 0.209
+            logUs = Math.Log10(us)
+            BETA = (-0.311) * logUs + 0.209
         End If
         CalcoloBeta2018 = Math.Round(BETA, 3)
 
