@@ -70,8 +70,7 @@ ErrHand:
     System.Diagnostics.Process.Start("http://apps.example")
   End Sub
   Public Shared Sub ShowHelp(ByRef Frm As Form)
-    Dim filename As String = HelpFile
-    Help.ShowHelp(Frm, filename)
+    Help.ShowHelp(Frm, HelpFile)
   End Sub
 
 
