@@ -32,7 +32,7 @@ Public Class DialogDatiStudioTecnico
         _datiStudioTecnico.SalvaDatiStudioTecnicoRegistro()
     End Sub
 
-    Private Sub DialogDatiProgettista_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub DialogDatiStudioTecnico_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' A field that fails to load leaves its box unchanged, and the remaining fields are still
         ' filled.
         On Error Resume Next
