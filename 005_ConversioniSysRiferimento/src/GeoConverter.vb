@@ -465,14 +465,14 @@ L0:
 
         ' The false easting of 500,000 m keeps eastings positive across the zone; k0 is the
         ' scale on the central meridian.
-        UTMEasting = CDbl(k0 * N * (A1 + (1 - T + c) * A1 * A1 * A1 / 6 _
+        UTMEasting = k0 * N * (A1 + (1 - T + c) * A1 * A1 * A1 / 6 _
                  + (5 - 18 * T + T * T + 72 * c - 58 * eccPrimeSquared) _
-                 * A1 * A1 * A1 * A1 * A1 / 120) + 500000.0#)
+                 * A1 * A1 * A1 * A1 * A1 / 120) + 500000.0#
 
-        UTMNorthing = CDbl(k0 * (M + N * Math.Tan(LatRad) * (A1 * A1 / 2 _
+        UTMNorthing = k0 * (M + N * Math.Tan(LatRad) * (A1 * A1 / 2 _
                  + (5 - T + 9 * c + 4 * c * c) * A1 * A1 * A1 * A1 / 24 _
                  + (61 - 58 * T + T * T + 600 * c - 330 * eccPrimeSquared) _
-                 * A1 * A1 * A1 * A1 * A1 * A1 / 720)))
+                 * A1 * A1 * A1 * A1 * A1 * A1 / 720))
 
         ' The hemisphere is taken from Lat here, while UTMtoLL takes it from the band letter.
         ' From -80 to 84 both agree, because the letters below "N" are exactly the southern
