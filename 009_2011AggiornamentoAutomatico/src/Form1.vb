@@ -13,7 +13,7 @@ Public Class Form1
     Dim lingua As Integer = 1
     Dim fname As String
     Dim stato As EStato = EStato.PreAvvioRicercaAggiornamento
-    Private myfile As New System.Net.WebClient()
+    Private webClient As New System.Net.WebClient()
     Dim _oldCursur As Object
 
     Private Declare Auto Function GetShortPathName Lib "kernel32" (ByVal lpszLongPath As String, ByVal lpszShortPath As System.Text.StringBuilder, ByVal cchBuffer As Integer) As Integer
@@ -88,15 +88,15 @@ Public Class Form1
     Private Sub downloadAsync(ByVal url As String)
 
         Dim uri As New Uri(url)
-        myfile = New System.Net.WebClient()
-        myfile.Credentials = (New System.Net.NetworkCredential("", "", uri.Host))
-        AddHandler myfile.DownloadProgressChanged, AddressOf DownloadProgressCallback
-        AddHandler myfile.DownloadFileCompleted, AddressOf downloadCompleted
+        webClient = New System.Net.WebClient()
+        webClient.Credentials = (New System.Net.NetworkCredential("", "", uri.Host))
+        AddHandler webClient.DownloadProgressChanged, AddressOf DownloadProgressCallback
+        AddHandler webClient.DownloadFileCompleted, AddressOf downloadCompleted
         Dim tmp
         tmp = Lr(104, "Download dei file in corso") + "..."
         AddInfoTB(tmp)
         Try
-            myfile.DownloadFileAsync(uri, fname)
+            webClient.DownloadFileAsync(uri, fname)
         Catch ex As System.Net.WebException
             tmp = Lr(105, "Errore") + " " + ex.Message
             AddInfoTB(tmp)
@@ -105,11 +105,11 @@ Public Class Form1
 
         Do
             Application.DoEvents()
-        Loop Until System.IO.File.Exists(fname) Or myfile.IsBusy = False
+        Loop Until System.IO.File.Exists(fname) Or webClient.IsBusy = False
 
         Do
             Application.DoEvents()
-        Loop Until Not myfile.IsBusy
+        Loop Until Not webClient.IsBusy
     End Sub
 
     Private Sub downloadCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
@@ -379,7 +379,7 @@ Public Class Form1
             tmp = Lr(112, "Annullamento delle operazioni in corso") + "..."
             AddInfoTB(tmp)
             AbortAll = True
-            myfile.CancelAsync()
+            webClient.CancelAsync()
         Catch ex As Exception
         End Try
         Try
