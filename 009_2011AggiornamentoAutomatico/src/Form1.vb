@@ -134,8 +134,7 @@ Public Class Form1
             Dim finfo As New IO.FileInfo(fname)
             If finfo.Length = 0 Then
                 tmp = Lr(106, "Errore: Impossibile completare l'aggiornamento a caura di un errore imprevisto.")
-                Dim Exeption As New Exception("Finfo error: " + fname)
-                WriteError(Exeption)
+                WriteError(New Exception("Finfo error: " + fname))
                 AddInfoTB(tmp)
                 AddInfoTB("")
                 AddInfoTB(UCase(Lr(116, "")))
