@@ -303,7 +303,7 @@ Public Class GSControlWebBrowser
     ''' <summary>
     ''' Starts as IT, which is column 1 of M.
     ''' </summary>
-    Private _selectedLanguage As Elanguage = 1
+    Private _selectedLanguage As Elanguage = Elanguage.IT
     Private Sub traduci()
         Me.SuspendLayout()
         Me.C1CommandLink25.Text = lr(100, "Cattura vista")
