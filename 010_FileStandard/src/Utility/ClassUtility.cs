@@ -18,7 +18,6 @@ namespace FileStandard.Utility
 
         public ClassUtility(bool LittleEndian)
         {
-            this.LittleEndian = false;
             this.LittleEndian = LittleEndian;
         }
 
@@ -26,10 +25,9 @@ namespace FileStandard.Utility
 
         public short Read2Bytes(ref BinaryReader br)
         {
-            var b = new byte[2];
             // Near the end of the stream ReadBytes can return fewer bytes, and BitConverter then
             // throws.
-            b = br.ReadBytes(2);
+            var b = br.ReadBytes(2);
             if (LittleEndian)
             {
                 Array.Reverse(b);
@@ -39,8 +37,7 @@ namespace FileStandard.Utility
 
         public int Read4Bytes(ref BinaryReader br)
         {
-            var b = new byte[4];
-            b = br.ReadBytes(4);
+            var b = br.ReadBytes(4);
             if (LittleEndian)
             {
                 Array.Reverse(b);
@@ -50,8 +47,7 @@ namespace FileStandard.Utility
 
         public short ReadInt16(ref BinaryReader br)
         {
-            var b = new byte[2];
-            b = br.ReadBytes(2);
+            var b = br.ReadBytes(2);
             if (LittleEndian)
             {
                 Array.Reverse(b);
@@ -61,8 +57,7 @@ namespace FileStandard.Utility
 
         public int ReadInt32(ref BinaryReader br)
         {
-            var b = new byte[4];
-            b = br.ReadBytes(4);
+            var b = br.ReadBytes(4);
             if (LittleEndian)
             {
                 Array.Reverse(b);
@@ -72,8 +67,7 @@ namespace FileStandard.Utility
 
         public int ReadSingle(ref BinaryReader br)
         {
-            var b = new byte[4];
-            b = br.ReadBytes(4);
+            var b = br.ReadBytes(4);
             if (LittleEndian)
             {
                 Array.Reverse(b);
@@ -85,8 +79,7 @@ namespace FileStandard.Utility
 
         public void WriteInt32(ref int num, ref BinaryWriter bw)
         {
-            var b = new byte[4];
-            b = BitConverter.GetBytes(num);
+            var b = BitConverter.GetBytes(num);
             // The same swap rule as the reads applies, so written values read back unchanged.
             if (LittleEndian)
             {
@@ -97,8 +90,7 @@ namespace FileStandard.Utility
 
         public void WriteInt16(ref short num, ref BinaryWriter bw)
         {
-            var b = new byte[2];
-            b = BitConverter.GetBytes(num);
+            var b = BitConverter.GetBytes(num);
             if (LittleEndian)
             {
                 Array.Reverse(b);
@@ -108,8 +100,7 @@ namespace FileStandard.Utility
 
         public void WriteSingle(ref float num, ref BinaryWriter bw)
         {
-            var b = new byte[4];
-            b = BitConverter.GetBytes(num);
+            var b = BitConverter.GetBytes(num);
             if (LittleEndian)
             {
                 Array.Reverse(b);
