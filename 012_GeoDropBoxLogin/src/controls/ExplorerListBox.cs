@@ -84,7 +84,7 @@ namespace GeoDropBoxLogin.controls
         {
             this.SelectedIndex = -1;
             this.DrawMode = DrawMode.OwnerDrawFixed;
-            this.DrawItem += ListBox1_DrawItem;
+            this.DrawItem += ExplorerListBox_DrawItem;
             this.Type = Types.PROJECT;
             this.MouseDoubleClick += new MouseEventHandler(ExplorerListBox_MouseDoubleClick);
         }
@@ -108,7 +108,7 @@ namespace GeoDropBoxLogin.controls
         /// </summary>
         /// <param name="sender"></param>
         /// <param name="e"></param>
-        private void ListBox1_DrawItem(object sender, DrawItemEventArgs e)
+        private void ExplorerListBox_DrawItem(object sender, DrawItemEventArgs e)
         {
             //se la lista è vuota non posso disegnare niente
             const int leftOffset = 5;
@@ -123,7 +123,7 @@ namespace GeoDropBoxLogin.controls
             if (e.Index == -1) //se non è selezionato non lo posso disegnare
                 return;
             //altezza immagini
-            const int icon1Width = 32 + 5;
+            const int iconWidth = 32 + 5;
             const int actionHotspotWidth = 30;
 
 
@@ -135,10 +135,10 @@ namespace GeoDropBoxLogin.controls
 
             if (this.Items[e.Index] is Progetto)
             {
-                Progetto n = (Progetto)this.Items[e.Index];
-                displayName = n.NomeProgetto;
-                description = n.Descrizione;
-                coords = string.Format("[{0}; {1}]", n.Latitudine, n.Longitudine);
+                Progetto project = (Progetto)this.Items[e.Index];
+                displayName = project.NomeProgetto;
+                description = project.Descrizione;
+                coords = string.Format("[{0}; {1}]", project.Latitudine, project.Longitudine);
                 displayImage = GeoDropBoxLogin.Properties.Resources.GDBProject;
             }
             else
@@ -152,29 +152,29 @@ namespace GeoDropBoxLogin.controls
             using (Font nameFont = new Font("Segoe UI", 12))
             {
                 //questo è un rettangolo interno al rettangolo esterno usato come bordo
-                Rectangle bounds1 = new Rectangle(e.Bounds.X + leftOffset, e.Bounds.Y + leftOffset,
+                Rectangle innerBounds = new Rectangle(e.Bounds.X + leftOffset, e.Bounds.Y + leftOffset,
                     e.Bounds.Width - 2 * leftOffset - actionHotspotWidth, e.Bounds.Height - 2 * leftOffset);
 
                 //nome del progetto
-                Rectangle doubleBounds = new Rectangle(bounds1.X + icon1Width, bounds1.Y,
-                    bounds1.Width - leftOffset, (int)Math.Ceiling(e.Graphics.MeasureString(displayName, nameFont).Height));
+                Rectangle nameBounds = new Rectangle(innerBounds.X + iconWidth, innerBounds.Y,
+                    innerBounds.Width - leftOffset, (int)Math.Ceiling(e.Graphics.MeasureString(displayName, nameFont).Height));
 
                 //altezza della descrizione, tolgo quella del nome
-                Rectangle descBounds = new Rectangle(doubleBounds.Left, doubleBounds.Bottom, doubleBounds.Width, bounds1.Height - doubleBounds.Height);
+                Rectangle descBounds = new Rectangle(nameBounds.Left, nameBounds.Bottom, nameBounds.Width, innerBounds.Height - nameBounds.Height);
 
                 // Texts are shortened to the width of their rectangle, so long names do not wrap
                 // or overflow.
-                displayName = Utility.CutStringAddDots(displayName, e.Graphics, nameFont, doubleBounds.Width);
+                displayName = Utility.CutStringAddDots(displayName, e.Graphics, nameFont, nameBounds.Width);
                 description = Utility.CutStringAddDots(description, e.Graphics, e.Font, descBounds.Width);
 
-                e.Graphics.DrawString(displayName, nameFont, Brushes.Black, doubleBounds);
+                e.Graphics.DrawString(displayName, nameFont, Brushes.Black, nameBounds);
                 //brushes utilizzato solo per singolo colore
                 e.Graphics.DrawString(description + Environment.NewLine + coords, e.Font, Brushes.Gray, descBounds);
 
                 //icona del progetto 
-                Rectangle icon1Bounds = new Rectangle(bounds1.X, bounds1.Y,
+                Rectangle iconBounds = new Rectangle(innerBounds.X, innerBounds.Y,
                     Properties.Resources.GDBNewProject.Width, Properties.Resources.GDBProject.Height);
-                e.Graphics.DrawImage(displayImage, icon1Bounds);
+                e.Graphics.DrawImage(displayImage, iconBounds);
 
             }
 
@@ -204,24 +204,24 @@ namespace GeoDropBoxLogin.controls
             if (this.Type == Types.PROJECT)
                 return "";
 
-            string data = "/";
+            string path = "/";
             ContenutoDirectory item;
 
             // The stack is emptied into a second stack and popped back, so names come out
             // outermost first and `folders` ends in its original order. Opening A and then B gives
             // "/A/B/".
-            Stack<ContenutoDirectory> projects = new Stack<ContenutoDirectory>(folders.Count);
+            Stack<ContenutoDirectory> reversed = new Stack<ContenutoDirectory>(folders.Count);
 
             while (folders.Count > 0)
-                projects.Push(folders.Pop());
-            while (projects.Count > 0)
+                reversed.Push(folders.Pop());
+            while (reversed.Count > 0)
             {
-                item = projects.Pop();
-                data += item.Name + "/";
+                item = reversed.Pop();
+                path += item.Name + "/";
                 folders.Push(item);
             }
 
-            return data;
+            return path;
         }
 
         private void ExplorerListBox_MouseDoubleClick(object sender, MouseEventArgs e)
@@ -305,12 +305,12 @@ namespace GeoDropBoxLogin.controls
                         }
                         else
                         {
-                            var res = manager.GetProjectContent(root);
+                            var content = manager.GetProjectContent(root);
                             this.SelectedIndex = -1;
                             this.Items.Clear();
-                            for (short i = 0; i < res.Count; i++)
+                            for (short i = 0; i < content.Count; i++)
                             {
-                                this.Items.Add(res[i]);
+                                this.Items.Add(content[i]);
                             }
                         }
                     }
@@ -357,17 +357,17 @@ namespace GeoDropBoxLogin.controls
                 // means the project's top level is shown.
                 if (folders.Count > 0)
                 {
-                    var root = folders.Peek();
-                    foreach (var item in root.Data)
+                    var folder = folders.Peek();
+                    foreach (var item in folder.Data)
                     {
                         FilterItem(item);
                     }
                 }
                 else
                 {
-                    var d = manager.GetProjectContent(root);
+                    var content = manager.GetProjectContent(root);
 
-                    foreach (var item in d)
+                    foreach (var item in content)
                     {
                         FilterItem(item);
                     }
@@ -375,21 +375,21 @@ namespace GeoDropBoxLogin.controls
             }
         }
 
-        private void FilterItem(ContenutoDirectory pp)
+        private void FilterItem(ContenutoDirectory item)
         {
             // Folders are filtered by word only and are never hidden by the extension filter.
-            if (!pp.IsFile) //cartelle
+            if (!item.IsFile) //cartelle
             {
-                if (pp.Name.Trim().ToLower().Contains(this._wordFilter.ToLower()))
+                if (item.Name.Trim().ToLower().Contains(this._wordFilter.ToLower()))
                 {
-                    this.Items.Add(pp);
+                    this.Items.Add(item);
                 }
             }
 
 
             else //file
             {
-                if (pp.Name.Trim().ToLower().Contains(this._wordFilter.ToLower()))
+                if (item.Name.Trim().ToLower().Contains(this._wordFilter.ToLower()))
                 {
                     if (_extensionsFilter != null && _extensionsFilter.Length > 0)
                     {
@@ -398,16 +398,16 @@ namespace GeoDropBoxLogin.controls
                             // A file passes if its trimmed, lower-cased name contains "." plus any
                             // listed extension anywhere in the name, so "a.txt.bak" passes for
                             // "txt" as well as for "bak".
-                            if (pp.Name.Trim().ToLower().Contains($".{ext.ToLower()}"))
+                            if (item.Name.Trim().ToLower().Contains($".{ext.ToLower()}"))
                             {
-                                this.Items.Add(pp);
+                                this.Items.Add(item);
                                 break;
                             }
                         }
                     }
                     else
                     {
-                        this.Items.Add(pp);
+                        this.Items.Add(item);
                     }
                 }
             }
