@@ -121,13 +121,13 @@ namespace GeoDropBoxLogin.classes
 				return String.Compare(((NuovoProgetto)x).NomeProgetto, ((NuovoProgetto)y).NomeProgetto);
 			}
 		}
-		static ProjectComparer pc; // cache comparer
+		static ProjectComparer projectComparer; // cache comparer
 		internal static IComparer<Progetto> GetProjectComparer()
 		{
-			if (pc == null)
-				pc = new ProjectComparer();
+			if (projectComparer == null)
+				projectComparer = new ProjectComparer();
 
-			return pc;
+			return projectComparer;
 		}
 
 		#endregion
