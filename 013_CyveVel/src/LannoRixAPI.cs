@@ -153,13 +153,11 @@ namespace CyveVel
         /// </summary>
         private async Task<HttpResponseMessage> RetryAsync(Func<Task<HttpResponseMessage>> func)
         {
-            HttpResponseMessage response = null;
-
             // Sets the token for this call's flow only; the handler puts it on each request this
             // call sends, so concurrent calls do not see each other's token.
             requestToken.Value = token;
 
-            response = await func();
+            HttpResponseMessage response = await func();
             if (response.StatusCode == System.Net.HttpStatusCode.Unauthorized)
             {
                 await RefreshToken();
@@ -186,9 +184,7 @@ namespace CyveVel
 
                 if (httpResponse.IsSuccessStatusCode)
                 {
-                    var jsonResp = JsonConvert.DeserializeObject<List<Model.Progetto>>(response);
-
-                    return jsonResp;
+                    return JsonConvert.DeserializeObject<List<Model.Progetto>>(response);
                 }
                 else
                 {
@@ -218,9 +214,7 @@ namespace CyveVel
 
                 if (httpResponse.IsSuccessStatusCode)
                 {
-                    var jsonResp = JsonConvert.DeserializeObject<Model.Progetto>(response);
-
-                    return jsonResp;
+                    return JsonConvert.DeserializeObject<Model.Progetto>(response);
                 }
                 else
                 {
