@@ -131,10 +131,10 @@ Partial Public Class MDI
         With UserControlLocalizzazione1
             _currentProject.Localizzazione.DescrizioneZona = .TbDescrizioneZona.Text
             ' Empty or non-numeric text gives 0, as ValR does for the other fields, so it does not
-            ' stop SalvaDati; CDbl keeps the coordinates in double precision.
-            _currentProject.Localizzazione.Longitudine = If(IsNumeric(.TbLongitudine.Text), CDbl(.TbLongitudine.Text), 0)
-            _currentProject.Localizzazione.Latitudine = If(IsNumeric(.TbLatitudine.Text), CDbl(.TbLatitudine.Text), 0)
-            _currentProject.Localizzazione.Altitudine = If(IsNumeric(.TbAltitudine.Text), CDbl(.TbAltitudine.Text), 0)
+            ' stop SalvaDati; ClassPub.Valr keeps the coordinates in double precision.
+            _currentProject.Localizzazione.Longitudine = ClassPub.Valr(.TbLongitudine.Text)
+            _currentProject.Localizzazione.Latitudine = ClassPub.Valr(.TbLatitudine.Text)
+            _currentProject.Localizzazione.Altitudine = ClassPub.Valr(.TbAltitudine.Text)
 
             If GsControlWebBrowser1.VistaCatturata = True Then
                 _currentProject.Localizzazione.ImageByte = CType(ConvertImageToByte(GsControlWebBrowser1.getImage()), Byte())
