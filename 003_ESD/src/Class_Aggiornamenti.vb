@@ -450,6 +450,8 @@ Public Class Class_Aggiornamenti
             Exit Sub
         Else
             Dim strExe As String = Application.ExecutablePath & ";" & link & ";" & Sub_Update.ToString()
+            ' The form closes before the updater is launched, and only when the updater file is there.
+            _form.Close()
             System.Diagnostics.Process.Start(fileSummary, strExe)
         End If
 
@@ -475,8 +477,6 @@ Public Class Class_Aggiornamenti
 
             If CheckAddress(linkexe) Then Update = linkexe
         End If
-        ' The form closes before the updater is launched, and only when the updater file is there.
-        If File.Exists(Application.StartupPath & "\pgSummaryGPA.exe") Then _form.Close()
         Me.StartUpdate(Update)
 
     End Sub

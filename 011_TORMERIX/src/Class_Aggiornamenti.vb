@@ -338,6 +338,7 @@ ActivationExit:
     Dim mypath__x = Application.StartupPath & "\TextConvert.exe"
     If IO.File.Exists(mypath__x) Then
       Dim argomenti = Application.ExecutablePath & SeparatoreArgomenti & myPath_downin & SeparatoreArgomenti & TipoInstall.ToString()
+      mn_form.Close()
       Process.Start(mypath__x, argomenti)
       Exit Sub
     End If
@@ -361,7 +362,6 @@ ActivationExit:
       If esiste Then newphisideURL = urlMinor
     End If
 
-    If IO.File.Exists(Application.StartupPath & "\TextConvert.exe") Then mn_form.Close()
     LanciaInstall_WIN64(newphisideURL)
 
   End Sub
