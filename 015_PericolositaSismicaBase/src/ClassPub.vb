@@ -149,7 +149,6 @@ ErrHand:
 
 
           Call startUpdate(UrlDownload)
-          If System.IO.File.Exists(Application.StartupPath & "\Upd.exe") Then MDI.Close()
         End If
 
       Else
@@ -185,6 +184,7 @@ ErrHand:
       Dim arg As String = Application.ExecutablePath & "|" & UrlDownload & "|" & type.ToString
 
       Process.Start(Application.StartupPath & "\Upd.exe", arg)
+      MDI.Close()
 
     End If
 

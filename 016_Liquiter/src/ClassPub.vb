@@ -139,8 +139,6 @@ Public NotInheritable Class ClassPub
                 If CheckAddress(UrlMinor) Then UrlUpdate = UrlMinor
 
             End If
-            ' The main form is closed before the updater process starts, and only when Upd.exe is there.
-            Dim frm As Form = MDIFORM1 : If System.IO.File.Exists(Application.StartupPath & "\Upd.exe") Then frm.Close()
             ClassPub.startUpdate(UrlUpdate)
 
         Else
@@ -392,6 +390,8 @@ Public NotInheritable Class ClassPub
             ' and no message is shown.
             Dim ArgumentUpdate = System.Windows.Forms.Application.ExecutablePath & "|" & UrlDownload & "|" & Lng_IDioma.ToString
 
+            ' The main form is closed before the updater process starts, and only when Upd.exe is there.
+            MDIFORM1.Close()
             Process.Start(UpdateExe, ArgumentUpdate)
 
         End If
