@@ -103,7 +103,7 @@ namespace EasyRefract
                 System.Net.Mail.SmtpClient smtp = new System.Net.Mail.SmtpClient();
                 System.Net.Mail.MailMessage email = new System.Net.Mail.MailMessage();
 
-                smtp.Credentials = new System.Net.NetworkCredential("mailer@contoso.example", "<SMTP_PASSWORD>");
+                smtp.Credentials = new System.Net.NetworkCredential(Properties.Settings.Default.SmtpUser, Properties.Settings.Default.SmtpPassword);
                 // And config the rest of the connection
                 smtp.Port = Properties.Settings.Default.SmtpPort;
                 smtp.Host = Properties.Settings.Default.SmtpHost;

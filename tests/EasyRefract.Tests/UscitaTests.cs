@@ -167,7 +167,7 @@ public class UscitaTests
         System.Configuration.Configuration config = System.Configuration.ConfigurationManager.OpenMappedExeConfiguration(new System.Configuration.ExeConfigurationFileMap
             { ExeConfigFilename = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EasyRefract.exe.config") }, System.Configuration.ConfigurationUserLevel.None);
         var sezione = (System.Configuration.ClientSettingsSection)config.GetSection("applicationSettings/" + typeof(EasyRefract.Properties.Settings).FullName);
-        foreach (string nome in new[] { "SmtpHost", "SmtpPort", "SmtpEnableSsl" })
+        foreach (string nome in new[] { "SmtpHost", "SmtpPort", "SmtpEnableSsl", "SmtpUser", "SmtpPassword" })
             Assert.Equal(EasyRefract.Properties.Settings.Default.Properties[nome].DefaultValue, sezione?.Settings.Get(nome)?.Value.ValueXml.InnerText);
     }
 

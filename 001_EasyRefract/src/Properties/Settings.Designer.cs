@@ -70,5 +70,23 @@ namespace EasyRefract.Properties {
                 return ((bool)(this["SmtpEnableSsl"]));
             }
         }
+        
+        // The account SenEmail signs in with, kept in the .config file beside the program and
+        // not in the code.
+        [global::System.Configuration.ApplicationScopedSettingAttribute()]
+        [global::System.Configuration.DefaultSettingValueAttribute("mailer@contoso.example")]
+        public string SmtpUser {
+            get {
+                return ((string)(this["SmtpUser"]));
+            }
+        }
+        
+        [global::System.Configuration.ApplicationScopedSettingAttribute()]
+        [global::System.Configuration.DefaultSettingValueAttribute("<SMTP_PASSWORD>")]
+        public string SmtpPassword {
+            get {
+                return ((string)(this["SmtpPassword"]));
+            }
+        }
     }
 }
