@@ -221,7 +221,7 @@ ErrHand:
 
       smtp = New System.Net.Mail.SmtpClient()
       msg = New System.Net.Mail.MailMessage()
-      smtp.Credentials = New Net.NetworkCredential("sender@mail.example", "YOUR_SMTP_PASSWORD")
+      smtp.Credentials = New Net.NetworkCredential(My.MySettings.Default.SmtpUser, My.MySettings.Default.SmtpPassword)
       smtp.Port = My.MySettings.Default.SmtpPort
       smtp.Timeout = 60000
       smtp.Host = My.MySettings.Default.SmtpHost

@@ -50,5 +50,23 @@ Namespace My
                 Return CType(Me("SmtpEnableSsl"), Boolean)
             End Get
         End Property
+
+        ' The account SenEmail signs in with, kept in the .config file beside the program and
+        ' not in the code.
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("sender@mail.example")> _
+        Public ReadOnly Property SmtpUser() As String
+            Get
+                Return CType(Me("SmtpUser"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("YOUR_SMTP_PASSWORD")> _
+        Public ReadOnly Property SmtpPassword() As String
+            Get
+                Return CType(Me("SmtpPassword"), String)
+            End Get
+        End Property
     End Class
 End Namespace
