@@ -346,10 +346,11 @@ Public NotInheritable Class ClassPub
         Try
             client = New Net.Mail.SmtpClient
 
-            client.Credentials = New System.Net.NetworkCredential("info@vendor.example",
-                                                                  "SMTP_PASSWORD_PLACEHOLDER")
+            client.Credentials = New System.Net.NetworkCredential(My.Settings.SmtpUser,
+                                                                  My.Settings.SmtpPassword)
             client.Port = 587
             client.Host = "mail.vendor.example"
+            client.EnableSsl = True
             client.Timeout = 60000
 
             msg = New Net.Mail.MailMessage

@@ -39,6 +39,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        ' The account SenEmail signs in with, kept in the .config file beside the program and
+        ' not in the code.
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("info@vendor.example")> _
+        Public ReadOnly Property SmtpUser() As String
+            Get
+                Return CType(Me("SmtpUser"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("SMTP_PASSWORD_PLACEHOLDER")> _
+        Public ReadOnly Property SmtpPassword() As String
+            Get
+                Return CType(Me("SmtpPassword"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
