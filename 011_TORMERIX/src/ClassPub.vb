@@ -326,6 +326,7 @@ Public NotInheritable Class ClassPub
             MySmtpClient.Credentials = New System.Net.NetworkCredential("<SMTP_USER>", "<SMTP_PASSWORD>")
             MySmtpClient.Port = 587
             MySmtpClient.Host = "smtp.softwarehouse.example"
+            MySmtpClient.EnableSsl = True
             ' Timeout is in milliseconds, so 60000 is 60 seconds.
             MySmtpClient.Timeout = 60000
 
