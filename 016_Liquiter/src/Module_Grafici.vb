@@ -718,9 +718,9 @@ Module Module_Grafici
                 Xtesto = b1 - canvasVD.TextHeight(T)
                 Ytesto = a + canvasVD.Textwidth(T) * 0.5
 
-                If ViewSpessoreStrati And canvasVD.Textwidth("0" & V2_ & "0") < Hstrato(i) / Plscala Then
+                If ViewSpessoreStrati And canvasVD.Textwidth("0" & T & "0") < Hstrato(i) / Plscala Then
                     canvasVD.Fontsize = OpzioniGrafici_TestiFontSize
-                    canvasVD.PrintVD(V2_, Xtesto, Ytesto, canvasVD.FontsizeUser, 90, 0, VdConstVerJust.VdTextVerBaseLine, VdConstHorJust.VdTextHorLeft)
+                    canvasVD.PrintVD(T, Xtesto, Ytesto, canvasVD.FontsizeUser, 90, 0, VdConstVerJust.VdTextVerBaseLine, VdConstHorJust.VdTextHorLeft)
                 End If
 
                 canvasVD.Fontsize = OpzioniGrafici_TestiFontSize

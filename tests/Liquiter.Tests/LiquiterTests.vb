@@ -346,6 +346,8 @@ Public Class LiquiterTests
         Assert.Equal(2, fondi.Count)
         Assert.True(fondi(0).y < scala.y - 10)
         Assert.True(fondi(0).x < fondi(1).x)
+        ' The stratigraphic column writes the layer's thickness (10 m) along its strip.
+        Assert.Contains("10", testi.OfType(Of VectorDraw.Professional.vdFigures.vdMText)().Where(Function(t) t.Rotation = 90).Select(Function(t) t.TextString))
     End Sub
 
     Private Shared Iterator Function Controlli(ByVal c As Control) As IEnumerable(Of Control)
