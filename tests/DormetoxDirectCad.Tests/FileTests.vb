@@ -42,6 +42,21 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub GraphicsFromFile_RefusesATypeADrawingDoesNotHold()
+        Dim file As String = Path.GetTempFileName()
+        Try
+            Using h As New CadHost
+                h.Doc.AddArc(0, 0, 5, 30, 120, Color.Black).Tag = New Version(1, 0)
+                h.Doc.GraphicsToFile(file)
+                Dim ex = Assert.Throws(Of ApplicationException)(Sub() h.Doc.GraphicsFromFile(file))
+                Assert.IsType(Of Runtime.Serialization.SerializationException)(ex.InnerException)
+            End Using
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DxfWrittenAndReadBack()
         Dim file As String = Path.Combine(Path.GetTempPath(), "cad-" & Guid.NewGuid().ToString("N") & ".dxf")
         Try

@@ -492,6 +492,7 @@ Partial Public Class DirectCAD
             If Not File.Exists(filePath) Then Return Nothing
 
             Dim formatter As New BinaryFormatter()
+            formatter.Binder = New DrawingBinder
             Using input As Stream = New FileStream(filePath, FileMode.Open)
                 Dim Buffer = DirectCast(formatter.Deserialize(input), ObjectsBuffer)
                 formatter = Nothing
@@ -501,6 +502,29 @@ Partial Public Class DirectCAD
             Throw New ApplicationException("File failed to load.", ex)
         End Try
     End Function
+
+    ''' <summary>
+    ''' Binds only the types a drawing file holds: the classes of this library (the buffer, the
+    ''' layers, the entities and their enums) and the framework types of their fields. Only the
+    ''' type name is checked; any other type in the file stops the load with an exception.
+    ''' </summary>
+    Private NotInheritable Class DrawingBinder
+        Inherits SerializationBinder
+
+        Private Shared ReadOnly Allowed As Type() = {GetType(List(Of GCadObjBase)), GetType(List(Of GCadLayer)),
+            GetType(Color), GetType(PointF), GetType(SizeF), GetType(RectangleF), GetType(Font), GetType(FontStyle),
+            GetType(GraphicsUnit), GetType(Image), GetType(Bitmap), GetType(Pen), GetType(Drawing2D.DashStyle),
+            GetType(Drawing2D.LineCap), GetType(Drawing2D.LinearGradientMode)}
+
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            Dim own As Type = GetType(ObjectsBuffer).Assembly.GetType(typeName)
+            If own IsNot Nothing Then Return own
+            For Each t As Type In Allowed
+                If typeName = t.FullName Then Return t
+            Next
+            Throw New SerializationException("Tipo non consentito: " & typeName)
+        End Function
+    End Class
 
     ''' <summary>
     ''' Save binary object
