@@ -59,4 +59,24 @@ Public Class CommandTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TypedPointWithDecimalPoint_LandsWhereTyped()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Using h As New CadHost
+                Dim cmd As New Commands With {.Dock = DockStyle.Bottom, .CadInterface = h.Canvas}
+                h.Form.Controls.Add(cmd)
+                h.Canvas.CommandInterface = cmd
+                Type(h, cmd, "tool line")
+                Type(h, cmd, "10.5,20.5")
+                Type(h, cmd, "60,20")
+                Dim l As GCadLine = h.Doc.Entities.Single()
+                Assert.InRange(l.P0.x, 10, 11) : Assert.InRange(l.P0.y, 20, 21)
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
 End Class

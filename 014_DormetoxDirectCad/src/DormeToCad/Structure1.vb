@@ -9,15 +9,14 @@ Namespace DormeToCad
     Dim Xs As Single
     Dim Ys As Single
     ''' <summary>
-    ''' Only x and y are read, and text with no comma leaves the value unchanged. The point is
-    ''' swapped for a comma before conversion with the current culture. "1.5,2" gives x = 1.5 only
-    ''' where the comma is the decimal separator.
+    ''' Only x and y are read, and text with no comma leaves the value unchanged. The numbers are
+    ''' read with the point as decimal separator whatever the culture: "1.5,2" gives x = 1.5.
     ''' </summary>
     Sub FromString(ByVal t As String)
         Dim tk() As String = t.Split(",")
         If tk.Length = 1 Then Return
-        x = tk(0).Replace(".", ",")
-        If tk.Length > 1 Then y = tk(1).Replace(".", ",")
+        x = Double.Parse(tk(0), Globalization.CultureInfo.InvariantCulture)
+        If tk.Length > 1 Then y = Double.Parse(tk(1), Globalization.CultureInfo.InvariantCulture)
     End Sub
 End Structure
 
