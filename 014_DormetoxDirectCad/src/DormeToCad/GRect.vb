@@ -32,7 +32,7 @@ Public Structure WorldEXT
     ''' Coordinata X del limite minimo
     ''' </summary>
     ''' <remarks></remarks>
-    Public MinX As Single
+    Public MinX As Double
     ''' <summary>
     ''' Coordinata Y del limite minimo
     ''' </summary>
