@@ -600,6 +600,7 @@ Public Class GSControlWebBrowser
                 ' Drawn at 0,0 without scaling, so shapes stay at the mouse coordinates where they
                 ' were recorded. Any exception leaves only the picture box's own image.
                 e.Graphics.DrawImage(img, 0, 0)
+                img.Dispose()
                 Return
             End If
 
@@ -935,6 +936,7 @@ Public Class MyCirc
                     Dim pen As New Pen(L.ColoreLinea)
                     pen.Width = L.Spessore
                     gr.DrawLine(pen, L.P1, L.P2)
+                    pen.Dispose()
                 Case GetType(MyCirc).ToString
                     Dim L As MyCirc = CType(forma, MyCirc)
                     Dim pen As New Pen(L.ColoreLinea)
@@ -951,6 +953,8 @@ Public Class MyCirc
                     pen.Width = L.Spessore
                     gr.FillEllipse(ColoreDiRiempimento, New RectangleF(L.P1.X, L.P1.Y, L.P2.X - L.P1.X, L.P2.Y - L.P1.Y))
                     gr.DrawEllipse(pen, New RectangleF(L.P1.X, L.P1.Y, L.P2.X - L.P1.X, L.P2.Y - L.P1.Y))
+                    pen.Dispose()
+                    ColoreDiRiempimento.Dispose()
                 Case GetType(Myrect).ToString
                     Dim L As Myrect = CType(forma, Myrect)
                     Dim pen As New Pen(L.ColoreLinea)
@@ -964,6 +968,8 @@ Public Class MyCirc
                     pen.Width = L.Spessore
                     gr.FillRectangle(ColoreDiRiempimento, New RectangleF(L.P1.X, L.P1.Y, L.P2.X - L.P1.X, Math.Abs(L.P2.Y - L.P1.Y)))
                     gr.DrawRectangle(pen, New Rectangle(CInt(L.P1.X), CInt(L.P1.Y), CInt(L.P2.X - L.P1.X), CInt(Math.Abs(L.P2.Y - L.P1.Y))))
+                    pen.Dispose()
+                    ColoreDiRiempimento.Dispose()
                 Case GetType(MyText).ToString
                     Dim L As MyText = CType(forma, MyText)
 
@@ -980,6 +986,8 @@ Public Class MyCirc
 
                         pen.Width = L.Spessore
                         gr.DrawRectangle(pen, New Rectangle(CInt(L.P1.X), CInt(L.P1.Y), CInt(L.P2.X - L.P1.X), CInt(L.P2.Y - L.P1.Y)))
+                        pen.Dispose()
+                        ColoreDiRiempimento.Dispose()
                     Else
                         ' Htesto is taken from the size list when the text is confirmed. Shapes
                         ' created before that use the class default of 8.
@@ -987,11 +995,16 @@ Public Class MyCirc
                         Dim ColoreDiRiempimento As SolidBrush
                         ColoreDiRiempimento = New SolidBrush(L.ColoreLinea)
                         gr.DrawString(L.Testo, fnt, ColoreDiRiempimento, New RectangleF(L.P1.X, L.P1.Y, L.P2.X - L.P1.X, L.P2.Y - L.P1.Y))
+                        fnt.Dispose()
+                        ColoreDiRiempimento.Dispose()
                     End If
             End Select
 
         Next
-        Return New Bitmap(backImg)
+        gr.Dispose()
+        Dim copia As New Bitmap(backImg)
+        backImg.Dispose()
+        Return copia
     End Function
     Public Sub Delete(ByVal x As Int32, ByVal y As Int32)
         Dim I As Int32

@@ -107,6 +107,22 @@ Public Class MappaTests
     End Sub
 
     <Fact>
+    Public Sub Disegno_RepaintsWhileDraggingLeaveNoBitmapsBehind()
+        _mappa.Container.Add(New Bitmap(1000, 1000))
+        _mappa.StartRect(10, 10, 1, Color.Black, Color.Red, 100)
+        _mappa.PictureBox1.BringToFront()
+        Dim processo = Diagnostics.Process.GetCurrentProcess()
+        Dim prima As Long = processo.WorkingSet64
+        For i As Integer = 1 To 50
+            _mappa.MMove(20 + i, 20 + i)
+            _mappa.PictureBox1.Refresh()
+        Next
+        processo.Refresh()
+        ' Each paint of a 1000x1000 capture makes two 4 MB bitmaps.
+        Assert.InRange(processo.WorkingSet64 - prima, Long.MinValue, 100000000L)
+    End Sub
+
+    <Fact>
     Public Sub Navigate_EmptyOrUnknownPlaceGetsTheControlsMessage()
         Assert.Equal("No place found for ''", Messaggio(Sub() _mappa.Navigate("", True, Nothing, False)))
         Assert.Equal("No place found for 'Atlantide'", Messaggio(Sub() _mappa.Navigate("Atlantide", True, Nothing, False)))
