@@ -760,8 +760,9 @@ Public Class Myrect
         Public Trasparenza As Single
         Public Spessore As Int32
         Public Function find(ByVal x, ByVal y) As Boolean
-            ' P1 is taken as the top-left corner, and the size comes straight from P2 - P1.
-            Dim miorect1 As New RectangleF(P1.X, P1.Y, P2.X - P1.X, P2.Y - P1.Y)
+            ' The corners are normalised first, so rectangles dragged up or to the left are still
+            ' found.
+            Dim miorect1 As New RectangleF(Math.Min(P1.X, P2.X), Math.Min(P1.Y, P2.Y), Math.Abs(P2.X - P1.X), Math.Abs(P2.Y - P1.Y))
             Dim miorect2 As New RectangleF(x, y, 1, 1)
             Return (miorect1.IntersectsWith(miorect2))
         End Function
@@ -966,8 +967,8 @@ Public Class MyCirc
                     End If
 
                     pen.Width = L.Spessore
-                    gr.FillRectangle(ColoreDiRiempimento, New RectangleF(L.P1.X, L.P1.Y, L.P2.X - L.P1.X, Math.Abs(L.P2.Y - L.P1.Y)))
-                    gr.DrawRectangle(pen, New Rectangle(CInt(L.P1.X), CInt(L.P1.Y), CInt(L.P2.X - L.P1.X), CInt(Math.Abs(L.P2.Y - L.P1.Y))))
+                    gr.FillRectangle(ColoreDiRiempimento, New RectangleF(Math.Min(L.P1.X, L.P2.X), Math.Min(L.P1.Y, L.P2.Y), Math.Abs(L.P2.X - L.P1.X), Math.Abs(L.P2.Y - L.P1.Y)))
+                    gr.DrawRectangle(pen, New Rectangle(CInt(Math.Min(L.P1.X, L.P2.X)), CInt(Math.Min(L.P1.Y, L.P2.Y)), CInt(Math.Abs(L.P2.X - L.P1.X)), CInt(Math.Abs(L.P2.Y - L.P1.Y))))
                     pen.Dispose()
                     ColoreDiRiempimento.Dispose()
                 Case GetType(MyText).ToString
@@ -985,7 +986,7 @@ Public Class MyCirc
                         End If
 
                         pen.Width = L.Spessore
-                        gr.DrawRectangle(pen, New Rectangle(CInt(L.P1.X), CInt(L.P1.Y), CInt(L.P2.X - L.P1.X), CInt(L.P2.Y - L.P1.Y)))
+                        gr.DrawRectangle(pen, New Rectangle(CInt(Math.Min(L.P1.X, L.P2.X)), CInt(Math.Min(L.P1.Y, L.P2.Y)), CInt(Math.Abs(L.P2.X - L.P1.X)), CInt(Math.Abs(L.P2.Y - L.P1.Y))))
                         pen.Dispose()
                         ColoreDiRiempimento.Dispose()
                     Else
@@ -994,7 +995,7 @@ Public Class MyCirc
                         Dim fnt As Font = New Font(L.Fnt, L.Htesto)
                         Dim ColoreDiRiempimento As SolidBrush
                         ColoreDiRiempimento = New SolidBrush(L.ColoreLinea)
-                        gr.DrawString(L.Testo, fnt, ColoreDiRiempimento, New RectangleF(L.P1.X, L.P1.Y, L.P2.X - L.P1.X, L.P2.Y - L.P1.Y))
+                        gr.DrawString(L.Testo, fnt, ColoreDiRiempimento, New RectangleF(Math.Min(L.P1.X, L.P2.X), Math.Min(L.P1.Y, L.P2.Y), Math.Abs(L.P2.X - L.P1.X), Math.Abs(L.P2.Y - L.P1.Y)))
                         fnt.Dispose()
                         ColoreDiRiempimento.Dispose()
                     End If

@@ -123,6 +123,22 @@ Public Class MappaTests
     End Sub
 
     <Fact>
+    Public Sub Disegno_ShapesDraggedUpAndLeftCoverTheDraggedArea()
+        _mappa.Container.Add(New Bitmap(300, 300))
+        _mappa.StartRect(200, 200, 1, Color.Black, Color.Red, 100)
+        _mappa.MMove(100, 100)
+        _mappa.StartText(290, 290, 1, Color.Blue, Color.White, 100)
+        _mappa.MMove(210, 210)
+        DirectCast(_mappa.Container(2), GSControlWebBrowser.MyText).Testo = "XXXX"
+        DirectCast(_mappa.Container(2), GSControlWebBrowser.MyText).Fnt = "DejaVu Sans"
+        Dim disegno = DirectCast(_mappa.Draw(), Bitmap)
+        Assert.Equal(Color.Red.ToArgb(), disegno.GetPixel(150, 150).ToArgb())
+        Assert.True(Enumerable.Range(210, 80).Any(Function(x) Enumerable.Range(210, 20).Any(Function(y) disegno.GetPixel(x, y).B > 0)))
+        _mappa.Delete(150, 150)
+        Assert.Equal(2, _mappa.Container.Count)
+    End Sub
+
+    <Fact>
     Public Sub Navigate_EmptyOrUnknownPlaceGetsTheControlsMessage()
         Assert.Equal("No place found for ''", Messaggio(Sub() _mappa.Navigate("", True, Nothing, False)))
         Assert.Equal("No place found for 'Atlantide'", Messaggio(Sub() _mappa.Navigate("Atlantide", True, Nothing, False)))
