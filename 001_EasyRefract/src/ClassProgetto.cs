@@ -4,7 +4,9 @@ using System.Collections.Generic;
 using System.IO;
 using System.IO.Compression;
 using System.Drawing;
+using System.Runtime.Serialization;
 using System.Runtime.Serialization.Formatters.Binary;
+using System.Text.RegularExpressions;
 using FileStandard.SEG2;
 using System.Windows.Forms;
 
@@ -607,6 +609,7 @@ namespace EasyRefract
                 ms.Position = 0;
             }
             BinaryFormatter BF = new BinaryFormatter();
+            BF.Binder = new ProgettoBinder();
             Hashtable ht = (Hashtable)BF.Deserialize(ms);
 
             ClassPub.Progetto.fle = (List<ClassSeg2>)ht["_fle"];
@@ -706,6 +709,34 @@ namespace EasyRefract
                 ClassOpzioniDisegno.Istanza().ColoreSemionda = Color.Gray;
             ms.Close();
             return true;
+        }
+
+        /// <summary>
+        /// Binds only the types that Save writes into a project file; any other type in the file
+        /// stops the opening with an exception. Assembly names, also those of generic arguments,
+        /// are not compared, so files written by other versions still open.
+        /// </summary>
+        private sealed class ProgettoBinder : SerializationBinder
+        {
+            private static readonly Type[] Tipi = { typeof(Hashtable), typeof(ArrayList), typeof(Bitmap), typeof(Color), typeof(PointF),
+                typeof(List<ClassSeg2>), typeof(ClassSeg2), typeof(ClassDRMSara), typeof(List<ClassTracciaSeg2>), typeof(ClassTracciaSeg2),
+                typeof(Dictionary<string, string>), EqualityComparer<string>.Default.GetType(), typeof(KeyValuePair<string, string>),
+                typeof(List<ClassPick>), typeof(ClassPick), typeof(List<Node>), typeof(Node), typeof(ENomeStrato), typeof(List<double>),
+                typeof(ClassStratiGRM), typeof(BloccoTesto), typeof(ClassDatiStudioTecnico), typeof(ClassOpzioniDisegno),
+                typeof(EEvidenziaOnda), typeof(ETipoOnde) };
+
+            public override Type BindToType(string assemblyName, string typeName)
+            {
+                foreach (Type t in Tipi)
+                    if (SenzaAssembly(t.FullName) == SenzaAssembly(typeName))
+                        return t;
+                throw new SerializationException("Tipo non consentito: " + typeName);
+            }
+
+            private static string SenzaAssembly(string nome)
+            {
+                return Regex.Replace(nome, @", [^\[\]]*", "");
+            }
         }
 
         /// <summary>
