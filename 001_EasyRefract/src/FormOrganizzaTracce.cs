@@ -58,16 +58,16 @@ namespace EasyRefract
 				{
 					if (!this.checkBoxBattutaCorrente.Checked || i == this._indexTraccia)
 					{
-						if (ClassPub.Progetto.fle[0].Tracce != null)
+						if (ClassPub.Progetto.fle[i].Tracce != null)
 						{
 							// A new list is built and then assigned whole, so this shot's traces
 							// are still read in their old order while positions are filled.
 							List<ClassTracciaSeg2> classTracciaSeg2s = new List<ClassTracciaSeg2>();
-							// Seeded from shot 0: this sets the length, and any position that no
-							// grid row names keeps shot 0's trace.
-							for (int j = 0; j < ClassPub.Progetto.fle[0].Tracce.Count; j++)
+							// Seeded from this shot: this sets the length, and any position that
+							// no grid row names keeps this shot's own trace.
+							for (int j = 0; j < ClassPub.Progetto.fle[i].Tracce.Count; j++)
 							{
-								classTracciaSeg2s.Add(ClassPub.Progetto.fle[0].Tracce[j]);
+								classTracciaSeg2s.Add(ClassPub.Progetto.fle[i].Tracce[j]);
 							}
 							// Row 0 is the header, so grid row k describes trace k-1.
 							for (int k = 1; k < this.c1FlexGrid1.Rows.Count; k++)
@@ -87,9 +87,9 @@ namespace EasyRefract
 					if (!this.checkBoxBattutaCorrente.Checked || l == this._indexTraccia)
 					{
 						List<ClassTracciaSeg2> classTracciaSeg2s1 = new List<ClassTracciaSeg2>();
-						for (int m = 0; m < ClassPub.Progetto.fleFiltrate[0].Tracce.Count; m++)
+						for (int m = 0; m < ClassPub.Progetto.fleFiltrate[l].Tracce.Count; m++)
 						{
-							classTracciaSeg2s1.Add(ClassPub.Progetto.fleFiltrate[0].Tracce[m]);
+							classTracciaSeg2s1.Add(ClassPub.Progetto.fleFiltrate[l].Tracce[m]);
 						}
 						for (int n = 1; n < this.c1FlexGrid1.Rows.Count; n++)
 						{
@@ -105,11 +105,11 @@ namespace EasyRefract
 					if (!this.checkBoxBattutaCorrente.Checked || o == this._indexTraccia)
 					{
 						List<ClassTracciaSeg2> classTracciaSeg2s2 = new List<ClassTracciaSeg2>();
-						if (ClassPub.Progetto.fleVs2[0].Tracce != null)
+						if (ClassPub.Progetto.fleVs2[o].Tracce != null)
 						{
-							for (int p = 0; p < ClassPub.Progetto.fleVs2[0].Tracce.Count; p++)
+							for (int p = 0; p < ClassPub.Progetto.fleVs2[o].Tracce.Count; p++)
 							{
-								classTracciaSeg2s2.Add(ClassPub.Progetto.fleVs2[0].Tracce[p]);
+								classTracciaSeg2s2.Add(ClassPub.Progetto.fleVs2[o].Tracce[p]);
 							}
 							for (int q = 1; q < this.c1FlexGrid1.Rows.Count; q++)
 							{
@@ -130,9 +130,9 @@ namespace EasyRefract
 							if (ClassPub.Progetto.fleVs2Filtrate != null)
 							{
 								List<ClassTracciaSeg2> classTracciaSeg2s3 = new List<ClassTracciaSeg2>();
-								for (int s = 0; s < ClassPub.Progetto.fleVs2Filtrate[0].Tracce.Count; s++)
+								for (int s = 0; s < ClassPub.Progetto.fleVs2Filtrate[r].Tracce.Count; s++)
 								{
-									classTracciaSeg2s3.Add(ClassPub.Progetto.fleVs2Filtrate[0].Tracce[s]);
+									classTracciaSeg2s3.Add(ClassPub.Progetto.fleVs2Filtrate[r].Tracce[s]);
 								}
 								for (int t = 1; t < this.c1FlexGrid1.Rows.Count; t++)
 								{

@@ -41,6 +41,18 @@ public class TracceTests
             Assert.Equal(2, p.Progetto.fle.Count);
             Assert.Equal(50, p.Progetto.pick[1].PosizioneSorgente);
             Assert.Equal(24, p.Progetto.fle[1].Tracce.Count);
+
+            // Trace order: rows 1 and 2 both name position 2, so position 1 keeps each shot's own
+            // trace, here the one it had.
+            var tracce = p.Progetto.fle.Select(s => s.Tracce).ToArray();
+            p.Modale = f =>
+            {
+                var griglia = (C1.Win.C1FlexGrid.C1FlexGrid)f.GetType().GetField("c1FlexGrid1", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).GetValue(f);
+                griglia[1, 2] = "2";
+                ((System.Windows.Forms.Button)f.GetType().GetField("button1", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).GetValue(f)).PerformClick();
+            };
+            p.Clic("ribbonButtonPosizioneTracce_Click");
+            Assert.Equal(tracce, p.Progetto.fle.Select(s => s.Tracce));
             p.Clic("c1CommandRemove_Click");
             Assert.Single(p.Progetto.fle);
 
