@@ -299,7 +299,7 @@ namespace EasyRefract
 
                 if (f.FTP())
                 {
-                    img = c1ChartTV.GetImage(ImageFormat.Bmp);
+                    img = c1ChartTG.GetImage(ImageFormat.Bmp);
                     Blist.Add(img);
                 }
 

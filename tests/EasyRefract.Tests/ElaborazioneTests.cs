@@ -55,6 +55,13 @@ public class ElaborazioneTests
         }
     }
 
+    static byte[] Png(System.Drawing.Image img)
+    {
+        var ms = new System.IO.MemoryStream();
+        img.Save(ms, System.Drawing.Imaging.ImageFormat.Png);
+        return ms.ToArray();
+    }
+
     static void ClicSullaCurva(Programma p, double x)
     {
         ClicNelGrafico(p, x, Programma.PrimoArrivo(x));
@@ -144,6 +151,18 @@ public class ElaborazioneTests
             Assert.NotEmpty(p.Campo<C1.Win.C1Chart.C1Chart>("c1ChartTV").ChartGroups.Group0.ChartData.SeriesList.Cast<object>());
             Assert.Empty(p.Messaggi.Skip(1));
             Assert.Empty(p.Errori);
+
+            // Printing only the velocity and time-depth functions gives their two charts.
+            p.Modale = f => f.BeginInvoke((Action)(() =>
+            {
+                var lista = ((FormCheckPreview)f).lista;
+                for (int i = 0; i < lista.Items.Count; i++)
+                    lista.SetItemChecked(i, ((string)lista.Items[i]).StartsWith("Funzione"));
+                ((System.Windows.Forms.Button)f.AcceptButton).PerformClick();
+            }));
+            p.Chiama("StampaGrafici");
+            Assert.Equal(new[] { "c1ChartTV", "c1ChartTG" }.Select(c => Png(p.Campo<C1.Win.C1Chart.C1Chart>(c).GetImage(System.Drawing.Imaging.ImageFormat.Bmp))),
+                p.Campo<List<System.Drawing.Image>>("Blist").Select(Png));
         }
     }
 }
