@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Runtime.Serialization
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports Dormeto.Report
 Imports PericolositaSismicaBase.com.dormeto.www
@@ -133,7 +134,7 @@ Partial Public Class MDI
             fileName = dlg.FileName
         End If
         Using fs As New FileStream(fileName, FileMode.Open, FileAccess.Read)
-            _prj = CType(New BinaryFormatter().Deserialize(fs), ClassProgetto)
+            _prj = CType(New BinaryFormatter With {.Binder = New ProgettoBinder}.Deserialize(fs), ClassProgetto)
         End Using
         _fileAperto = fileName
         _isIsola = False
@@ -142,6 +143,28 @@ Partial Public Class MDI
         _fileModificato = False
         Me.Text = Application.ProductName & " - " & Path.GetFileName(fileName)
     End Sub
+
+    ''' <summary>
+    ''' Binds only the types a project file holds: the project, its data classes and the service's
+    ''' site types, the lists, the colours, and the map shapes of the Localizzazione library. Only the
+    ''' type name is checked; any other type in the file stops the opening with an exception.
+    ''' </summary>
+    Private NotInheritable Class ProgettoBinder
+        Inherits SerializationBinder
+
+        Private Shared ReadOnly Tipi As Type() = {GetType(ClassProgetto), GetType(ClassCoefficientiSismici), GetType(ClassDatiGenerali),
+            GetType(ModuleDefinizioni.TipoOutSpettroElastico), GetType(ModuleDefinizioni.TipoOutSpettroProgetto), GetType(TipoPuntoSismico),
+            GetType(Nodo), GetType(PuntoSondagio), GetType(ArrayList), GetType(Color), GetType(PointF),
+            GetType(Dormeto.WebBrowser.GSControlWebBrowser.MyLine), GetType(Dormeto.WebBrowser.GSControlWebBrowser.Myrect),
+            GetType(Dormeto.WebBrowser.GSControlWebBrowser.MyCirc), GetType(Dormeto.WebBrowser.GSControlWebBrowser.MyText)}
+
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            For Each t As Type In Tipi
+                If typeName = t.FullName Then Return t
+            Next
+            Throw New SerializationException("Tipo non consentito: " & typeName)
+        End Function
+    End Class
 
     ''' <summary>
     ''' Saves the project; with no name the save dialog asks for one.

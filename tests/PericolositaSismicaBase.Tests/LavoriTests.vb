@@ -28,6 +28,8 @@ Public Class LavoriTests
 
         f.RibbonButtonSalva.PerformClick()                    ' refused in TRIAL
         Assert.Equal("", CStr(Campo(f, "_fileAperto")))
+        f.ControlWebBrowser2.Container.Add(New Bitmap(40, 30))   ' a captured map view with a line drawn on it
+        f.ControlWebBrowser2.StartLine(1, 1, 2, Color.Red)
         Chiama(f, "Salva", file)
         Assert.True(IO.File.Exists(file))
 
@@ -36,8 +38,19 @@ Public Class LavoriTests
         Rispondi(Sub(d) NomeFile(d, file))
         f.RibbonButtonApri.PerformClick()
         Assert.Equal(475, Progetto(f).PuntoSismico.SLV.Tr)
+        Assert.Equal(2, Progetto(f).OggettiDisegno.Count)
         Assert.Contains("psb-job1.psb", f.Text)
         Assert.False(CBool(Campo(f, "_fileModificato")))
+
+        ' A project file holding a type that a project does not hold is not opened.
+        Dim altro As String = Path.Combine(Path.GetTempPath(), "psb-job1-altro.psb")
+        Progetto(f).OggettiSismogenetiche.Add(New Version(1, 0))
+        Chiama(f, "Salva", altro)
+        Chiama(f, "Apri", file, "")
+        Dim ex = Assert.Throws(Of Reflection.TargetInvocationException)(Function() Chiama(f, "Apri", altro, ""))
+        Assert.IsType(Of Runtime.Serialization.SerializationException)(ex.InnerException)
+        Assert.Contains("psb-job1.psb", f.Text)
+        Assert.Empty(Progetto(f).OggettiSismogenetiche)
 
         f.ComboBoxVitaNominale.SelectedIndex = 99             ' Vn 100: the project changes
         Assert.Equal(949, Progetto(f).PuntoSismico.SLV.Tr)
