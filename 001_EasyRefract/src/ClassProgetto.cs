@@ -727,8 +727,9 @@ namespace EasyRefract
 
             public override Type BindToType(string assemblyName, string typeName)
             {
+                string nome = SenzaAssembly(typeName);
                 foreach (Type t in Tipi)
-                    if (SenzaAssembly(t.FullName) == SenzaAssembly(typeName))
+                    if (SenzaAssembly(t.FullName) == nome)
                         return t;
                 throw new SerializationException("Tipo non consentito: " + typeName);
             }
