@@ -343,11 +343,11 @@ Module Module_Grafici
                 a = Yop + (Vz1(X3, 1) + Vz1(X3, 2) * 0.5) / Plscala
 
                 If X3 < UBound(Vz1) Then temp_ppp1 = Yop + Vz1(X3 + 1, 1) / Plscala
-                ' Segments join only positive values. A zero value also gets no marker or label in
-                ' the checks below.
-                If Temp_pp2 > 0 And X4 > 0 Then
+                ' Segments join only positive values; a bar needs only its own. A zero value also
+                ' gets no marker or label in the checks below.
+                If X4 > 0 Then
 
-                    If V1p(5) = 1 Then
+                    If V1p(5) = 1 And Temp_pp2 > 0 Then
                         .DwLine(ni, y, J, temp_ppp1, CInt(V1p(3)))
 
                         ' Linea iniziale 

@@ -348,6 +348,9 @@ Public Class LiquiterTests
         Assert.True(fondi(0).x < fondi(1).x)
         ' The stratigraphic column writes the layer's thickness (10 m) along its strip.
         Assert.Contains("10", testi.OfType(Of VectorDraw.Professional.vdFigures.vdMText)().Where(Function(t) t.Rotation = 90).Select(Function(t) t.TextString))
+        ' The only layer's N SPT (10) is a bar from the diagram's zero, though no layer follows it.
+        Dim barre = CType(Membro(f, "canvasVD"), Class_VD).ActivedocumentP.ActiveLayOut.Entities.OfType(Of VectorDraw.Professional.vdFigures.vdRect)()
+        Assert.Contains(barre, Function(r) Math.Abs(r.InsertionPoint.x - scala.x) < 0.001 And r.Width > 0)
     End Sub
 
     Private Shared Iterator Function Controlli(ByVal c As Control) As IEnumerable(Of Control)
