@@ -268,9 +268,9 @@ Friend Class FRM_DATIGENERALI
         End With
 
         With Combo_AccelerazioneBedRock
-            ' The bedrock combo is restored only when the stored PGA is nonzero. Otherwise the
-            ' first item is selected.
-            If (Accelerazionemax = 0) Then
+            ' The bedrock combo is restored only when the stored bedrock acceleration is nonzero.
+            ' Otherwise the first item is selected.
+            If (DatiGenerali_AccelerazioneBedRock = 0) Then
                 .SelectedIndex = 0
             Else
                 .Text = DatiGenerali_AccelerazioneBedRock

@@ -316,6 +316,14 @@ Public Class LiquiterTests
     End Sub
 
     <Fact>
+    Public Sub DatiGenerali_ProgettoSenzaPga_MostraLAccelerazioneSuRocciaSalvata()
+        Dim mdi = Programma()
+        Accelerazionemax = 0 : DatiGenerali_AccelerazioneBedRock = 0.15F
+        mdi.Comando("DATIGENERALI")
+        Assert.Equal("0.15", mdi.FRM_DATIGENERALI.Combo_AccelerazioneBedRock.Text)
+    End Sub
+
+    <Fact>
     Public Sub Lingua_IlNastroMostraITestiDelFileDellaLinguaScelta()
         Dim t = Dormeto.Translation.ClassTranslate.Translate()
         t.Init(ClassPub.PRODUCTID, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Language"), ";", True)
