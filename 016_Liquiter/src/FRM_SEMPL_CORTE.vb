@@ -157,6 +157,7 @@ Friend Class FRM_SEMPL_CORTE
 
             'calcolo pressioni
             For c = 1 To Rtot
+                Err.Clear()
                 ' The first row is 0.2 m below the water table, not at it.
                 Profonditastrato = Profonditafaldagenerale + (c * 0.2)
                 .Item(c, 0) = c
@@ -169,6 +170,7 @@ Friend Class FRM_SEMPL_CORTE
                                       Snei, GsNei, gammasat, NstratiGenerale, pressioneacca, 0, Profonditafaldagenerale,
                                        Pressionetotale, Pressioneeffettiva, 0
                                        )
+                If Err.Number <> 0 Then Continue For
                 .Item(c, 2) = VB6_Format(Pressionetotale, "0.000")
                 .Item(c, 3) = VB6_Format(Pressioneeffettiva, "0.000")
                 ' The reduction coefficient falls linearly with depth. At 10 m it is 1 - 0.015 *
@@ -191,6 +193,7 @@ Friend Class FRM_SEMPL_CORTE
                         rap = 0
                         ricav = 0
                     End If
+                    If Err.Number <> 0 Then Continue For
                     .Item(c, 4) = VB6_Format(sleq, "0.000")
                     .Item(c, 5) = VB6_Format(qf333, "0.000")
                     .Item(c, 6) = VB6_Format(rap, "0.000")
