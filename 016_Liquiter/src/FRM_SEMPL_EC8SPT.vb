@@ -150,8 +150,8 @@ Friend Class FRM_SEMPL_EC8SPT
         Dim Tipologiasuolo As String = String.Empty
         Dim Indiceloadingstress As Single
 
-        ' Every statement that fails is skipped and the calculation carries on, so a failing row
-        ' can leave the values of the previous row in the variables written to the grid.
+        ' Every statement that fails is skipped and the calculation carries on, but a depth row
+        ' whose pressures or method fail is left without results.
         On Error Resume Next
         'USO PER IL GRAFICO
         Dim ValoriORIZZONTALI1() As Single
@@ -211,6 +211,7 @@ Friend Class FRM_SEMPL_EC8SPT
             ER = ValR(ComboER1.Text)
 
             For i = 1 To Rtot
+                Err.Clear()
                 ' For example, a water table at 2.00 gives 2.20 for i = 1 and 2.40 for i = 2.
                 Profonditastrato = Profonditafaldagenerale + (i * 0.2)
                 .Item(i, 0) = i
@@ -220,6 +221,7 @@ Friend Class FRM_SEMPL_EC8SPT
                 ' two decimals, not the raw Profonditastrato.
                 Indiceloadingstress = ValR(CStr(.Item(i, 1)))
                 GSPressure.CalcPress(DatiGenerali_FondazionePoisson, ValoriVERTICALI11, ValoriORIZZONTALI1, valoriVERTICALI21, NstratiGenerale, (Indiceloadingstress), 0, (Profonditafaldagenerale), Pressionetotale, Pressioneeffettiva, 0)
+                If Err.Number <> 0 Then Continue For
                 .Item(i, 2) = VB6_Format(Pressionetotale, "0.000")
                 .Item(i, 3) = VB6_Format(Pressioneeffettiva, "0.000")
                 ' Only Validita 1 computes the row. Validita 2 writes the non-susceptible text.
@@ -250,6 +252,7 @@ Friend Class FRM_SEMPL_EC8SPT
                     Else
                         GSMethodNSPT.EC8_N160(Accelerazionemax, FattoreSicurezzaNormativa, Pressionetotale, Pressioneeffettiva, Strato6(indiceposizione).Frazionelimosa, Strato6(indiceposizione).Frazioneargillosa, Strato(indiceposizione).Numerocolpi, Profonditastrato, AccelerazionemaxBedRock, ER, Strato6(indiceposizione).IP, Magnitudo1, Tipologiasuolo, Coefficienteriduttivo, coefficientecorrettivo, CE, Validita, Resistenza, SforzoTaglio, Ic, IP, N160, MSFCalcolato)
                     End If
+                    If Err.Number <> 0 Then Continue For
                     Resource_Bind(Validita, "")
                     'Se Validta = "" allora è:
                     '1)  ho cambiato la madura di ER e lo strato che non diventa validiti       
