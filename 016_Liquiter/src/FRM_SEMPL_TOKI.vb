@@ -152,8 +152,8 @@ Partial Friend Class FRM_SEMPL_TOKI
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub Calcolo()
-        ' Any runtime error skips just the failing statement, so a bad cell or layer lookup leaves
-        ' blanks or stale values instead of stopping the calculation.
+        ' Any runtime error skips just the failing statement instead of stopping the calculation,
+        ' but a depth whose pressures or method fail is left without results.
         On Error Resume Next
         CalcolaTokimatsu = True
         Dim i As Integer
@@ -220,6 +220,7 @@ Partial Friend Class FRM_SEMPL_TOKI
 
 
             For i = 1 To Rtot
+                Err.Clear()
 
                 Profonditastrato = Profonditafaldagenerale + (i * 0.2)
 
@@ -229,6 +230,7 @@ Partial Friend Class FRM_SEMPL_TOKI
                 P = Profonditastrato
 
                 GSPressure.CalcPress(DatiGenerali_FondazionePoisson, QQF, GammaStrato, GammaSat, NstratiGenerale, Profonditastrato, 0, Profonditafaldagenerale, Pressionetotale, Pressioneeffettiva, 0)
+                If Err.Number <> 0 Then Continue For
 
                 ' Only the values 1, 2 and 3 set the validity. Any other value leaves
                 ' ValiditaStrato as it was for the previous depth.
@@ -264,6 +266,7 @@ Partial Friend Class FRM_SEMPL_TOKI
                     Ris = 0
 
                 End If
+                If Err.Number <> 0 Then Continue For
 
                 .Item(i, 4) = VB6_Format(Kdum, "0.000", "")
                 .Item(i, 5) = VB6_Format(Kd, "0.000", "")
