@@ -165,7 +165,7 @@ Partial Friend Class FRM_SEMPL_EC8CPT
 #Region "Calcolo statico"
     Public Sub Calcolo()
         ' With On Error Resume Next, a failing statement is skipped and the run continues at the
-        ' next line, so a failed call leaves the row's outputs as they were before it.
+        ' next line, but a depth row whose pressures or method fail is left without results.
         On Error Resume Next
         'Pressione
         Dim i As Short
@@ -231,6 +231,7 @@ Partial Friend Class FRM_SEMPL_EC8CPT
             LabelMSF2.Text = VB6_Format(norcsi, "0.00", "")
 
             For i = 1 To Rtot
+                Err.Clear()
                 ' The first check is 0.2 m below the water table, not at it. For example, a water
                 ' table at 2.0 gives 2.2, 2.4, and so on.
                 Profonditastrato = Profonditafaldagenerale + i * 0.2
@@ -243,6 +244,7 @@ Partial Friend Class FRM_SEMPL_EC8CPT
                 l = ValR(gr15(i, 1))
                 'Pressioni
                 GSPressure.CalcPress(DatiGenerali_FondazionePoisson, Spessore, gammas, gammaSa, NstratiGenerale, l, 0, Profonditafaldagenerale, Pressionetotale, Pressioneeffettiva, 0)
+                If Err.Number <> 0 Then Continue For
                 .SetData(i, 2, VB6_Format(Pressionetotale, "0.000", ""))
                 .SetData(i, 3, VB6_Format(Pressioneeffettiva, "0.000", ""))
                 ' Validita key 1 runs the EC8 method and key 2 marks the row as not susceptible.
@@ -272,6 +274,7 @@ L00:
                     SforzoTaglio = 0
                     GliSI = 0
 L01:
+                    If Err.Number <> 0 Then Continue For
 
                     Chiave = ""
                     Resource_Bind(C, Chiave)
