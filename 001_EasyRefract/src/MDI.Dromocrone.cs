@@ -83,13 +83,12 @@ namespace EasyRefract
                     indexBattuta++;
                     if (p.List.Count == 0)
                         continue;
-                    // Each non-empty pick list must have at least as many nodes as there are
-                    // geophones. Otherwise the index throws and the catch below ends the drawing
-                    // of the picks.
-                    for (int i = 0; i < posizioniX.Length; i++)
+                    // Each pick takes the position of the geophone of its trace, by its trace
+                    // number, so a geophone with no pick leaves the others in place.
+                    for (int i = 0; i < p.List.Count; i++)
                     {
-                        p.List[i].X = posizioniX[i];
-                        p.List[i].Z = posizioniZ[i];
+                        p.List[i].X = posizioniX[p.List[i].trkId - 1];
+                        p.List[i].Z = posizioniZ[p.List[i].trkId - 1];
                     }
                     if (ribbonComboBoxBattute.SelectedIndex == 0 || indexBattuta == ribbonComboBoxBattute.SelectedIndex)
                     {

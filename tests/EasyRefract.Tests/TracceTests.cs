@@ -89,4 +89,29 @@ public class TracceTests
             Assert.Empty(p.Errori);
         }
     }
+
+    [Fact]
+    public void Picks_StayOnTheirOwnTracesWhenAGeophoneHasNoPickOrTheTracesAreReordered()
+    {
+        using (Programma p = new Programma())
+        {
+            Importa(p, 0);
+            // A dead first trace gets no pick.
+            System.Array.Clear(p.Progetto.fle[0].Tracce[0].Samples, 0, p.Progetto.fle[0].Tracce[0].Samples.Length);
+            p.Campo<C1.Win.C1Ribbon.RibbonTextBox>("ribbonTextBoxLarghezzaFinestraPick").Text = "2";
+            p.Clic("ribbonButtonPickingAutomatico_Click");
+            ClassPick pick = p.Progetto.pick[0];
+            Assert.Equal(23, pick.List.Count);
+            // Each pick lies at the geophone of its trace, with that geophone's first arrival.
+            System.Action suiPropriGeofoni = () => Assert.All(p.Progetto.pick[0].List, n =>
+            {
+                Assert.Equal(p.Progetto.PosizioniXGeofoni[n.trkId - 1], n.X);
+                Assert.InRange(n.Time, Programma.PrimoArrivo(n.X) - 0.0006, Programma.PrimoArrivo(n.X) + 0.0006);
+            });
+            p.Campo<C1.Win.C1Command.C1DockingTab>("c1DockingTabtracceDromocrone").SelectedIndex = 1;
+            suiPropriGeofoni();
+            Assert.Equal(23, p.Campo<C1.Win.C1Chart.C1Chart>("c1ChartDromocrone").ChartGroups.Group1.ChartData.SeriesList[0].Length);
+            Assert.Empty(p.Errori);
+        }
+    }
 }
