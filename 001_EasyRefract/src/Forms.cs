@@ -89,8 +89,8 @@ namespace EasyRefract
             foreach (ClassPick p in ClassPub.Progetto.pick)
                 for (int i = 0; i < p.List.Count && i < n; i++)
                 {
-                    p.List[i].X = x[i];
-                    p.List[i].Z = z[i];
+                    p.List[i].X = x[p.List[i].trkId - 1];
+                    p.List[i].Z = z[p.List[i].trkId - 1];
                 }
         }
     }

@@ -111,6 +111,10 @@ public class TracceTests
             p.Campo<C1.Win.C1Command.C1DockingTab>("c1DockingTabtracceDromocrone").SelectedIndex = 1;
             suiPropriGeofoni();
             Assert.Equal(23, p.Campo<C1.Win.C1Chart.C1Chart>("c1ChartDromocrone").ChartGroups.Group1.ChartData.SeriesList[0].Length);
+            // The geophone positions window confirmed as it stands.
+            p.Modale = f => f.AcceptButton.PerformClick();
+            p.Clic("ribbonButtonPosizioneGeofoni_Click");
+            suiPropriGeofoni();
             Assert.Empty(p.Errori);
         }
     }
