@@ -439,8 +439,9 @@ namespace EasyRefract
 
         /// <summary>
         /// newOrder[j] is the new rank of the trace now at position j. Traces are rebuilt in
-        /// ascending rank, and each trace takes its geophone X and Z along with it. A rank that
-        /// nobody holds is skipped. When two traces share a rank, only the first one is kept.
+        /// ascending rank, and each trace takes its geophone X and Z and its pick along with it. A
+        /// rank that nobody holds is skipped. When two traces share a rank, only the first one is
+        /// kept.
         /// </summary>
         private void AssegnaOrdineTracce(int[] newOrder)
         {
@@ -448,6 +449,7 @@ namespace EasyRefract
             FileStandard.SEG2.ClassTracciaSeg2[] vettCFiltrate = new FileStandard.SEG2.ClassTracciaSeg2[ClassPub.Progetto.fle[_indexSel].Tracce.Count];
             List<double> vettX = new List<double>();
             List<double> vettZ = new List<double>();
+            List<Node> vettPick = new List<Node>();
             bool conFiltrate = _indexSel < ClassPub.Progetto.fleFiltrate.Count;
 
             // Raw and filtered traces are cloned before the lists are cleared, because the rebuild
@@ -475,20 +477,22 @@ namespace EasyRefract
                             ClassPub.Progetto.fleFiltrate[_indexSel].Tracce.Add(ClassClone.Clone(vettCFiltrate[j]));
                         vettX.Add(ClassPub.Progetto.PosizioniXGeofoni[j]);
                         vettZ.Add(ClassPub.Progetto.PosizioniZGeofoni[j]);
+                        foreach (Node n in ClassPub.Progetto.pick[_indexSel].List.Where(p => p.trkId == j + 1))
+                            vettPick.Add(new Node(n.Time, vettX.Count, n.X) { StratoID = n.StratoID });
                         break;
                     }
                 }
             }
             ClassPub.Progetto.PosizioniXGeofoni = vettX.ToArray();
             ClassPub.Progetto.PosizioniZGeofoni = vettZ.ToArray();
-            // Picks are matched to the new positions by list index, so each pick list must have no
-            // more entries than there are geophones.
+            ClassPub.Progetto.pick[_indexSel].List = vettPick;
+            // Each pick takes the position of its trace, by its trace number.
             for (int k = 0; k < ClassPub.Progetto.pick.Count; k++)
             {
                 for (int m = 0; m < ClassPub.Progetto.pick[k].List.Count; m++)
                 {
-                    ClassPub.Progetto.pick[k].List[m].X = ClassPub.Progetto.PosizioniXGeofoni[m];
-                    ClassPub.Progetto.pick[k].List[m].Z = ClassPub.Progetto.PosizioniZGeofoni[m];
+                    ClassPub.Progetto.pick[k].List[m].X = ClassPub.Progetto.PosizioniXGeofoni[ClassPub.Progetto.pick[k].List[m].trkId - 1];
+                    ClassPub.Progetto.pick[k].List[m].Z = ClassPub.Progetto.PosizioniZGeofoni[ClassPub.Progetto.pick[k].List[m].trkId - 1];
                 }
             }
             ToGrid();

@@ -115,6 +115,10 @@ public class TracceTests
             p.Modale = f => f.AcceptButton.PerformClick();
             p.Clic("ribbonButtonPosizioneGeofoni_Click");
             suiPropriGeofoni();
+            // The first twelve traces reversed, each with its geophone and its pick.
+            p.Chiama("AssegnaOrdineTracce", new[] { 12, 11, 10, 9, 8, 7, 6, 5, 4, 3, 2, 1, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24 });
+            Assert.Equal(24, p.Progetto.PosizioniXGeofoni[0]);
+            suiPropriGeofoni();
             Assert.Empty(p.Errori);
         }
     }
