@@ -63,11 +63,14 @@ namespace EasyRefract
 							// A new list is built and then assigned whole, so this shot's traces
 							// are still read in their old order while positions are filled.
 							List<ClassTracciaSeg2> classTracciaSeg2s = new List<ClassTracciaSeg2>();
+							// Each trace's pick is moved with it, in step with the traces.
+							Node[] pickTracce = new Node[ClassPub.Progetto.fle[i].Tracce.Count];
 							// Seeded from this shot: this sets the length, and any position that
 							// no grid row names keeps this shot's own trace.
 							for (int j = 0; j < ClassPub.Progetto.fle[i].Tracce.Count; j++)
 							{
 								classTracciaSeg2s.Add(ClassPub.Progetto.fle[i].Tracce[j]);
+								pickTracce[j] = ClassPub.Progetto.pick[i].List.Find(nodo => nodo.trkId == j + 1);
 							}
 							// Row 0 is the header, so grid row k describes trace k-1.
 							for (int k = 1; k < this.c1FlexGrid1.Rows.Count; k++)
@@ -77,8 +80,13 @@ namespace EasyRefract
 								int num = (int)ClassUtility.Valr(this.c1FlexGrid1[k, 2]);
 								classTracciaSeg2s.RemoveAt(num - 1);
 								classTracciaSeg2s.Insert(num - 1, ClassPub.Progetto.fle[i].Tracce[k - 1]);
+								pickTracce[num - 1] = ClassPub.Progetto.pick[i].List.Find(nodo => nodo.trkId == k);
 							}
 							ClassPub.Progetto.fle[i].Tracce = classTracciaSeg2s;
+							ClassPub.Progetto.pick[i].List = new List<Node>();
+							for (int j = 0; j < pickTracce.Length; j++)
+								if (pickTracce[j] != null)
+									ClassPub.Progetto.pick[i].Add(pickTracce[j].Time, j + 1);
 						}
 					}
 				}

@@ -119,6 +119,20 @@ public class TracceTests
             p.Chiama("AssegnaOrdineTracce", new[] { 12, 11, 10, 9, 8, 7, 6, 5, 4, 3, 2, 1, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24 });
             Assert.Equal(24, p.Progetto.PosizioniXGeofoni[0]);
             suiPropriGeofoni();
+
+            // The trace order dialog swaps traces 2 and 20: their picks go with them.
+            float t2 = pick.getTime(2), t20 = pick.getTime(20);
+            p.Modale = f =>
+            {
+                var griglia = (C1.Win.C1FlexGrid.C1FlexGrid)f.GetType().GetField("c1FlexGrid1", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).GetValue(f);
+                griglia[2, 2] = "20";
+                griglia[20, 2] = "2";
+                ((System.Windows.Forms.Button)f.GetType().GetField("button1", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).GetValue(f)).PerformClick();
+            };
+            p.Clic("ribbonButtonPosizioneTracce_Click");
+            Assert.Equal(t20, p.Progetto.pick[0].getTime(2));
+            Assert.Equal(t2, p.Progetto.pick[0].getTime(20));
+            Assert.Equal(p.Progetto.PosizioniXGeofoni[1], p.Progetto.pick[0].List.Single(n => n.trkId == 2).X);
             Assert.Empty(p.Errori);
         }
     }
