@@ -294,8 +294,8 @@ namespace EasyRefract
 
         /// <summary>
         /// Writes one line per shot and geophone position. Each line holds the source X, then the
-        /// geophone X taken from the pick at list index k, then the pick time in ms for the trace
-        /// whose trkId is k+1, since trkId counts from 1.
+        /// X of geophone k, then the pick time in ms for the trace whose trkId is k+1, since trkId
+        /// counts from 1.
         /// </summary>
         private void ribbonButtonEsportaASCII_Click(object sender, EventArgs e)
         {
@@ -319,8 +319,7 @@ namespace EasyRefract
                     {
                         linea = ClassPub.Progetto.pick[j].PosizioneSorgente.ToString("0.00");
                         this.c1FlexGrid1[k + 1, 1] = geo[k];
-                        if (k < ClassPub.Progetto.pick[j].List.Count)
-                            linea += "\t" + ClassPub.Progetto.pick[j].List[k].X.ToString("0.00");
+                        linea += "\t" + geo[k].ToString("0.00");
                         for (int x = 0; x < ClassPub.Progetto.pick[j].List.Count; x++)
                         {
                             if (ClassPub.Progetto.pick[j].List[x].trkId == k + 1)
