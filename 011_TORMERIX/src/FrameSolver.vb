@@ -1333,7 +1333,7 @@ Partial Module FrameSolver
 				sq = 1 + shortSide / longSide * Math.Tan(phiRadians)
 				sGamma = 1 - 0.4 * shortSide / longSide
 				sc = 1 + shortSide / longSide * (nq / nc)
-				If phi = 0 Then sc = 0.2 * shortSide / longSide
+				If phi = 0 Then sc = 1 + 0.2 * shortSide / longSide
 			End If
 		End If
 		If length = 0 Then

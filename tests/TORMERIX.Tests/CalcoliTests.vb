@@ -45,4 +45,14 @@ Public Class CalcoliTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Solutore_ShapeFactorAtZeroFrictionAndTheLockedSlot5Load()
+        ' φ = 0, B = 2, L = 4: sc = 1 + 0.2·B/L.
+        Dim v(18) As Double
+        v(2) = 1.8 : v(3) = 2 : v(4) = 1 : v(5) = 1.8 : v(6) = 2 : v(7) = 4 : v(11) = 100
+        Dim q, nq, ng, nc, sq, sc, sg, iq, ic, ig, b As Double
+        FrameSolver.ComputeCoefficients(v, q, nq, ng, nc, sq, sc, sg, iq, ic, ig, b)
+        Assert.Equal(1.1, sc, 9)
+    End Sub
+
 End Class
