@@ -729,7 +729,7 @@ Partial Module FrameSolver
 		ElseIf ReportUtilities.IsLocked Then
 			pointX = 0
 			pointY = 0.3333333333333333 * lockedHeight
-			load = 0.5 * pressure * lockedHeight ^ 2 * layer.Strains(5)
+			load = 0.5 * pressure * lockedHeight ^ 2
 		End If
 		item.Alpha = load * layer.Strains(5)
 		item.Beta = 0 * layer.Strains(5)

@@ -53,6 +53,16 @@ Public Class CalcoliTests
         Dim q, nq, ng, nc, sq, sc, sg, iq, ic, ig, b As Double
         FrameSolver.ComputeCoefficients(v, q, nq, ng, nc, sq, sc, sg, iq, ic, ig, b)
         Assert.Equal(1.1, sc, 9)
+
+        ' Locked, no legend: 0.5·p·h²·f with the slot-5 factor f applied once.
+        Dim legenda = ReportUtilities.ShowLegend, bloccato = ReportUtilities.IsLocked
+        ReportUtilities.ShowLegend = False : ReportUtilities.IsLocked = True
+        Dim strato As New ReportUtilities.SoilLayer With {.Strains = New Double(13) {}}
+        strato.Strains(5) = 1.3
+        Dim voce As New ReportUtilities.ProfileItem
+        FrameSolver.ComputeWindLoad(5, 3, 0, strato, voce, 10)
+        ReportUtilities.ShowLegend = legenda : ReportUtilities.IsLocked = bloccato
+        Assert.Equal(0.5 * 10 * 9 * 1.3, voce.Alpha, 9)
     End Sub
 
 End Class
