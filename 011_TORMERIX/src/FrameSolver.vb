@@ -1153,7 +1153,7 @@ Partial Module FrameSolver
 			If .PointCount <= layerIndex Then
 				topDepth = 0
 				For index = 1 To layerIndex
-					topDepth += .Points(layerIndex).Segment.bhz
+					topDepth += .Points(index).Segment.bhz
 				Next
 				bottomDepth = totalDepth
 				pressureTop = unitWeight * (bottomDepth - topDepth) * dka
@@ -1166,7 +1166,7 @@ Partial Module FrameSolver
 			Else
 				topDepth = 0
 				For index = 1 To CShort(.PointCount)
-					topDepth += .Points(layerIndex).Segment.bhz
+					topDepth += .Points(index).Segment.bhz
 				Next
 				bottomDepth = totalDepth
 				pressureTop = unitWeight * (bottomDepth - topDepth) * dka
@@ -1182,7 +1182,7 @@ Partial Module FrameSolver
 				bottomDepth = topDepth
 				topDepth = 0
 				For index = 1 To layerIndex
-					topDepth += .Points(layerIndex).Segment.bhz
+					topDepth += .Points(index).Segment.bhz
 				Next
 				pressureTop = unitWeight * (bottomDepth - bottomDepth) * dkaLower
 				pressureBottom = pressureTop + surchargeWeight * (bottomDepth - topDepth) * dkaLower
