@@ -1158,7 +1158,7 @@ Partial Module FrameSolver
 				bottomDepth = totalDepth
 				pressureTop = unitWeight * (bottomDepth - topDepth) * dka
 				pressureBottom = 0
-				force = (pressureBottom - pressureTop) * (bottomDepth - topDepth) / 2
+				force = (pressureTop - pressureBottom) * (bottomDepth - topDepth) / 2
 				arm = (bottomDepth - topDepth) * Model.Height
 				horizontalForce = horizontalForce + force * layer.Strains(6) * Math.Cos(ReportUtilities.ToRadians(slope))
 				verticalForce = verticalForce + force * layer.Strains(6) * Math.Sin(ReportUtilities.ToRadians(slope))
