@@ -1184,7 +1184,7 @@ Partial Module FrameSolver
 				For index = 1 To layerIndex
 					topDepth += .Points(index).Segment.bhz
 				Next
-				pressureTop = unitWeight * (bottomDepth - bottomDepth) * dkaLower
+				pressureTop = unitWeight * (totalDepth - bottomDepth) * dkaLower
 				pressureBottom = pressureTop + surchargeWeight * (bottomDepth - topDepth) * dkaLower
 				triangularForce = (pressureTop - pressureBottom) * (bottomDepth - topDepth) / 2
 				triangularArm = (bottomDepth - topDepth) / 3

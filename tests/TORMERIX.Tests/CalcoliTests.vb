@@ -65,4 +65,42 @@ Public Class CalcoliTests
         Assert.Equal(0.5 * 10 * 9 * 1.3, voce.Alpha, 9)
     End Sub
 
+    <Fact>
+    Public Sub Solutore_LayerThrustSeismicDepthsAndWeightCentroid()
+        Dim progetto = ReportUtilities.ProjectInfo, modello = FrameSolver.Model, legenda = ReportUtilities.ShowLegend
+        ReportUtilities.ShowLegend = False
+        FrameSolver.Model.Length = 0.2 : FrameSolver.Model.Width = 0 : FrameSolver.Model.Height = 0
+        ' Blocks 1, 3, 1 and 2 thick, 7 in all; each point's depth is the sum of the blocks to it.
+        Dim spessori = {0.0, 1.0, 3.0, 1.0, 2.0}
+        With ReportUtilities.ProjectInfo.Surface
+            ReDim .Points(4)
+            For i = 1 To 4
+                .Points(i).Segment.bhz = spessori(i)
+                .Points(i).Segment.bhy = i : .Points(i).Segment.bib = 1
+                .Points(i).Level = 1 : .Points(i).Elevation = 10 * i
+            Next
+        End With
+        Dim strato As New ReportUtilities.SoilLayer With {.Strains = New Double(13) {}}
+        strato.Strains(1) = 1 : strato.Strains(6) = 1
+        Dim spinta = Function(punti As Short, livello As Short) As Object()
+                         ReportUtilities.ProjectInfo.Surface.PointCount = punti
+                         Dim a As Object() = {livello, 18.0, 30.0, 0.0, 0.0, 30.0, 0.0, 0.0, 0.0, 0.0, strato, 10.0}
+                         GetType(FrameSolver).GetMethod("ComputeLayerThrust", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, a)
+                         Return a
+                     End Function
+        Dim sotto, sopra As Object()
+        Try
+            sotto = spinta(1, 3)
+            sopra = spinta(3, 2)
+        Finally
+            ReportUtilities.ProjectInfo = progetto : FrameSolver.Model = modello : ReportUtilities.ShowLegend = legenda
+        End Try
+        Dim theta = Math.Atan(0.2) * 180 / 3.141592
+        Dim dka = FrameSolver.ComputePressureCoefficient(0, CSng(theta), 30, 0, 0, 0) - FrameSolver.ComputePressureCoefficient(0, 0, 30, 0, 0, 0)
+        ' Below point 3 (5) to the total (7): a triangle 2 high.
+        Assert.Equal(18 * 2 ^ 2 * dka / 2, CDbl(sotto(7)), 9)
+        ' Split at point 3, thrust from point 2: that triangle, plus from 4 to 5 a rectangle under the 2 above.
+        Assert.Equal(18 * 2 ^ 2 * dka / 2 + 18 * 2 * dka * 1, CDbl(sopra(7)), 9)
+    End Sub
+
 End Class
