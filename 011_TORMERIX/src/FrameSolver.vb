@@ -1211,7 +1211,7 @@ Partial Module FrameSolver
 			totalMoment = 0
 			For index = 1 To UBound(weights, 2)
 				totalWeight += weights(1, index)
-				totalMoment = weights(1, index) * weights(2, index)
+				totalMoment += weights(1, index) * weights(2, index)
 			Next
 			centroidLevel = totalMoment / totalWeight
 			shift = centroidLevel - (.Points(layerIndex).Elevation + .Points(layerIndex).Segment.bhy * .Points(layerIndex).Level / 2)

@@ -101,6 +101,8 @@ Public Class CalcoliTests
         Assert.Equal(18 * 2 ^ 2 * dka / 2, CDbl(sotto(7)), 9)
         ' Split at point 3, thrust from point 2: that triangle, plus from 4 to 5 a rectangle under the 2 above.
         Assert.Equal(18 * 2 ^ 2 * dka / 2 + 18 * 2 * dka * 1, CDbl(sopra(7)), 9)
+        ' Blocks 3 and 4 weigh 3 and 8 at mid-levels 31.5 and 42.
+        Assert.Equal(430.5 + 11 * (430.5 / 11 - 31.5), CDbl(sotto(9)), 9)
     End Sub
 
 End Class
