@@ -256,7 +256,7 @@ Module ReportPrinter
             TextPrinting.WriteAligned(e, text, False, False, 0, 0)
         End If
 
-        If ReportUtilities.ProjectInfo.Section.Coefficient17 = 0 And ReportUtilities.ProjectInfo.Section.Coefficient17 = 0 Then Exit Sub
+        If ReportUtilities.ProjectInfo.Section.Coefficient16 = 0 And ReportUtilities.ProjectInfo.Section.Coefficient17 = 0 Then Exit Sub
 
         ' Writes the shared heading and bookmark only if the first group did not, so the section
         ' never gets two headings or two bookmarks. These strings must stay identical to the first
@@ -270,7 +270,7 @@ Module ReportPrinter
         ' The second group's subheading is part of the same string as its values and goes out in
         ' one write, unlike the first group's subheading, which is written separately.
         text = ResourceStrings.LookupString(52090) & UCase(AppHelper.Translate(447, ResourceStrings.LookupString(52094))) & ResourceStrings.LookupString(52021)
-        text = text & ResourceStrings.LookupString(52118) & AppHelper.Translate(448, ResourceStrings.LookupString(51985)) & ResourceStrings.LookupString(52118) & Format(ReportUtilities.ProjectInfo.Section.Coefficient17, ResourceStrings.LookupString(52222)) & ResourceStrings.LookupString(52209)
+        text = text & ResourceStrings.LookupString(52118) & AppHelper.Translate(448, ResourceStrings.LookupString(51985)) & ResourceStrings.LookupString(52118) & Format(ReportUtilities.ProjectInfo.Section.Coefficient16, ResourceStrings.LookupString(52222)) & ResourceStrings.LookupString(52209)
         text = text & ResourceStrings.LookupString(52118) & AppHelper.Translate(449, ResourceStrings.LookupString(52041)) & ResourceStrings.LookupString(52118) & Format(ReportUtilities.ProjectInfo.Section.Coefficient17, ResourceStrings.LookupString(52222)) & ResourceStrings.LookupString(52209)
         text = text & ResourceStrings.LookupString(52118) & AppHelper.Translate(450, ResourceStrings.LookupString(51980)) & ResourceStrings.LookupString(52118) & Format(ReportUtilities.ProjectInfo.Section.Coefficient18, ResourceStrings.LookupString(52222)) & ResourceStrings.LookupString(52209)
         text = text & ResourceStrings.LookupString(52118) & AppHelper.Translate(451, ResourceStrings.LookupString(52050)) & ResourceStrings.LookupString(52118) & Format(ReportUtilities.ProjectInfo.Section.Coefficient19, ResourceStrings.LookupString(52222)) & ResourceStrings.LookupString(52209)
