@@ -34,20 +34,23 @@ Public Class ClassProgetto
             Me.FileName = d.FileName
         End If
 
-        ' Uses VB file number 1, which must not already be open elsewhere when this runs. Open has
-        ' no error handling, so read errors reach the caller.
+        ' Uses VB file number 1, which must not already be open elsewhere when this runs. Read
+        ' errors reach the caller, after file number 1 is closed.
         FileOpen(1, Me.FileName, OpenMode.Binary, OpenAccess.Read)
         ' The file is the raw binary layout of these structures in this order, with Geotech stored
         ' twice. Open and Save must keep the same sequence, and adding, removing or reordering a
         ' field in any of these structures changes the format, so older files no longer read back
         ' correctly.
-        FileGet(1, Me.DatiGenerali)
-        FileGet(1, Me.Geometria)
-        FileGet(1, Me.Localizzazione)
-        FileGet(1, Me.Geotech)
-        FileGet(1, Me.Geotech)
-        FileGet(1, Me.Permeabilita)
-        FileClose(1)
+        Try
+            FileGet(1, Me.DatiGenerali)
+            FileGet(1, Me.Geometria)
+            FileGet(1, Me.Localizzazione)
+            FileGet(1, Me.Geotech)
+            FileGet(1, Me.Geotech)
+            FileGet(1, Me.Permeabilita)
+        Finally
+            FileClose(1)
+        End Try
 
         Return Me.FileName
     End Function

@@ -37,6 +37,29 @@ Public Class ProgettoTests
     End Sub
 
     <Fact>
+    Public Sub Apri_AFailedReadClosesTheFileSoTheNextSaveAndOpenWork()
+        Dim rotto As String = Path.GetTempFileName()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "esd-" & Guid.NewGuid().ToString("N") & ClassProgetto_Esd_file_extension)
+        IO.File.WriteAllBytes(rotto, New Byte() {1, 2, 3})
+        Try
+            Using p As New Programma()
+                p.ScriviProgetto()
+                Dim n As Integer = p.Messaggi.Count
+                ' A truncated file: the read throws.
+                Assert.ThrowsAny(Of Exception)(Function() p.Progetto.Open(rotto))
+                p.NomeFile = file
+                p.Mdi.RibbonButtonSaveAs.PerformClick()
+                Assert.Equal(n, p.Messaggi.Count)
+                Assert.Equal(file, p.Progetto.Open(file))
+                Assert.Equal(10.0F, p.Progetto.Geometria.AltezzaMassimoInvasoH)
+            End Using
+        Finally
+            IO.File.Delete(rotto)
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SalvaDati_ReadsTheDecimalCommaOfAnItalianSystem()
         Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
