@@ -71,13 +71,16 @@ Public Class ClassProgetto
             End If
 
             FileOpen(1, Me.FileName, OpenMode.Binary, OpenAccess.Default)
-            FilePut(1, Me.DatiGenerali)
-            FilePut(1, Me.Geometria)
-            FilePut(1, Me.Localizzazione)
-            FilePut(1, Me.Geotech)
-            FilePut(1, Me.Geotech)
-            FilePut(1, Me.Permeabilita)
-            FileClose(1)
+            Try
+                FilePut(1, Me.DatiGenerali)
+                FilePut(1, Me.Geometria)
+                FilePut(1, Me.Localizzazione)
+                FilePut(1, Me.Geotech)
+                FilePut(1, Me.Geotech)
+                FilePut(1, Me.Permeabilita)
+            Finally
+                FileClose(1)
+            End Try
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
