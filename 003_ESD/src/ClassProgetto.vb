@@ -148,6 +148,8 @@ Public Class ClassProgetto
             gamma_s = .Gamma_s
             Coesione = .Coesione
             Fi = .FrictionAngle
+            Cu = .UndrainedCohesion
+            Fiu = .UndrainedFrictionAngle
         End With
 
         ' Angles are in degrees and must lie strictly between 0 and 90. At 0 the tangent is 0 and

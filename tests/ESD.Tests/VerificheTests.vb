@@ -24,4 +24,16 @@ Public Class VerificheTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Verifiche_AnUndrainedCohesionTakesTheUndrainedResistanceOfTheFullReservoir()
+        Using p As New Programma()
+            p.ScriviProgetto()
+            p.Mdi.UserControlGeometria2.TBCoesioneCU.Text = "20"
+            p.Scheda(3)
+            ' Downstream base 12 / tan 30, weight base * 12 * 20, undrained friction 25 and cohesion 20.
+            Dim l As Double = 12 / Math.Tan(Math.PI / 6)
+            Assert.Equal(l * 12 * 20 * Math.Tan(25 * Math.PI / 180) + 20 * l, p.Progetto.FullReservoirResult.ResistenzaAmmassoRv, 0.1)
+        End Using
+    End Sub
+
 End Class
