@@ -685,11 +685,12 @@ Public Class GSControlWebBrowser
         Try
 
             Dim PageTitle As String = WebBrowser1.Document.Title
-            Dim TitleParts() As String = PageTitle.Split("-")
+            Dim TitleParts() As String = System.Text.RegularExpressions.Regex.Split(PageTitle, "-(?!\d)")
             If TitleParts.Length < 2 Then Return
             ' The page reports the picked point through its title, as "label:lat-label:lng" with
             ' an optional "-label:id". Example: "lat: 41.12-lng: 16.87-id: 5" gives "41.12",
-            ' "16.87" and an ID of " 5". The ID is not trimmed.
+            ' "16.87" and an ID of " 5". The ID is not trimmed. A minus before a digit is the sign
+            ' of a value, not a separator: "lat: -33.86-lng: -70.65" gives "-33.86" and "-70.65".
             Dim Latitude() As String = (TitleParts(0)).Split(":")
             Dim Longitude() As String = (TitleParts(1)).Split(":")
             Dim ID() As String = Nothing
@@ -699,9 +700,9 @@ Public Class GSControlWebBrowser
             If Latitude.Length < 2 Or Longitude.Length < 2 Then Return
             Dim PntLat As Single = Me.valR(Latitude(1).Trim)
             Dim PntLon As Single = Me.valR(Longitude(1).Trim)
-            ' The event is raised only when both values parse above zero. Callers receive the
-            ' trimmed strings from the title, not the parsed numbers.
-            If PntLat > 0 And PntLon > 0 Then
+            ' The event is raised only when both values parse to a number other than zero.
+            ' Callers receive the trimmed strings from the title, not the parsed numbers.
+            If PntLat <> 0 And PntLon <> 0 Then
                 Dim ec As New EventCoord
                 ec.latitudine = Latitude(1).Trim
                 ec.longitudine = Longitude(1).Trim
