@@ -57,6 +57,24 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub ARegionWithAnOperation_IsSavedAndLoadedBack()
+        Dim file As String = Path.GetTempFileName()
+        Try
+            Using h As New CadHost
+                Dim d = h.Doc
+                Dim r As New GCadRegion(d.AddPolyGon({0.0, 10, 10}, {0.0, 0, 10}, Color.Black))
+                r.exclude(d.AddPolyGon({0.0, 5, 5}, {0.0, 0, 5}, Color.Black))
+                d.AddObject(r)
+                d.GraphicsToFile(file)
+                d.GraphicsFromFile(file)
+                Assert.Equal("EPolygon EPolygon ERegion", String.Join(" ", d.Entities.Select(Function(o) o.Type)))
+            End Using
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DxfWrittenAndReadBack()
         Dim file As String = Path.Combine(Path.GetTempPath(), "cad-" & Guid.NewGuid().ToString("N") & ".dxf")
         Try

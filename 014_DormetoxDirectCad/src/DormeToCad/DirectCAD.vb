@@ -514,7 +514,7 @@ Partial Public Class DirectCAD
         Private Shared ReadOnly Allowed As Type() = {GetType(List(Of GCadObjBase)), GetType(List(Of GCadLayer)),
             GetType(Color), GetType(PointF), GetType(SizeF), GetType(RectangleF), GetType(Font), GetType(FontStyle),
             GetType(GraphicsUnit), GetType(Image), GetType(Bitmap), GetType(Pen), GetType(Drawing2D.DashStyle),
-            GetType(Drawing2D.LineCap), GetType(Drawing2D.LinearGradientMode)}
+            GetType(Drawing2D.LineCap), GetType(Drawing2D.LinearGradientMode), GetType(LinkedList(Of GCadRegion.Operation))}
 
         Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
             Dim own As Type = GetType(ObjectsBuffer).Assembly.GetType(typeName)
@@ -641,6 +641,14 @@ Partial Public Class DirectCAD
                 Dim ar As GCadArrow = DirectCast(c, GCadArrow)
 
                 Me._ListaOggetti.Add(ar.Clone)
+
+            End If
+
+            If c.Type = ClassEnum.EnumObjectType.ERegion Then
+
+                Dim rg As GCadRegion = DirectCast(c, GCadRegion)
+
+                Me._ListaOggetti.Add(rg.Clone)
 
             End If
 

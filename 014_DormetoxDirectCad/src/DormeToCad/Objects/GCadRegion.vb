@@ -150,7 +150,7 @@ Namespace DormeToCad.Objects
             Throw New System.NotImplementedException
         End Function
 
-        Private Class Operation
+        <Serializable()> Friend Class Operation
             Public ReadOnly Property GCObj As GCadObjBase
             Public ReadOnly Action As Actions
 
