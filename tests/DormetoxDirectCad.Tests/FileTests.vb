@@ -57,7 +57,7 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Public Sub ARegionWithAnOperation_IsSavedAndLoadedBack()
+    Public Sub ARegionWithAnOperationABezierAndADimension_AreSavedAndLoadedBack()
         Dim file As String = Path.GetTempFileName()
         Try
             Using h As New CadHost
@@ -65,9 +65,14 @@ Public Class FileTests
                 Dim r As New GCadRegion(d.AddPolyGon({0.0, 10, 10}, {0.0, 0, 10}, Color.Black))
                 r.exclude(d.AddPolyGon({0.0, 5, 5}, {0.0, 0, 5}, Color.Black))
                 d.AddObject(r)
+                Dim b = d.AddBezier(0, 0, 1, 1, 2, 1, 3, 0, Color.Black)
+                d.AddDim(0, 0, 10, 0, EnumQuoteType.ELinear, 2, 1, Color.Black)
+                ' The unlicensed canvas refuses the redraw after it has made the bitmap.
+                h.Run(Sub() d.DrawAll())
+                b.Draw()
                 d.GraphicsToFile(file)
                 d.GraphicsFromFile(file)
-                Assert.Equal("EPolygon EPolygon ERegion", String.Join(" ", d.Entities.Select(Function(o) o.Type)))
+                Assert.Equal("EPolygon EPolygon ERegion EBezier EDim", String.Join(" ", d.Entities.Select(Function(o) o.Type)))
             End Using
         Finally
             IO.File.Delete(file)

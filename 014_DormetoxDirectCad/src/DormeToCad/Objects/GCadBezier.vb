@@ -6,6 +6,7 @@ Namespace DormeToCad.Objects
 
         Inherits GCadObjBase
 
+        <NonSerialized>
         Private p As Pen
 
         Public Sub New()

@@ -301,7 +301,7 @@ Public Class GCadDim : Inherits GCadObjBase
         ''' Set only inside ToDXT and cleared after it, so DrawLine's DXF path works only during
         ''' that call.
         ''' </summary>
-        Private tmpDXF As DXF
+        <NonSerialized()> Private tmpDXF As DXF
         Private tmpACAD As Long
 #End Region
 
