@@ -208,12 +208,20 @@ Public Class Commands
             If st.StartsWith("NOME:") Then
                 sst = st.Substring(5, st.Length - 5)
                 CadInterface.SelectedObject = CadInterface.ActiveDocument.GetEntityFromName(sst)
+                If CadInterface.SelectedObject Is Nothing Then
+                    hyst.Add("**ERR** Comando NOME: oggetto non trovato ")
+                    Return True
+                End If
                 CadInterface.SelectedObject.ShowGrips = True
             End If
 
             If st.StartsWith("LABEL:") Then
                 sst = st.Substring(6, st.Length - 6)
                 CadInterface.SelectedObject = CadInterface.ActiveDocument.GetEntityFromLabel(sst)
+                If CadInterface.SelectedObject Is Nothing Then
+                    hyst.Add("**ERR** Comando LABEL: oggetto non trovato ")
+                    Return True
+                End If
                 CadInterface.SelectedObject.ShowGrips = True
             End If
 
@@ -221,18 +229,32 @@ Public Class Commands
             If st.StartsWith("TAG:") Then
                 sst = st.Substring(4, st.Length - 4)
                 CadInterface.SelectedObject = CadInterface.ActiveDocument.GetEntityFromTag(sst)
+                If CadInterface.SelectedObject Is Nothing Then
+                    hyst.Add("**ERR** Comando TAG: oggetto non trovato ")
+                    Return True
+                End If
                 CadInterface.SelectedObject.ShowGrips = True
             End If
 
             If st.StartsWith("ID:") Then
                 sst = st.Substring(3, st.Length - 3)
-                CadInterface.SelectedObject = CadInterface.ActiveDocument.GetEntityByID(CInt(sst))
+                Dim id As Integer
+                CadInterface.SelectedObject = If(Integer.TryParse(sst, id), CadInterface.ActiveDocument.GetEntityByID(id), Nothing)
+                If CadInterface.SelectedObject Is Nothing Then
+                    hyst.Add("**ERR** Comando ID: oggetto non trovato ")
+                    Return True
+                End If
                 CadInterface.SelectedObject.ShowGrips = True
             End If
 
             If st.StartsWith("INDEX:") Then
                 sst = st.Substring(6, st.Length - 6)
-                CadInterface.SelectedObject = CadInterface.ActiveDocument.GetEntityByIndex(CInt(sst))
+                Dim idx As Integer
+                CadInterface.SelectedObject = If(Integer.TryParse(sst, idx) AndAlso idx >= 0 AndAlso idx < CadInterface.ActiveDocument.ObjectsCount, CadInterface.ActiveDocument.GetEntityByIndex(idx), Nothing)
+                If CadInterface.SelectedObject Is Nothing Then
+                    hyst.Add("**ERR** Comando INDEX: oggetto non trovato ")
+                    Return True
+                End If
                 CadInterface.SelectedObject.ShowGrips = True
             End If
 

@@ -79,4 +79,22 @@ Public Class CommandTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SelectingByAnUnknownOrNonNumericIdOrIndex_IsReportedNotThrown()
+        Using h As New CadHost
+            Dim cmd As New Commands With {.Dock = DockStyle.Bottom, .CadInterface = h.Canvas}
+            h.Form.Controls.Add(cmd)
+            h.Canvas.CommandInterface = cmd
+            Dim l = h.Doc.AddLine(0, 0, 10, 5, Color.Black)
+            Type(h, cmd, "tool select")
+            For Each t In {"ID:abc", "ID:999", "INDEX:x", "INDEX:5", "NOME:pozzo", "LABEL:pozzo", "TAG:pozzo"}
+                Type(h, cmd, t)
+                Assert.False(l.ShowGrips)
+            Next
+            Type(h, cmd, "INDEX:0")
+            Assert.True(l.ShowGrips)
+            Assert.Contains("**ERR** Comando ID: oggetto non trovato ", CType(cmd.Controls.Find("bxHyst", True)(0), ListBox).Items.Cast(Of String))
+        End Using
+    End Sub
+
 End Class
