@@ -114,6 +114,13 @@ Public Class ObjectsInfo
 
         Dim i As Integer
 
+        ' A polygon's vertices take two slots each, so the slots grow past 250 to hold them all
+        ' with room for the rows that follow.
+        If obj.Type = EnumObjectType.EPolygon AndAlso 2 * obj.Vertex.Length + 50 > BufferSize Then
+            BufferSize = 2 * obj.Vertex.Length + 50
+            ReDim panels(BufferSize), labels(BufferSize), buttons(BufferSize), Texts(BufferSize), DD(BufferSize), CheckBoxes(BufferSize)
+        End If
+
         ' Each call builds a fresh, hidden control for every slot. A row appears only if a helper
         ' below marks its panel visible, so nothing from a previous selection carries over.
         For i = 0 To BufferSize
@@ -280,7 +287,7 @@ Public Class ObjectsInfo
                 For j = 0 To vts.Length - 1
                     ' No "+ 1" here. The next vertex starts at the returned Y slot + 1, so
                     ' vertices take consecutive pairs of slots: from 6 they use 7/8, 9/10, and so
-                    ' on. This bounds the vertex count to roughly BufferSize / 2.
+                    ' on. LoadProperties has grown BufferSize to hold them.
                     idx1 = AddPropVert(idx1, vts(j), "Vert " & j)
                 Next
 

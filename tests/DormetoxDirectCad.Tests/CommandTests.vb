@@ -97,4 +97,28 @@ Public Class CommandTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ObjectsInfo_ShowsEveryVertexOfAPolygonWith150Vertices()
+        Using h As New CadHost
+            Dim xs = Enumerable.Range(0, 150).Select(Function(k) Math.Cos(k / 24.0)).ToArray()
+            h.Doc.AddPolyGon(xs, xs.Select(Function(x) Math.Sqrt(1 - x * x)).ToArray(), Color.Black)
+            Dim rows As Integer = -1, err As Exception = Nothing
+            h.OnDialog = Sub(f)
+                             If TypeOf f Is ObjectsInfo Then
+                                 Dim tv = CType(f.Controls.Find("TV1", True)(0), TreeView)
+                                 Try
+                                     tv.SelectedNode = tv.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Poligoni").Nodes(0)
+                                 Catch ex As Exception
+                                     err = ex
+                                 End Try
+                                 rows = f.Controls.Find("pnlProperties", True)(0).Controls.Cast(Of Control).Count(Function(p) p.Controls.Cast(Of Control).Any(Function(c) c.Text.StartsWith("Vert ")))
+                             End If
+                             f.Close()
+                         End Sub
+            h.Doc.ShowObjectsProperties(h.Form)
+            Assert.Null(err)
+            Assert.Equal(150, rows)
+        End Using
+    End Sub
+
 End Class
