@@ -121,6 +121,22 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub ABezierCurve_IsExportedToDxfAlongItsCurve()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "cad-" & Guid.NewGuid().ToString("N") & ".dxf")
+        Try
+            Using h As New CadHost
+                h.Doc.AddBezier(0, 0, 0, 10, 10, 10, 10, 0, Color.Black)
+                h.Doc.DXFExport(file)
+                Dim l = IO.File.ReadAllLines(file).Select(Function(x) x.Trim()).ToArray()
+                ' The middle of the curve is (5, 7.5), off the chord from (0, 0) to (10, 0).
+                Assert.Contains(Enumerable.Range(0, l.Length - 7).Where(Function(i) l(i) = "VERTEX"), Function(i) l(i + 4) = "5.0" AndAlso l(i + 6) = "7.5")
+            End Using
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BitmapOfTheCurrentView_KeepsTheCanvasView()
         Using h As New CadHost
             Dim x1, y1, x2, y2 As Double

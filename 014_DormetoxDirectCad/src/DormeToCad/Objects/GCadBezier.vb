@@ -112,17 +112,24 @@ Namespace DormeToCad.Objects
             End If
 
 
+            ' DXF receives the curve as a polyline of 4 * BezierQuality segments, as a spline of
+            ' four vertices is drawn. When inverted, the y values are negated.
+            Dim n As Integer = 4 * CAD.BezierQuality
+            DXFTarget.WritePolyLine_BEGIN(n, False, Me.LayerName, LColor)
             If Not PubFun.IsInverted Then
 
-                ' DXF receives a straight line from P0 to P3. When inverted, both y values are
-                ' negated.
-                DXFTarget.WriteLine_Renamed(Me.P0.x, Me.P0.y, 0, Me.P3.x, Me.P3.y, 0, Me.LayerName, LColor)
+                For i As Integer = 0 To n
+                    DXFTarget.WritePolyLine_VERTEX(BezierCoord(CSng(i / n), P0.x, P1.x, P2.x, P3.x), BezierCoord(CSng(i / n), P0.y, P1.y, P2.y, P3.y), 0)
+                Next
 
             Else
 
-                DXFTarget.WriteLine_Renamed(Me.P0.x, -Me.P0.y, 0, Me.P3.x, -Me.P3.y, 0, Me.LayerName, LColor)
+                For i As Integer = 0 To n
+                    DXFTarget.WritePolyLine_VERTEX(BezierCoord(CSng(i / n), P0.x, P1.x, P2.x, P3.x), -BezierCoord(CSng(i / n), P0.y, P1.y, P2.y, P3.y), 0)
+                Next
 
             End If
+            DXFTarget.WritePolyLine_END()
 
 
         End Sub
