@@ -50,4 +50,39 @@ Public Class ShapeObjectTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ABitmapFillWithTransparency90_IsMostlyOpaque()
+        Dim tex As String = IO.Path.Combine(IO.Path.GetTempPath(), "cad-" & Guid.NewGuid().ToString("N") & ".bmp")
+        Try
+            Using b As New Bitmap(8, 8)
+                Using g = Graphics.FromImage(b)
+                    g.Clear(Color.Black)
+                End Using
+                b.Save(tex, Imaging.ImageFormat.Bmp)
+            End Using
+            Using h As New CadHost
+                Dim d = h.Doc
+                Dim a = h.W(50, 100), z = h.W(100, 50)
+                Dim pg = d.AddPolyGon({a.X, z.X, z.X, a.X}, {a.Y, a.Y, z.Y, z.Y}, Color.Black, tex)
+                Dim c = d.AddCircle(h.W(200, 75).X, h.W(200, 75).Y, 25 / d.Eye, Color.Black)
+                Dim r As New GCadRectangle With {.Width = 50 / d.Eye, .Height = 50 / d.Eye, .FillMode = EnumFill.Bitmap, .FillTexture = tex}
+                r.InsertPoint.x = h.W(300, 100).X : r.InsertPoint.y = h.W(300, 100).Y
+                d.AddObject(r)
+                c.FillMode = EnumFill.Bitmap : c.FillTexture = tex
+                For Each o In New Object() {pg, c, r}
+                    o.Transparency = 90
+                Next
+                ' The unlicensed canvas refuses the redraw after it has made the bitmap.
+                h.Run(Sub() d.DrawAll())
+                pg.Draw() : c.Draw() : r.Draw()
+                Dim bmp As Bitmap = d.getImage
+                For Each x In {75, 200, 325}
+                    Assert.InRange(bmp.GetPixel(x, 75).GetBrightness(), 0.0F, 0.3F)
+                Next
+            End Using
+        Finally
+            IO.File.Delete(tex)
+        End Try
+    End Sub
+
 End Class

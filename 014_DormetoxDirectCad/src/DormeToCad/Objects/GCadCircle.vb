@@ -106,7 +106,7 @@ Public Class GCadCircle
                     'create a duplicate bitmap
                     Dim duplicateBmp As Bitmap = CType(myTextureBmp.Clone, Bitmap)
                     'define color matrix that reduce opacity
-                    Dim colorMatrixElements()() As Single = {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, 1 - Me.Transparency / 100, 0}, New Single() {0, 0, 0, 0, 1}}
+                    Dim colorMatrixElements()() As Single = {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, Me.Transparency / 100, 0}, New Single() {0, 0, 0, 0, 1}}
                     Dim colorMatrix As ColorMatrix = New ColorMatrix(colorMatrixElements)
                     Dim imageAttributes As ImageAttributes = New ImageAttributes()
 

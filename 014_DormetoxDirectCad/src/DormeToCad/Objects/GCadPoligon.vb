@@ -282,8 +282,8 @@ Public Class GCadPoligon
                     Dim bm As Bitmap = New Bitmap(CType(bmFile, Image))
                     bmFile.Dispose()
                     Dim tb As TextureBrush = New TextureBrush(bm, WrapMode.Tile)
-                    ' The texture's alpha is scaled by 1 - Transparency / 100, so 30 gives a
-                    ' factor of 0.7. The copy is cleared to white first, so the faded texture
+                    ' The texture's alpha is scaled by Transparency / 100, so 30 gives a
+                    ' factor of 0.3. The copy is cleared to white first, so the faded texture
                     ' blends with white rather than with the canvas.
                     If Transparency <> 100 Then
                         'Va utilizzata una copia della bitmap
@@ -292,7 +292,7 @@ Public Class GCadPoligon
                         New Single() {1, 0, 0, 0, 0}, _
                         New Single() {0, 1, 0, 0, 0}, _
                         New Single() {0, 0, 1, 0, 0}, _
-                        New Single() {0, 0, 0, 1 - (Transparency / 100), 0}, _
+                        New Single() {0, 0, 0, Transparency / 100, 0}, _
                         New Single() {0, 0, 0, 0, 1}}
 
                         Dim CMatrix As New Imaging.ColorMatrix(TransparencyMatrix)

@@ -196,9 +196,9 @@ Namespace DormeToCad.Objects
 
             bmpClone = DirectCast(b.Clone(), System.Drawing.Bitmap)
             ' Only the alpha row is scaled: a Transparency of 40 multiplies each pixel's alpha by
-            ' 1 - 40/100 = 0.6.
+            ' 40/100 = 0.4.
             Dim matable As Single()() = New Single()() {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, _
-            New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, 1 - Me.Transparency / 100, 0}, New Single() {0, 0, 0, 0, 1}}
+            New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, Me.Transparency / 100, 0}, New Single() {0, 0, 0, 0, 1}}
 
             Dim cMatrix As New System.Drawing.Imaging.ColorMatrix(matable)
             Dim attributes As New System.Drawing.Imaging.ImageAttributes()
