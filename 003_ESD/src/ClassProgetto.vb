@@ -420,7 +420,7 @@ Public Class ClassProgetto
     ''' </summary>
     Public Sub StampaLocalizzazione(ByRef M() As String)
 
-        If Localizzazione.DescrizioneZona.Length = 0 And Localizzazione.Latitudine = 0 And Localizzazione.Longitudine = 0 Then
+        If Len(Localizzazione.DescrizioneZona) = 0 And Localizzazione.Latitudine = 0 And Localizzazione.Longitudine = 0 Then
             ReDim M(0)
             Exit Sub
         End If
